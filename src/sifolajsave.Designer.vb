@@ -1,0 +1,474 @@
+Imports CYTELIO.spol
+Imports System.Data.Odbc
+Partial Public Class sifolajsave
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+
+    Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
+    Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents KanalDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents KolicinaDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim DataGridViewCellStyle45 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(sifolajsave))
+        Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Me.DGtabela = New System.Windows.Forms.DataGridView
+        Me.dgcolsifra = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.dgcolopis = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.dgcoltip = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.dgcolznesek = New DGNumericColumn
+        Me.dgcolprocent = New DGNumericColumn
+        Me.Filtermenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.filtertext = New System.Windows.Forms.ToolStripTextBox
+        Me.FilterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.FilterZIzločitvijoVsebineToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.OdstraniFilterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripComboBox1 = New System.Windows.Forms.ToolStripComboBox
+        Me.TABELABindingSource = New System.Windows.Forms.BindingSource(Me.components)
+        Me.Panel13 = New System.Windows.Forms.Panel
+        Me.TabelabindingNavigator = New System.Windows.Forms.BindingNavigator(Me.components)
+        Me.ToolStripLabel2 = New System.Windows.Forms.ToolStripLabel
+        Me.ToolStripButtonTiskaj = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButtonPredogled = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton15 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator15 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton18 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator16 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripTextBox2 = New System.Windows.Forms.ToolStripTextBox
+        Me.ToolStripSeparator17 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButton19 = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButton20 = New System.Windows.Forms.ToolStripButton
+        Me.AddNewItem = New System.Windows.Forms.ToolStripButton
+        Me.DeleteItem = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator18 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButtonPaste = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButtonCopy = New System.Windows.Forms.ToolStripButton
+        Me.iscitext = New System.Windows.Forms.ToolStripTextBox
+        Me.ToolStripSeparator19 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButtonIsci = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator20 = New System.Windows.Forms.ToolStripSeparator
+        Me.ToolStripButtonExcel = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButtonWord = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripSeparator21 = New System.Windows.Forms.ToolStripSeparator
+        Me.Pisigumb = New System.Windows.Forms.ToolStripButton
+        Me.Citajgumb = New System.Windows.Forms.ToolStripButton
+        Me.ToolStripButtonZgodovina = New System.Windows.Forms.ToolStripButton
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewTextBoxColumn2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewComboBoxColumn1 = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.DataGridViewComboBoxColumn2 = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.DataGridViewComboBoxColumn3 = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.DataGridViewComboBoxColumn4 = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.DataGridViewComboBoxColumn5 = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.DataGridViewComboBoxColumn6 = New System.Windows.Forms.DataGridViewComboBoxColumn
+        Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DGcomboColumn1 = New DGcomboColumn
+        CType(Me.DGtabela, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Filtermenu.SuspendLayout()
+        CType(Me.TABELABindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel13.SuspendLayout()
+        CType(Me.TabelabindingNavigator, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabelabindingNavigator.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'DGtabela
+        '
+        Me.DGtabela.AllowUserToOrderColumns = True
+        DataGridViewCellStyle45.BackColor = System.Drawing.SystemColors.Control
+        Me.DGtabela.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle45
+        Me.DGtabela.AutoGenerateColumns = False
+        resources.ApplyResources(Me.DGtabela, "DGtabela")
+        Me.DGtabela.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcolsifra, Me.dgcolopis, Me.dgcoltip, Me.dgcolznesek, Me.dgcolprocent})
+        Me.DGtabela.ContextMenuStrip = Me.Filtermenu
+        Me.DGtabela.DataSource = Me.TABELABindingSource
+        Me.DGtabela.Name = "DGtabela"
+        Me.DGtabela.RowTemplate.Height = 25
+        '
+        'dgcolsifra
+        '
+        Me.dgcolsifra.DataPropertyName = "sifra"
+        resources.ApplyResources(Me.dgcolsifra, "dgcolsifra")
+        Me.dgcolsifra.MaxInputLength = 10
+        Me.dgcolsifra.Name = "dgcolsifra"
+        '
+        'dgcolopis
+        '
+        Me.dgcolopis.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        Me.dgcolopis.DataPropertyName = "opis"
+        resources.ApplyResources(Me.dgcolopis, "dgcolopis")
+        Me.dgcolopis.MaxInputLength = 50
+        Me.dgcolopis.Name = "dgcolopis"
+        '
+        'dgcoltip
+        '
+        Me.dgcoltip.DataPropertyName = "tip"
+        Me.dgcoltip.DisplayStyle = System.Windows.Forms.DataGridViewComboBoxDisplayStyle.ComboBox
+        Me.dgcoltip.DisplayStyleForCurrentCellOnly = True
+        Me.dgcoltip.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        resources.ApplyResources(Me.dgcoltip, "dgcoltip")
+        Me.dgcoltip.Items.AddRange(New Object() {"O", "N"})
+        Me.dgcoltip.Name = "dgcoltip"
+        Me.dgcoltip.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        '
+        'dgcolznesek
+        '
+        Me.dgcolznesek.DataPropertyName = "znesek"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.TopRight
+        DataGridViewCellStyle3.Format = "N2"
+        Me.dgcolznesek.DefaultCellStyle = DataGridViewCellStyle3
+        resources.ApplyResources(Me.dgcolznesek, "dgcolznesek")
+        Me.dgcolznesek.Name = "dgcolznesek"
+        '
+        'dgcolprocent
+        '
+        Me.dgcolprocent.DataPropertyName = "procent"
+        DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        DataGridViewCellStyle4.Format = "N2"
+        Me.dgcolprocent.DefaultCellStyle = DataGridViewCellStyle4
+        resources.ApplyResources(Me.dgcolprocent, "dgcolprocent")
+        Me.dgcolprocent.Name = "dgcolprocent"
+        '
+        'Filtermenu
+        '
+        Me.Filtermenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.filtertext, Me.FilterToolStripMenuItem, Me.FilterZIzločitvijoVsebineToolStripMenuItem, Me.OdstraniFilterToolStripMenuItem, Me.ToolStripSeparator1, Me.ToolStripComboBox1})
+        Me.Filtermenu.Name = "ContextMenuStrip1"
+        resources.ApplyResources(Me.Filtermenu, "Filtermenu")
+        '
+        'filtertext
+        '
+        resources.ApplyResources(Me.filtertext, "filtertext")
+        Me.filtertext.ForeColor = System.Drawing.Color.Blue
+        Me.filtertext.Name = "filtertext"
+        '
+        'FilterToolStripMenuItem
+        '
+        Me.FilterToolStripMenuItem.Name = "FilterToolStripMenuItem"
+        resources.ApplyResources(Me.FilterToolStripMenuItem, "FilterToolStripMenuItem")
+        '
+        'FilterZIzločitvijoVsebineToolStripMenuItem
+        '
+        Me.FilterZIzločitvijoVsebineToolStripMenuItem.Name = "FilterZIzločitvijoVsebineToolStripMenuItem"
+        resources.ApplyResources(Me.FilterZIzločitvijoVsebineToolStripMenuItem, "FilterZIzločitvijoVsebineToolStripMenuItem")
+        '
+        'OdstraniFilterToolStripMenuItem
+        '
+        Me.OdstraniFilterToolStripMenuItem.Name = "OdstraniFilterToolStripMenuItem"
+        resources.ApplyResources(Me.OdstraniFilterToolStripMenuItem, "OdstraniFilterToolStripMenuItem")
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        resources.ApplyResources(Me.ToolStripSeparator1, "ToolStripSeparator1")
+        '
+        'ToolStripComboBox1
+        '
+        Me.ToolStripComboBox1.Name = "ToolStripComboBox1"
+        resources.ApplyResources(Me.ToolStripComboBox1, "ToolStripComboBox1")
+        '
+        'Panel13
+        '
+        Me.Panel13.BackColor = System.Drawing.Color.Lavender
+        Me.Panel13.Controls.Add(Me.TabelabindingNavigator)
+        resources.ApplyResources(Me.Panel13, "Panel13")
+        Me.Panel13.Name = "Panel13"
+        '
+        'TabelabindingNavigator
+        '
+        Me.TabelabindingNavigator.AddNewItem = Nothing
+        Me.TabelabindingNavigator.BackColor = System.Drawing.SystemColors.Control
+        Me.TabelabindingNavigator.CountItem = Me.ToolStripLabel2
+        Me.TabelabindingNavigator.CountItemFormat = "od {0}"
+        Me.TabelabindingNavigator.DeleteItem = Nothing
+        resources.ApplyResources(Me.TabelabindingNavigator, "TabelabindingNavigator")
+        Me.TabelabindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButtonTiskaj, Me.ToolStripButtonPredogled, Me.ToolStripButton15, Me.ToolStripSeparator15, Me.ToolStripButton18, Me.ToolStripSeparator16, Me.ToolStripTextBox2, Me.ToolStripLabel2, Me.ToolStripSeparator17, Me.ToolStripButton19, Me.ToolStripButton20, Me.AddNewItem, Me.DeleteItem, Me.ToolStripSeparator18, Me.ToolStripButtonPaste, Me.ToolStripButtonCopy, Me.iscitext, Me.ToolStripSeparator19, Me.ToolStripButtonIsci, Me.ToolStripSeparator20, Me.ToolStripButtonExcel, Me.ToolStripButtonWord, Me.ToolStripSeparator21, Me.Pisigumb, Me.Citajgumb, Me.ToolStripButtonZgodovina})
+        Me.TabelabindingNavigator.MoveFirstItem = Me.ToolStripButton15
+        Me.TabelabindingNavigator.MoveLastItem = Me.ToolStripButton20
+        Me.TabelabindingNavigator.MoveNextItem = Me.ToolStripButton19
+        Me.TabelabindingNavigator.MovePreviousItem = Me.ToolStripButton18
+        Me.TabelabindingNavigator.Name = "TabelabindingNavigator"
+        Me.TabelabindingNavigator.PositionItem = Me.ToolStripTextBox2
+        Me.TabelabindingNavigator.RenderMode = System.Windows.Forms.ToolStripRenderMode.Professional
+        '
+        'ToolStripLabel2
+        '
+        Me.ToolStripLabel2.Name = "ToolStripLabel2"
+        resources.ApplyResources(Me.ToolStripLabel2, "ToolStripLabel2")
+        '
+        'ToolStripButtonTiskaj
+        '
+        resources.ApplyResources(Me.ToolStripButtonTiskaj, "ToolStripButtonTiskaj")
+        Me.ToolStripButtonTiskaj.Name = "ToolStripButtonTiskaj"
+        '
+        'ToolStripButtonPredogled
+        '
+        Me.ToolStripButtonPredogled.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.ToolStripButtonPredogled, "ToolStripButtonPredogled")
+        Me.ToolStripButtonPredogled.Name = "ToolStripButtonPredogled"
+        '
+        'ToolStripButton15
+        '
+        Me.ToolStripButton15.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.ToolStripButton15, "ToolStripButton15")
+        Me.ToolStripButton15.Name = "ToolStripButton15"
+        '
+        'ToolStripSeparator15
+        '
+        Me.ToolStripSeparator15.Name = "ToolStripSeparator15"
+        resources.ApplyResources(Me.ToolStripSeparator15, "ToolStripSeparator15")
+        '
+        'ToolStripButton18
+        '
+        Me.ToolStripButton18.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.ToolStripButton18, "ToolStripButton18")
+        Me.ToolStripButton18.Name = "ToolStripButton18"
+        '
+        'ToolStripSeparator16
+        '
+        Me.ToolStripSeparator16.Name = "ToolStripSeparator16"
+        resources.ApplyResources(Me.ToolStripSeparator16, "ToolStripSeparator16")
+        '
+        'ToolStripTextBox2
+        '
+        resources.ApplyResources(Me.ToolStripTextBox2, "ToolStripTextBox2")
+        Me.ToolStripTextBox2.Name = "ToolStripTextBox2"
+        '
+        'ToolStripSeparator17
+        '
+        Me.ToolStripSeparator17.Name = "ToolStripSeparator17"
+        resources.ApplyResources(Me.ToolStripSeparator17, "ToolStripSeparator17")
+        '
+        'ToolStripButton19
+        '
+        Me.ToolStripButton19.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.ToolStripButton19, "ToolStripButton19")
+        Me.ToolStripButton19.Name = "ToolStripButton19"
+        '
+        'ToolStripButton20
+        '
+        Me.ToolStripButton20.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.ToolStripButton20, "ToolStripButton20")
+        Me.ToolStripButton20.Name = "ToolStripButton20"
+        '
+        'AddNewItem
+        '
+        resources.ApplyResources(Me.AddNewItem, "AddNewItem")
+        Me.AddNewItem.Name = "AddNewItem"
+        '
+        'DeleteItem
+        '
+        resources.ApplyResources(Me.DeleteItem, "DeleteItem")
+        Me.DeleteItem.Name = "DeleteItem"
+        '
+        'ToolStripSeparator18
+        '
+        Me.ToolStripSeparator18.Name = "ToolStripSeparator18"
+        resources.ApplyResources(Me.ToolStripSeparator18, "ToolStripSeparator18")
+        '
+        'ToolStripButtonPaste
+        '
+        resources.ApplyResources(Me.ToolStripButtonPaste, "ToolStripButtonPaste")
+        Me.ToolStripButtonPaste.Name = "ToolStripButtonPaste"
+        '
+        'ToolStripButtonCopy
+        '
+        Me.ToolStripButtonCopy.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.ToolStripButtonCopy, "ToolStripButtonCopy")
+        Me.ToolStripButtonCopy.Name = "ToolStripButtonCopy"
+        '
+        'iscitext
+        '
+        Me.iscitext.Name = "iscitext"
+        resources.ApplyResources(Me.iscitext, "iscitext")
+        '
+        'ToolStripSeparator19
+        '
+        Me.ToolStripSeparator19.Name = "ToolStripSeparator19"
+        resources.ApplyResources(Me.ToolStripSeparator19, "ToolStripSeparator19")
+        '
+        'ToolStripButtonIsci
+        '
+        Me.ToolStripButtonIsci.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.ToolStripButtonIsci, "ToolStripButtonIsci")
+        Me.ToolStripButtonIsci.Name = "ToolStripButtonIsci"
+        '
+        'ToolStripSeparator20
+        '
+        Me.ToolStripSeparator20.Name = "ToolStripSeparator20"
+        resources.ApplyResources(Me.ToolStripSeparator20, "ToolStripSeparator20")
+        '
+        'ToolStripButtonExcel
+        '
+        Me.ToolStripButtonExcel.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.ToolStripButtonExcel, "ToolStripButtonExcel")
+        Me.ToolStripButtonExcel.Name = "ToolStripButtonExcel"
+        '
+        'ToolStripButtonWord
+        '
+        Me.ToolStripButtonWord.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        resources.ApplyResources(Me.ToolStripButtonWord, "ToolStripButtonWord")
+        Me.ToolStripButtonWord.Name = "ToolStripButtonWord"
+        '
+        'ToolStripSeparator21
+        '
+        Me.ToolStripSeparator21.Name = "ToolStripSeparator21"
+        resources.ApplyResources(Me.ToolStripSeparator21, "ToolStripSeparator21")
+        '
+        'Pisigumb
+        '
+        Me.Pisigumb.BackColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.Pisigumb.Checked = True
+        Me.Pisigumb.CheckOnClick = True
+        Me.Pisigumb.CheckState = System.Windows.Forms.CheckState.Checked
+        Me.Pisigumb.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.Pisigumb, "Pisigumb")
+        Me.Pisigumb.Name = "Pisigumb"
+        '
+        'Citajgumb
+        '
+        Me.Citajgumb.CheckOnClick = True
+        Me.Citajgumb.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.Citajgumb, "Citajgumb")
+        Me.Citajgumb.Name = "Citajgumb"
+        '
+        'ToolStripButtonZgodovina
+        '
+        Me.ToolStripButtonZgodovina.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
+        Me.ToolStripButtonZgodovina.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        resources.ApplyResources(Me.ToolStripButtonZgodovina, "ToolStripButtonZgodovina")
+        Me.ToolStripButtonZgodovina.Name = "ToolStripButtonZgodovina"
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.DGtabela)
+        resources.ApplyResources(Me.Panel1, "Panel1")
+        Me.Panel1.Name = "Panel1"
+        '
+        'DataGridViewTextBoxColumn1
+        '
+        Me.DataGridViewTextBoxColumn1.DataPropertyName = "konto"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn1, "DataGridViewTextBoxColumn1")
+        Me.DataGridViewTextBoxColumn1.MaxInputLength = 10
+        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
+        '
+        'DataGridViewTextBoxColumn2
+        '
+        Me.DataGridViewTextBoxColumn2.AutoSizeMode = System.Windows.Forms.DataGridViewAutoSizeColumnMode.Fill
+        Me.DataGridViewTextBoxColumn2.DataPropertyName = "Naziv"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn2, "DataGridViewTextBoxColumn2")
+        Me.DataGridViewTextBoxColumn2.MaxInputLength = 50
+        Me.DataGridViewTextBoxColumn2.Name = "DataGridViewTextBoxColumn2"
+        '
+        'DataGridViewComboBoxColumn1
+        '
+        Me.DataGridViewComboBoxColumn1.DataPropertyName = "stran"
+        Me.DataGridViewComboBoxColumn1.DisplayStyle = System.Windows.Forms.DataGridViewComboBoxDisplayStyle.ComboBox
+        Me.DataGridViewComboBoxColumn1.DisplayStyleForCurrentCellOnly = True
+        resources.ApplyResources(Me.DataGridViewComboBoxColumn1, "DataGridViewComboBoxColumn1")
+        Me.DataGridViewComboBoxColumn1.Name = "DataGridViewComboBoxColumn1"
+        Me.DataGridViewComboBoxColumn1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        '
+        'DataGridViewComboBoxColumn2
+        '
+        Me.DataGridViewComboBoxColumn2.DataPropertyName = "Saldakonti"
+        Me.DataGridViewComboBoxColumn2.DisplayStyle = System.Windows.Forms.DataGridViewComboBoxDisplayStyle.ComboBox
+        Me.DataGridViewComboBoxColumn2.DisplayStyleForCurrentCellOnly = True
+        resources.ApplyResources(Me.DataGridViewComboBoxColumn2, "DataGridViewComboBoxColumn2")
+        Me.DataGridViewComboBoxColumn2.Items.AddRange(New Object() {"D", "N", " "})
+        Me.DataGridViewComboBoxColumn2.Name = "DataGridViewComboBoxColumn2"
+        '
+        'DataGridViewComboBoxColumn3
+        '
+        Me.DataGridViewComboBoxColumn3.DataPropertyName = "devizni"
+        Me.DataGridViewComboBoxColumn3.DisplayStyle = System.Windows.Forms.DataGridViewComboBoxDisplayStyle.ComboBox
+        Me.DataGridViewComboBoxColumn3.DisplayStyleForCurrentCellOnly = True
+        resources.ApplyResources(Me.DataGridViewComboBoxColumn3, "DataGridViewComboBoxColumn3")
+        Me.DataGridViewComboBoxColumn3.Name = "DataGridViewComboBoxColumn3"
+        Me.DataGridViewComboBoxColumn3.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        '
+        'DataGridViewComboBoxColumn4
+        '
+        Me.DataGridViewComboBoxColumn4.DataPropertyName = "strmnalog"
+        Me.DataGridViewComboBoxColumn4.DisplayStyle = System.Windows.Forms.DataGridViewComboBoxDisplayStyle.ComboBox
+        Me.DataGridViewComboBoxColumn4.DisplayStyleForCurrentCellOnly = True
+        resources.ApplyResources(Me.DataGridViewComboBoxColumn4, "DataGridViewComboBoxColumn4")
+        Me.DataGridViewComboBoxColumn4.Items.AddRange(New Object() {"D", "N", "0", "1", "2", "3", "4", "5", "6", "7", "8", "9", "  "})
+        Me.DataGridViewComboBoxColumn4.Name = "DataGridViewComboBoxColumn4"
+        '
+        'DataGridViewComboBoxColumn5
+        '
+        Me.DataGridViewComboBoxColumn5.DataPropertyName = "rez1"
+        Me.DataGridViewComboBoxColumn5.DisplayStyle = System.Windows.Forms.DataGridViewComboBoxDisplayStyle.ComboBox
+        Me.DataGridViewComboBoxColumn5.DisplayStyleForCurrentCellOnly = True
+        resources.ApplyResources(Me.DataGridViewComboBoxColumn5, "DataGridViewComboBoxColumn5")
+        Me.DataGridViewComboBoxColumn5.Name = "DataGridViewComboBoxColumn5"
+        Me.DataGridViewComboBoxColumn5.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.DataGridViewComboBoxColumn5.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        '
+        'DataGridViewComboBoxColumn6
+        '
+        Me.DataGridViewComboBoxColumn6.DataPropertyName = "rez2"
+        Me.DataGridViewComboBoxColumn6.DisplayStyle = System.Windows.Forms.DataGridViewComboBoxDisplayStyle.ComboBox
+        Me.DataGridViewComboBoxColumn6.DisplayStyleForCurrentCellOnly = True
+        resources.ApplyResources(Me.DataGridViewComboBoxColumn6, "DataGridViewComboBoxColumn6")
+        Me.DataGridViewComboBoxColumn6.Name = "DataGridViewComboBoxColumn6"
+        Me.DataGridViewComboBoxColumn6.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        '
+        'DataGridViewTextBoxColumn3
+        '
+        Me.DataGridViewTextBoxColumn3.DataPropertyName = "nazivt"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn3, "DataGridViewTextBoxColumn3")
+        Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
+        '
+        'DataGridViewTextBoxColumn4
+        '
+        Me.DataGridViewTextBoxColumn4.DataPropertyName = "obol"
+        resources.ApplyResources(Me.DataGridViewTextBoxColumn4, "DataGridViewTextBoxColumn4")
+        Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
+        '
+        'DGcomboColumn1
+        '
+        Me.DGcomboColumn1.DGwidth = 0!
+        Me.DGcomboColumn1.DisplayStyle = System.Windows.Forms.DataGridViewComboBoxDisplayStyle.ComboBox
+        Me.DGcomboColumn1.DisplayStyleForCurrentCellOnly = True
+        resources.ApplyResources(Me.DGcomboColumn1, "DGcomboColumn1")
+        Me.DGcomboColumn1.Name = "DGcomboColumn1"
+        Me.DGcomboColumn1.TDgcol = Nothing
+        Me.DGcomboColumn1.TDgcol1 = Nothing
+        Me.DGcomboColumn1.TDgcol2 = Nothing
+        Me.DGcomboColumn1.TDgcol3 = Nothing
+        '
+        'sifolajsave
+        '
+        resources.ApplyResources(Me, "$this")
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.Panel1)
+        Me.Controls.Add(Me.Panel13)
+        Me.Name = "sifolajsave"
+        CType(Me.DGtabela, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Filtermenu.ResumeLayout(False)
+        Me.Filtermenu.PerformLayout()
+        CType(Me.TABELABindingSource, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel13.ResumeLayout(False)
+        Me.Panel13.PerformLayout()
+        CType(Me.TabelabindingNavigator, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TabelabindingNavigator.ResumeLayout(False)
+        Me.TabelabindingNavigator.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+
+    End Sub
+
+End Class
