@@ -1,0 +1,158 @@
+Imports System.Data.OleDb
+''' <summary>
+''' One small shared form for the code lists that only edit one table: the table's rows in a grid;
+''' add, change, delete and save, with the change log. Each named form (sifSifranti.vb) says its
+''' database, table, key and, where it shows part of a table, the column and value of that part.
+''' </summary>
+Public Class sifTabela
+    Public SamoNovi As Boolean = False
+    Protected baza As String
+    Protected tabela As String
+    Protected sifkljuc As String
+    Protected siftekst As String
+    Protected stolpec As String = ""
+    Protected vrednost As Object = Nothing
+    Dim dsTABELA As DataSet
+    Dim DAtabela
+    Dim TabelaUpdate As Boolean = False
+
+    Protected Sub New(ByVal pbaza As String, ByVal ptabela As String, ByVal psifkljuc As String, ByVal psiftekst As String, ByVal naslov As String)
+        InitializeComponent()
+        baza = pbaza
+        tabela = ptabela
+        sifkljuc = psifkljuc
+        siftekst = psiftekst
+        Me.Text = naslov
+    End Sub
+    ''' <summary>Shows only the rows whose column holds the value; new rows get it too.</summary>
+    Protected Sub New(ByVal pbaza As String, ByVal ptabela As String, ByVal psifkljuc As String, ByVal psiftekst As String, ByVal naslov As String, ByVal pstolpec As String, ByVal pvrednost As Object)
+        Me.New(pbaza, ptabela, psifkljuc, psiftekst, naslov & " " & Fnc(pvrednost))
+        stolpec = pstolpec
+        vrednost = pvrednost
+    End Sub
+
+    ''' <summary>A toolbar button of a named form (e.g. the contents of the chosen group).</summary>
+    Protected Sub DodajGumb(ByVal besedilo As String, ByVal klik As EventHandler)
+        Dim gumb As New ToolStripButton(besedilo)
+        AddHandler gumb.Click, klik
+        TabelabindingNavigator.Items.Add(gumb)
+    End Sub
+    Protected Function Izbrana() As String
+        If TABELABindingSource.Current Is Nothing Then Return ""
+        Return Fnc(TABELABindingSource.Current(sifkljuc))
+    End Function
+
+    Protected Function cn() As Object
+        Select Case baza
+            Case "WIS" : Return ocnwis
+            Case "PART" : Return ocnPART
+            Case "GK" : Return ocngk
+            Case Else : Return ocnod
+        End Select
+    End Function
+    Protected Function cnlog() As Object
+        Select Case baza
+            Case "WIS" : Return ocnWISlog
+            Case "PART" : Return ocnPARTlog
+            Case "GK" : Return ocngklog
+            Case Else : Return ocnODlog
+        End Select
+    End Function
+
+    Private Sub sif_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        vbmir.Citaj_TABformo(Me, DGtabela)
+        odpriDS()
+    End Sub
+    Private Sub Sif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Validate()
+        TABELABindingSource.EndEdit()
+        sqlupdate()
+        vbmir.Shrani_TABformo(Me, DGtabela)
+    End Sub
+
+    Public Sub odpriDS()
+        Dim SQL As String = "select * from " & tabela
+        Try
+            If SamoNovi Then
+                dsTABELA = WNDATA.getdsSchema(cn, SQL, DAtabela, True, dsTABELA)
+            Else
+                dsTABELA = WNDATA.getds(cn, SQL, DAtabela, True, dsTABELA)
+            End If
+            SamoNovi = False
+            TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            If stolpec <> "" Then
+                TABELABindingSource.Filter = stolpec & "='" & Replace(Fnc(vrednost), "'", "''") & "'"
+                dsTABELA.Tables(0).Columns(stolpec).DefaultValue = vrednost
+            End If
+            DGtabela.DataSource = TABELABindingSource
+            daaddhanler(DAtabela)
+        Catch Ex As Exception
+            MsgBox(Ex.Message)
+        End Try
+    End Sub
+    Sub daaddhanler(ByVal da As OleDbDataAdapter)
+        RemoveHandler da.RowUpdated, AddressOf oleOnRowUpdated
+        AddHandler da.RowUpdated, AddressOf oleOnRowUpdated
+    End Sub
+    Sub daaddhanler(ByVal da As SqlClient.SqlDataAdapter)
+        RemoveHandler da.RowUpdated, AddressOf sqlOnRowUpdated
+        AddHandler da.RowUpdated, AddressOf sqlOnRowUpdated
+    End Sub
+    Private Sub oleOnRowUpdated(ByVal sender As Object, ByVal args As OleDbRowUpdatedEventArgs)
+        If args.StatementType <> StatementType.Insert Then WNDATA.Pisi_DBlog(cnlog, tabela, args.StatementType, args.Row, True)
+    End Sub
+    Private Sub sqlOnRowUpdated(ByVal sender As Object, ByVal args As SqlClient.SqlRowUpdatedEventArgs)
+        If args.StatementType <> StatementType.Insert Then WNDATA.Pisi_DBlog(cnlog, tabela, args.StatementType, args.Row, True)
+    End Sub
+
+    Sub sqlupdate()
+        If dsTABELA IsNot Nothing AndAlso dsTABELA.HasChanges Then
+            Try
+                DAtabela.Update(dsTABELA.Tables(0))
+                TabelaUpdate = False
+            Catch Ex As Exception
+                MsgBox(Ex.Message)
+            End Try
+        End If
+    End Sub
+    Private Sub TabelaBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles TABELABindingSource.ListChanged
+        If dsTABELA IsNot Nothing AndAlso dsTABELA.HasChanges Then TabelaUpdate = True
+    End Sub
+    Private Sub DGTabelaRowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGtabela.RowValidated, DGtabela.Validated
+        If TabelaUpdate Then sqlupdate()
+    End Sub
+
+    Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
+        TABELABindingSource.AddNew()
+    End Sub
+    Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
+        If TABELABindingSource.Current Is Nothing Then Exit Sub
+        If MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo") = MsgBoxResult.Yes Then
+            TABELABindingSource.Current.row.delete()
+            sqlupdate()
+        End If
+    End Sub
+    Private Sub Iscitext_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles iscitext.KeyPress
+        If Asc(e.KeyChar) = Keys.Enter Then vbmir.DGisci(DGtabela, iscitext.Text, TABELABindingSource, sifkljuc, False, False)
+    End Sub
+    Private Sub ToolStripButtonIsci_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonIsci.Click
+        vbmir.DGisci(DGtabela, iscitext.Text, TABELABindingSource, sifkljuc, False, False)
+    End Sub
+    Private Sub ToolStripButtonTiskaj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonTiskaj.Click
+        vbmir.dgPrint(DGtabela, Me.Text, False)
+    End Sub
+    Private Sub ToolStripButtonExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonExcel.Click
+        vbmir.TabelaVexcel(DGtabela)
+    End Sub
+    Private Sub ToolStripButtonWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWord.Click
+        vbmir.TabelaVword(DGtabela, Me.Text)
+    End Sub
+    Private Sub ToolStripButtonZgodovina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonZgodovina.Click
+        If M_nivo <= "03" AndAlso Not IsNothing(cnlog) Then
+            Dim strakt As String = ""
+            If Not IsNothing(TABELABindingSource.Current) Then strakt = Fnc(TABELABindingSource.Current(sifkljuc))
+            Dim zgodovina As New sifzgodovinaTAB(baza, cnlog, tabela, sifkljuc, siftekst, Me.Text, strakt, "")
+            zgodovina.Show()
+        End If
+    End Sub
+End Class
