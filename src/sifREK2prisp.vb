@@ -1,4 +1,4 @@
-Imports CYTEREN
+Imports CYTELIO.WNDATA
 Public Class sifREK2prisp
     Private TabelaUpdate As Boolean = False
     Private sifkljuc As String = "sifra"

@@ -81,7 +81,7 @@ Public Class sifdodatki
         dgcolboznaka.DGwidth = 0
 
         Try
-            dsTABELA = CYTEREN.getds(CYTEREN.ocnod, SQLT, DAtabela, True, dsTABELA)
+            dsTABELA = WNDATA.getds(WNDATA.ocnod, SQLT, DAtabela, True, dsTABELA)
             DGtabela.AutoGenerateColumns = False
             ' Columns are not generated here, so the designer columns and their DataPropertyName
             ' bindings stay as they are.
@@ -113,13 +113,13 @@ Public Class sifdodatki
     Private Sub oleOnRowUpdatedDODATKI(ByVal sender As Object, ByVal args As OleDb.OleDbRowUpdatedEventArgs)
         ' Only updates and deletes are written to the log. Inserts are never logged here.
         If args.StatementType <> StatementType.Insert Then
-            CYTEREN.Pisi_DBlog(CYTEREN.ocnODlog, "DODATKI", args.StatementType, args.Row, True)
+            WNDATA.Pisi_DBlog(WNDATA.ocnODlog, "DODATKI", args.StatementType, args.Row, True)
         End If
 
     End Sub
     Private Sub sqlOnRowUpdatedDODATKI(ByVal sender As Object, ByVal args As SqlClient.SqlRowUpdatedEventArgs)
         If args.StatementType <> StatementType.Insert Then
-            CYTEREN.Pisi_DBlog(CYTEREN.ocnODlog, "DODATKI", args.StatementType, args.Row, True)
+            WNDATA.Pisi_DBlog(WNDATA.ocnODlog, "DODATKI", args.StatementType, args.Row, True)
         End If
     End Sub
 
@@ -371,7 +371,7 @@ Public Class sifdodatki
         Dim tb As TextBox = TryCast(e.Control, TextBox)
         If Not tb Is Nothing Then
             ' The limit comes from the table's field size, not from the designer's MaxInputLength.
-            tb.MaxLength = CYTEREN.DTFieldssize(dsTABELA.Tables(0), DGtabela.Columns(DGtabela.CurrentCell.ColumnIndex).DataPropertyName)
+            tb.MaxLength = WNDATA.DTFieldssize(dsTABELA.Tables(0), DGtabela.Columns(DGtabela.CurrentCell.ColumnIndex).DataPropertyName)
             ' The code column and the oznaka column are typed in upper case.
             If DGtabela.CurrentCell.ColumnIndex = 0 Or DGtabela.Columns(DGtabela.CurrentCell.ColumnIndex).DataPropertyName.ToLower = "oznaka" Then
                 tb.CharacterCasing = CharacterCasing.Upper
@@ -385,14 +385,14 @@ Public Class sifdodatki
 
         ' Levels are compared as strings, so "01" to "03" pass, while "10" or "3" fail because
         ' they sort after "03". History opens only when a log connection exists.
-        If M_nivo <= "03" AndAlso Not IsNothing(CYTEREN.ocnODlog) Then
+        If M_nivo <= "03" AndAlso Not IsNothing(WNDATA.ocnODlog) Then
             Dim cc As String = ""
             If Not IsNothing(TABELABindingSource.Current) Then
                 ' With an empty list, an empty code is passed.
                 cc = Fnc(TABELABindingSource.Current("SIFRA"))
             End If
 
-            Dim zgp As New sifzgodovinaTAB("OD", CYTEREN.ocnODlog, _
+            Dim zgp As New sifzgodovinaTAB("OD", WNDATA.ocnODlog, _
             "dodatki", "SIFRA", "NAZIV", "Šifra dodatka", cc, "")
             zgp.Show()
         End If

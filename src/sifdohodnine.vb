@@ -74,7 +74,7 @@ Public Class sifdohodnine
         dgckodaN.sqlwherestring = "koda like '%#Text#%'  or opis like  '%#Text#%' "
         dgckodaN.sqlwherestringdo2 = "koda>='#Text#'"
         Try
-            dsTABELA = getds(CYTEREN.ocnod, sqlstring, DAtabela, True, dsTABELA)
+            dsTABELA = getds(WNDATA.ocnod, sqlstring, DAtabela, True, dsTABELA)
             DGtabela.AutoGenerateColumns = False
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
             DGtabela.DataSource = TABELABindingSource
@@ -95,12 +95,12 @@ Public Class sifdohodnine
     End Sub
     Private Sub oleOnRowUpdateddoh(ByVal sender As Object, ByVal args As OleDb.OleDbRowUpdatedEventArgs)
         If args.StatementType <> StatementType.Insert Then
-            CYTEREN.Pisi_DBlog(CYTEREN.ocnODlog, "doh", args.StatementType, args.Row, True)
+            WNDATA.Pisi_DBlog(WNDATA.ocnODlog, "doh", args.StatementType, args.Row, True)
         End If
     End Sub
     Private Sub sqlOnRowUpdateddoh(ByVal sender As Object, ByVal args As SqlClient.SqlRowUpdatedEventArgs)
         If args.StatementType <> StatementType.Insert Then
-            CYTEREN.Pisi_DBlog(CYTEREN.ocnODlog, "doh", args.StatementType, args.Row, True)
+            WNDATA.Pisi_DBlog(WNDATA.ocnODlog, "doh", args.StatementType, args.Row, True)
         End If
     End Sub
 

@@ -162,7 +162,7 @@ Public Class sifdopust
     End Sub
 
 
-    Private Sub DGtabela_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs)
+    Private Sub DGtabela_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGtabela.CellFormatting
         If e.ColumnIndex >= 0 Then
             Dim dgcolname = DGtabela.Columns(e.ColumnIndex).Name.ToLower()
 
@@ -184,7 +184,7 @@ Public Class sifdopust
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
-    Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
         If e.KeyCode = Keys.Insert And AddNewItem.Enabled Then
             novi()
         ElseIf e.KeyData = Keys.Enter Then
@@ -259,16 +259,16 @@ Public Class sifdopust
         End If
     End Sub
 
-    Private Sub DGTabelaRowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DGTabelaRowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGtabela.RowValidated
 
         If TabelaUpdate Then sqlupdate()
 
     End Sub
 
-    Private Sub DGTabelaValidated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DGTabelaValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGtabela.Validated
         If TabelaUpdate Then sqlupdate()
     End Sub
-    Private Sub DGtabela_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+    Private Sub DGtabela_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DGtabela.RowValidating
         Dim okvrstica As Boolean = True
         If IsDBNull(DGtabela.Rows(e.RowIndex).Cells(0).Value) Then
 
@@ -296,11 +296,11 @@ Public Class sifdopust
 
     End Sub
 
-    Private Sub DGtabela_DefaultValuesNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs)
+    Private Sub DGtabela_DefaultValuesNeeded(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowEventArgs) Handles DGtabela.DefaultValuesNeeded
 
 
     End Sub
-    Private Sub Dgtabela_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub Dgtabela_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DGtabela.CellValidating
         Dim cCell As DataGridViewCell
         Dim cval As Control
         cCell = DGtabela(e.ColumnIndex, e.RowIndex)
@@ -312,7 +312,7 @@ Public Class sifdopust
 
     End Sub
 
-    Private Sub DGtabela_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
+    Private Sub DGtabela_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DGtabela.EditingControlShowing
         Dim tb As TextBox = TryCast(e.Control, TextBox)
         If tb IsNot Nothing Then
             ' Input length is capped at the database field size.

@@ -29,7 +29,7 @@ Public Class siflestvica
         Try
             ' DAtabela is declared without a type. The daaddhanlerdavek overload is picked at run
             ' time from the adapter that getds returns, either OleDb or SqlClient.
-            dsTABELA = CYTEREN.getds(ocnod, qSTRING, DAtabela, True, dsTABELA)
+            dsTABELA = WNDATA.getds(ocnod, qSTRING, DAtabela, True, dsTABELA)
             DGtabela.AutoGenerateColumns = False
             'Bindingsource
             TABELABindingSource.DataSource = dsTABELA.Tables(0)

@@ -5,7 +5,7 @@ Partial Public Class sifolajsave
     ''' Replaces the whole relief code list with fixed amounts after the user confirms. Each removed
     ''' row is logged first when a log connection exists.
     ''' </summary>
-    Private Sub ToolStripButtonPaste_Click14(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonPaste_Click14(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonPaste.Click
         Dim r As DataRow
         Dim dt As DataTable
         ' Choosing Cancel leaves the table untouched.
@@ -63,7 +63,7 @@ Partial Public Class sifolajsave
     ''' <summary>
     ''' Opens the change history of the selected code for users at level "03" or lower.
     ''' </summary>
-    Private Sub ToolStripButtonZgodovina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonZgodovina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonZgodovina.Click
         ' This is a string comparison, so levels need the same width. "02" passes, but "2" fails
         ' because it sorts after "03".
         If vbmir.M_nivo <= "03" Then

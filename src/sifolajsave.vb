@@ -1,5 +1,5 @@
 Imports wn.WNApp
-Imports wn.WNDATA
+Imports CYTELIO.WNDATA
 Partial Public Class sifolajsave
     Inherits System.Windows.Forms.Form
 
@@ -21,7 +21,12 @@ Partial Public Class sifolajsave
     Friend WithEvents dgcolsifra As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents dgcoltip As System.Windows.Forms.DataGridViewComboBoxColumn
 
-    Private Sub Sif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub sif_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Citaj_TABformo(Me, DGtabela, "", True)
+        odpriDS()
+    End Sub
+
+    Private Sub Sif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Shrani_TABformo(Me, DGTabela)
         e.Cancel = False
     End Sub
@@ -104,26 +109,26 @@ Partial Public Class sifolajsave
 
     End Sub
 
-    Private Sub Iscitext_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Iscitext_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles iscitext.KeyPress
         ' Character 13 is Enter.
         If Asc(e.KeyChar) = 13 Then
             DGisci(DGtabela, iscitext.Text, TABELABindingSource, sifkljuc, False, False)
         End If
     End Sub
 
-    Private Sub ToolStripButtonIsci_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonIsci_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonIsci.Click
         DGisci(DGtabela, iscitext.Text, TABELABindingSource, sifkljuc, False, False)
     End Sub
 
-    Private Sub ToolStripButtonTiskaj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonTiskaj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonTiskaj.Click
         dgPrint(DGtabela, Text, False)
     End Sub
 
-    Private Sub ToolStripButtonExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonExcel.Click
         TabelaVexcel(DGtabela)
     End Sub
 
-    Private Sub Pisigumb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Pisigumb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pisigumb.Click
         ' Switches the grid to read-only and swaps the visible button; Citajgumb_Click reverses
         ' every step.
         DGTabela.ReadOnly = True
@@ -136,7 +141,7 @@ Partial Public Class sifolajsave
 
     End Sub
 
-    Private Sub Citajgumb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Citajgumb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Citajgumb.Click
         DGTabela.ReadOnly = False
         DGTabela.AllowUserToAddRows = True
         DGTabela.AllowUserToDeleteRows = True
@@ -147,11 +152,11 @@ Partial Public Class sifolajsave
 
     End Sub
 
-    Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
         DGTabela.CurrentCell = DGTabela.Item(0, DGTabela.NewRowIndex)
     End Sub
 
-    Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
 
         ' Position is -1 on an empty list; only Yes deletes, while No and Cancel keep the row.
         If TABELABindingSource.Position >= 0 AndAlso MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo") = MsgBoxResult.Yes Then
@@ -208,7 +213,7 @@ Partial Public Class sifolajsave
             e.Handled = True
         End If
     End Sub
-    Private Sub Filtermenu_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Filtermenu_Opening(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Filtermenu.Opening
         Try
             filtertext.Text = CStr(DGTabela.CurrentCell.FormattedValue)
         Catch ex As Exception
@@ -216,18 +221,18 @@ Partial Public Class sifolajsave
         End Try
     End Sub
 
-    Private Sub FilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolStripMenuItem.Click
         DGsetfilter(DGTabela, TABELABindingSource, filtertext.Text, False, ToolStripComboBox1, Text)
     End Sub
-    Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
         TABELABindingSource.Filter = ""
         Text = FilterCaption(Text, "")
     End Sub
-    Private Sub FilterZIzločitvijoVsebineToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub FilterZIzločitvijoVsebineToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterZIzločitvijoVsebineToolStripMenuItem.Click
         DGsetfilter(DGTabela, TABELABindingSource, filtertext.Text, True, ToolStripComboBox1, Text)
 
     End Sub
-    Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripComboBox1.SelectedIndexChanged
         ' Empty text or text that sorts below a space is ignored; other text is applied verbatim
         ' as the filter expression.
         If sender.text > " " Then

@@ -57,7 +57,7 @@ Public Class sifprispevki
 
         Try
 
-            dsTABELA = CYTEREN.getds(ocnod, Selstring, DAtabela, True, dsTABELA)
+            dsTABELA = WNDATA.getds(ocnod, Selstring, DAtabela, True, dsTABELA)
             DGtabela.AutoGenerateColumns = False
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
             DGtabela.DataSource = TABELABindingSource
@@ -91,7 +91,7 @@ Public Class sifprispevki
     Private Sub oleOnRowUpdatedPRISP(ByVal sender As Object, _
         ByVal args As OleDb.OleDbRowUpdatedEventArgs)
         If args.StatementType <> StatementType.Insert Then
-            CYTEREN.Pisi_DBlog(ocnODlog, "PRISP", args.StatementType, args.Row, True)
+            WNDATA.Pisi_DBlog(ocnODlog, "PRISP", args.StatementType, args.Row, True)
 
         End If
     End Sub
@@ -99,7 +99,7 @@ Public Class sifprispevki
     Private Sub sqlOnRowUpdatedPRISP(ByVal sender As Object, _
     ByVal args As SqlClient.SqlRowUpdatedEventArgs)
         If args.StatementType <> StatementType.Insert Then
-            CYTEREN.Pisi_DBlog(ocnODlog, "PRISP", args.StatementType, args.Row, True)
+            WNDATA.Pisi_DBlog(ocnODlog, "PRISP", args.StatementType, args.Row, True)
         End If
     End Sub
 
@@ -374,7 +374,7 @@ Public Class sifprispevki
         tb = TryCast(e.Control, TextBox)
         If tb IsNot Nothing Then
             ' The editor's length limit follows the field size of the bound table column.
-            tb.MaxLength = CYTEREN.DTFieldssize(dsTABELA.Tables(0), DGtabela.Columns(DGtabela.CurrentCell.ColumnIndex).DataPropertyName)
+            tb.MaxLength = WNDATA.DTFieldssize(dsTABELA.Tables(0), DGtabela.Columns(DGtabela.CurrentCell.ColumnIndex).DataPropertyName)
             ' Indexes 0 and 7 are dgcolsifra and dgcolBen in the column order set in the designer.
             ' Moving columns there shifts which ones get upper case.
             If DGtabela.CurrentCell.ColumnIndex = 0 Or DGtabela.CurrentCell.ColumnIndex = 7 Then
@@ -394,49 +394,49 @@ Public Class sifprispevki
         Dim dr As DataRow
 
         If Not IsNothing(ocnODlog) Then
-            tab = CYTEREN.getdt(ocnod, "select * from prisp")
+            tab = WNDATA.getdt(ocnod, "select * from prisp")
             For Each dr In tab.Rows
-                CYTEREN.Pisi_DBlog(ocnODlog, "prisp", StatementType.Delete, dr, True)
+                WNDATA.Pisi_DBlog(ocnODlog, "prisp", StatementType.Delete, dr, True)
             Next
         End If
-        CYTEREN.CNexecute(ocnod, "delete * from prisp")
+        WNDATA.CNexecute(ocnod, "delete * from prisp")
 
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"01", "Prisp.iz plač za zdravstvo", 6.36, "1", "01100-8883000073", "19", "45004", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"02", "Prisp.iz plač za pok. in inv.", 15.5, "1", "01100-8882000003", "19", "44008", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"03", "Prisp.iz plač za zaposlovanje", 0.14, "1", "01100-8881000030", "19", "42005", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"04", "Prisp.iz plač za starš.varstvo", 0.1, "1", "01100-8881000030", "19", "43001", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"05", "Prisp.na plače za zdravstvo", 6.56, "2", "01100-8883000073", "19", "45004", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"06", "Prisp.na plače za pok. in inv.", 8.85, "2", "01100-8882000003", "19", "44008", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"07", "Prisp.na plače za zaposlovanje", 0.06, "2", "01100-8881000030", "19", "42005", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"08", "Prisp.na plače za starš.varstvo", 0.1, "2", "01100-8881000030", "19", "43001", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"09", "Prisp.na plače za zav.poškodb", 0.53, "2", "01100-8883000073", "19", "45004", "N"})
 
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"15", "Pok.in inv.od raz.do min.plače", 15.5, "2", "01100-8882000003", "19", "44008", "N"})
 
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"16", "Pok.in inv.od nepl.odsotnosti", 15.5, "2", "01100-8882000003", "19", "44008", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"99", "Akontacija dohodnine", 0.0, "5", "01100-8881000030", "19", "40002", "N"})
 
@@ -447,44 +447,44 @@ Public Class sifprispevki
     ''' </summary>
     Private Sub NapolniPrispevke()
 
-        CYTEREN.CNexecute(ocnod, "delete * from prisp")
+        WNDATA.CNexecute(ocnod, "delete * from prisp")
 
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"01", "Prisp.iz plač za zdravstvo", 6.36, "1", "01100-8883000073", "19", "45004", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"02", "Prisp.iz plač za pok. in inv.", 15.5, "1", "01100-8882000003", "19", "44008", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"03", "Prisp.iz plač za zaposlovanje", 0.14, "1", "01100-8881000030", "19", "99996", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"04", "Prisp.iz plač za starš.varstvo", 0.1, "1", "01100-8881000030", "19", "99996", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"05", "Prisp.na plače za zdravstvo", 6.56, "2", "01100-8883000073", "19", "45004", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"06", "Prisp.na plače za pok. in inv.", 8.85, "2", "01100-8882000003", "19", "44008", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"07", "Prisp.na plače za zaposlovanje", 0.06, "2", "01100-8881000030", "19", "99996", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"08", "Prisp.na plače za starš.varstvo", 0.1, "2", "01100-8881000030", "19", "99996", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"09", "Prisp.na plače za zav.poškodb", 0.53, "2", "01100-8883000073", "19", "45004", "N"})
 
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"15", "Pok.in inv.od raz.do min.plače", 15.5, "2", "01100-8882000003", "19", "44008", "N"})
 
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"16", "Pok.in inv.od nepl.odsotnosti", 15.5, "2", "01100-8882000003", "19", "44008", "N"})
-        CYTEREN.INSERTDR(ocnod, "prisp", _
+        WNDATA.INSERTDR(ocnod, "prisp", _
         New String() {"sifra", "naziv", "procent", "tip", "ziro", "model", "sklic", "ben"}, _
         New Object() {"99", "Akontacija dohodnine", 0.0, "5", "01100-8881000030", "19", "99996", "N"})
 

@@ -22,7 +22,7 @@ Public Class sifvnosnastavitev
 
         ' All settings live in the defvir table. If no row is found, the defaults below are shown
         ' and inserted, so the next open reads them back.
-        If CYTEREN.NajdivDR(CYTEREN.ocnod, "select  * from defvir", dr) Then
+        If WNDATA.NajdivDR(WNDATA.ocnod, "select  * from defvir", dr) Then
             VPneto.Text = vbmir.Fnc(dr("vpneto"))
             VPmaterialni.Text = vbmir.Fnc(dr("vpmaterialni"))
             VPprispevki.Text = vbmir.Fnc(dr("vpprispevki"))
@@ -135,7 +135,7 @@ Public Class sifvnosnastavitev
             ' Column names and values are matched by position, and this list must match the one in
             ' gumbpotrdi_Click entry for entry. The "materialni" column holds Checkdodatki.
             ' "zbirpoprejemniku" has no control and is always written as False.
-            CYTEREN.INSERTDR(CYTEREN.ocnod, "defvir", New String() {"VPneto", "VPmaterialni", "VPprispevki", "VPdavek", "VPodtegljaji", "VPmatgordol", _
+            WNDATA.INSERTDR(WNDATA.ocnod, "defvir", New String() {"VPneto", "VPmaterialni", "VPprispevki", "VPdavek", "VPodtegljaji", "VPmatgordol", _
             "VPrefgordol", "VP11", "chk1", "chk2", "chk3", "poseznamih", "naracune", "zaprispevke", "zaodtegljaje", "matgordol", _
             "refgordol", "materialniposebej", "zbirpoprejemniku", "neto", "materialni", "KodaNeto", "Kodamaterialni", _
             "kodaprispevki", "kodadavek", "kodaodtegljaji", "kodamatgordol", "kodarefgordol", "vp12", "dob1durs", "dob2durs", _
@@ -154,7 +154,7 @@ Public Class sifvnosnastavitev
 
         ' Every field is written back in the same column order as the insert in Load. The row
         ' exists because Load inserts defaults when none is found.
-        CYTEREN.updateDR(CYTEREN.ocnod, "defvir", New String() {"VPneto", "VPmaterialni", "VPprispevki", "VPdavek", "VPodtegljaji", "VPmatgordol", _
+        WNDATA.updateDR(WNDATA.ocnod, "defvir", New String() {"VPneto", "VPmaterialni", "VPprispevki", "VPdavek", "VPodtegljaji", "VPmatgordol", _
           "VPrefgordol", "VP11", "chk1", "chk2", "chk3", "poseznamih", "naracune", "zaprispevke", "zaodtegljaje", "matgordol", _
           "refgordol", "materialniposebej", "zbirpoprejemniku", "neto", "materialni", "KodaNeto", "Kodamaterialni", _
           "kodaprispevki", "kodadavek", "kodaodtegljaji", "kodamatgordol", "kodarefgordol", "vp12", "dob1durs", "dob2durs", _
