@@ -169,6 +169,10 @@ Public Class sifvnosnastavitev
         Me.Dispose()
     End Sub
 
+    Private Sub gumbpreklici_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles gumbpreklici.Click
+        Me.Dispose()
+    End Sub
+
     Private Sub ButtonKode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonKode.Click
         ' Opens the purpose-code list that the code combos look up and validate against, in
         ' Kodenamena.
