@@ -1,0 +1,4 @@
+''' <summary>Grid column for dates (the designers set its format).</summary>
+Public Class DGDateColumn
+    Inherits DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,83 @@
+Imports System.ComponentModel
+
+''' <summary>
+''' Number box: Value is read from the typed text on leaving, as the program's culture (sl-SI)
+''' writes numbers ("1.234,56"), and shown again in NUMFormat.
+''' </summary>
+Public Class NumericTextbox
+    Inherits TextBox
+
+    Friend Shared ReadOnly Kultura As Globalization.CultureInfo = Globalization.CultureInfo.GetCultureInfo("sl-SI")
+    Private m_value As Decimal
+    Private m_format As String = "#,##0.00"
+    Public Event ValueChanged As EventHandler
+
+    Public Sub New()
+        TextAlign = HorizontalAlignment.Right
+        Text = Prikaz()
+    End Sub
+
+    Private Function Prikaz() As String
+        Return m_value.ToString(m_format, Kultura)
+    End Function
+
+    <Bindable(True)>
+    Public Property Value As Decimal
+        Get
+            Return m_value
+        End Get
+        Set(value As Decimal)
+            Dim drugacna As Boolean = value <> m_value
+            m_value = value
+            Text = Prikaz()
+            If drugacna Then RaiseEvent ValueChanged(Me, EventArgs.Empty)
+        End Set
+    End Property
+
+    ''' <summary>The same as Value (the designers set both).</summary>
+    Public Property BindValue As Decimal
+        Get
+            Return Value
+        End Get
+        Set(value As Decimal)
+            Me.Value = value
+        End Set
+    End Property
+
+    ''' <summary>Sets the value and writes it to the bound field at once.</summary>
+    <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
+    Public WriteOnly Property SetValue As Object
+        Set(value As Object)
+            Me.Value = vbmir.Fn(value)
+            For Each b As Binding In DataBindings
+                b.WriteValue()
+            Next
+        End Set
+    End Property
+
+    Public Property NUMFormat As String
+        Get
+            Return m_format
+        End Get
+        Set(value As String)
+            m_format = value
+            Text = Prikaz()
+        End Set
+    End Property
+
+    Protected Overrides Sub OnValidating(e As CancelEventArgs)
+        Dim d As Decimal
+        If Text.Trim = "" Then
+            Value = 0
+        ElseIf Decimal.TryParse(Text, Globalization.NumberStyles.Number, Kultura, d) Then
+            Value = d
+            Text = Prikaz()
+        Else
+            Beep()
+            SelectAll()
+            e.Cancel = True
+            Return
+        End If
+        MyBase.OnValidating(e)
+    End Sub
+End Class
