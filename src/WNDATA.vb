@@ -383,7 +383,7 @@ Public Module WNDATA
             If Not IsDBNull(row(c, verzija)) Then vsebina.Add(New XElement(Xml.XmlConvert.EncodeLocalName(c.ColumnName), row(c, verzija)))
         Next
         INSERTDR(logCn, "dblog", New String() {"tabela", "dogodek", "uporabnik", "datum", "vsebina"},
-                 New Object() {table, stmtType.ToString, M_username, Now, vsebina.ToString(SaveOptions.DisableFormatting)})
+                 New Object() {table, stmtType.ToString, vbmir.m_userlog, Now, vsebina.ToString(SaveOptions.DisableFormatting)})
     End Sub
 
     ''' <summary>Logs the row found by whereSql as an Update before column is written with newValue.</summary>
