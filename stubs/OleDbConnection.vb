@@ -77,10 +77,20 @@ Namespace Global.System.Data.OleDb
             End Get
         End Property
 
-        ''' <summary>A path as written for Windows, made usable here.</summary>
+        ''' <summary>
+        ''' A path as written for Windows, made usable here: "/" for "\", and each name as it is on
+        ''' disk when only its case differs (Windows names ignore case; SQLite opens exact names).
+        ''' </summary>
         Friend Shared Function LocalPath(p As String) As String
-            If Path.DirectorySeparatorChar = "\"c Then Return p
-            Return p.Replace("\"c, "/"c)
+            If Path.DirectorySeparatorChar = "\"c OrElse p = "" Then Return p
+            p = Path.GetFullPath(p.Replace("\"c, "/"c))
+            Dim dir = "/"
+            For Each part In p.Split({"/"c}, StringSplitOptions.RemoveEmptyEntries)
+                Dim names = If(Directory.Exists(dir), Directory.GetFileSystemEntries(dir).Select(Function(f) Path.GetFileName(f)).ToList(), New List(Of String))
+                If Not names.Contains(part) Then part = If(names.FirstOrDefault(Function(n) String.Equals(n, part, StringComparison.OrdinalIgnoreCase)), part)
+                dir = Path.Combine(dir, part)
+            Next
+            Return dir
         End Function
 
         Public Overrides Sub Open()
@@ -114,9 +124,10 @@ Namespace Global.System.Data.OleDb
             End Using
             Dim attached As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
             For Each link In links
-                Dim target = LocalPath(Regex.Replace(link(1), "^\s*;?\s*DATABASE\s*=", "", RegexOptions.IgnoreCase).Trim())
+                Dim target = Regex.Replace(link(1), "^\s*;?\s*DATABASE\s*=", "", RegexOptions.IgnoreCase).Trim().Replace("\"c, Path.DirectorySeparatorChar)
                 If target = "" OrElse link(0) = "" Then Continue For
-                If Not Path.IsPathRooted(target) Then target = Path.Combine(Path.GetDirectoryName(Path.GetFullPath(file)), target)
+                If Not Path.IsPathRooted(target) Then target = Path.Combine(Path.GetDirectoryName(file), target)
+                target = LocalPath(target)
                 If Not IO.File.Exists(target) Then Continue For
                 Dim schema As String = Nothing
                 Try
@@ -175,6 +186,58 @@ Namespace Global.System.Data.OleDb
 
         Public Function Clone() As Object Implements ICloneable.Clone
             Return New OleDbConnection(_cs)
+        End Function
+
+        ''' <summary>
+        ''' "Tables" (TABLE_NAME, TABLE_TYPE: TABLE, VIEW, LINK for the linked tables, SYSTEM TABLE) and
+        ''' "Columns" (TABLE_NAME, COLUMN_NAME, ORDINAL_POSITION, DATA_TYPE as OleDbType,
+        ''' CHARACTER_MAXIMUM_LENGTH, IS_NULLABLE) as the OleDb provider gives them; the third
+        ''' restriction is the table name.
+        ''' </summary>
+        Public Overrides Function GetSchema(collectionName As String, restrictionValues() As String) As DataTable
+            Dim only = If(restrictionValues IsNot Nothing AndAlso restrictionValues.Length > 2, restrictionValues(2), Nothing)
+            Dim tables As New DataTable("Tables")
+            For Each c In {"TABLE_CATALOG", "TABLE_SCHEMA", "TABLE_NAME", "TABLE_TYPE"}
+                tables.Columns.Add(c, GetType(String))
+            Next
+            Using c As New SqliteCommand("SELECT name, CASE WHEN name LIKE 'msys%' OR name LIKE 'sqlite%' THEN 'SYSTEM TABLE' ELSE upper(type) END FROM sqlite_master WHERE type IN ('table','view') UNION ALL SELECT name, 'LINK' FROM sqlite_temp_master WHERE type='view' ORDER BY 1", Sqlite)
+                Using r = c.ExecuteReader()
+                    While r.Read()
+                        If only Is Nothing OrElse String.Equals(only, r.GetString(0), StringComparison.OrdinalIgnoreCase) Then tables.Rows.Add(Nothing, Nothing, r.GetString(0), r.GetString(1))
+                    End While
+                End Using
+            End Using
+            If String.Equals(collectionName, "Tables", StringComparison.OrdinalIgnoreCase) Then Return tables
+            If Not String.Equals(collectionName, "Columns", StringComparison.OrdinalIgnoreCase) Then Return MyBase.GetSchema(collectionName, restrictionValues)
+            Dim cols As New DataTable("Columns")
+            cols.Columns.Add("TABLE_NAME", GetType(String))
+            cols.Columns.Add("COLUMN_NAME", GetType(String))
+            cols.Columns.Add("ORDINAL_POSITION", GetType(Long))
+            cols.Columns.Add("DATA_TYPE", GetType(Integer))
+            cols.Columns.Add("CHARACTER_MAXIMUM_LENGTH", GetType(Long))
+            cols.Columns.Add("IS_NULLABLE", GetType(Boolean))
+            For Each t As DataRow In tables.Rows
+                Using c As New SqliteCommand("PRAGMA table_info([" & CStr(t("TABLE_NAME")) & "])", Sqlite)
+                    Using r = c.ExecuteReader()
+                        While r.Read()
+                            Dim decl = Convert.ToString(r("type")).ToUpperInvariant()
+                            Dim size = Regex.Match(decl, "\((\d+)")
+                            Dim type = OleDbType.Empty
+                            For Each m In {({"CHAR", "TEXT", "CLOB"}, OleDbType.WChar), ({"INT"}, OleDbType.Integer), ({"BIT", "BOOL"}, OleDbType.Boolean),
+                                           ({"DATE", "TIME"}, OleDbType.Date), ({"DEC", "NUM", "CURR"}, OleDbType.Numeric), ({"REAL", "FLOA", "DOUB"}, OleDbType.Double)}
+                                If type = OleDbType.Empty AndAlso m.Item1.Any(Function(w) decl.Contains(w)) Then type = m.Item2
+                            Next
+                            cols.Rows.Add(t("TABLE_NAME"), r("name"), Convert.ToInt64(r("cid")) + 1, CInt(type),
+                                          If(type = OleDbType.WChar, CObj(If(size.Success, CLng(size.Groups(1).Value), 0L)), DBNull.Value), Convert.ToInt64(r("notnull")) = 0)
+                        End While
+                    End Using
+                End Using
+            Next
+            Return cols
+        End Function
+
+        Public Overrides Function GetSchema(collectionName As String) As DataTable
+            Return GetSchema(collectionName, Nothing)
         End Function
     End Class
 
