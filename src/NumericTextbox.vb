@@ -10,16 +10,20 @@ Public Class NumericTextbox
     Friend Shared ReadOnly Kultura As Globalization.CultureInfo = Globalization.CultureInfo.GetCultureInfo("sl-SI")
     Private m_value As Decimal
     Private m_format As String = "#,##0.00"
+    Private nastavljam, urejen As Boolean
     Public Event ValueChanged As EventHandler
 
     Public Sub New()
         TextAlign = HorizontalAlignment.Right
-        Text = Prikaz()
+        Pokazi()
     End Sub
 
-    Private Function Prikaz() As String
-        Return m_value.ToString(m_format, Kultura)
-    End Function
+    Private Sub Pokazi()
+        nastavljam = True
+        Text = m_value.ToString(m_format, Kultura)
+        nastavljam = False
+        urejen = False
+    End Sub
 
     <Bindable(True)>
     Public Property Value As Decimal
@@ -29,7 +33,7 @@ Public Class NumericTextbox
         Set(value As Decimal)
             Dim drugacna As Boolean = value <> m_value
             m_value = value
-            Text = Prikaz()
+            Pokazi()
             If drugacna Then RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Set
     End Property
@@ -61,17 +65,23 @@ Public Class NumericTextbox
         End Get
         Set(value As String)
             m_format = value
-            Text = Prikaz()
+            Pokazi()
         End Set
     End Property
 
+    Protected Overrides Sub OnTextChanged(e As EventArgs)
+        If Not nastavljam Then urejen = True
+        MyBase.OnTextChanged(e)
+    End Sub
+
+    ''' <summary>Typed text becomes Value; a value only shown rounded by NUMFormat stays whole.</summary>
     Protected Overrides Sub OnValidating(e As CancelEventArgs)
         Dim d As Decimal
-        If Text.Trim = "" Then
+        If Not urejen Then
+        ElseIf Text.Trim = "" Then
             Value = 0
         ElseIf Decimal.TryParse(Text, Globalization.NumberStyles.Number, Kultura, d) Then
             Value = d
-            Text = Prikaz()
         Else
             Beep()
             SelectAll()
