@@ -106,7 +106,6 @@ Namespace Global.System.Data.OleDb
             Dim jet As New JetSql(_text)
             Dim cmd As New SqliteCommand(jet.Sql, _connection.Sqlite)
             If _transaction IsNot Nothing Then cmd.Transaction = _transaction.Sqlite
-            cmd.CommandTimeout = CommandTimeout
             Dim byName = jet.Markers.Count > 0 AndAlso jet.Markers.TrueForAll(Function(m) m.StartsWith("@") AndAlso _parameters.IndexOf(m) >= 0)
             If Not byName AndAlso _parameters.Count < jet.Markers.Count Then
                 cmd.Dispose()

@@ -306,6 +306,7 @@ Namespace Global.System.Data.OleDb
             Dim pattern = Convert.ToString(args(0), CultureInfo.InvariantCulture)
             Dim rx As Regex = Nothing
             SyncLock Cache
+                If Cache.Count > 1000 Then Cache.Clear()
                 If Not Cache.TryGetValue(esc & ChrW(0) & pattern, rx) Then
                     Dim sb As New Text.StringBuilder("^")
                     Dim i = 0
