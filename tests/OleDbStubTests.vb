@@ -64,7 +64,7 @@ Public Class OleDbStubTests
     <Fact>
     Public Sub Jet_functions_text_joins_top_delete_star_and_like()
         Dim cn = Baza("OD.MDB", "create table prometp (kljuc INTEGER PRIMARY KEY AUTOINCREMENT, delavec VARCHAR(10), vrednost DECIMAL(18,4), neplacano DECIMAL(18,4))",
-                      "create table sifzaposleni (oznaka VARCHAR(10) COLLATE NOCASE, priimek VARCHAR(40), ime VARCHAR(40))",
+                      "create table sifzaposleni (oznaka VARCHAR(10) COLLATE NOCASE, priimek VARCHAR(40) COLLATE NOCASE, ime VARCHAR(40))",
                       "insert into prometp (delavec, vrednost, neplacano) values ('001', 10, null), ('001', 20, 5), ('002', 1, 1)",
                       "insert into sifzaposleni values ('A01', 'Šuštar', 'Žan'), ('002', 'čeh', 'Ana')")
         ' IzpisiOD.8: value plus unpaid, Null counted as 0.
@@ -74,6 +74,7 @@ Public Class OleDbStubTests
         Assert.Equal("002", Scalar(cn, "SELECT top 1 delavec FROM prometp order by vrednost"))
         Assert.Equal("A01", Scalar(cn, "select oznaka from sifzaposleni where priimek like '%ŠTA%'"))
         Assert.Equal("002", Scalar(cn, "select oznaka from sifzaposleni where priimek like @p0", "Č%"))
+        Assert.Equal("002", Scalar(cn, "select oznaka from sifzaposleni where priimek=@p0", "ČEH"))
         Assert.Equal(2, Ukaz(cn, "DELETE * FROM prometp where delavec=@p0", "001").ExecuteNonQuery())
         Assert.Equal(1L, Scalar(cn, "select count(*) from prometp"))
     End Sub
