@@ -5,7 +5,7 @@ Partial Public Class Akazalo
         Dim menuClicked As ToolStripMenuItem
         ' The previous item is found through the old m_izbrano, so it must be unchecked before
         ' m_izbrano takes the new tag.
-        menuClicked = AMenu.DropDownItems.Item("Amenuitem" & m_izbrano)
+        menuClicked = AMenu.DropDownItems.Item("AmenuItem" & m_izbrano)
         menuClicked.Checked = False
 
         sender.checked = True
@@ -248,7 +248,7 @@ Partial Public Class Akazalo
         ' Turns the SQL Server link text back into a bare database name, e.g. "from PARTNERJI.dbo"
         ' becomes "PARTNERJI".
         poviczaPARTNER = Replace(poviczaPARTNER, ".dbo", "")
-        If Not EXISTSDB(ocnwpc, poviczaPARTNER) Then
+        If Not EXISTSDB(ocn, poviczaPARTNER) Then
             MsgBox("Baza " & poviczaPARTNER & " ne obstaja v SQL strežniku. Povezava ni možna", MsgBoxStyle.Exclamation, "opozorilo")
             Exit Sub
         End If

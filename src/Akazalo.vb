@@ -20,12 +20,12 @@ Partial Public Class Akazalo
     ''' <summary>
     ''' The exit record is written before ZapriCN runs; keep this order when adding shutdown steps.
     ''' </summary>
-    Private Sub Akazalo_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub Akazalo_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         pisi_ulog_izstop()
         ZapriCN()
     End Sub
 
-    Private Sub Akazalo_Load(sender As Object, e As System.EventArgs)
+    Private Sub Akazalo_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
 
         WNDATA.M_username = vbmir.GetUserName()
         vbmir.m_userlog = WNDATA.M_username
