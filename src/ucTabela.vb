@@ -62,13 +62,22 @@ Public Class ucTabela
         Return TryCast(m_bs.Current, DataRowView)
     End Function
 
+    ''' <summary>True when the current row is new or holds changes, saved or still being edited.</summary>
+    Private Function Spremenjena() As Boolean
+        Dim drv = Trenutna()
+        If drv Is Nothing Then Return False
+        If drv.IsNew OrElse drv.Row.RowState = DataRowState.Added OrElse drv.Row.RowState = DataRowState.Modified Then Return True
+        If Not drv.Row.HasVersion(DataRowVersion.Proposed) Then Return False
+        For Each c As DataColumn In drv.Row.Table.Columns
+            If Not Object.Equals(drv.Row(c, DataRowVersion.Proposed), drv.Row(c, DataRowVersion.Current)) Then Return True
+        Next
+        Return False
+    End Function
+
     ''' <summary>Saves the changes; Updating lets the form stamp the current row first.</summary>
     Public Sub sqlupdate()
         If ds Is Nothing Then Return
-        Dim drv = Trenutna()
-        If drv IsNot Nothing AndAlso (drv.IsNew OrElse drv.IsEdit OrElse drv.Row.RowState = DataRowState.Added OrElse drv.Row.RowState = DataRowState.Modified) Then
-            RaiseEvent Updating(drv.IsNew OrElse drv.Row.RowState = DataRowState.Added)
-        End If
+        If Spremenjena() Then RaiseEvent Updating(Trenutna.IsNew OrElse Trenutna.Row.RowState = DataRowState.Added)
         m_bs.EndEdit()
         If ds.HasChanges Then
             Try
@@ -80,16 +89,12 @@ Public Class ucTabela
         End If
     End Sub
 
-    ''' <summary>Moves to a new row (the grid's new row, or one added to BS).</summary>
+    ''' <summary>Adds a new row and moves to it; a new row not yet saved is used as it is.</summary>
     Public Sub NoviZapis(ByVal Fokus As Boolean)
         Dim drv = Trenutna()
         If drv Is Nothing OrElse Not drv.IsNew Then
-            Dim stolpec = Columns.GetFirstColumn(DataGridViewElementStates.Visible)
-            If AllowUserToAddRows AndAlso stolpec IsNot Nothing Then
-                CurrentCell = Rows(NewRowIndex).Cells(stolpec.Index)
-            Else
-                m_bs.AddNew()
-            End If
+            m_bs.AddNew()
+            m_bs.Position = m_bs.Count - 1 ' Mono's grid moves back to the row it was on
         End If
         If Fokus Then Focus()
     End Sub
@@ -126,19 +131,16 @@ Public Class ucTabela
 
     Protected Overrides Sub OnRowValidating(ByVal e As DataGridViewCellCancelEventArgs)
         MyBase.OnRowValidating(e)
-        Dim drv = Trenutna()
-        If Not e.Cancel AndAlso drv IsNot Nothing AndAlso (IsCurrentRowDirty OrElse drv.IsNew OrElse drv.IsEdit OrElse drv.Row.RowState <> DataRowState.Unchanged) Then
-            RaiseEvent DGROWValidating(Me, e)
-        End If
+        If Not e.Cancel AndAlso Spremenjena() Then RaiseEvent DGROWValidating(Me, e)
     End Sub
 
     Protected Overrides Sub OnRowValidated(ByVal e As DataGridViewCellEventArgs)
         MyBase.OnRowValidated(e)
-        If spremembe OrElse IsCurrentRowDirty Then sqlupdate()
+        If spremembe OrElse Spremenjena() Then sqlupdate()
     End Sub
 
     Protected Overrides Sub OnValidated(ByVal e As EventArgs)
         MyBase.OnValidated(e)
-        If spremembe Then sqlupdate()
+        If spremembe OrElse Spremenjena() Then sqlupdate()
     End Sub
 End Class
