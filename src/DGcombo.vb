@@ -3,7 +3,7 @@ Imports System.ComponentModel
 ''' <summary>
 ''' Code box with a label for the name found by SQLvalid and a drop-down list (F4, Alt+Down or
 ''' double click) of the rows of SQLdropdown. An unknown code is refused on leaving unless
-''' DovoliBrezValidacije; an empty one unless DovoliPrazno is False.
+''' DovoliBrezValidacije; an empty one when DovoliPrazno is False.
 ''' </summary>
 Public Class DGcombo
     Inherits UserControl
