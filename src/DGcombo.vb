@@ -3,7 +3,8 @@ Imports System.ComponentModel
 ''' <summary>
 ''' Code box with a label for the name found by SQLvalid and a drop-down list (F4, Alt+Down or
 ''' double click) of the rows of SQLdropdown. An unknown code is refused on leaving unless
-''' DovoliBrezValidacije; an empty one when DovoliPrazno is False.
+''' DovoliBrezValidacije; an empty one when DovoliPrazno is False (and ValidirajPrazno True,
+''' the default: with ValidirajPrazno False an empty code is neither checked nor cleared from Lnaziv).
 ''' </summary>
 Public Class DGcombo
     Inherits UserControl
@@ -180,7 +181,7 @@ Public Class DGcombo
     Protected Overrides Sub OnValidating(e As CancelEventArgs)
         If txt.Text.Trim = "" Then
             Prikazi(True)
-            e.Cancel = Not DovoliPrazno
+            e.Cancel = Not DovoliPrazno AndAlso ValidirajPrazno
         ElseIf SQLvalid > "" AndAlso Not Prikazi(True) AndAlso Not DovoliBrezValidacije Then
             lbl.Text = "Šifra ne obstaja!"
             Beep()

@@ -82,7 +82,7 @@ Public Class ControlsTests
     End Sub
 
     <Fact>
-    Public Sub DGcombo_takes_an_empty_code_only_where_DovoliPrazno()
+    Public Sub DGcombo_takes_an_empty_code_where_DovoliPrazno_or_not_ValidirajPrazno()
         Dim pot = Baza()
         Dim c = Zaposleni()
         Dim f = Obrazec(c, New TextBox)
@@ -92,6 +92,8 @@ Public Class ControlsTests
             Assert.Equal("", c.lbltext)
             c.DovoliPrazno = False
             Assert.False(Vnesi(c, ""))
+            c.ValidirajPrazno = False
+            Assert.True(Vnesi(c, ""))
         Finally
             f.Dispose()
             Zapri(pot)
