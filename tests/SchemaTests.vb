@@ -1,54 +1,46 @@
 ''' <summary>The built databases (ODMDB beside the exe) against the program's own queries and OD.INI.</summary>
 Public Class SchemaTests
-    Private Shared ReadOnly Izvor As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB")
+    Implements IDisposable
 
-    ''' <summary>Runs sql on a SQLite file with the sqlite3 CLI; fails on any error.</summary>
-    Private Shared Function Sqlite(ByVal baza As String, ByVal sql As String) As String
-        Dim psi As New ProcessStartInfo("sqlite3", "-bail -batch """ & baza & """")
-        psi.UseShellExecute = False
-        psi.RedirectStandardInput = True
-        psi.RedirectStandardOutput = True
-        psi.RedirectStandardError = True
-        Using p As Process = Process.Start(psi)
-            p.StandardInput.WriteLine(sql)
-            p.StandardInput.Close()
-            Dim izhod As String = p.StandardOutput.ReadToEnd
-            Dim napaka As String = p.StandardError.ReadToEnd
-            p.WaitForExit()
-            Assert.True(p.ExitCode = 0 AndAlso napaka = "", napaka & " in: " & sql)
-            Return izhod.Trim
-        End Using
-    End Function
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "schema_" & Guid.NewGuid.ToString("N"))
 
-    Private Shared Function Kopija() As String
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "schema_" & Guid.NewGuid.ToString("N"))
+    Public Sub New()
         Directory.CreateDirectory(dir)
-        For Each f As String In Directory.GetFiles(Izvor)
+        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB"))
             File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
         Next
-        Return dir
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Directory.Delete(dir, True)
+    End Sub
+
+    Private Function Povezava(ByVal baza As String) As Object
+        Return OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, baza))
     End Function
 
     <Fact>
     Public Sub OD_MDB_answers_the_calculation_and_posting_queries()
-        Dim dir As String = Kopija()
+        Dim cn As Object = Povezava("OD.MDB")
         Try
-            Dim od As String = Path.Combine(dir, "OD.MDB")
             ' Texts as OBRACUNI.11, OBRACUNI.8, IzpisiOD.8, sifprometn and Vrek2 send them.
+            Dim sql As String = "Select delproc.* from delproc left outer join vp on delproc.vp=vp.sifra where delavec=@delavec and del_mesto=@del_mesto and vp.osnova=true"
+            Assert.Contains("tock", WNDATA.getdt(cn, sql, WNDATA.Sqlpar(sql, "0001", "")).Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+            sql = "Select sum(vrednost) as mosnova from prometvp where delavec=@delavec and datumo =@datumo and nalog=@nalog and del_mesto=@del_mesto and vp in (select vp from sk_osnov where sifra =@sifra)"
+            WNDATA.getdt(cn, sql, WNDATA.Sqlpar(sql, "0001", #1/31/2024#, "", "", "01"))
             For Each q As String In New String() {
-                "Select delproc.* from delproc left outer join vp on delproc.vp=vp.sifra where delavec=@delavec and del_mesto=@del_mesto and vp.osnova=true",
-                "Select sum(vrednost) as mosnova from prometvp where delavec=@delavec and datumo =@datumo and nalog=@nalog and del_mesto=@del_mesto and vp in (select vp from sk_osnov where sifra =@sifra)",
-                "select sum(vrednost) as svrednost,sum(neto) as sneto, max(nalog) as snalog from strmprometvp inner join vp on strmprometvp.vp=vp.sifra  where status='O'  and tipobracuna<>'A' and vp.tip='N' and vp.m4='B' group by nalog order by nalog",
-                "select oznaka, oznakaaop,priimek,ime,(SELECT sum(vrednost) from prometvp where status ='O' and delavec=sifzaposleni.oznaka) as svrednost, (SELECT sum(vrednost+neplacano) from prometp where (tip='1' or tip='3' or tip='5')  and status='O' and delavec=sifzaposleni.oznaka)  as pizvrednost  from sifzaposleni where aktiven<>0",
-                "select prometn.*,dodatki.naziv as nazivvp,  sifzaposleni.priimek+' '+sifzaposleni.ime as nazivdelavca  from (prometn left outer join dodatki on prometn.sifra=dodatki.sifra) left outer join sifzaposleni on prometn.delavec=sifzaposleni.oznaka",
-                "Select rek2.*, sifz.priimek as priimek, sifz.ime as ime from rek2  left outer join (select oznaka, priimek, ime from sifzaposleni) as sifz on rek2.delavec=sifz.oznaka"}
-                Sqlite(od, "EXPLAIN " & q & ";")
+                "select sum(vrednost) as svrednost,sum(neto) as sneto, max(nalog) as snalog from strmprometvp inner join vp on strmprometvp.vp=vp.sifra  where status='O'  and tipobracuna<>'A' and vp.tip='N' and vp.m4='B'  group by nalog order by nalog",
+                "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog, sum(IIF(isnull(neplacano),0,neplacano)) as sneplacano  from strmprometp where (tip='2' or tip='4') and right(sk_prisp,1) ='2' and status='O'  group by nalog order by nalog",
+                "select oznaka, oznakaaop,priimek,ime,(SELECT sum(vrednost) from prometvp where status ='O' and delavec=sifzaposleni.oznaka ) as svrednost, (SELECT sum(vrednost+IIF(isnull(neplacano),0,neplacano)) from prometp where (tip='1' or tip='3' or tip='5')  and status='O' and delavec=sifzaposleni.oznaka )  as pizvrednost  from sifzaposleni where aktiven<>0  ",
+                "select prometn.*,dodatki.naziv as nazivvp,  sifzaposleni.priimek+' '+sifzaposleni.ime as nazivdelavca  from (prometn left outer join dodatki on prometn.sifra=dodatki.sifra) left outer join sifzaposleni on prometn.delavec=sifzaposleni.oznaka ",
+                "Select rek2.*, sifz.priimek as priimek, sifz.ime as ime from rek2  left outer join (select oznaka, priimek, ime from sifzaposleni) as sifz on rek2.delavec=sifz.oznaka "}
+                WNDATA.getdt(cn, q)
             Next
             ' Jet compares text without regard to case; the keys do too.
-            Sqlite(od, "INSERT INTO vp (sifra, naziv) VALUES ('r01', 'Redno delo');")
-            Assert.Equal("Redno delo", Sqlite(od, "select naziv from vp where sifra='R01';"))
+            WNDATA.INSERTDR(cn, "vp", New String() {"sifra", "naziv"}, New Object() {"r01", "Redno delo"})
+            Assert.Equal("Redno delo", WNDATA.getDR(cn, "select naziv from vp where sifra='R01'")("naziv"))
         Finally
-            Directory.Delete(dir, True)
+            cn.Dispose()
         End Try
     End Sub
 
@@ -60,20 +52,24 @@ Public Class SchemaTests
         Assert.EndsWith("Data source=partner.MDB", INIAccess.Getfromini("POTI", "partner", ini))
         Assert.EndsWith("Data source=WISSIF.MDB", INIAccess.Getfromini("POTI", "wissif", ini))
         Assert.EndsWith("Data source=gk.MDB", INIAccess.Getfromini("POTI", "gk", ini))
-        Dim dir As String = Kopija()
+        Dim od As Object = Povezava("OD.MDB"), wis As Object = Povezava("WISSIF.MDB")
         Try
-            ' The links of OD.MDB name files beside it that hold the linked tables.
-            For Each rw As String In Sqlite(Path.Combine(dir, "OD.MDB"), "select ime || '|' || substr(pot, 11) from msyslinks;").Split(ChrW(10))
-                Dim d() As String = rw.Trim.Split("|"c)
-                Assert.Equal(d(0), Sqlite(Path.Combine(dir, d(1)), "select name from sqlite_master where name='" & d(0) & "';"))
+            ' The linked tables of a fresh OD.MDB reach the files beside it.
+            For Each t As String In {"partner", "konti", "nalogi"}
+                WNDATA.getdt(od, "select * from " & t)
             Next
-            ' Akazalo reads the company's single row at start.
-            Assert.Equal("1", Sqlite(Path.Combine(dir, "WISSIF.MDB"), "select count(*) from maticni where sp=0;"))
-            For Each log As String In New String() {"OD_log.mdb", "PARTNER_log.mdb", "WISSIF_log.mdb", "gk_log.mdb"}
-                Sqlite(Path.Combine(dir, log), "select id, tabela, dogodek, uporabnik, datum, vsebina from dblog;")
+            ' The start reads the company's single row.
+            Dim sp As Object = Nothing, javna As Object = Nothing
+            Assert.True(WNDATA.Najdiv(wis, "select idepa,javnauprava,sp from maticni", javna, sp))
+            Assert.False(CBool(sp))
+            For Each log As String In {"OD_log.mdb", "PARTNER_log.mdb", "WISSIF_log.mdb", "gk_log.mdb"}
+                Dim cn As Object = Povezava(log)
+                WNDATA.getdt(cn, "select id, tabela, dogodek, uporabnik, datum, vsebina from dblog")
+                cn.Dispose()
             Next
         Finally
-            Directory.Delete(dir, True)
+            od.Dispose()
+            wis.Dispose()
         End Try
     End Sub
 End Class
