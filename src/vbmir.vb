@@ -161,45 +161,52 @@ Module vbmir
         Return r
     End Function
 
-    ''' <summary>
-    ''' Slovenian banks by the first digits of the account: code, BIC, name. The longest code that
-    ''' begins the account wins.
-    ''' </summary>
-    Private ReadOnly Banke(,) As String = {
-        {"01", "BSLJSI2X", "Banka Slovenije"},
-        {"02", "LJBASI2X", "NLB d.d."},
-        {"03", "SKBASI2X", "SKB banka d.d."},
-        {"04", "KBMASI2X", "Nova KBM d.d."},
-        {"05", "ABANSI2X", "Abanka d.d."},
-        {"07", "GORESI2X", "Gorenjska banka d.d."},
-        {"10", "BAKOSI2X", "Banka Intesa Sanpaolo d.d."},
-        {"19", "SZKBSI2X", "Deželna banka Slovenije d.d."},
-        {"29", "BACXSI22", "UniCredit Banka Slovenija d.d."},
-        {"33", "HAABSI22", "Addiko Bank d.d."},
-        {"34", "KSPKSI22", "Banka Sparkasse d.d."},
-        {"61", "HDELSI22", "Delavska hranilnica d.d."}}
+    ''' <summary>Slovenian banks by the first digits of the account: code, BIC, name.</summary>
+    Private ReadOnly Banke As String()() = {
+        New String() {"01", "BSLJSI2X", "Banka Slovenije"},
+        New String() {"02", "LJBASI2X", "NLB d.d."},
+        New String() {"03", "SKBASI2X", "SKB banka d.d."},
+        New String() {"04", "KBMASI2X", "Nova KBM d.d."},
+        New String() {"05", "ABANSI2X", "Abanka d.d."},
+        New String() {"07", "GORESI2X", "Gorenjska banka d.d."},
+        New String() {"10", "BAKOSI2X", "Banka Intesa Sanpaolo d.d."},
+        New String() {"19", "SZKBSI2X", "Deželna banka Slovenije d.d."},
+        New String() {"29", "BACXSI22", "UniCredit Banka Slovenija d.d."},
+        New String() {"33", "HAABSI22", "Addiko Bank d.d."},
+        New String() {"34", "KSPKSI22", "Banka Sparkasse d.d."},
+        New String() {"61", "HDELSI22", "Delavska hranilnica d.d."}}
 
-    ''' <summary>Row of Banke for an account, -1 when none.</summary>
-    Private Function NajdiBanko(ByVal account As Object) As Integer
+    ''' <summary>
+    ''' Code, BIC and name of the bank that keeps the account: the longest code of table banke
+    ''' (ocnPART) that begins the account, else of the list above; Nothing when neither knows it.
+    ''' </summary>
+    Private Function NajdiBanko(ByVal account As Object) As String()
         Dim s As String = Trkfun(account)
         If s = "" Then s = New String(TrkfunOLD(account).Where(Function(c) Char.IsDigit(c)).ToArray)
-        Dim najbolje As Integer = -1
-        For i As Integer = 0 To Banke.GetUpperBound(0)
-            If s.StartsWith(Banke(i, 0)) AndAlso (najbolje < 0 OrElse Banke(i, 0).Length > Banke(najbolje, 0).Length) Then najbolje = i
-        Next
-        Return najbolje
+        If s = "" Then Return Nothing
+        Dim najdaljsa = Function(seznam As IEnumerable(Of String())) seznam.Where(Function(b) b(0) <> "" AndAlso s.StartsWith(b(0))).OrderByDescending(Function(b) b(0).Length).FirstOrDefault
+        Dim tabela As New List(Of String())
+        If WNDATA.ocnPART IsNot Nothing Then
+            Try
+                For Each r As DataRow In WNDATA.getdt(WNDATA.ocnPART, "select sifra, bic, naziv from banke").Rows
+                    tabela.Add(New String() {Fnc(r(0)).Trim, Fnc(r(1)).Trim, Fnc(r(2)).Trim})
+                Next
+            Catch ex As Exception
+            End Try
+        End If
+        Return If(najdaljsa(tabela), najdaljsa(Banke))
     End Function
 
     ''' <summary>BIC of the bank that keeps the account; "" when it is not known.</summary>
     Public Function Trkbic(ByVal account As Object) As String
-        Dim i As Integer = NajdiBanko(account)
-        Return If(i < 0, "", Banke(i, 1))
+        Dim b() As String = NajdiBanko(account)
+        Return If(b Is Nothing, "", b(1))
     End Function
 
     ''' <summary>Name of the bank that keeps the account; "" when it is not known.</summary>
     Public Function TRkbanka(ByVal account As Object) As String
-        Dim i As Integer = NajdiBanko(account)
-        Return If(i < 0, "", Banke(i, 2))
+        Dim b() As String = NajdiBanko(account)
+        Return If(b Is Nothing, "", b(2))
     End Function
 
     '---------------------------------------------------------------- session, licence

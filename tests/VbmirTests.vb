@@ -51,6 +51,23 @@ Public Class VbmirTests
     End Sub
 
     <Fact>
+    Public Sub Bank_of_an_account_from_table_banke_before_the_list()
+        Dim dir As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath, "vbmir_" & Guid.NewGuid.ToString("N"))).FullName
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", "PARTNER.MDB"), Path.Combine(dir, "PARTNER.MDB"))
+        Try
+            WNDATA.ocnPART = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "PARTNER.MDB"))
+            WNDATA.INSERTDR(WNDATA.ocnPART, "banke", New String() {"sifra", "naziv", "bic"}, New Object() {"0201", "Testna banka", "TESTSI2X"})
+            Assert.Equal("Testna banka", vbmir.TRkbanka("SI56 0201 0001 2345 641"))
+            Assert.Equal("TESTSI2X", vbmir.Trkbic("02010-0012345641"))
+            Assert.Equal("SKBASI2X", vbmir.Trkbic("03100-1000000000"))
+        Finally
+            WNDATA.ocnPART.Close()
+            WNDATA.ocnPART = Nothing
+            Directory.Delete(dir, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Shrani_then_Citaj_TABformo_restores_column_width()
         Using frm As New Form, grid As New DataGridView
             frm.Name = "VbmirTestForma"
