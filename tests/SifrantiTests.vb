@@ -1,0 +1,93 @@
+''' <summary>
+''' The code lists on the shared form sifTabela, frmLogin and netovbruto, on temporary copies of the
+''' databases.
+''' </summary>
+Public Class SifrantiTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "sifranti_" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        Directory.CreateDirectory(dir)
+        For Each f As String In {"OD.MDB", "PARTNER.MDB", "WISSIF.MDB", "OD_log.mdb", "PARTNER_log.mdb", "WISSIF_log.mdb"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
+        Next
+        WNDATA.ocnod = Cn("OD.MDB")
+        WNDATA.ocnPART = Cn("PARTNER.MDB")
+        WNDATA.ocnwis = Cn("WISSIF.MDB")
+        WNDATA.ocnODlog = Cn("OD_log.mdb")
+        WNDATA.ocnPARTlog = Cn("PARTNER_log.mdb")
+        WNDATA.ocnWISlog = Cn("WISSIF_log.mdb")
+        vbmir.M_PROGRAM = "OD"
+    End Sub
+    Private Function Cn(ByVal f As String) As Object
+        Return OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, f))
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each c As Object In {WNDATA.ocnod, WNDATA.ocnPART, WNDATA.ocnwis, WNDATA.ocnODlog, WNDATA.ocnPARTlog, WNDATA.ocnWISlog}
+            c.Dispose()
+        Next
+        Directory.Delete(dir, True)
+    End Sub
+
+    Private Shared Sub Vnesi(ByVal f As sifTabela, ByVal ParamArray pari() As Object)
+        Dim drv As DataRowView = f.TABELABindingSource.AddNew()
+        For i As Integer = 0 To pari.Length - 1 Step 2
+            drv(pari(i)) = pari(i + 1)
+        Next
+        f.TABELABindingSource.EndEdit()
+    End Sub
+
+    <Fact>
+    Public Sub A_user_added_in_Sifuporabniki_logs_in_through_frmLogin()
+        Using f As New Sifuporabniki("OD")
+            f.Show()
+            Vnesi(f, "uporabnik", "ana", "geslo", "skrito", "nivo", "02")
+            f.Close()
+        End Using
+        Dim tip As Object = Nothing
+        Assert.True(WNDATA.Najdiv(WNDATA.ocnwis, "select tip from uporabniki where uporabnik='ana'", tip))
+        Assert.Equal("OD", tip)
+        Using l As New frmLogin
+            Assert.False(l.Prijava("ana", "napacno"))
+            Assert.True(l.Prijava("ana", "skrito"))
+        End Using
+        Assert.Equal("ana", vbmir.m_userlog)
+        Assert.Equal("02", vbmir.M_nivo)
+    End Sub
+
+    <Fact>
+    Public Sub A_new_partner_opened_as_Akazalo_does_is_saved_and_a_change_is_logged()
+        Dim f As New sifpartner
+        f.SamoNovi = True
+        f.Show()
+        f.Pokazipart("")
+        Dim drv As DataRowView = f.TABELABindingSource.Current
+        drv("idepa") = "P1" : drv("naziv") = "Dobavitelj d.o.o."
+        f.Close()
+        f = New sifpartner
+        f.Show()
+        Assert.Equal(1, f.TABELABindingSource.Count)
+        f.Pokazipart("P1")
+        f.TABELABindingSource.Current("naziv") = "Kupec d.o.o."
+        f.Close()
+        Dim naziv As Object = Nothing, vsebina As Object = Nothing
+        Assert.True(WNDATA.Najdiv(WNDATA.ocnPART, "select naziv from partner where idepa='P1'", naziv))
+        Assert.Equal("Kupec d.o.o.", naziv)
+        Assert.True(WNDATA.Najdiv(WNDATA.ocnPARTlog, "select vsebina from dblog where tabela='partner'", vsebina))
+        Assert.Contains("Dobavitelj", CStr(vsebina))
+    End Sub
+
+    <Fact>
+    Public Sub sifskupineprisp_opens_the_contributions_of_the_chosen_group()
+        Dim f As New sifskupineprisp
+        f.Show()
+        Vnesi(f, "sifra", "01", "naziv", "Redno")
+        f.TabelabindingNavigator.Items.Cast(Of ToolStripItem).First(Function(i) i.Text = "Prispevki skupine").PerformClick()
+        Dim sk As sifskprisp = Application.OpenForms.OfType(Of sifskprisp).First
+        Assert.Equal("01", sk.DGSkupina.Text)
+        sk.Close()
+        f.Close()
+    End Sub
+End Class
