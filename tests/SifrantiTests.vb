@@ -90,4 +90,17 @@ Public Class SifrantiTests
         sk.Close()
         f.Close()
     End Sub
+
+    <Fact>
+    Public Sub FrmDBsync_adds_the_table_and_column_that_the_template_has()
+        WNDATA.CNexecute(WNDATA.ocnod, "ALTER TABLE vp DROP COLUMN dodatninaziv")
+        WNDATA.CNexecute(WNDATA.ocnod, "DROP TABLE lestvica")
+        Using f As New FrmDBsync
+            Dim dodano = f.Uskladi(WNDATA.ocnod, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", "OD.MDB"))
+            Assert.Equal({"vp.dodatninaziv", "tabela lestvica"}.OrderBy(Function(x) x), dodano.OrderBy(Function(x) x))
+            Assert.Empty(f.Uskladi(WNDATA.ocnod, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", "OD.MDB")))
+        End Using
+        WNDATA.INSERTDR(WNDATA.ocnod, "lestvica", New String() {"let", "min_delo"}, New Object() {5, 2.5D})
+        Assert.True(WNDATA.Jefield(WNDATA.getdt(WNDATA.ocnod, "select * from vp"), "dodatninaziv"))
+    End Sub
 End Class

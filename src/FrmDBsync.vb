@@ -1,0 +1,67 @@
+Imports System.Data.OleDb
+''' <summary>
+''' Brings the open databases up to the program's schema: the tables and columns that the
+''' templates in ODMDB beside the program have and a database lacks are added to it.
+''' </summary>
+Public Class FrmDBsync
+    Private Sub GumbUskladi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GumbUskladi.Click
+        Porocilo.Items.Clear()
+        SetHourglass()
+        Try
+            For Each par As Object() In New Object()() {New Object() {ocnod, "OD.MDB"}, New Object() {ocnPART, "PARTNER.MDB"}, New Object() {ocnwis, "WISSIF.MDB"}}
+                If TypeOf par(0) Is OleDbConnection Then
+                    Porocilo.Items.Add(par(1))
+                    For Each s As String In Uskladi(par(0), Application.StartupPath & "\ODMDB\" & par(1))
+                        Porocilo.Items.Add("   " & s)
+                    Next
+                End If
+            Next
+            Porocilo.Items.Add("Končano.")
+        Catch ex As Exception
+            Porocilo.Items.Add(ex.Message)
+        End Try
+        Setnormal()
+    End Sub
+
+    ''' <summary>Adds to the database of cn what the template has and it lacks; returns what was added.</summary>
+    Public Function Uskladi(ByVal cn As OleDbConnection, ByVal predloga As String) As List(Of String)
+        Dim dodano As New List(Of String)
+        Dim stolpci As DataTable
+        Using cnp As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & predloga)
+            cnp.Open()
+            stolpci = cnp.GetSchema("Columns")
+        End Using
+        If cn.State = ConnectionState.Closed Then cn.Open()
+        Dim obstojeci As DataTable = cn.GetSchema("Columns")
+        For Each t As String In stolpci.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("TABLE_NAME"))).Distinct
+            Dim tabela As String = t
+            Dim novi = stolpci.Rows.Cast(Of DataRow).Where(Function(r) String.Compare(r("TABLE_NAME"), tabela, True) = 0 AndAlso
+                Not obstojeci.Rows.Cast(Of DataRow).Any(Function(o) String.Compare(o("TABLE_NAME"), tabela, True) = 0 AndAlso String.Compare(o("COLUMN_NAME"), r("COLUMN_NAME"), True) = 0)).ToList
+            If novi.Count = 0 Then Continue For
+            If Not WNDATA.jetable(cn, tabela) Then
+                WNDATA.CNexecute(cn, "CREATE TABLE [" & tabela & "] (" & String.Join(", ", novi.Select(Function(r) Stolpec(r))) & ")")
+                dodano.Add("tabela " & tabela)
+            Else
+                For Each r As DataRow In novi
+                    WNDATA.CNexecute(cn, "ALTER TABLE [" & tabela & "] ADD COLUMN " & Stolpec(r))
+                    dodano.Add(tabela & "." & r("COLUMN_NAME"))
+                Next
+            End If
+        Next
+        Return dodano
+    End Function
+    ''' <summary>The column's definition in Jet DDL from its OLE DB type.</summary>
+    Private Function Stolpec(ByVal r As DataRow) As String
+        Dim tip As String
+        Select Case CType(r("DATA_TYPE"), OleDbType)
+            Case OleDbType.WChar, OleDbType.VarWChar, OleDbType.Char, OleDbType.VarChar
+                tip = If(Fn(r("CHARACTER_MAXIMUM_LENGTH")) > 0 And Fn(r("CHARACTER_MAXIMUM_LENGTH")) <= 255, "TEXT(" & r("CHARACTER_MAXIMUM_LENGTH") & ")", "MEMO")
+            Case OleDbType.Integer, OleDbType.SmallInt, OleDbType.BigInt : tip = "INTEGER"
+            Case OleDbType.Boolean : tip = "BIT"
+            Case OleDbType.Date, OleDbType.DBDate, OleDbType.DBTimeStamp : tip = "DATETIME"
+            Case OleDbType.Double, OleDbType.Single : tip = "DOUBLE"
+            Case Else : tip = "CURRENCY"
+        End Select
+        Return "[" & r("COLUMN_NAME") & "] " & tip
+    End Function
+End Class
