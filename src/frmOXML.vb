@@ -1,0 +1,64 @@
+''' <summary>
+''' XML export of the rows in Rs0 by the template Imeizpisa (iniP\Imeizpisa.xml): root element
+''' (koren), header elements (glava, text with {n} from Par), one element (vrstica) per row, or only
+''' for the first row (vrstice="prva"), holding one element per column (stolpec).
+''' </summary>
+Public Class frmOXML
+
+    Public Imeizpisa As String = ""
+    Public Par() As Object
+    Public Rs0 As DataView
+
+    ''' <summary>Writes the template's XML for the rows to pot.</summary>
+    Public Sub Zapisi(ByVal pot As String)
+        Dim t As XElement = Frmotisk.Definicija(Imeizpisa)
+        Dim koren As New XElement(CStr(t.@koren))
+        For Each gl As XElement In t.Elements("glava")
+            koren.Add(New XElement(CStr(gl.@element), Frmotisk.Vstavi(gl.Value, Par, Nothing).Trim))
+        Next
+        Dim stolpci As List(Of String) = t.Elements("stolpec").Select(Function(s) CStr(s.@polje)).ToList()
+        If stolpci.Count = 0 Then stolpci = Rs0.Table.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToList()
+        Dim n As Integer = Rs0.Count
+        If t.@vrstice = "prva" Then n = Math.Min(1, n)
+        For i As Integer = 0 To n - 1
+            Dim v As New XElement(CStr(t.@vrstica))
+            For Each polje As String In stolpci
+                Dim x As Object = Rs0(i)(polje)
+                If TypeOf x Is Decimal OrElse TypeOf x Is Double OrElse TypeOf x Is Single Then
+                    v.Add(New XElement(polje, CDec(x).ToString("0.00", Globalization.CultureInfo.InvariantCulture)))
+                ElseIf TypeOf x Is Date Then
+                    v.Add(New XElement(polje, CDate(x).ToString("yyyy-MM-dd")))
+                ElseIf Not IsDBNull(x) Then
+                    v.Add(New XElement(polje, x.ToString().Trim))
+                End If
+            Next
+            koren.Add(v)
+        Next
+        Call New XDocument(New XDeclaration("1.0", "UTF-8", Nothing), koren).Save(pot)
+    End Sub
+
+    Private Sub frmOXML_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        Me.Text = "Izvoz XML: " & Imeizpisa
+        Datoteka.Text = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments), Imeizpisa & ".xml")
+    End Sub
+
+    Private Sub ButtonIzberi_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonIzberi.Click
+        SaveFileDialog1.FileName = Datoteka.Text
+        If SaveFileDialog1.ShowDialog(Me) = DialogResult.OK Then Datoteka.Text = SaveFileDialog1.FileName
+    End Sub
+
+    Private Sub ButtonShrani_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonShrani.Click
+        Try
+            Zapisi(Datoteka.Text)
+            MsgBox("Datoteka " & Datoteka.Text & " je zapisana.", MsgBoxStyle.Information, "Izvoz XML")
+            Close()
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Napaka!")
+        End Try
+    End Sub
+
+    Private Sub ButtonZapri_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonZapri.Click
+        Close()
+    End Sub
+
+End Class
