@@ -1,7 +1,8 @@
 ''' <summary>
 ''' XML export of the rows in Rs0 by the template Imeizpisa (iniP\Imeizpisa.xml): root element
 ''' (koren), header elements (glava, text with {n} from Par), one element (vrstica) per row, or only
-''' for the first row (vrstice="prva"), holding one element per column (stolpec).
+''' for the first row (vrstice="prva") or for the rows that meet filter, holding one element per
+''' column (stolpec; all columns when none is named).
 ''' </summary>
 Public Class frmOXML
 
@@ -18,12 +19,14 @@ Public Class frmOXML
         Next
         Dim stolpci As List(Of String) = t.Elements("stolpec").Select(Function(s) CStr(s.@polje)).ToList()
         If stolpci.Count = 0 Then stolpci = Rs0.Table.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToList()
-        Dim n As Integer = Rs0.Count
+        Dim dv As DataView = Rs0
+        If t.@filter > "" Then dv = New DataView(Rs0.ToTable(), t.@filter, "", DataViewRowState.CurrentRows)
+        Dim n As Integer = dv.Count
         If t.@vrstice = "prva" Then n = Math.Min(1, n)
         For i As Integer = 0 To n - 1
             Dim v As New XElement(CStr(t.@vrstica))
             For Each polje As String In stolpci
-                Dim x As Object = Rs0(i)(polje)
+                Dim x As Object = dv(i)(polje)
                 If TypeOf x Is Decimal OrElse TypeOf x Is Double OrElse TypeOf x Is Single Then
                     v.Add(New XElement(polje, CDec(x).ToString("0.00", Globalization.CultureInfo.InvariantCulture)))
                 ElseIf TypeOf x Is Date Then
