@@ -104,6 +104,8 @@ Public Class Frmotisk
     Private Sub Frmotisk_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             Podatki()
+            ' The preview is made through the printer driver.
+            If PrinterSettings.InstalledPrinters.Count = 0 Then Throw New InvalidPrinterException(New PrinterSettings)
         Catch ex As Exception
             MsgBox("Izpisa " & Imeizpisa & " ni mogoče pripraviti: " & ex.Message, MsgBoxStyle.Exclamation, "Opozorilo")
             BeginInvoke(New MethodInvoker(AddressOf Close))
@@ -186,6 +188,7 @@ Public Class Frmotisk
         End If
         Vrstica(g, r, y, stolpci.Select(Function(s) CObj(If(s.@naslov, s.@polje))).ToArray(), pisavaKrepka)
         g.DrawLine(Pens.Black, r.Left, y, r.Right, y)
+        y += 2
         Dim vrh As Single = y
         While pos < Rs0.Count
             Dim sk As String = Skupina(pos)
