@@ -2,8 +2,93 @@ Imports System.Xml.Linq
 
 ''' <summary>The shared forms: report data, XML export, progress, change history, upgrades.</summary>
 Public Class SharedFormsTests
+    Implements IDisposable
 
     Private Shared ReadOnly Izpisi As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "sharedforms_" & Guid.NewGuid.ToString("N"))
+
+    Public Sub New()
+        Directory.CreateDirectory(dir)
+        For Each f As String In {"OD.MDB", "OD_log.mdb"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
+        Next
+        WNDATA.ocnod = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "OD.MDB"))
+        WNDATA.ocnODlog = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "OD_log.mdb"))
+        iniP = Izpisi
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        WNDATA.ocnod.Dispose()
+        WNDATA.ocnODlog.Dispose()
+        WNDATA.ocnod = Nothing
+        WNDATA.ocnODlog = Nothing
+        Directory.Delete(dir, True)
+    End Sub
+
+    <Fact>
+    Public Sub Frmotisk_yields_the_reports_rows_for_the_given_parameters()
+        Dim d1 As New Date(2026, 1, 31), d2 As New Date(2026, 2, 28)
+        For Each z In {({"001", "Zupan"}), ({"002", "Novak"}), ({"003", "Kos"})}
+            WNDATA.INSERTDR(WNDATA.ocnod, "sifzaposleni", New String() {"oznaka", "priimek", "ime"}, New Object() {z(0), z(1), "Ana"})
+            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", New String() {"delavec", "datumo", "vp", "neto"}, New Object() {z(0), d1, "R01", 100D})
+            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", New String() {"delavec", "datumo", "vp", "neto"}, New Object() {z(0), d1, "R02", 20.5D})
+            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", New String() {"delavec", "datumo", "vp", "neto"}, New Object() {z(0), d2, "R01", 999D})
+        Next
+        ' As IZPIS_IZPLACILNE sets them: run date in Par(1), employees in Par(4), order in Par(2).
+        Using f As New Frmotisk
+            f.Imeizpisa = "POR_podpis"
+            ReDim f.Par(12)
+            f.Par(1) = "& 1=1  and  datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, d1)
+            f.Par(4) = "& 1=1  and  oznaka>='002' and  Oznaka<='003' "
+            f.Par(2) = "& priimek"
+            Dim dv As DataView = f.Podatki()
+            Assert.Equal({"Kos", "Novak"}, dv.Cast(Of DataRowView).Select(Function(r) CStr(r("priimek"))))
+            Assert.Equal(120.5D, CDec(dv(0)("neto")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SifzgodovinaTAB_lists_the_changes_Pisi_DBlog_wrote()
+        Dim t As New DataTable
+        t.Columns.Add("sifra") : t.Columns.Add("naziv") : t.Columns.Add("datumo", GetType(Date))
+        t.Rows.Add("R01", "Staro", New Date(2026, 1, 31))
+        t.Rows.Add("R02", "Drugo", New Date(2026, 2, 28))
+        t.AcceptChanges()
+        t.Rows(0)("naziv") = "Novo"
+        WNDATA.Pisi_DBlog(WNDATA.ocnODlog, "VP", StatementType.Update, t.Rows(0), True)
+        WNDATA.Pisi_DBlog(WNDATA.ocnODlog, "VP", StatementType.Delete, t.Rows(1), True)
+        WNDATA.Pisi_DBlog(WNDATA.ocnODlog, "prisp", StatementType.Delete, t.Rows(1), True)
+        ' One record of the table: the values before the change.
+        Using f As New sifzgodovinaTAB("OD", WNDATA.ocnODlog, "vp", "SIFRA", "NAZIV", "VP", "r01", "")
+            Dim z As DataTable = f.Napolni()
+            Assert.Equal(1, z.Rows.Count)
+            Assert.Equal("Staro", z.Rows(0)("naziv"))
+            Assert.Equal("Update", z.Rows(0)("dogodek"))
+        End Using
+        ' No key value: the whole table; a condition in the caller's SQL narrows it (sifprometvdc).
+        Using f As New sifzgodovinaTAB("OD", WNDATA.ocnODlog, "VP", "", "", "", New Date(2026, 2, 28), "  where datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, New Date(2026, 2, 28)))
+            Dim z As DataTable = f.Napolni()
+            Assert.Equal(1, z.Rows.Count)
+            Assert.Equal("R02", z.Rows(0)("sifra"))
+        End Using
+        Using f As New sifzgodovinaTAB("OD", WNDATA.ocnODlog, "VP", "", "", "", "")
+            Assert.Equal(2, f.Napolni().Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Frmupg_applies_an_upgrade_once_and_lists_what_failed()
+        Dim upg As String = Path.Combine(dir, "od.upg")
+        File.WriteAllText(upg, "-- nadgradnja" & vbLf & "CREATE TABLE novatabela (id INT);" & vbLf & "INSERT INTO novatabela (id) VALUES (1);" & vbLf & "ALTER TABLE ni_tabele ADD x INT;" & vbLf & "INSERT INTO novatabela (id) VALUES (2);")
+        Using f As New Frmupg(WNDATA.ocnod, upg, False)
+            Assert.Equal(1, f.Izvedi())
+            Assert.Contains("Napaka: ALTER TABLE ni_tabele", f.Porocilo.Text)
+        End Using
+        Assert.Equal(2, WNDATA.getdt(WNDATA.ocnod, "select * from novatabela").Rows.Count)
+        ' The start applies a package only while its file is there.
+        Assert.False(File.Exists(upg))
+        Assert.True(File.Exists(Path.Combine(dir, "od.old")))
+    End Sub
 
     <Fact>
     Public Sub Frmstatus_walks_every_row_and_stops_on_cancel()
