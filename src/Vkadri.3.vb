@@ -14,20 +14,20 @@ Partial Public Class Vkadri
     Public RSDA As Object = Nothing
     Public RSDS As DataSet = Nothing
     Public RSBS As BindingSource = New BindingSource
-    Public Frmsifpart As Vsifrapart = Nothing
-    Public Frmsifposte As Vsifraposte = Nothing
-    Public Frmsifobcine As Vsifraobcine = Nothing
-    Public Frmsifdrzave As Vsifradrzave = Nothing
-    Public Frmsifdavcne As Vsifradavcne = Nothing
-    Public Frmsifstrm As Vsifrapodjetja = Nothing
-    Public Frmsifrazredi As Vsifrarazreda = Nothing
-    Public Frmsifrel As Vsifrarelacije = Nothing
+    Public Frmsifpart As sifpartner = Nothing
+    Public Frmsifposte As sifposta = Nothing
+    Public Frmsifobcine As sifobcine = Nothing
+    Public Frmsifdrzave As sifdrzave = Nothing
+    Public Frmsifdavcne As sifdavcne = Nothing
+    Public Frmsifstrm As Sifstrm = Nothing
+    Public Frmsifrazredi As sifrazredi = Nothing
+    Public Frmsifrel As sifrelacije = Nothing
 #End Region
 
 
     Public Sub New(ByVal Pzap As String)
         ' Single quotes in the code are doubled so the value stays inside the SQL string literal.
-        RSDS = CYTEREN.getds(ocnod, "select * from sifzaposleni where oznaka='" & Replace(Pzap, "'", "''") & "' ", RSDA, True)
+        RSDS = WNDATA.getds(ocnod, "select * from sifzaposleni where oznaka='" & Replace(Pzap, "'", "''") & "' ", RSDA, True)
         RSBS.DataSource = RSDS.Tables(0)
         ' rs is taken before InitializeComponent, so it is already set when Load runs initzap.
         rs = RSBS.Current

@@ -158,7 +158,7 @@ Partial Class Vkadri
         VnovoDM = False
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, Button4.Click
         ' Disposing the previous instance keeps only one sifrazredi window open.
         If Not (Frmsifrazredi Is Nothing) Then Frmsifrazredi.Dispose()
         Frmsifrazredi = New CYTELIO.sifrazredi
@@ -170,11 +170,11 @@ Partial Class Vkadri
 
     End Sub
 
-    Private Sub DMZmanjsanjeProcent_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DMZmanjsanjeProcent_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DMZmanjsanjeProcent.TextChanged
 
     End Sub
 
-    Private Sub DMZmanjsanjeProcent_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DMZmanjsanjeProcent_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DMZmanjsanjeProcent.Validated
         If DMZmanjsanjeProcent.Value > 0 AndAlso DMjerazlika.Checked Then
             WNDATA.Setchecked(DMjerazlika, False)
         End If

@@ -192,7 +192,7 @@ Public Class VprenosPovezani
                     ' Counter values already used as an idepa are skipped, so the inserted partner
                     ' never overwrites an existing code.
                     Do
-                        partner = CYTEREN.updatestevecString(ocnPART, "partskup", "Zadnji", " where  skup=" & SqlStr(strSkup, True) & " ")
+                        partner = WNDATA.updatestevecString(ocnPART, "partskup", "Zadnji", " where  skup=" & SqlStr(strSkup, True) & " ")
                     Loop While Najdiv(ocnPART, Sqlpar("select idepa from partner where idepa=@idepa", New Object() {partner}))
                     PreveriPart = partner
                     ddrpart!idepa = PreveriPart

@@ -278,7 +278,7 @@ Partial Public Class sifdelstrm
         End If
     End Sub
 
-    Private Sub DGOsnova_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGzap.Validated
+    Private Sub DGOsnova_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGzap.Validated, DGstrm.Validated
         odpriDS()
     End Sub
 
@@ -295,6 +295,65 @@ Partial Public Class sifdelstrm
         If Not frmzap Is Nothing Then frmzap.Dispose()
         frmzap = New sifzaposleni
         frmzap.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Prepares the period's entries split by cost centre: each row of prometvp, prometp, prometd
+    ''' and prometo from UCDatumOd to UCDatumDo is copied (kopiraj) into its strm* twin once per
+    ''' share of the employee, with the share's cost centre as nalog and its amounts in proportion
+    ''' (the rounding rest on the last share). Pay entries are split only with CheckDelitevPlacil,
+    ''' else they keep their own nalog; with CheckGledenaplacila the other entries follow the split
+    ''' of the employee's pay, else the shares in strmdel. Entries of an employee without shares
+    ''' are copied whole. The period's earlier preparation is replaced.
+    ''' </summary>
+    Private Sub Buttonpripravi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonpripravi.Click
+        If IsNothing(UCDatumOd.Value) OrElse IsNothing(UCDatumDo.Value) Then
+            MsgBox("Vnesite obdobje!", MsgBoxStyle.Exclamation, "Opozorilo")
+            Exit Sub
+        End If
+        Dim obdobje As String = " where datumo>=" & WNDATA.sqlDatevalue(WNDATA.ocnod, UCDatumOd.Value) & " and datumo<=" & WNDATA.sqlDatevalue(WNDATA.ocnod, UCDatumDo.Value)
+        Dim zneski() As String = {"ur", "dni", "osnova", "vrednost", "neizplacano", "neplacano", "prispevki", "davek", "neto", "tock", "olajsava"}
+        SetHourglass()
+        Try
+            For Each tabela As String In New String() {"prometvp", "prometp", "prometd", "prometo"}
+                WNDATA.CNexecute(WNDATA.ocnod, "delete from strm" & tabela & obdobje)
+                Dim dav As Object = Nothing
+                Dim dtv As DataTable = WNDATA.getdsSchema(WNDATA.ocnod, "select * from strm" & tabela, dav, False).Tables(0)
+                For Each rsiz As DataRow In WNDATA.getdt(WNDATA.ocnod, "select * from " & tabela & obdobje).Rows
+                    Dim sql As String = "select strm, procent from strmdel where delavec=@delavec"
+                    If tabela = "prometvp" AndAlso Not CheckDelitevPlacil.Checked Then
+                        sql = ""
+                    ElseIf tabela <> "prometvp" AndAlso CheckGledenaplacila.Checked Then
+                        sql = "select nalog, sum(vrednost) from strmprometvp where delavec=@delavec and datumo=@datumo group by nalog"
+                    End If
+                    Dim deli As DataTable = If(sql = "", New DataTable, WNDATA.getdt(WNDATA.ocnod, WNDATA.Sqlpar(sql, rsiz("delavec"), rsiz("datumo"))))
+                    Dim vsota As Decimal = 0
+                    For Each d As DataRow In deli.Rows
+                        vsota += vbmir.Fn(d(1))
+                    Next
+                    If vsota = 0 Then deli = New DataTable
+                    Dim ostanek As New Dictionary(Of String, Decimal)
+                    For i As Integer = 0 To Math.Max(deli.Rows.Count, 1) - 1
+                        Dim rsv As DataRow = dtv.NewRow
+                        kopiraj(rsiz, rsv)
+                        If deli.Rows.Count > 0 Then
+                            rsv("nalog") = deli.Rows(i)(0)
+                            For Each z As String In zneski
+                                If dtv.Columns.Contains(z) AndAlso dtv.Columns(z).DataType Is GetType(Decimal) AndAlso Not IsDBNull(rsiz(z)) Then
+                                    If i = 0 Then ostanek(z) = rsiz(z)
+                                    rsv(z) = If(i = deli.Rows.Count - 1, ostanek(z), Math.Round(rsiz(z) * vbmir.Fn(deli.Rows(i)(1)) / vsota, 2))
+                                    ostanek(z) -= rsv(z)
+                                End If
+                            Next
+                        End If
+                        WNDATA.INSERTDR(WNDATA.ocnod, "strm" & tabela, rsv)
+                    Next
+                Next
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
+        Setnormal()
     End Sub
 
     ''' <summary>

@@ -1,4 +1,4 @@
-Imports CYTEREN.CYTEREN, System.Text.RegularExpressions, System.Data.SqlClient
+Imports CYTEREN = CYTELIO.WNDATA, System.Text.RegularExpressions, System.Data.SqlClient
 
 Imports System.ComponentModel
 

@@ -45,5 +45,6 @@ Partial Public Class sifzaposleni
     Private frmVNovi As Vkadri
     Private frmPV As Vkadri
     Dim Zadnji_cas As Date
+    Dim UpdateError As Boolean = False
 
 End Class
