@@ -181,7 +181,7 @@ Partial Public Class IzpisiOD
         End If
         sestaviRS39 = dt
     End Function
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         BankartIzpis()
     End Sub
     ''' <summary>

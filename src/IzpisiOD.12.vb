@@ -1,6 +1,6 @@
 Imports DALSALIN.prekinitve
 Imports DALSALIN.uporabniki
-Imports DALSALIN.CRM
+Imports CYTELIO.WNDATA
 Imports System.Drawing.Printing
 Imports DALSALIN.skupno
 Imports System.Drawing.Bitmap
@@ -9,10 +9,7 @@ Imports System.Drawing.Bitmap
 Partial Public Class IzpisiOD
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Has no Handles clause, so it runs only when attached with AddHandler.
-    ''' </summary>
-    Private Sub XMLOznaka_TextChanged(sender As Object, e As System.EventArgs)
+    Private Sub XMLOznaka_TextChanged(sender As Object, e As System.EventArgs) Handles XMLOznaka.TextChanged
 
     End Sub
 End Class

@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 Imports System.globalization.cultureinfo
-Imports WNDBT
+Imports CYTELIO.WNDATA
 
 Partial Public Class IzpisiOD
     Inherits System.Windows.Forms.Form

@@ -228,8 +228,8 @@ Partial Public Class IzpisiOD
         sestaviRSAJPES_REGRES = tmpdt
     End Function
 
-    Friend WithEvents skupstdeli As Integration.NumericTextbox
-    Friend WithEvents Skupstdelk As Integration.NumericTextbox
-    Friend WithEvents znesekreg As Integration.NumericTextbox
+    Friend WithEvents skupstdeli As NumericTextbox
+    Friend WithEvents Skupstdelk As NumericTextbox
+    Friend WithEvents znesekreg As NumericTextbox
 
 End Class

@@ -98,7 +98,7 @@ Partial Public Class IzpisiOD
         ' consecutive rows with the same worker as one employee. Unsorted rows would split a
         ' worker into several groups, and Firma would count that worker more than once.
         strSql = "Select datumo,vrednost,vp,delavec,ur from prometvp where " + par1 + " order by delavec "
-        RSP = CYTEREN.getdt(CYTEREN.ocnod, strSql)
+        RSP = WNDATA.getdt(WNDATA.ocnod, strSql)
         DRDEL = Nothing
         RSVP = Nothing
         eRS = Nothing
@@ -109,7 +109,7 @@ Partial Public Class IzpisiOD
             ' i passes the last row, which ends both loops.
             Do While Not konecbranja
                 RE = RSP.Rows(i)
-                zaposleni = CYTEREN.NajdivDR(CYTEREN.ocnod, CYTEREN.Sqlpar("select * from sifzaposleni where oznaka=@oznaka", RE("DELAVEC")), DRDEL)
+                zaposleni = WNDATA.NajdivDR(WNDATA.ocnod, WNDATA.Sqlpar("select * from sifzaposleni where oznaka=@oznaka", RE("DELAVEC")), DRDEL)
                 If zaposleni Then
                     ' A worker counts only if found in sifzaposleni with aktiven set and none of
                     ' detasiran, drugidelodajalec or javnadela set. All rows of any other worker
@@ -204,7 +204,7 @@ Partial Public Class IzpisiOD
                     ' the worker's enote when it is above 0, otherwise Stur. Without an enote,
                     ' pppm from datumobr is used under ChkAjpesZbir, otherwise Stur. With a zero
                     ' divisor both values stay 0. Example: 1040 hours / 2080 gives 0.5.
-                    If Not vbmir.IsnullE(DRDEL("usposobljenost")) AndAlso CYTEREN.NajdivDR(CYTEREN.ocnod, CYTEREN.Sqlpar("select * from enote where sifra=@sifra", vbmir.Fnc(DRDEL("usposobljenost"))), eRS) Then
+                    If Not vbmir.IsnullE(DRDEL("usposobljenost")) AndAlso WNDATA.NajdivDR(WNDATA.ocnod, WNDATA.Sqlpar("select * from enote where sifra=@sifra", vbmir.Fnc(DRDEL("usposobljenost"))), eRS) Then
                         If vbmir.Fn(eRS("fond_ur")) > 0 Then
                             ure_bruto = Math.Round(pvredoc / vbmir.Fn(eRS("fond_ur")), 8)
                             ure_neto = Math.Round(mprisotni / vbmir.Fn(eRS("fond_ur")), 8)
@@ -213,7 +213,7 @@ Partial Public Class IzpisiOD
                             ure_neto = Math.Round(mprisotni / Stur.Value, 8)
                         End If
                     ElseIf ChkAjpesZbir.Checked Then
-                        CYTEREN.Najdiv(CYTEREN.ocnod, "select pppm from datumobr where datumo=" & CYTEREN.sqlDatevalue(CYTEREN.ocnod, dtpog), PPPM)
+                        WNDATA.Najdiv(WNDATA.ocnod, "select pppm from datumobr where datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dtpog), PPPM)
                         If vbmir.Fn(PPPM) > 0 Then
                             ure_bruto = Math.Round(pvredoc / PPPM, 8)
                             ure_neto = Math.Round(mprisotni / PPPM, 8)
@@ -234,7 +234,7 @@ Partial Public Class IzpisiOD
                     ' adds 1.
                     If neaktivnost > 0 Then Zaostala = Zaostala + 1
                     strSql = "Select sum(vrednost) as prispevki, sum(neplacano) as neplacano from prometp where (tip='1' or tip='5') and delavec='" & pog & "' and " & par1
-                    DRE = CYTEREN.getDR(CYTEREN.ocnod, strSql)
+                    DRE = WNDATA.getDR(WNDATA.ocnod, strSql)
                     kosovnibrutoS2 = mzaposleni + postav
                     LMBruto = mzaposleni - mprejvbruto + (postav - prejvbruto)
                     ' The guard avoids dividing by zero for a worker with no value.
@@ -442,7 +442,7 @@ Partial Public Class IzpisiOD
             ' nalog.
             strSql = "select distinct strm as strm from sifzaposleni "
 
-            TP = CYTEREN.getdt(CYTEREN.ocnod, strSql)
+            TP = WNDATA.getdt(WNDATA.ocnod, strSql)
 
             For Each RSP1 In TP.Rows
                 ' Per-center totals are cleared here. pdrugidel and vaktivnost are also cleared,
@@ -464,7 +464,7 @@ Partial Public Class IzpisiOD
                 ' This pass has no aktiven or other flag check: every worker found in sifzaposleni
                 ' is counted.
                 strSql = "Select vrednost,vp,delavec,ur from prometvp where nalog='" & RSP1("strm") & "' and " & par1 & " order by delavec "
-                RSP = CYTEREN.getdt(CYTEREN.ocnod, strSql)
+                RSP = WNDATA.getdt(WNDATA.ocnod, strSql)
                 delavec = ""
                 If RSP.Rows.Count > 0 Then
 
@@ -472,7 +472,7 @@ Partial Public Class IzpisiOD
                     konecbranja = False
                     Do While Not konecbranja
                         RE = RSP.Rows(i)
-                        zaposleni = CYTEREN.NajdivDR(CYTEREN.ocnod, CYTEREN.Sqlpar("select * from sifzaposleni where oznaka=@oznaka", RE("DELAVEC")), DRDEL)
+                        zaposleni = WNDATA.NajdivDR(WNDATA.ocnod, WNDATA.Sqlpar("select * from sifzaposleni where oznaka=@oznaka", RE("DELAVEC")), DRDEL)
                         If zaposleni Then
                             ' Unlike the total pass, delavec is set only for found workers. It is
                             ' reused in the prometp query below.
@@ -556,7 +556,7 @@ Partial Public Class IzpisiOD
                         ure_neto = 0
                         ' There is no ChkAjpesZbir branch here. Without an enote, only Stur is
                         ' used as the divisor.
-                        If Not vbmir.IsnullE(DRDEL("usposobljenost")) AndAlso CYTEREN.NajdivDR(CYTEREN.ocnod, CYTEREN.Sqlpar("select * from enote where sifra=@sifra", vbmir.Fnc(DRDEL("usposobljenost"))), eRS) Then
+                        If Not vbmir.IsnullE(DRDEL("usposobljenost")) AndAlso WNDATA.NajdivDR(WNDATA.ocnod, WNDATA.Sqlpar("select * from enote where sifra=@sifra", vbmir.Fnc(DRDEL("usposobljenost"))), eRS) Then
                             If vbmir.Fn(eRS("fond_ur")) > 0 Then
                                 ' Equivalents are rounded to 2 decimals per worker here, against 8
                                 ' in the total pass. The cost-center sums therefore need not add
@@ -583,7 +583,7 @@ Partial Public Class IzpisiOD
                         placano = placano + ure_neto
                         If neaktivnost > 0 Then Zaostala = Zaostala + 1
                         strSql = "Select sum(vrednost) as prispevki, sum(neplacano) as neplacano from prometp where (tip='1' or tip='5') and delavec='" & delavec & "' and " & par1
-                        DRE = CYTEREN.getDR(CYTEREN.ocnod, strSql)
+                        DRE = WNDATA.getDR(WNDATA.ocnod, strSql)
                         kosovnibrutoS2 = mzaposleni + postav
                         LMBruto = mzaposleni - mprejvbruto + (postav - prejvbruto)
                         If kosovnibrutoS2 > 0 Then
@@ -703,7 +703,7 @@ Partial Public Class IzpisiOD
                     RSP2 = Nothing
                     ' The cost-center code is read through the ocnwis connection, not ocnod.
                     ' maticna stays empty when no nalogi row matches.
-                    If CYTEREN.NajdivDR(CYTEREN.ocnwis, CYTEREN.Sqlpar("Select * from nalogi where nalog=@NALOG ", RSP1("STRM")), RSP2) Then
+                    If WNDATA.NajdivDR(WNDATA.ocnwis, WNDATA.Sqlpar("Select * from nalogi where nalog=@NALOG ", RSP1("STRM")), RSP2) Then
                         RS("maticna") = vbmir.Fnc(RSP2("izdelek"))
 
                     End If

@@ -307,11 +307,11 @@ Partial Public Class IzpisiOD
                         ' vrednost+NULL would be NULL and that row's value would drop out of the
                         ' sum.
                         testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,sum(IIF(isnull(neplacano),0,neplacano)) as sneplacano,max(nalog) as snalog from " & testsk_prisp & " where (tip='1' or tip='3') and status='O' and tipobracuna<>'A'  " & par1 & " group by nalog order by nalog"
-                    ElseIf Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
-                        testsk_prisp1 = Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
+                    ElseIf Strings.Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
+                        testsk_prisp1 = Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
                         ' An oznaka ending in PIZ is mapped to code 02 in the tip 1/3 loops and to
                         ' 06 in the tip 2/4 loops.
-                        If Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
+                        If Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
                             testsk_prisp1 = "02"
                         End If
 
@@ -384,9 +384,9 @@ Partial Public Class IzpisiOD
                         ' unlike 30–39 they do not filter on tipobracuna.
                         testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog, sum(IIF(isnull(neplacano),0,neplacano)) as sneplacano  from " & testsk_prisp & " where (tip='2' or tip='4') and right(sk_prisp,1) ='2' and status='O' " & par1 & " group by nalog order by nalog"
 
-                    ElseIf Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
-                        testsk_prisp1 = Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
-                        If Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
+                    ElseIf Strings.Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
+                        testsk_prisp1 = Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
+                        If Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
                             testsk_prisp1 = "06"
                         End If
 
@@ -417,10 +417,10 @@ Partial Public Class IzpisiOD
                         If Fnc(rsttem.Item("oznaka")) <= " " Then
 
                             testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog, sum(IIF(isnull(neplacano),0,neplacano)) as sneplacano from " & testsk_prisp & " where (tip='2' or tip='4') and right(sk_prisp,1) <>'2' and status='O' and tipobracuna<>'A' " & par1 & " group by nalog order by nalog"
-                        ElseIf Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
-                            If Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) <> "PIZ" Then
+                        ElseIf Strings.Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
+                            If Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) <> "PIZ" Then
 
-                                testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog, sum(IIF(isnull(neplacano),0,neplacano)) as sneplacano from " & testsk_prisp & " where (tip='2' or tip='4') and status='O' and right(sk_prisp,1)<>'2' and sifra<>'" & Replace(Right(Trim(Fnc(rsttem.Item("oznaka"))), 2), "'", "''") & "' and tipobracuna<>'A' " & par1 & " group by nalog order by nalog"
+                                testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog, sum(IIF(isnull(neplacano),0,neplacano)) as sneplacano from " & testsk_prisp & " where (tip='2' or tip='4') and status='O' and right(sk_prisp,1)<>'2' and sifra<>'" & Replace(Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 2), "'", "''") & "' and tipobracuna<>'A' " & par1 & " group by nalog order by nalog"
                             Else
                                 ' For a PIZ exclusion in 30–39, codes 06, 15 and 16 are all
                                 ' excluded, not only 06.
@@ -434,10 +434,10 @@ Partial Public Class IzpisiOD
                         If Fnc(rsttem.Item("oznaka")) <= " " Then
 
                             testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog, sum(IIF(isnull(neplacano),0,neplacano)) as sneplacano from " & testsk_prisp & " where (tip='2' or tip='4') and status='O' and tipobracuna<>'A' " & par1 & " group by nalog order by nalog"
-                        ElseIf Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
-                            If Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) <> "PIZ" Then
+                        ElseIf Strings.Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
+                            If Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) <> "PIZ" Then
 
-                                testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog, sum(IIF(isnull(neplacano),0,neplacano)) as sneplacano from " & testsk_prisp & " where (tip='2' or tip='4') and status='O' and sifra<>'" & Replace(Right(Trim(Fnc(rsttem.Item("oznaka"))), 2), "'", "''") & "' and tipobracuna<>'A' " & par1 & " group by nalog order by nalog"
+                                testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog, sum(IIF(isnull(neplacano),0,neplacano)) as sneplacano from " & testsk_prisp & " where (tip='2' or tip='4') and status='O' and sifra<>'" & Replace(Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 2), "'", "''") & "' and tipobracuna<>'A' " & par1 & " group by nalog order by nalog"
                             Else
                                 testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog, sum(IIF(isnull(neplacano),0,neplacano)) as sneplacano from " & testsk_prisp & " where (tip='2' or tip='4') and status='O' and (sifra<>'06' and sifra<>'15' and sifra<>'16') and tipobracuna<>'A' " & par1 & " group by nalog order by nalog"
                             End If
@@ -483,9 +483,9 @@ Partial Public Class IzpisiOD
                 If NajdivDR(ocnod, "select * from deftem where sifra='" & ddlelav & "'", rsttem) Then
                     If Fnc(rsttem.Item("oznaka")) <= " " Then
                         testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog,  sum(neplacano) as sneplacano from " & testsk_prisp & " where (tip='1' or tip='3') and status='O' " & par1 & " group by nalog order by nalog"
-                    ElseIf Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
-                        testsk_prisp1 = Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
-                        If Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
+                    ElseIf Strings.Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
+                        testsk_prisp1 = Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
+                        If Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
                             testsk_prisp1 = "02"
                         End If
                         testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog,  sum(neplacano) as sneplacano from " & testsk_prisp & " where (tip='1' or tip='3') and status='O' and sifra<>'" & Replace(testsk_prisp1, "'", "''") & "' " & par1 & " group by nalog order by nalog"
@@ -537,9 +537,9 @@ Partial Public Class IzpisiOD
 
                     If Fnc(rsttem.Item("oznaka")) <= " " Then
                         testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog,  sum(neplacano) as sneplacano from " & testsk_prisp & " where (tip='2' or tip='4') and status='O' " & par1 & " group by nalog order by nalog"
-                    ElseIf Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
-                        testsk_prisp1 = Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
-                        If Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
+                    ElseIf Strings.Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
+                        testsk_prisp1 = Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
+                        If Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
                             testsk_prisp1 = "06"
                         End If
 
@@ -596,9 +596,9 @@ Partial Public Class IzpisiOD
                     If ddlelav < 20 Then zadnjavrsta = 20
                     If Fnc(rsttem.Item("oznaka")) <= " " Then
                         testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog,  sum(neplacano) as sneplacano from " & testsk_prisp & " where (tip='1' or tip='3') and status='O' " & par1 & " group by nalog order by nalog"
-                    ElseIf Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
-                        testsk_prisp1 = Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
-                        If Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
+                    ElseIf Strings.Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
+                        testsk_prisp1 = Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
+                        If Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
                             testsk_prisp1 = "02"
                         End If
 
@@ -648,9 +648,9 @@ Partial Public Class IzpisiOD
 
                     If Fnc(rsttem.Item("oznaka")) <= " " Then
                         testsk_priztekaPP = "select sum(vrednost+IIF(isnull(neplacano),0,neplacano)) as svrednost,max(nalog) as snalog,  sum(neplacano) as sneplacano from " & testsk_prisp & " where (tip='2' or tip='4') and status='O' " & par1 & " group by nalog order by nalog"
-                    ElseIf Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
-                        testsk_prisp1 = Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
-                        If Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
+                    ElseIf Strings.Left(Fnc(rsttem.Item("oznaka")), 2) = "<>" Then
+                        testsk_prisp1 = Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 2)
+                        If Strings.Right(Trim(Fnc(rsttem.Item("oznaka"))), 3) = "PIZ" Then
                             testsk_prisp1 = "06"
                         End If
 

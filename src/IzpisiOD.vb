@@ -33,8 +33,8 @@ Partial Public Class IzpisiOD
     ''' </summary>
     Private Function najdidatumizplacila(ByVal datumobr As Object, Optional ByRef datizpl As UCdate = Nothing, Optional ByRef datprisp As UCdate = Nothing) As Boolean
         If IsDate(datumobr) Then
-            Dim sql As String = "Select * FROM datumobr where datumo=" & CYTEREN.sqlDatevalue(CYTEREN.ocnod, datumobr)
-            If CYTEREN.NajdivDR(CYTEREN.ocnod, sql, rsobracun) Then
+            Dim sql As String = "Select * FROM datumobr where datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, datumobr)
+            If WNDATA.NajdivDR(WNDATA.ocnod, sql, rsobracun) Then
                 If Not IsNothing(datizpl) Then datizpl.Value = rsobracun.Item("datum" & "i")
                 If Not IsNothing(datprisp) Then datprisp.Value = rsobracun.Item("datum" & "p")
                 najdidatumizplacila = True
@@ -48,13 +48,13 @@ Partial Public Class IzpisiOD
         End If
     End Function
 
-    Private Sub UCDatumOd_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UCDatumOd_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles UCDatumOd.Validated
         najdidatumizplacila(UCDatumOd.Value, UCDatumizpl)
     End Sub
-    Private Sub UCdateReko_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UCdateReko_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles UCdateReko.Validated
         najdidatumizplacila(UCdateReko.Value, UCdateReki, UCdateRekp)
     End Sub
-    Private Sub UCdateAjpeso_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UCdateAjpeso_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles UCdateAjpesO.Validated
         ' The AJPES page is filled only when a matching payroll row was found.
         If najdidatumizplacila(UCdateAjpesO.Value, UCdateAjpesI) Then napolni_ajpes()
     End Sub
@@ -67,17 +67,17 @@ Partial Public Class IzpisiOD
         ' There are no date controls to fill here, so the call is only made for the lookup itself.
         najdidatumizplacila(UCdateTemeljnicao.Value, Nothing, Nothing)
     End Sub
-    Private Sub UCdateBankeo_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UCdateBankeo_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles UCdateBankeO.Validated
         najdidatumizplacila(UCdateBankeO.Value, UCdateBankeI)
     End Sub
-    Private Sub UCdatumodpz_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub UCdatumodpz_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles UCdatumoDPZ.Validated
         najdidatumizplacila(UCdatumoDPZ.Value, UCdatumiDPZ)
     End Sub
     Private Sub ButtonNastavitve_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonNastavitve.Click
         Dim forma As New sifvnosnastavitev
         forma.Show()
     End Sub
-    Private Sub TabIzpisi_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabIzpisi_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabIzpisi.SelectedIndexChanged
         If TabIzpisi.SelectedTab Is Placilninalogi Then
             PanelGumbi.Visible = False
             ' The embedded form is disposed whenever another tab is selected, so it must be
@@ -119,7 +119,7 @@ Partial Public Class IzpisiOD
                     Dim letos As Integer = 0
                     ' This picks the latest year that has an October payroll. If no such year
                     ' exists, the year field is left unchanged.
-                    If (CYTEREN.Najdiv(CYTEREN.ocnod, "Select max(year(datumo)) as leto FROM datumobr where month(datumo)=10", letos) AndAlso letos > 0) Then
+                    If (WNDATA.Najdiv(WNDATA.ocnod, "Select max(year(datumo)) as leto FROM datumobr where month(datumo)=10", letos) AndAlso letos > 0) Then
                         Leto.Value = letos
                     End If
                 End If
@@ -135,7 +135,7 @@ Partial Public Class IzpisiOD
             SendKeys.Send("{tab}")
         End If
     End Sub
-    Private Sub nastavitveprenosaGK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub nastavitveprenosaGK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nastavitveprenosaGK.Click
         Dim forma As sifdeftem = New CYTELIO.sifdeftem
         forma.Show()
     End Sub

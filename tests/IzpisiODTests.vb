@@ -1,0 +1,173 @@
+Imports System.Xml.Linq
+
+''' <summary>
+''' Reports, payment orders and ledger posting (IzpisiOD) through the form's own buttons, on temp
+''' copies of the built databases holding one calculated period (January 2026): A1 earns 1600.00,
+''' B2 800.00; employee contributions 01/02 (tip 1), employer 05 (tip 2), tax 99 (tip 5); a
+''' deduction of 100.00 from A1 and a meal allowance of 50.00 to B2.
+''' </summary>
+Public Class IzpisiODTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String
+    Private Shared ReadOnly Datumo As New Date(2026, 1, 31)
+    Private Shared ReadOnly Datumi As New Date(2026, 2, 10)
+
+    Public Sub New()
+        dir = Path.Combine(Path.GetTempPath(), "izp_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(dir)
+        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB"))
+            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
+        Next
+        WNDATA.ocnod = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "OD.MDB"))
+        WNDATA.ocnwis = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "WISSIF.MDB"))
+        WNDATA.ocnPART = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "PARTNER.MDB"))
+        WNDATA.ocngk = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "gk.MDB"))
+        WNDATA.ocnODlog = Nothing
+        WNDATA.ocngklog = Nothing
+        iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
+
+        Vstavi("datumobr", "datumo,datumi,datump,tip,opis,pppm,mp", Datumo, Datumi, Datumi, "P", "PLAČA", 160, 1200)
+        Vstavi("vp", "sifra,naziv,tip", "R01", "Redno delo", "R")
+        Vstavi("sifzaposleni", "oznaka,priimek,ime,davcna,aktiven,strm,ulica,posta,kraj,tek_racun", "A1", "Novak", "Ana", "11111111", 1, "S1", "Cesta 1", "1000", "Ljubljana", "SI56 0201 0001 2345 641")
+        Vstavi("sifzaposleni", "oznaka,priimek,ime,davcna,aktiven,strm,ulica,posta,kraj,tek_racun", "B2", "Kos", "Bor", "22222222", 1, "S1", "Pot 2", "2000", "Maribor", "SI56 0400 0000 0000 076")
+        Vstavi("prisp", "sifra,naziv,tip,ziro,model,sklic", "01", "PIZ delavec", "1", "SI56 0110 0100 0016 900", "19", "44008")
+        Vstavi("prisp", "sifra,naziv,tip,ziro,model,sklic", "02", "ZZ delavec", "1", "SI56 0110 0100 0017 191", "19", "45004")
+        Vstavi("prisp", "sifra,naziv,tip,ziro,model,sklic", "05", "PIZ delodajalec", "2", "SI56 0110 0100 0016 900", "19", "44008")
+        Vstavi("prisp", "sifra,naziv,tip,ziro,model,sklic", "99", "Akontacija dohodnine", "5", "SI56 0110 0100 0015 900", "19", "40002")
+        Vstavi("defvir", "VPneto,KodaNeto,VPprispevki,kodaprispevki,VPmaterialni,Kodamaterialni", "A1001", "SALA", "A2011", "TAXS", "A1003", "OTHR")
+        ' delavec, gross, employee contributions 01 and 02, employer 05, tax base and tax
+        For Each d As Object() In {New Object() {"A1", 1600D, 248D, 101.76D, 141.6D, 916.91D, 146.71D},
+                                   New Object() {"B2", 800D, 124D, 50.88D, 70.8D, 291.79D, 46.69D}}
+            Dim neto As Decimal = d(1) - d(2) - d(3) - d(6)
+            Vstavi("prometvp", "delavec,datumo,vp,ur,vrednost,prispevki,davek,neto,status,tipobracuna,nalog", d(0), Datumo, "R01", 160, d(1), d(2) + d(3), d(6), neto, "O", "P", "S1")
+            Vstavi("prometp", "delavec,datumo,nalog,sifra,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "01", d(2), "1", "O", "P", "01")
+            Vstavi("prometp", "delavec,datumo,nalog,sifra,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "02", d(3), "1", "O", "P", "01")
+            Vstavi("prometp", "delavec,datumo,nalog,sifra,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "05", d(4), "2", "O", "P", "01")
+            Vstavi("prometp", "delavec,datumo,nalog,sifra,osnova,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "99", d(5), d(6), "5", "O", "P", "01")
+        Next
+        Vstavi("prometo", "delavec,datumo,sifra,vrednost", "A1", Datumo, "K1", 100D)
+        Vstavi("prometd", "delavec,datumo,sifra,vrednost,status,nalog", "B2", Datumo, "P1", 50D, "O", "S1")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+        For Each cn As Object In {WNDATA.ocnod, WNDATA.ocnwis, WNDATA.ocnPART, WNDATA.ocngk}
+            cn.Close()
+        Next
+        Try
+            Directory.Delete(dir, True)
+        Catch
+        End Try
+    End Sub
+
+    Private Shared Sub Vstavi(ByVal tabela As String, ByVal stolpci As String, ByVal ParamArray vrednosti() As Object)
+        WNDATA.INSERTDR(WNDATA.ocnod, tabela, stolpci.Split(","c), vrednosti)
+    End Sub
+
+    ''' <summary>Opens the form on the period (as OBRACUNI does) with the given tab chosen.</summary>
+    Private Shared Function Odpri(ByVal tab As String) As IzpisiOD
+        Dim dt As DataTable = WNDATA.getdt(WNDATA.ocnod, "select * from datumobr")
+        Dim f As New IzpisiOD(dt.DefaultView(0), Nothing)
+        f.Show()
+        f.TabIzpisi.SelectedTab = CType(f.TabIzpisi.TabPages(tab), TabPage)
+        Return f
+    End Function
+
+    ''' <summary>The last opened window of a type (the report or the XML export a button opened).</summary>
+    Private Shared Function Okno(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().Last()
+    End Function
+
+    ''' <summary>Runs act while every message box it shows is answered with its first button (OK / Yes).</summary>
+    Private Shared Sub Potrdi(ByVal act As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
+                                   Dim b As Button = f.Controls.OfType(Of Button)().OrderBy(Function(g) g.Left).FirstOrDefault()
+                                   If b IsNot Nothing Then b.PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+    End Sub
+
+    Private Shared Function Vsota(ByVal dv As DataView, ByVal stolpec As String) As Decimal
+        Return dv.Cast(Of DataRowView).Sum(Function(r) vbmir.Fn(r(stolpec)))
+    End Function
+
+    <Fact>
+    Public Sub Payslips_and_signature_list_hold_the_periods_rows_filtered_by_employee()
+        Dim f As IzpisiOD = Odpri("TabPageizplacilne")
+        f.GumbVredu.PerformClick()
+        Dim rep As Frmotisk = Okno(Of Frmotisk)()
+        Assert.Equal("POR_izpl", rep.Imeizpisa)
+        Assert.Equal({"B2", "A1"}, rep.Rs0.Cast(Of DataRowView).Select(Function(r) CStr(r("oznaka"))).ToArray)
+        Assert.Equal(2400D, Vsota(rep.Rs0, "vrednost"))
+        Assert.Equal(1681.96D, Vsota(rep.Rs0, "neto"))
+        f.RadioButtonPodpisne.Checked = True
+        f.Zap0.Text = "B2"
+        f.GumbVredu.PerformClick()
+        rep = Okno(Of Frmotisk)()
+        Assert.Equal("POR_podpis", rep.Imeizpisa)
+        Assert.Equal(578.43D, Vsota(rep.Rs0, "neto"))
+        Assert.Equal(1, rep.Rs0.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Rek1_form_totals_and_xml_per_recipient_hold_the_periods_amounts()
+        Dim f As IzpisiOD = Odpri("TabPageREK")
+        f.GumbVredu.PerformClick()
+        Dim rep As Frmotisk = Okno(Of Frmotisk)()
+        Assert.Equal("POR_REK1", rep.Imeizpisa)
+        Dim r As DataRowView = rep.Rs0(0)
+        Assert.Equal({2400D, 524.64D, 212.4D, 193.4D}, {"bruto", "prispevki", "prispevkidelodajalca", "akontacija"}.Select(Function(c) vbmir.Fn(r(c))).ToArray)
+        f.GumbPripraviXMLREK.PerformClick()
+        Dim pot As String = Path.Combine(dir, "rek.xml")
+        Okno(Of frmOXML)().Zapisi(pot)
+        Dim x As XElement = XElement.Load(pot)
+        Assert.Equal("2026-01", x.Element("Obdobje").Value)
+        Assert.Equal({"11111111", "22222222"}, x.Elements("Dohodek").Select(Function(d) d.Element("davcna").Value).ToArray)
+        Assert.Equal(2400D, x.Elements("Dohodek").Sum(Function(d) CDec(Val(d.Element("bruto").Value))))
+        Assert.Equal(193.4D, x.Elements("Dohodek").Sum(Function(d) CDec(Val(d.Element("akontacija").Value))))
+    End Sub
+
+    <Fact>
+    Public Sub Payment_orders_pay_nets_less_deductions_allowances_and_contributions_by_reference()
+        Dim f As IzpisiOD = Odpri("TabPagePriprava")
+        Potrdi(Sub() f.GumbVredu.PerformClick())
+        Dim v As DataTable = WNDATA.getdt(WNDATA.ocngk, "select dob1, zrdob, modcifra2, namen1, kodanamena, saldo, datum from virmani order by kljuc")
+        Dim vrstice = v.Rows.Cast(Of DataRow).Select(Function(r) vbmir.Fnc(r("dob1")) & ";" & vbmir.Fnc(r("kodanamena")) & ";" & vbmir.Fn(r("saldo")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)).OrderBy(Function(s) s, StringComparer.Ordinal).ToArray
+        ' A1: 1103.53 - 100.00 deduction; B2: net 578.43 and the allowance 50.00;
+        ' contributions grouped by reference: 44008 (01 + 05), 45004 (02), 40002 (tax).
+        Assert.Equal({"Kos Bor;OTHR;50.00", "Kos Bor;SALA;578.43", "Novak Ana;SALA;1003.53",
+                      "Plačilo prispevkov;TAXS;152.64", "Plačilo prispevkov;TAXS;193.40", "Plačilo prispevkov;TAXS;584.40"}, vrstice)
+        Assert.Equal("0201 0001 2345 641", v.Rows(0)("zrdob"))
+        Assert.Equal(Datumi, v.Rows(0)("datum"))
+        Assert.Equal(1, v.Select("modcifra2='12345678-40002' and namen1='Akontacija dohodnine'").Length)
+    End Sub
+
+    <Fact>
+    Public Sub Ledger_posting_of_wages_balances_debit_and_credit()
+        WNDATA.INSERTDR(WNDATA.ocnod, "deftem", {"sifra", "opis", "vbreme", "vdobro", "vbremepostrm", "vdobropostrm"}, {"01", "Bruto plače", "4700", "2800", False, False})
+        WNDATA.INSERTDR(WNDATA.ocnod, "deftem", {"sifra", "opis", "vbreme", "vdobro", "vbremepostrm", "vdobropostrm"}, {"30", "Prispevki delodajalca", "4840", "2810", False, False})
+        Dim f As IzpisiOD = Odpri("TabTemeljnica")
+        f.temeljnica.Text = "P0126"
+        f.Datumk.Value = Datumi
+        Potrdi(Sub() f.PrenesivGK.PerformClick())
+        Dim debet As Decimal = 0, kredit As Decimal = 0
+        WNDATA.Najdiv(WNDATA.ocngk, "select temeljnica, debet, kredit from temelj where temeljnica='P0126'", debet, kredit)
+        Assert.Equal(2612.4D, debet)
+        Assert.Equal(debet, kredit)
+        Dim promet As DataTable = WNDATA.getdt(WNDATA.ocngk, "select konto, debet, kredit from promet where temeljnica='P0126' order by konto")
+        Assert.Equal({"2800;0.00;2400.00", "2810;0.00;212.40", "4700;2400.00;0.00", "4840;212.40;0.00"},
+                     promet.Rows.Cast(Of DataRow).Select(Function(r) r("konto") & ";" & vbmir.Fn(r("debet")).ToString("0.00", Globalization.CultureInfo.InvariantCulture) & ";" & vbmir.Fn(r("kredit")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)).ToArray)
+    End Sub
+End Class
