@@ -34,7 +34,7 @@ Public Class sifDopisi
         For Each r As DataGridViewRow In DGtabela.Rows
             Dim dopis As String = Predloga.Text
             For Each c As DataGridViewColumn In DGtabela.Columns
-                dopis = dopis.Replace("[" & c.DataPropertyName & "]", Fnc(r.Cells(c.Index).Value))
+                dopis = Replace(dopis, "[" & c.DataPropertyName & "]", Fnc(r.Cells(c.Index).Value), , , CompareMethod.Text)
             Next
             dopisi.Append(dopis).Append(vbFormFeed)
         Next

@@ -10,6 +10,7 @@ Public Class ZaposleniTests
     Private odgovori As New Queue(Of String)
     Private sporocila As New List(Of String)
     Private dialogi As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
+    Private izpisi As New List(Of Frmotisk)
     Private WithEvents ura As New Timer With {.Interval = 50}
 
     Public Sub New()
@@ -22,6 +23,7 @@ Public Class ZaposleniTests
         WNDATA.ocnPART = Odpri("PARTNER.MDB")
         WNDATA.ocnwis = Odpri("WISSIF.MDB")
         vbmir.M_nivo = "01"
+        INIAccess.iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
         ura.Start()
     End Sub
 
@@ -44,6 +46,7 @@ Public Class ZaposleniTests
 
     Private Sub ura_Tick(sender As Object, e As EventArgs) Handles ura.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If TypeOf f Is Frmotisk AndAlso Not izpisi.Contains(f) Then izpisi.Add(f)
             If f.GetType.Name = "MessageBoxForm" Then
                 Dim besedilo As String = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
                 Dim gumbi = f.Controls.OfType(Of Button).ToList
@@ -170,5 +173,208 @@ Public Class ZaposleniTests
             Klic(k, "emso_Validated", k.emso, EventArgs.Empty)
             Assert.Empty(sporocila)
         End Using
+    End Sub
+    <Fact>
+    Public Sub A_change_on_the_card_is_saved_logged_and_shown_in_the_history()
+        Zaposleni("001")
+        Using frm = Seznam()
+            frm.ToolStripVnos.PerformClick()
+            Dim k = Odprt(Of Vkadri)()
+            Vpisi(k.priimek, "Horvat")
+            Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
+            Vpisi(k.prihod, New Date(2010, 1, 1))
+            k.Gumb_posodobi.Enabled = True
+            k.Gumb_posodobi.PerformClick()
+            Assert.Equal("Horvat", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='001'"))
+            frm.ToolStripButtonZgodovina.PerformClick()
+            Dim z = Odprt(Of sifzgodovinaTAB)().Napolni
+            Assert.Equal("Novak", z.Rows(0)("priimek"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub The_card_keeps_workplaces_funding_shares_and_opens_the_code_lists()
+        Zaposleni("001", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
+        Using k As New Vkadri("001")
+            k.Show()
+            k.TabControl1.SelectedIndex = 4
+            Application.DoEvents()
+            Assert.Equal(100D, k.dmdelez.Value)
+            Vpisi(k.DMdelmesto, "DM1")
+            k.DMGumbShrani.Enabled = True
+            k.DMGumbShrani.PerformClick()
+            Assert.Equal(1, Stevilo("select count(*) from deldelmesto where delavec='001' and delmesto='DM1' and delez=100"))
+            k.FP1.Value = 60
+            k.FP2.Value = 40
+            Klic(k, "FP1_Validated", k.FP1, EventArgs.Empty)
+            Assert.Equal(60D, CDec(Vrednost(WNDATA.ocnod, "select f01 from financerji where oznaka='001'")))
+            Assert.True(k.fINTEST)
+            For Each g In {"Buttoniscipart_Click", "Buttonisciobcine_Click", "Buttoniscidrzave_Click", "Buttoniscidavcne_Click", "Buttoniscistrm_Click", "ButtonRazredi_Click", "ButtonisciPoste_Click", "Buttonrel_Click"}
+                Klic(k, g, Nothing, EventArgs.Empty)
+            Next
+            Application.DoEvents()
+            For Each t In {GetType(sifpartner), GetType(sifobcine), GetType(sifdrzave), GetType(sifdavcne), GetType(Sifstrm), GetType(sifrazredi), GetType(sifposta), GetType(sifrelacije)}
+                Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) f.GetType Is t)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Allowances_and_deductions_are_those_of_the_chosen_employee()
+        Zaposleni("001")
+        Zaposleni("002")
+        For Each z In {"001", "002"}
+            WNDATA.INSERTDR(WNDATA.ocnod, "delproc", {"delavec", "vp"}, {z, "D10"})
+            WNDATA.INSERTDR(WNDATA.ocnod, "odtegdel", {"delavec", "sifra"}, {z, "O1"})
+        Next
+        ' Each list shows the employee's one row; a row added there is his.
+        Dim dodaj = Sub(f As sifTabela, stolpec As String, vrednost As String)
+                        Assert.Equal(1, f.TABELABindingSource.Count)
+                        f.AddNewItem.PerformClick()
+                        f.TABELABindingSource.Current(stolpec) = vrednost
+                        f.Close()
+                    End Sub
+        Using frm = Seznam()
+            frm.TABELABindingSource.Position = frm.TABELABindingSource.Find("oznaka", "001")
+            frm.ButtonStimulacije.PerformClick()
+            dodaj(Odprt(Of sifdelproc)(), "vp", "D20")
+            frm.Gumbodtegdel.PerformClick()
+            dodaj(Odprt(Of sifodtegdel)(), "sifra", "O2")
+        End Using
+        Assert.Equal(1, Stevilo("select count(*) from delproc where delavec='001' and vp='D20'"))
+        Assert.Equal(1, Stevilo("select count(*) from odtegdel where delavec='001' and sifra='O2'"))
+    End Sub
+
+    <Fact>
+    Public Sub Registration_periods_refuse_an_overlapping_period()
+        Zaposleni("001")
+        WNDATA.INSERTDR(WNDATA.ocnod, "prijave", {"id", "delavec", "prijava", "odjava"}, {5, "001", New Date(2024, 1, 1), New Date(2024, 6, 30)})
+        Using p As New sifprijave("001")
+            p.Show()
+            p.DGtabela.BS.AddNew()
+            p.DGtabela.BS.Position = p.DGtabela.BS.Count - 1
+            p.DGtabela.BS.Current("prijava") = New Date(2024, 3, 1)
+            Dim e As New DataGridViewCellCancelEventArgs(0, p.DGtabela.BS.Position)
+            Klic(p, "DGtabela_DGROWValidating", p.DGtabela, e)
+            Assert.True(e.Cancel)
+            Assert.Contains("Obdobje je že zajeto!", sporocila)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Letters_are_made_for_the_listed_employees()
+        Zaposleni("001", "ulica", "Glavna 1")
+        Zaposleni("002", "razmerje", "N", "aktiven", False)
+        Using frm = Seznam()
+            frm.ToolStripButtonkuverta.PerformClick()
+            Dim d = Odprt(Of sifDopisi)()
+            Assert.Equal(1, d.DGtabela.Rows.Count)
+            d.Predloga.Text = "Spoštovani [Naziv], [Ulica]"
+            d.ButtonPripravi.PerformClick()
+            Assert.Equal("Spoštovani Novak Ana, Glavna 1" & vbFormFeed, File.ReadAllText(d.Datoteka))
+            File.Delete(d.Datoteka)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Change_of_code_leaves_the_list_on_the_employee()
+        Zaposleni("001")
+        Zaposleni("002")
+        dialogi.Enqueue(New KeyValuePair(Of String, Action(Of Form))("FrmSpremembaOznake", Sub(f)
+                                                                                              CType(f, FrmSpremembaOznake).OznakaNova.Text = "009"
+                                                                                              CType(f, FrmSpremembaOznake).Button1.PerformClick()
+                                                                                          End Sub))
+        Using frm = Seznam()
+            frm.TABELABindingSource.Position = frm.TABELABindingSource.Find("oznaka", "001")
+            frm.ToolStripButtonSprmeniSifro.PerformClick()
+            Assert.Equal("009", frm.TABELABindingSource.Current("oznaka"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Leavers_are_marked_inactive_and_only_employees_without_entries_are_deleted()
+        Zaposleni("001", "odhod", New Date(2024, 5, 31))
+        Zaposleni("002")
+        Zaposleni("003")
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "vp"}, {"002", "R01"})
+        Using frm = Seznam()
+            frm.ToolStripButtonOznaciNeaktivne.PerformClick()
+            Assert.Equal("N", Vrednost(WNDATA.ocnod, "select razmerje from sifzaposleni where oznaka='001'"))
+            Assert.Equal(2, frm.TABELABindingSource.Count)
+            frm.TABELABindingSource.Position = frm.TABELABindingSource.Find("oznaka", "002")
+            frm.DeleteItem.PerformClick()
+            frm.TABELABindingSource.Position = frm.TABELABindingSource.Find("oznaka", "003")
+            frm.DeleteItem.PerformClick()
+        End Using
+        Assert.Equal(1, Stevilo("select count(*) from sifzaposleni where oznaka='002'"))
+        Assert.Equal(0, Stevilo("select count(*) from sifzaposleni where oznaka='003'"))
+        Assert.Equal(1, CInt(Vrednost(WNDATA.ocnODlog, "select count(*) from dblog where tabela='sifzaposleni' and dogodek='Delete'")))
+    End Sub
+
+    <Fact>
+    Public Sub The_list_and_the_evidence_list_are_printed_with_the_lists_filter()
+        Zaposleni("001")
+        Zaposleni("002", "priimek", "Zupan")
+        For Each z In {"001", "002"}
+            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "datumo", "vp", "ur", "status"}, {z, New Date(2024, 1, 31), "R01", 8, "O"})
+        Next
+        Using frm = Seznam()
+            frm.Zap0.Text = "002"
+            frm.ToolStripButtonizpis.PerformClick()
+            frm.ToolStripButtonizpis2.PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Equal({"POR_zaposleni", "POR_evidencazap"}, izpisi.Select(Function(r) r.Imeizpisa))
+        For Each r In izpisi
+            Assert.Equal({"Zupan"}, r.Podatki.Cast(Of DataRowView).Select(Function(v) CStr(v("priimek"))))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Employees_come_over_from_the_linked_company_with_deductions_and_dependants()
+        File.Copy(Path.Combine(dir, "OD.MDB"), Path.Combine(dir, "ODP.MDB"))
+        Dim cnp As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "ODP.MDB")
+        Dim ocnp = OleDb.Nov("OleDbConnection", cnp)
+        WNDATA.INSERTDR(ocnp, "sifzaposleni", {"oznaka", "priimek", "ime", "razmerje", "prihod"}, {"050", "Zupan", "Eva", "D", New Date(2015, 3, 1)})
+        WNDATA.INSERTDR(ocnp, "odtegdel", {"delavec", "sifra", "aktiven"}, {"050", "O1", "D"})
+        WNDATA.INSERTDR(ocnp, "vzdrzevani", {"delavec", "ime"}, {"050", "Tim"})
+        INIAccess.INIF = Path.Combine(dir, "OD.INI")
+        OD.M_Se = "FIRMA1"
+        INIAccess.INIWrite(INIAccess.INIF, "FIRMA1", "odp", cnp)
+        dialogi.Enqueue(New KeyValuePair(Of String, Action(Of Form))("VprenosPovezani", Sub(f)
+                                                                                           Dim v As VprenosPovezani = f
+                                                                                           v.Vstop.Value = New Date(2025, 1, 1)
+                                                                                           v.Button1.PerformClick()
+                                                                                       End Sub))
+        Using frm = Seznam()
+            frm.ToolStripButtonPovezani.PerformClick()
+            Assert.Equal(1, frm.TABELABindingSource.Find("oznaka", "050") + 1 - frm.TABELABindingSource.Find("oznaka", "050"))
+        End Using
+        Assert.Equal(9, CInt(Vrednost(WNDATA.ocnod, "select ddizven_podjetja_let from sifzaposleni where oznaka='050'")))
+        Assert.Equal(1, Stevilo("select count(*) from odtegdel where delavec='050'"))
+        Assert.Equal(1, Stevilo("select count(*) from vzdrzevani where delavec='050'"))
+    End Sub
+
+    <Fact>
+    Public Sub The_periods_entries_are_split_by_the_cost_centre_shares()
+        Zaposleni("001")
+        Zaposleni("002")
+        WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S1", 60})
+        WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S2", 40})
+        Dim mesec As New Date(2024, 1, 31)
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "datumo", "vp", "vrednost", "nalog", "status"}, {"001", mesec, "R01", 1000.01D, "S9", "O"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "datumo", "vp", "vrednost", "nalog", "status"}, {"002", mesec, "R01", 500D, "S9", "O"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometp", {"delavec", "datumo", "sifra", "vrednost"}, {"001", mesec, "01", 100D})
+        Using frm As New sifdelstrm(mesec)
+            frm.Show()
+            frm.CheckDelitevPlacil.Checked = True
+            frm.Buttonpripravi.PerformClick()
+            frm.Buttonpripravi.PerformClick()
+        End Using
+        Assert.Equal(600.01D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from strmprometvp where delavec='001' and nalog='S1'")))
+        Assert.Equal(400D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from strmprometvp where delavec='001' and nalog='S2'")))
+        Assert.Equal(500D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from strmprometvp where delavec='002' and nalog='S9'")))
+        Assert.Equal(40D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from strmprometp where nalog='S2'")))
+        Assert.Equal(3, Stevilo("select count(*) from strmprometvp"))
     End Sub
 End Class
