@@ -239,12 +239,7 @@ Partial Public Class IzpisiOD
         Dim brez As String = ""
         If CheckIzkljuciDodatkeREK.Checked Then brez = " and vp in (select sifra from vp where tip<>'D')"
         SetHourglass()
-        Dim rek As DataTable = getdt(ocnod, "select sifzaposleni.oznaka as delavec, max(davcna) as davcna, max(priimek) as priimek, max(ime) as ime," &
-            " sum(bruto) as bruto, sum(prispevki) as prispevki, sum(osnova) as osnova, sum(akontacija) as akontacija, sum(prispevkidelodajalca) as prispevkidelodajalca" &
-            " from sifzaposleni inner join (" &
-            "select delavec, vrednost + " & IIFISNULL(ocnod, "neizplacano") & " as bruto, 0 as prispevki, 0 as osnova, 0 as akontacija, 0 as prispevkidelodajalca from prometvp where " & pogoj & brez &
-            " union all select delavec, 0, " & SQLIIF("tip='1'", "vrednost", "0") & ", " & SQLIIF("tip='5'", "osnova", "0") & ", " & SQLIIF("tip='5'", "vrednost", "0") & ", " & SQLIIF("tip='2'", "vrednost", "0") & " from prometp where " & pogoj &
-            ") as r on sifzaposleni.oznaka=r.delavec group by sifzaposleni.oznaka order by sifzaposleni.oznaka")
+        Dim rek As DataTable = Rek_po_prejemnikih(pogoj, brez)
         If Tipizpisa = 1 Then
             Dim skupaj As DataTable = rek.Clone
             Dim vsota As DataRow = skupaj.NewRow
@@ -281,6 +276,16 @@ Partial Public Class IzpisiOD
             sifxml.Show()
         End If
     End Sub
+
+    ''' <summary>Per recipient: gross (prometvp), employee (tip 1) and employer (tip 2) contributions, tax base and tax (tip 5, prometp) of the rows that meet pogoj.</summary>
+    Private Function Rek_po_prejemnikih(ByVal pogoj As String, ByVal brez As String) As DataTable
+        Return getdt(ocnod, "select sifzaposleni.oznaka as delavec, max(davcna) as davcna, max(priimek) as priimek, max(ime) as ime," &
+            " sum(bruto) as bruto, sum(prispevki) as prispevki, sum(osnova) as osnova, sum(akontacija) as akontacija, sum(prispevkidelodajalca) as prispevkidelodajalca" &
+            " from sifzaposleni inner join (" &
+            "select delavec, vrednost + " & IIFISNULL(ocnod, "neizplacano") & " as bruto, 0 as prispevki, 0 as osnova, 0 as akontacija, 0 as prispevkidelodajalca from prometvp where " & pogoj & brez &
+            " union all select delavec, 0, " & SQLIIF("tip='1'", "vrednost", "0") & ", " & SQLIIF("tip='5'", "osnova", "0") & ", " & SQLIIF("tip='5'", "vrednost", "0") & ", " & SQLIIF("tip='2'", "vrednost", "0") & " from prometp where " & pogoj &
+            ") as r on sifzaposleni.oznaka=r.delavec group by sifzaposleni.oznaka order by sifzaposleni.oznaka")
+    End Function
 
     ''' <summary>Shows rows in the plain list report POR_zbir with a title and the period.</summary>
     Private Sub Prikazi_seznam(ByVal naslov As String, ByVal obdobje As String, ByVal dt As DataTable)
@@ -330,6 +335,8 @@ Partial Public Class IzpisiOD
                 Prikazi_seznam("STROŠKI DELA PO ZAPOSLENIH", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, sum(bruto) as bruto, sum(prispevkidelodajalca) as prispevkidelodajalca, sum(bruto) + sum(prispevkidelodajalca) as stroski from (" &
                     "select delavec, vrednost as bruto, 0 as prispevkidelodajalca from prometvp where " & par1 & " union all select delavec, 0, vrednost from prometp where tip='2' and " & par1 &
                     ") as s inner join sifzaposleni on s.delavec=sifzaposleni.oznaka group by delavec order by " & vrstni.Replace("priimek", "max(priimek)")))
+            ElseIf RadioButtonDPZ.Checked Then
+                Prikazi_seznam("SEZNAM DPZ", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, placnik, sum(znesek) as znesek from odpp inner join sifzaposleni on odpp.delavec=sifzaposleni.oznaka where " & par1.Replace("datumo", "datum") & " group by delavec, placnik order by " & vrstni.Replace("priimek", "max(priimek)") & ", placnik"))
             Else
                 MsgBox("Ta izpis ni na voljo.", MsgBoxStyle.Information, "Opozorilo!")
             End If
@@ -364,6 +371,24 @@ Partial Public Class IzpisiOD
             Dim neto As Decimal = vbmir.Round(vbmir.Fn(r("neto")) - vbmir.Fn(r("odtegljaji")), 2)
             If neto > 0 Then INSERTDR(ocnod, "bankart", New String() {"datum", "paket", "delavec", "znesek"}, New Object() {datumIzpl, paket, r("delavec"), neto})
         Next
+    End Sub
+
+    ''' <summary>Contributions of the posting sheet's period by cost centre and code (Temeljnica tab).</summary>
+    Private Sub ButtonPrispevki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrispevki.Click
+        If Not Preveri_obracun(UCdateTemeljnicao) Then Exit Sub
+        Dim tabela As String = If(prispevkisorazmerno.Checked, "strmprometp", "prometp")
+        Prikazi_seznam("RAZDELITEV PRISPEVKOV", Obdobje(UCdateTemeljnicao.Value), getdt(ocnod, "select nalog, " & tabela & ".sifra, max(naziv) as naziv, tip, sum(osnova) as osnova, sum(vrednost) as vrednost from " & tabela &
+            " left join prisp on " & tabela & ".sifra=prisp.sifra where " & tabela & ".tip<>'5' and datumo=" & sqlDatevalue(ocnod, UCdateTemeljnicao.Value) & " group by nalog, " & tabela & ".sifra, tip order by nalog, " & tabela & ".sifra"))
+    End Sub
+
+    ''' <summary>Income of the year (Leto) per recipient for the annual income tax (Dohodnina tab).</summary>
+    Private Sub ButtonPregledDOH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPregledDOH.Click
+        Prikazi_seznam("PODATKI O DOHODKIH ZA LETO " & Leto.Value, "", Rek_po_prejemnikih("year(datumo)=" & CInt(Leto.Value) & " and tipobracuna<>'A'", ""))
+    End Sub
+
+    ''' <summary>Voluntary pension (DPZ) premiums of the year (Leto) per employee and payer (Dohodnina tab).</summary>
+    Private Sub ButtonPregledDPZ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPregledDPZ.Click
+        Prikazi_seznam("PODATKI O VPLAČANIH PREMIJAH DPZ ZA LETO " & Leto.Value, "", getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, max(davcna) as davcna, placnik, sum(znesek) as znesek from odpp inner join sifzaposleni on odpp.delavec=sifzaposleni.oznaka where year(datum)=" & CInt(Leto.Value) & " group by delavec, placnik order by delavec, placnik"))
     End Sub
 
 End Class

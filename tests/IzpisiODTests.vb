@@ -27,6 +27,7 @@ Public Class IzpisiODTests
         WNDATA.ocngklog = Nothing
         iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
 
+        WNDATA.updateDR(WNDATA.ocnwis, "maticni", New String() {"davcna"}, New Object() {"SI12345678"})
         Vstavi("datumobr", "datumo,datumi,datump,tip,opis,pppm,mp", Datumo, Datumi, Datumi, "P", "PLAČA", 160, 1200)
         Vstavi("vp", "sifra,naziv,tip", "R01", "Redno delo", "R")
         Vstavi("sifzaposleni", "oznaka,priimek,ime,davcna,aktiven,strm,ulica,posta,kraj,tek_racun", "A1", "Novak", "Ana", "11111111", 1, "S1", "Cesta 1", "1000", "Ljubljana", "SI56 0201 0001 2345 641")
@@ -81,7 +82,10 @@ Public Class IzpisiODTests
         Return Application.OpenForms.OfType(Of T)().Last()
     End Function
 
-    ''' <summary>Runs act while every message box it shows is answered with its first button (OK / Yes).</summary>
+    ''' <summary>
+    ''' Runs act while every message box it shows is answered with its first button (OK / Yes);
+    ''' a report window without a printer says so in one and closes, its rows (Rs0) are read.
+    ''' </summary>
     Private Shared Sub Potrdi(ByVal act As Action)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
@@ -106,7 +110,7 @@ Public Class IzpisiODTests
     <Fact>
     Public Sub Payslips_and_signature_list_hold_the_periods_rows_filtered_by_employee()
         Dim f As IzpisiOD = Odpri("TabPageizplacilne")
-        f.GumbVredu.PerformClick()
+        Potrdi(Sub() f.GumbVredu.PerformClick())
         Dim rep As Frmotisk = Okno(Of Frmotisk)()
         Assert.Equal("POR_izpl", rep.Imeizpisa)
         Assert.Equal({"B2", "A1"}, rep.Rs0.Cast(Of DataRowView).Select(Function(r) CStr(r("oznaka"))).ToArray)
@@ -114,7 +118,7 @@ Public Class IzpisiODTests
         Assert.Equal(1681.96D, Vsota(rep.Rs0, "neto"))
         f.RadioButtonPodpisne.Checked = True
         f.Zap0.Text = "B2"
-        f.GumbVredu.PerformClick()
+        Potrdi(Sub() f.GumbVredu.PerformClick())
         rep = Okno(Of Frmotisk)()
         Assert.Equal("POR_podpis", rep.Imeizpisa)
         Assert.Equal(578.43D, Vsota(rep.Rs0, "neto"))
@@ -124,7 +128,7 @@ Public Class IzpisiODTests
     <Fact>
     Public Sub Rek1_form_totals_and_xml_per_recipient_hold_the_periods_amounts()
         Dim f As IzpisiOD = Odpri("TabPageREK")
-        f.GumbVredu.PerformClick()
+        Potrdi(Sub() f.GumbVredu.PerformClick())
         Dim rep As Frmotisk = Okno(Of Frmotisk)()
         Assert.Equal("POR_REK1", rep.Imeizpisa)
         Dim r As DataRowView = rep.Rs0(0)
