@@ -1,5 +1,4 @@
-Imports CYTELIO.WNUTILS
-Imports CYTELIO.CRMFn
+Imports CYTELIO.WNDATA
 Imports CYTELIO.vbmir
 Public Class Virman
     Public rs As DataRowView
@@ -197,7 +196,7 @@ Public Class Virman
         If Not GumbPosodobi.Enabled Then GumbPosodobi.Enabled = True
         setChangeEvents(False)
     End Sub
-    Private Sub TEXT_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TEXT_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Saldo.KeyDown, Valutacija.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{tab}")
             e.SuppressKeyPress = True
@@ -238,6 +237,16 @@ Public Class Virman
     Private Sub GumbZapri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If GumbPosodobi.Enabled Then PosodobiClick()
         Dispose()
+    End Sub
+    ''' <summary>Saves the order (when changed) and prints it alone on the payment-order report.</summary>
+    Private Sub GumbNatisni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GumbNatisni.Click
+        If GumbPosodobi.Enabled Then PosodobiClick()
+        Dim Fr As New Frmotisk
+        Fr.Imeizpisa = "DOK_VIRMAN"
+        Fr.Par = New Object(2) {}
+        Fr.Par(1) = "& kljuc=" & Fnc(rs("kljuc"))
+        Fr.Par(2) = If(IsnullE(rs("valutacija")), rs("datum"), rs("valutacija"))
+        Fr.Show()
     End Sub
     Private Sub Buttonpart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buttonipart.Click
         ' Only one partner lookup window is kept open; a new click replaces the previous one.
@@ -299,7 +308,7 @@ Public Class Virman
     Private Sub ButtonKode_Click(sender As System.Object, e As System.EventArgs) Handles ButtonKode.Click
         ShowForm(sifKodenamena, True, FormWindowState.Normal)
     End Sub
-    Private Sub Idepa_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub Idepa_Load(sender As System.Object, e As System.EventArgs) Handles Idepa.Load
 
     End Sub
 End Class

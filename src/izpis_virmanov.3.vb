@@ -103,6 +103,7 @@ Partial Public Class izpis_virmanov
             TABELABindingSource.RemoveFilter()
             TABELABindingSource.RemoveSort()
             TABELABindingSource.AddNew()
+            TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono's grid moves back to the row it was on
             novivir()
         End If
         frmNovi = New Virman(dsTABELA, DAtabela, TABELABindingSource)

@@ -1,3 +1,4 @@
+Imports CYTEREN = CYTELIO.WNDATA
 Partial Public Class izpis_virmanov
     Inherits System.Windows.Forms.Form
 

@@ -1,0 +1,127 @@
+Imports System.Xml.Linq
+''' <summary>
+''' Payment orders (izpis_virmanov, Virman) through their own handlers, on temp copies of gk.MDB,
+''' WISSIF.MDB and PARTNER.MDB. Message boxes are answered OK.
+''' </summary>
+Public Class VirmaniTests
+    Implements IDisposable
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "virmani_" & Guid.NewGuid.ToString("N"))
+    Private WithEvents ura As New Timer With {.Interval = 50}
+    Private frm As Form
+
+    Public Sub New()
+        Directory.CreateDirectory(dir)
+        For Each f In {"gk.MDB", "gk_log.mdb", "WISSIF.MDB", "PARTNER.MDB"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
+        Next
+        WNDATA.ocngk = Odpri("gk.MDB")
+        WNDATA.ocngklog = Odpri("gk_log.mdb")
+        WNDATA.ocnwis = Odpri("WISSIF.MDB")
+        WNDATA.ocnPART = Odpri("PARTNER.MDB")
+        ' The company's accounts are a list of words: one account, no blanks inside.
+        WNDATA.CNexecute(WNDATA.ocnwis, "update maticni set ziro='SI56020100012345641', stmedija=41")
+        For Each v In {"'Dobavitelj A','051008012345667',10.5,'00','2024-1'", "'Dobavitelj B','SI56 2900 0001 2345 629',200,'12','555-7'"}
+            WNDATA.CNexecute(WNDATA.ocngk, "insert into virmani (datum, ime1, dob1, zrdob, saldo, model2, modcifra2, namen1, kodanamena, sdk) values (#" & Today.ToString("MM\/dd\/yyyy") & "#, 'Podjetje d.o.o.'," & v & ", 'Plačilo računa', 'SUPP', '')")
+        Next
+        ura.Start()
+    End Sub
+
+    Private Function Odpri(ime As String) As Object
+        Dim cn = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, ime))
+        cn.Open()
+        Return cn
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ura.Dispose()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If f.GetType.Assembly Is GetType(INIAccess).Assembly Then f.Dispose()
+        Next
+        For Each cn In {WNDATA.ocngk, WNDATA.ocngklog, WNDATA.ocnwis, WNDATA.ocnPART}
+            cn.Close()
+        Next
+        Directory.Delete(dir, True)
+    End Sub
+
+    ''' <summary>Answers OK on any message box.</summary>
+    Private Sub ura_Tick(sender As Object, e As EventArgs) Handles ura.Tick
+        For Each f As Form In Application.OpenForms
+            If f.GetType.Name = "MessageBoxForm" Then
+                For Each c As Control In f.Controls
+                    If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "OK" Then CType(c, Button).PerformClick() : Exit Sub
+                Next
+            End If
+        Next
+    End Sub
+
+    Private Shared Function Clan(o As Object, ime As String) As Object
+        Return o.GetType.GetProperty(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase).GetValue(o)
+    End Function
+
+    Private Shared Function Vrednost(cn As Object, sql As String) As Object
+        Dim v As Object = Nothing
+        WNDATA.Najdiv(cn, sql, v)
+        Return v
+    End Function
+
+    ''' <summary>The list of orders, shown; the file goes to the temp folder in the format of the radio button.</summary>
+    Private Function Seznam(oblika As String, datoteka As String) As Form
+        frm = New izpis_virmanov
+        frm.Show()
+        Application.DoEvents()
+        Clan(frm, oblika).Checked = True
+        Clan(frm, "Tkdis").Text = Path.Combine(dir, datoteka)
+        Return frm
+    End Function
+
+    <Fact>
+    Sub SEPA_datoteka_ima_vsak_nalog_in_oznaci_paket()
+        Seznam("RBISO", "SEPA_ISO.XML")
+        CType(Clan(frm, "EP"), Button).PerformClick()
+        Dim doc = XDocument.Load(Path.Combine(dir, "SEPA_ISO.XML"))
+        Dim ns As XNamespace = "urn:iso:std:iso:20022:tech:xsd:pain.001.001.03"
+        Dim tx = doc.Descendants(ns + "CdtTrfTxInf").ToList
+        Assert.Equal(2, tx.Count)
+        Dim b = tx.Single(Function(t) t.Descendants(ns + "Nm").First.Value = "Dobavitelj B")
+        Assert.Equal("200.00", b.Element(ns + "Amt").Element(ns + "InstdAmt").Value)
+        Assert.Equal("SI56290000012345629", b.Descendants(ns + "CdtrAcct").Single.Value)
+        Assert.Equal("SI12 555-7", b.Descendants(ns + "Ref").Single.Value)
+        Assert.Equal("SUPP", b.Element(ns + "Purp").Value)
+        Assert.Equal("210.50", doc.Descendants(ns + "GrpHdr").Single.Element(ns + "CtrlSum").Value)
+        Assert.Equal("SI56020100012345641", doc.Descendants(ns + "DbtrAcct").First.Value)
+        ' Sent orders carry the packet number; the medium number counts up.
+        Assert.Equal(2, CInt(Vrednost(WNDATA.ocngk, "select count(*) from virmani where sdk='000041'")))
+        Assert.Equal(42, CInt(Vrednost(WNDATA.ocnwis, "select stmedija from maticni")))
+    End Sub
+
+    <Fact>
+    Sub TKDIS_vrstice_stalne_dolzine_in_stevec_medija()
+        Seznam("RBtkdis", "TKDIS.TXT")
+        CType(Clan(frm, "EP"), Button).PerformClick()
+        Dim vrstice = File.ReadAllLines(Path.Combine(dir, "TKDIS.TXT"), Text.Encoding.Default)
+        Assert.Equal(4, vrstice.Length)
+        Assert.All(vrstice, Sub(v) Assert.Equal(180, v.Length))
+        Assert.StartsWith("051008012345667   Dobavitelj A", vrstice(2))
+        Assert.Contains("0000000001050", vrstice(2))
+        Assert.Equal("42", Clan(frm, "medij").Text)
+        ' Packed orders are hidden: the next file finds none and counts nothing.
+        CType(Clan(frm, "EP"), Button).PerformClick()
+        Assert.Equal(42, CInt(Vrednost(WNDATA.ocnwis, "select stmedija from maticni")))
+    End Sub
+
+    <Fact>
+    Sub Nalog_prejemnik_iz_partnerja()
+        WNDATA.CNexecute(WNDATA.ocnPART, "insert into partner (idepa, naziv, ulica, kraj, ziro) values ('P1', 'Partner d.o.o.', 'Cesta 5', 'Maribor', '290000012345629')")
+        Seznam("RBtkdis", "TKDIS.TXT")
+        Dim bs As BindingSource = Clan(frm, "TABELABindingSource")
+        bs.Position = bs.Find("kljuc", 1)
+        CType(Clan(frm, "ToolStripVnos"), ToolStripButton).PerformClick()
+        Application.DoEvents()
+        Dim v As Form = Application.OpenForms("Virman")
+        Clan(v, "Idepa").Text = "P1"
+        v.GetType.GetMethod("Idepa_Validated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(v, {Nothing, EventArgs.Empty})
+        Assert.Equal("BACXSI22", Clan(v, "BIC").Text)
+        CType(Clan(v, "GumbPosodobi"), Button).PerformClick()
+        Assert.Equal("Partner d.o.o.|290000012345629|BACXSI22", Vrednost(WNDATA.ocngk, "select dob1 & '|' & zrdob & '|' & kraj from virmani where kljuc=1"))
+    End Sub
+End Class
