@@ -130,7 +130,7 @@ Public Class Sifvp
         Dtm4.Rows.Add(New String() {"B", "B-Boleznine "})
         Dtm4.Rows.Add(New String() {"P", "P-Preko časa"})
         Dtm4.Rows.Add(New String() {"N", "N-Ni všteto"})
-        cbc = Me.DGtabela.Columns("dgcolm4")
+        cbc = Me.DGtabela.Columns("dgcolM4")
         cbc.DataSource = Dtm4
         cbc.ValueMember = Dtm4.Columns(0).ColumnName
         cbc.DisplayMember = Dtm4.Columns(1).ColumnName

@@ -52,7 +52,7 @@ Public Class sifdodatki
             .Add(" ", " ")
         End With
 
-        Dim izracunda As DataGridViewComboBoxColumn = DirectCast(DGtabela.Columns("dgcoltip"), DataGridViewComboBoxColumn)
+        Dim izracunda As DataGridViewComboBoxColumn = DirectCast(DGtabela.Columns("dgcolTip"), DataGridViewComboBoxColumn)
         izracunda.DataSource = dtizracunDA
         izracunda.ValueMember = dtizracunDA.Columns(0).ColumnName
         izracunda.DisplayMember = dtizracunDA.Columns(1).ColumnName

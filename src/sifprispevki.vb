@@ -50,7 +50,7 @@ Public Class sifprispevki
         tab1.Columns.Add("opis")
         tab1.Rows.Add("D", "D-Da ben.doba")
         tab1.Rows.Add("N", "N-Ne ben.doba")
-        Dim BenColumn As DataGridViewComboBoxColumn = CType(DGtabela.Columns("dgcolben"), DataGridViewComboBoxColumn)
+        Dim BenColumn As DataGridViewComboBoxColumn = CType(DGtabela.Columns("dgcolBen"), DataGridViewComboBoxColumn)
         BenColumn.DataSource = tab1
         BenColumn.ValueMember = tab1.Columns(0).ColumnName
         BenColumn.DisplayMember = tab1.Columns(1).ColumnName
