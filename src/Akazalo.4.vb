@@ -1,3 +1,4 @@
+Imports CYTEREN = CYTELIO.WNDATA
 Partial Public Class Akazalo
     Inherits System.Windows.Forms.Form
 
@@ -54,11 +55,16 @@ Partial Public Class Akazalo
         ponastavi_prispevke_od_min()
     End Sub
 
-    Private Sub Akazalo_Shown(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Akazalo_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
         If PRvic = True Then
             PRvic = False
         End If
     End Sub
+
+    ''' <summary>Company menu order for [Program] SORT=DA: by name, without regard to case.</summary>
+    Private Function sortmi(ByVal a As micls, ByVal b As micls) As Integer
+        Return StrComp(a.name, b.name, CompareMethod.Text)
+    End Function
 
     Public Class micls
         Public i As Integer
