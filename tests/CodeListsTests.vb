@@ -81,10 +81,157 @@ Public Class CodeListsTests
     End Function
 
 
+    <Theory>
+    <InlineData("sifdodatki", "dodatki", "sifra", "T1", "naziv", "DODATKI")>
+    <InlineData("sifolajsave", "olajsave", "sifra", "T1", "opis", "olajsave")>
+    <InlineData("siflestvica", "davek", "zg_meja", "99999", "procent", "davek")>
+    <InlineData("sifminulo", "lestvica", "let", "77", "min_delo", "lestvica")>
+    <InlineData("sifrelacije", "relacije", "relacija", "T1", "opis", "Relacije")>
+    <InlineData("sifrazredi", "razredi", "razred", "T1", "opis", "Razredi")>
+    <InlineData("sifSPprisp", "zasprisp", "sifra", "T1", "naziv", "zasprisp")>
+    <InlineData("sifREK2prisp", "prisprek", "sifra", "T1", "naziv", "prisprek")>
+    <InlineData("sifosnvsebina", "sk_osnov", "vp", "T1", "sifra", "sk_osnov")>
+    <InlineData("sifskprisp", "sk_prisp", "sifra_p", "T1", "sifra", "sk_prisp")>
+    Public Sub Code_list_rows_added_changed_and_deleted_are_saved_with_the_change_log(forma As String, tabela As String, kljuc As String, sifra As String, polje As String, log As String)
+        Dim besedilo As Boolean = Not {"procent", "min_delo"}.Contains(polje)
+        Dim pogoj As String = " from " & tabela & " where " & kljuc & "=" & If(besedilo, "'" & sifra & "'", sifra)
+        ' One row there already: Mono's grid fails when the first row of an empty list is added.
+        WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {If(besedilo, "T0", "1")})
+        Using frm = Pokazi(forma)
+            ' ucTabela grids keep their own binding source and save themselves.
+            Dim o As Object = If(TypeOf Clan(frm, "DGtabela") Is ucTabela, Clan(frm, "DGtabela"), frm)
+            Dim bs As BindingSource = If(o Is frm, Clan(frm, "TABELABindingSource"), o.BS)
+            Dim drv As DataRowView = bs.AddNew()
+            drv(kljuc) = sifra
+            drv(polje) = If(besedilo, "Ab", "1")
+            drv.EndEdit()
+            o.sqlupdate()
+            Assert.Equal(1, Stevilo("select count(*)" & pogoj))
+            drv(polje) = If(besedilo, "Cd", "2")
+            drv.EndEdit()
+            o.sqlupdate()
+            Assert.Equal(If(besedilo, "Cd", "2"), CStr(Vrednost(WNDATA.ocnod, "select " & polje & pogoj)))
+            Assert.Equal(1, Dnevnik(log, "Update"))
+            ' The row delete takes is the first one: Mono's CancelEdit, which two forms call first, moves to it.
+            Dim grid As DataGridView = Clan(frm, "DGtabela")
+            grid.CurrentCell = grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            Dim prva As String = bs.Current(kljuc).ToString
+            Odgovori("Yes")
+            CType(Clan(frm, "DeleteItem"), ToolStripButton).PerformClick()
+            Assert.Equal(0, Stevilo("select count(*) from " & tabela & " where " & kljuc & "='" & prva & "'"))
+            Assert.Equal(1, Stevilo("select count(*)" & pogoj))
+            Assert.Equal(1, Dnevnik(log, "Delete"))
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("sifolajsave", "ToolStripButtonPaste", "OK", "olajsave", "sifra", "select znesek from olajsave where sifra='D6'", "1769.3", "olajsave")>
+    <InlineData("siflestvica", "ToolStripButtonPaste", "", "davek", "zg_meja", "select zg_meja from davek where procent=50", "99999999", "davek")>
+    <InlineData("siflestvica", "ToolStripButtonWord", "", "davek", "zg_meja", "select zg_meja from davek where procent=27", "15681.03", "")>
+    <InlineData("sifminulo", "ToolStripButtonPonastavi", "Yes", "lestvica", "let", "select min_delo from lestvica where let=30", "15", "lestvica")>
+    Public Sub Resets_replace_the_list_and_log_the_old_rows(forma As String, gumb As String, odgovor As String, tabela As String, kljuc As String, sql As String, pricakovano As String, log As String)
+        WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {If(kljuc = "sifra", "ZZ", "999")})
+        Using frm = Pokazi(forma)
+            If odgovor > "" Then Odgovori(odgovor)
+            CType(Clan(frm, gumb), ToolStripButton).PerformClick()
+            Assert.Equal(Decimal.Parse(pricakovano, Globalization.CultureInfo.InvariantCulture), CDec(Vrednost(WNDATA.ocnod, sql)))
+            Assert.Equal(0, Stevilo("select count(*) from " & tabela & " where " & kljuc & If(kljuc = "sifra", "='ZZ'", "=999")))
+            Assert.Equal(Stevilo("select count(*) from " & tabela), CType(Clan(frm, "TABELABindingSource"), BindingSource).Count)
+            If log > "" Then Assert.Equal(1, Dnevnik(log, "Delete"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Daily_amounts_of_travel_relations_are_the_monthly_amount_over_the_days()
+        WNDATA.INSERTDR(WNDATA.ocnod, "relacije", {"relacija", "znesekmes"}, {"R1", 300})
+        WNDATA.INSERTDR(WNDATA.ocnod, "relacije", {"relacija", "znesekmes"}, {"R2", 100})
+        Using frm As New sifrelacije
+            frm.Show()
+            frm.mdni.Value = 30
+            Odgovori("Yes", "OK")
+            frm.ButtonIzracunajDnevno.PerformClick()
+            Assert.Equal(10D, CDec(Vrednost(WNDATA.ocnod, "select znesekdan from relacije where relacija='R1'")))
+            Assert.Equal(3.33D, CDec(Vrednost(WNDATA.ocnod, "select znesekdan from relacije where relacija='R2'")))
+            Assert.Equal(2, Dnevnik("Relacije", "Update"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Pay_grades_recalculate_from_grade_0_and_into_hourly_rates()
+        WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "faktor", "vrednost"}, {"0", 1, 1000})
+        WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "faktor", "vrednost"}, {"5", 1.25, 0})
+        Zaposleni("001", "razred", "5")
+        Zaposleni("002", "razred", "5", "aktiven", False)
+        Using frm As New sifrazredi
+            frm.Show()
+            Odgovori("Yes")
+            frm.Buttonpreracunrazredov.PerformClick()
+            Assert.Equal(1250D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from razredi where razred='5'")))
+            ' Four decimals without an STDEC grade: 1250 / 168 = 7.4405 (x 168 is not short of 1250).
+            frm.Mur.Text = "168"
+            Odgovori("Yes", "OK")
+            frm.Buttonpreracunurnih.PerformClick()
+            Assert.Equal(7.4405D, CDec(Vrednost(WNDATA.ocnod, "select brutoura from sifzaposleni where oznaka='001'")))
+            Assert.Equal(0D, vbmir.Fn(Vrednost(WNDATA.ocnod, "select brutoura from sifzaposleni where oznaka='002'")))
+            Assert.Equal(1, Dnevnik("sifzaposleni", "Update"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Toolbar_searches_filters_locks_and_opens_the_history()
+        For Each r In {({"A1", "Alfa"}), ({"B2", "Beta"}), ({"C3", "Gama"})}
+            WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, r)
+        Next
+        Using frm As New sifrazredi
+            frm.Show()
+            Dim bs = frm.TABELABindingSource
+            frm.iscitext.Text = "b"
+            frm.ToolStripButtonIsci.PerformClick()
+            Assert.Equal("B2", bs.Current("razred"))
+            frm.DGtabela.CurrentCell = frm.DGtabela(frm.dgcolopis.Index, 2)
+            frm.filtertext.Text = "am"
+            frm.FilterToolStripMenuItem.PerformClick()
+            Assert.Equal(1, bs.Count)
+            Assert.Contains("Filter", frm.Text)
+            frm.OdstraniFilterToolStripMenuItem.PerformClick()
+            Assert.Equal(3, bs.Count)
+            frm.Pisigumb.PerformClick()
+            Assert.True(frm.DGtabela.ReadOnly)
+            Assert.False(frm.AddNewItem.Enabled)
+            frm.Citajgumb.PerformClick()
+            Assert.False(frm.DGtabela.ReadOnly)
+            bs.Position = 0
+            bs.Current("opis") = "Alfa 2"
+            bs.EndEdit()
+            frm.sqlupdate()
+            frm.ToolStripButtonZgodovina.PerformClick()
+            Dim zg As sifzgodovinaTAB = Application.OpenForms.OfType(Of sifzgodovinaTAB).Single
+            Assert.Equal("Alfa", zg.Napolni().Rows(0)("opis"))
+            zg.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Rows_pasted_into_a_code_list_change_its_codes_and_add_new_ones()
+        WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, {"A1", "Alfa"})
+        Using frm As New sifrazredi
+            frm.Show()
+            frm.ToolStripButtonPaste.PerformClick()
+            Dim pr As VprenosSIF = Application.OpenForms.OfType(Of VprenosSIF).Single
+            pr.Vsebina.Text = "A1" & vbTab & "Prvi" & vbCrLf & "B2;Drugi;2;300" & vbCrLf
+            pr.Prenesi.PerformClick()
+            Assert.True(pr.IsDisposed)
+            Assert.Equal("Prvi", Vrednost(WNDATA.ocnod, "select opis from razredi where razred='A1'"))
+            Assert.Equal(300D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from razredi where razred='B2'")))
+            Assert.Equal(1, Dnevnik("Razredi", "Update"))
+        End Using
+    End Sub
+
     Private Shared Sub Zaposleni(oznaka As String, ParamArray stolpci() As Object)
         Dim cols As New List(Of String) From {"oznaka", "priimek", "ime", "aktiven"}
         Dim vals As New List(Of Object) From {oznaka, "Novak", "Ana", True}
         For i = 0 To stolpci.Length - 1 Step 2
+            If cols.Contains(stolpci(i)) Then vals(cols.IndexOf(stolpci(i))) = stolpci(i + 1) : Continue For
             cols.Add(stolpci(i))
             vals.Add(stolpci(i + 1))
         Next
