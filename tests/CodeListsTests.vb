@@ -83,6 +83,8 @@ Public Class CodeListsTests
 
     <Theory>
     <InlineData("sifdodatki", "dodatki", "sifra", "T1", "naziv", "DODATKI")>
+    <InlineData("sifdohodnine", "doh", "sifra", "T1", "naziv", "doh")>
+    <InlineData("sifprispevki", "prisp", "sifra", "T1", "naziv", "PRISP")>
     <InlineData("sifolajsave", "olajsave", "sifra", "T1", "opis", "olajsave")>
     <InlineData("siflestvica", "davek", "zg_meja", "99999", "procent", "davek")>
     <InlineData("sifminulo", "lestvica", "let", "77", "min_delo", "lestvica")>
@@ -125,6 +127,7 @@ Public Class CodeListsTests
     End Sub
 
     <Theory>
+    <InlineData("sifprispevki", "ToolStripButtonPonastavi", "Yes|OK", "prisp", "sifra", "select procent from prisp where sifra='02'", "15.5", "prisp")>
     <InlineData("sifolajsave", "ToolStripButtonPaste", "OK", "olajsave", "sifra", "select znesek from olajsave where sifra='D6'", "1769.3", "olajsave")>
     <InlineData("siflestvica", "ToolStripButtonPaste", "", "davek", "zg_meja", "select zg_meja from davek where procent=50", "99999999", "davek")>
     <InlineData("siflestvica", "ToolStripButtonWord", "", "davek", "zg_meja", "select zg_meja from davek where procent=27", "15681.03", "")>
@@ -132,7 +135,7 @@ Public Class CodeListsTests
     Public Sub Resets_replace_the_list_and_log_the_old_rows(forma As String, gumb As String, odgovor As String, tabela As String, kljuc As String, sql As String, pricakovano As String, log As String)
         WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {If(kljuc = "sifra", "ZZ", "999")})
         Using frm = Pokazi(forma)
-            If odgovor > "" Then Odgovori(odgovor)
+            If odgovor > "" Then Odgovori(odgovor.Split("|"c))
             CType(Clan(frm, gumb), ToolStripButton).PerformClick()
             Assert.Equal(Decimal.Parse(pricakovano, Globalization.CultureInfo.InvariantCulture), CDec(Vrednost(WNDATA.ocnod, sql)))
             Assert.Equal(0, Stevilo("select count(*) from " & tabela & " where " & kljuc & If(kljuc = "sifra", "='ZZ'", "=999")))
@@ -224,6 +227,20 @@ Public Class CodeListsTests
             Assert.Equal("Prvi", Vrednost(WNDATA.ocnod, "select opis from razredi where razred='A1'"))
             Assert.Equal(300D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from razredi where razred='B2'")))
             Assert.Equal(1, Dnevnik("Razredi", "Update"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Income_type_opens_its_REK2_contributions()
+        WNDATA.INSERTDR(WNDATA.ocnod, "doh", {"sifra", "naziv"}, {"D1", "Avtorski honorar"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prisprek", {"sd", "sifra"}, {"D1", "P1"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prisprek", {"sd", "sifra"}, {"D2", "P2"})
+        Using frm As New sifdohodnine
+            frm.Show()
+            frm.Buttonprispevki.PerformClick()
+            Using rek As sifREK2prisp = Application.OpenForms.OfType(Of sifREK2prisp).Single
+                Assert.Equal("P1", rek.DGtabela.BS.Cast(Of DataRowView).Single()("sifra"))
+            End Using
         End Using
     End Sub
 
