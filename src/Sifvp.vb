@@ -143,6 +143,7 @@ Public Class Sifvp
             dsTABELA = WNDATA.getds(oCnod, sqlstavek, DAtabela, True, dsTABELA)
             DGtabela.AutoGenerateColumns = False
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            Me.DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
             Me.DGtabela.DataSource = TABELABindingSource
             Me.TabelabindingNavigator.BindingSource = TABELABindingSource
             ' Removing before adding keeps at most one subscription per table when OdpriDS runs

@@ -86,6 +86,7 @@ Public Class sifdodatki
             ' Columns are not generated here, so the designer columns and their DataPropertyName
             ' bindings stay as they are.
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
             DGtabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource
 

@@ -77,6 +77,7 @@ Public Class sifdohodnine
             dsTABELA = getds(WNDATA.ocnod, sqlstring, DAtabela, True, dsTABELA)
             DGtabela.AutoGenerateColumns = False
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
             DGtabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource
         Catch ex As Exception

@@ -32,6 +32,7 @@ Public Class sifminulo
             DGtabela.AutoGenerateColumns = False
 
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
             DGtabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource
         Catch ex As Exception

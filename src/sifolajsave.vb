@@ -62,6 +62,7 @@ Partial Public Class sifolajsave
             DGtabela.AutoGenerateColumns = False
 
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
             DGtabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource
 

@@ -37,6 +37,7 @@ Public Class sifrazredi
 
             Me.DGtabela.AutoGenerateColumns = False
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            Me.DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
             Me.DGtabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource
 

@@ -64,6 +64,7 @@ Public Class sifskprisp
             'Servis tabela mora vrniti tabelo, ki se vsebinsko ne razlikuje od tabele v Bindingsource,  to je minimum zahtev
             ' Ne sme pa se tudi sicer spreminjati strukture tabel 
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
             DGtabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource
 

@@ -103,6 +103,9 @@ Public Class CodeListsTests
             ' ucTabela grids keep their own binding source and save themselves.
             Dim o As Object = If(TypeOf Clan(frm, "DGtabela") Is ucTabela, Clan(frm, "DGtabela"), frm)
             Dim bs As BindingSource = If(o Is frm, Clan(frm, "TABELABindingSource"), o.BS)
+            Dim grid As DataGridView = Clan(frm, "DGtabela")
+            Dim stolpec = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) String.Equals(c.DataPropertyName, kljuc, StringComparison.OrdinalIgnoreCase))
+            Assert.Equal(If(besedilo, "T0", "1"), grid(stolpec.Index, 0).Value.ToString)
             Dim drv As DataRowView = bs.AddNew()
             drv(kljuc) = sifra
             drv(polje) = If(besedilo, "Ab", "1")
@@ -115,7 +118,6 @@ Public Class CodeListsTests
             Assert.Equal(If(besedilo, "Cd", "2"), CStr(Vrednost(WNDATA.ocnod, "select " & polje & pogoj)))
             Assert.Equal(1, Dnevnik(log, "Update"))
             ' The row delete takes is the first one: Mono's CancelEdit, which two forms call first, moves to it.
-            Dim grid As DataGridView = Clan(frm, "DGtabela")
             grid.CurrentCell = grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
             Dim prva As String = bs.Current(kljuc).ToString
             Odgovori("Yes")
