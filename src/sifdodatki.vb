@@ -52,7 +52,7 @@ Public Class sifdodatki
             .Add(" ", " ")
         End With
 
-        Dim izracunda As DataGridViewComboBoxColumn = DirectCast(DGtabela.Columns("dgcoltip"), DataGridViewComboBoxColumn)
+        Dim izracunda As DataGridViewComboBoxColumn = DirectCast(DGtabela.Columns("dgcolTip"), DataGridViewComboBoxColumn)
         izracunda.DataSource = dtizracunDA
         izracunda.ValueMember = dtizracunDA.Columns(0).ColumnName
         izracunda.DisplayMember = dtizracunDA.Columns(1).ColumnName
@@ -86,6 +86,7 @@ Public Class sifdodatki
             ' Columns are not generated here, so the designer columns and their DataPropertyName
             ' bindings stay as they are.
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
             DGtabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource
 
