@@ -245,6 +245,7 @@ Partial Public Class izpis_virmanov
 
             DGTabela.AutoGenerateColumns = False
 
+            TABELABindingSource.Position = -1 ' Mono keeps the old position in a shorter new list
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
             DGTabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource

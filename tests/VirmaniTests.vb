@@ -110,6 +110,44 @@ Public Class VirmaniTests
     End Sub
 
     <Fact>
+    Sub Izbor_po_prejemniku_in_kopija_naloga()
+        WNDATA.CNexecute(WNDATA.ocngk, "update virmani set datum=#01/10/2020# where dob1='Dobavitelj B'")
+        Seznam("RBtkdis", "TKDIS.TXT")
+        Dim bs As BindingSource = Clan(frm, "TABELABindingSource")
+        Assert.Equal(2, bs.Count)
+        ' The dates run from the newest order on; Prikaži shows those orders only, then those of one payee.
+        CType(Clan(frm, "Datpla0"), UCdate).Value = New Date(2020, 1, 1)
+        CType(Clan(frm, "Command3"), Button).PerformClick()
+        Assert.Equal(2, bs.Count)
+        CType(Clan(frm, "DGprejemnik"), DGcombobox).Text = "Dobavitelj B"
+        CType(Clan(frm, "Command3"), Button).PerformClick()
+        Assert.Equal("Dobavitelj B", bs.Cast(Of DataRowView).Single()("dob1"))
+        CType(Clan(frm, "ToolStripButtonKopiraj"), ToolStripButton).PerformClick()
+        Assert.Equal(1, CInt(Vrednost(WNDATA.ocngk, "select count(*) from virmani where dob1='Dobavitelj B' and saldo=200 and datum=#" & Today.ToString("MM\/dd\/yyyy") & "#")))
+        CType(Clan(frm, "Datpla0"), UCdate).Value = Today
+        CType(Clan(frm, "Command3"), Button).PerformClick()
+        Assert.Equal(1, bs.Count)
+        CType(Clan(frm, "Option1"), RadioButton).Checked = True
+        Assert.Equal(2, bs.Count)
+    End Sub
+
+    <Fact>
+    Sub Tiskanje_izbranih_in_vseh_nalogov()
+        INIAccess.iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
+        Seznam("RBtkdis", "TKDIS.TXT")
+        Dim dg As DataGridView = Clan(frm, "DGTabela")
+        dg.ClearSelection()
+        dg.Rows(0).Cells(1).Selected = True
+        CType(Clan(frm, "ToolStripButtonTiskaj"), ToolStripButton).PerformClick()
+        Dim izpis As Frmotisk = Application.OpenForms.OfType(Of Frmotisk).Single
+        Assert.Equal("DOK_VIRMAN", izpis.Imeizpisa)
+        Assert.Equal(dg.Rows(0).Cells("dgcoldob1").Value, izpis.Podatki.Cast(Of DataRowView).Single()("dob1"))
+        izpis.Dispose()
+        CType(Clan(frm, "Command1"), Button).PerformClick()
+        Assert.Equal(2, Application.OpenForms.OfType(Of Frmotisk).Single.Podatki.Count)
+    End Sub
+
+    <Fact>
     Sub Nalog_prejemnik_iz_partnerja()
         WNDATA.CNexecute(WNDATA.ocnPART, "insert into partner (idepa, naziv, ulica, kraj, ziro) values ('P1', 'Partner d.o.o.', 'Cesta 5', 'Maribor', '290000012345629')")
         Seznam("RBtkdis", "TKDIS.TXT")
