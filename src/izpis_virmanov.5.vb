@@ -101,7 +101,7 @@ Partial Public Class izpis_virmanov
                         Return Strings.Left(If(t = "", "Plačilo", t), 140)
                     End Function
         Dim Bic = Function(b As String) El("FinInstnId", If(b > "", El("BIC", b), El("Othr", El("Id", "NOTPROVIDED"))))
-        Dim Naslov = Function(a As Object, b As Object) El("PstlAdr", El("Ctry", "SI"), El("AdrLine", Strings.Left(Fnc(a), 70)), El("AdrLine", Strings.Left(Fnc(b), 70)))
+        Dim Naslov = Function(a As Object, b As Object) El("PstlAdr", El("Ctry", "SI"), From v In {Fnc(a).Trim, Fnc(b).Trim} Where v > "" Select El("AdrLine", Strings.Left(v, 70)))
         Dim prvi As DataRowView = nalogi(0)
         Dim ime() As Object = If(Fnc(prvi("ime1")) > " ", {prvi("ime1"), prvi("ime2"), prvi("ime3")}, {RSM("Naziv"), RSM("Naslov"), RSM("Posta") & " " & RSM("Kraj")})
         Dim doc As XElement
