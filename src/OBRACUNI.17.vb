@@ -95,6 +95,10 @@ Partial Public Class OBRACUNI
         sqls = "delete * from prometp where delavec='" & Replace(rsdel("oznaka").ToString(), "'", "''") & "' and datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, TABELABindingSource.Current("datumo"))
         WNDATA.CNexecute(WNDATA.ocnod, sqls)
 
+        ' dodatek do minimalne plače (DOD) in izračunani dodatki obstajajo le zaradi obračuna
+        WNDATA.CNexecute(WNDATA.ocnod, WNDATA.Sqlpar("delete from prometvp where delavec=@delavec and datumo=@datumo and vp in (select sifra from vp where aoprek='DOD')", rsdel("oznaka"), TABELABindingSource.Current("datumo")))
+        WNDATA.CNexecute(WNDATA.ocnod, WNDATA.Sqlpar(IZRACUNANI_DODATKI, rsdel("oznaka"), TABELABindingSource.Current("datumo")))
+
         sqls = "update prometd set STATUS=' ' where delavec='" & Replace(rsdel("oznaka").ToString(), "'", "''") & "' and datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, TABELABindingSource.Current("datumo"))
         WNDATA.CNexecute(WNDATA.ocnod, sqls)
 

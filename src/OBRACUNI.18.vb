@@ -1,8 +1,6 @@
 Partial Public Class OBRACUNI
     Inherits System.Windows.Forms.Form
 
-    Dim netojebruto
-
     Sub obrac_VDC(ByVal rsdel As DataRowView, _
                   ByVal Pdatumo As Date)
 

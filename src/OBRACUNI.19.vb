@@ -23,7 +23,7 @@ Partial Public Class OBRACUNI
         rspocv = Nothing
         ' Sums this employee's open ('O') pay items for the current run date. Quotes in the code
         ' are doubled so it stays a valid SQL literal.
-        CYTEREN.Najdiv(CYTEREN.ocnod, "select sum(vrednost) as vrednost from prometvp where  status='O' and delavec='" & Replace(rsdel!oznaka & "", "'", "''") & "' and datumo=datevalue('" & TABELABindingSource.Current("datumo") & "')", brutoosnova)
+        WNDATA.Najdiv(WNDATA.ocnod, "select sum(vrednost) as vrednost from prometvp where  status='O' and delavec='" & Replace(rsdel!oznaka & "", "'", "''") & "' and datumo=datevalue('" & TABELABindingSource.Current("datumo") & "')", brutoosnova)
         If brutoosnova = 0 Then
             ' A zero base forces the employee share to zero further down.
             mboniz = True
@@ -136,20 +136,20 @@ Partial Public Class OBRACUNI
             MsgBox("Za zaposlenega " + rsdel!oznaka + " obračun ni popolnoma uspel, preveri!", , "NAPAKA!")
         End If
         ' The adjustment is posted only when a pay code is set and found in vp.
-        If brutop <> 0 And vppok > "0" AndAlso CYTEREN.NajdivDR(CYTEREN.ocnod, "select * from vp where sifra='" & Replace(vppok, "'", "''") & "'", rspocv) Then
-            CYTEREN.INSERTDR(CYTEREN.ocnod, "prometvp", New String() {"delavec", "datumo", "nalog", "vp", "procent", "ur", "vrednost", "neizplacano", "status", "tipobracuna", "sk_prisp", "sk_za_doh", "osnova", "vredtock", "tock", "urna", "uporabnik", "datum_spremembe"}, _
+        If brutop <> 0 And vppok > "0" AndAlso WNDATA.NajdivDR(WNDATA.ocnod, "select * from vp where sifra='" & Replace(vppok, "'", "''") & "'", rspocv) Then
+            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", New String() {"delavec", "datumo", "nalog", "vp", "procent", "ur", "vrednost", "neizplacano", "status", "tipobracuna", "sk_prisp", "sk_za_doh", "osnova", "vredtock", "tock", "urna", "uporabnik", "datum_spremembe"}, _
                 New Object() {rsdel!oznaka, TABELABindingSource.Current("datumo"), vbmir.Fnc(rsdel!strm), vppok, vbmir.Fn(rspocv.Item("procent")), 0, brutop, 0, "O", TABELABindingSource.Current("TIP"), vbmir.Fnc(rspocv.Item("SK_PRISP")), vbmir.Fnc(rspocv.Item("sk_za_doh")), brutop, 0, 0, 0, vbmir.m_userlog, Now()})
             mbrutoosnova = mbrutoosnova + brutop
         End If
         If sk_prisporn > 0 Then
             ' Payer 'P' is the employer share and 'D' the employee share. b1 holds the base and b2
             ' the remaining gross.
-            CYTEREN.INSERTDR(CYTEREN.ocnod, "odpp", New String() {"delavec", "datum", "nalog", "znesek", "placnik", "b1", "b2", "uporabnik", "datum_spremembe"}, _
+            WNDATA.INSERTDR(WNDATA.ocnod, "odpp", New String() {"delavec", "datum", "nalog", "znesek", "placnik", "b1", "b2", "uporabnik", "datum_spremembe"}, _
                 New Object() {rsdel!oznaka, TABELABindingSource.Current("datumo"), vbmir.Fnc(rsdel!strm), vbmir.Round(sk_prisporn, 2), "P", brutoosnova, vbmir.Round(brutoostanek, 2), vbmir.m_userlog, Now()})
         End If
         If neto > 0 Then
             'dodano 2.9.2015
-            CYTEREN.INSERTDR(CYTEREN.ocnod, "odpp", New String() {"delavec", "datum", "nalog", "znesek", "placnik", "b1", "b2", "uporabnik", "datum_spremembe"}, _
+            WNDATA.INSERTDR(WNDATA.ocnod, "odpp", New String() {"delavec", "datum", "nalog", "znesek", "placnik", "b1", "b2", "uporabnik", "datum_spremembe"}, _
                 New Object() {rsdel!oznaka, TABELABindingSource.Current("datumo"), vbmir.Fnc(rsdel!strm), vbmir.Round(neto, 2), "D", brutoosnova, vbmir.Round(brutoostanek, 2), vbmir.m_userlog, Now()})
         End If
 

@@ -4,12 +4,6 @@ Imports CYTELIO.CRM
 Partial Public Class OBRACUNI
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Early-retirement thresholds per gender: years, then months, added to the birth date.
-    ''' </summary>
-    Dim pogojmesZ As Integer
-    Dim pogojmesM As Integer
-
     Private Sub preverba_pogojev(ByVal rsdel As DataRowView)
         ' datum uveljavljanja pogojev za predčasno upokojitev starostniki
         Dim datumuv As Date

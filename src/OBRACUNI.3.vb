@@ -8,7 +8,7 @@ Partial Public Class OBRACUNI
         ' Column 0 shows an image instead of a value: image 1 for status "Z", image 0 for any
         ' other status.
         If e.ColumnIndex = 0 Then
-            Dim status As String = cytania.Fnc(DGtabela.Rows(e.RowIndex).Cells("dgcolstatus").Value)
+            Dim status As String = vbmir.Fnc(DGtabela.Rows(e.RowIndex).Cells("dgcolstatus").Value)
             If status = "Z" Then
                 e.Value = ImageList1.Images(1)
             Else
@@ -18,7 +18,7 @@ Partial Public Class OBRACUNI
     End Sub
     Private Sub DGtabela_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGtabela.RowEnter
         If e.RowIndex >= 0 Then
-            Dim status As String = cytania.Fnc(DGtabela.Rows(e.RowIndex).Cells("dgcolstatus").Value)
+            Dim status As String = vbmir.Fnc(DGtabela.Rows(e.RowIndex).Cells("dgcolstatus").Value)
             ' Rows with status "Z" become read-only on entry, and exceptions from setting ReadOnly
             ' are ignored.
             If status = "Z" Then
@@ -75,14 +75,14 @@ Partial Public Class OBRACUNI
         End Try
     End Sub
     Private Sub FilterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FilterToolStripMenuItem.Click
-        cytania.DGsetfilter(Me.DGtabela, TABELABindingSource, filtertext.Text, False, ToolStripComboBox1, Me.Text)
+        vbmir.DGsetfilter(Me.DGtabela, TABELABindingSource, filtertext.Text, False, ToolStripComboBox1, Me.Text)
     End Sub
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
         TABELABindingSource.Filter = ""
-        Me.Text = cytania.FilterCaption(Me.Text, "")
+        Me.Text = vbmir.FilterCaption(Me.Text, "")
     End Sub
     Private Sub FilterZIzločitvijoVsebineToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles FilterZIzločitvijoVsebineToolStripMenuItem.Click
-        cytania.DGsetfilter(Me.DGtabela, TABELABindingSource, filtertext.Text, True, ToolStripComboBox1, Me.Text)
+        vbmir.DGsetfilter(Me.DGtabela, TABELABindingSource, filtertext.Text, True, ToolStripComboBox1, Me.Text)
     End Sub
 #End Region
 #Region "ComboFilter"
@@ -91,7 +91,7 @@ Partial Public Class OBRACUNI
         ' filter expression.
         If sender.text > " " Then
             TABELABindingSource.Filter = sender.text
-            Me.Text = cytania.FilterCaption(Me.Text, TABELABindingSource.Filter)
+            Me.Text = vbmir.FilterCaption(Me.Text, TABELABindingSource.Filter)
             Filtermenu.Hide()
             DGtabela.Focus()
         End If
@@ -102,43 +102,43 @@ Partial Public Class OBRACUNI
             If Not IsNothing(TABELABindingSource.Current) Then
                 ' Defaults are filled only for the current row and only when it changed; other
                 ' changed rows are saved as they are.
-                If CYTEREN.ISDRchanged(TABELABindingSource.Current.row) Then
-                    TABELABindingSource.Current("uporabnik") = cytania.m_userlog
+                If WNDATA.ISDRchanged(TABELABindingSource.Current.row) Then
+                    TABELABindingSource.Current("uporabnik") = vbmir.m_userlog
                     ' Every saved change records the logged-in user and the local time.
                     TABELABindingSource.Current("datum_spremembe") = Now
-                    If cytania.IsnullE(TABELABindingSource.Current("tip")) Then
+                    If vbmir.IsnullE(TABELABindingSource.Current("tip")) Then
                         TABELABindingSource.Current("tip") = "P"
                     End If
-                    If cytania.IsnullE(TABELABindingSource.Current("opis")) Then
+                    If vbmir.IsnullE(TABELABindingSource.Current("opis")) Then
                         TABELABindingSource.Current("opis") = "PLAČA"
                     End If
-                    If cytania.IsnullE(TABELABindingSource.Current("tocka")) Then
+                    If vbmir.IsnullE(TABELABindingSource.Current("tocka")) Then
                         TABELABindingSource.Current("tocka") = 1
                     End If
-                    If cytania.IsnullE(TABELABindingSource.Current("nacindoh")) Then
+                    If vbmir.IsnullE(TABELABindingSource.Current("nacindoh")) Then
                         TABELABindingSource.Current("nacindoh") = "L"
                     End If
-                    If cytania.IsnullE(TABELABindingSource.Current("odtegljaji")) Then
+                    If vbmir.IsnullE(TABELABindingSource.Current("odtegljaji")) Then
                         TABELABindingSource.Current("odtegljaji") = "D"
                     End If
-                    If cytania.IsnullE(TABELABindingSource.Current("vpmbod")) Then
+                    If vbmir.IsnullE(TABELABindingSource.Current("vpmbod")) Then
                         TABELABindingSource.Current("vpmbod") = "RI"
                     End If
-                    If cytania.IsnullE(TABELABindingSource.Current("tocka")) Then
+                    If vbmir.IsnullE(TABELABindingSource.Current("tocka")) Then
                         TABELABindingSource.Current("tocka") = 1
                     End If
-                    If cytania.IsnullE(TABELABindingSource.Current("indref")) Then
+                    If vbmir.IsnullE(TABELABindingSource.Current("indref")) Then
                         TABELABindingSource.Current("indref") = 100
                     End If
-                    If cytania.IsnullE(TABELABindingSource.Current("pppm")) Then
+                    If vbmir.IsnullE(TABELABindingSource.Current("pppm")) Then
                         TABELABindingSource.Current("pppm") = 0
                     End If
-                    If cytania.IsnullE(TABELABindingSource.Current("mp")) Then
+                    If vbmir.IsnullE(TABELABindingSource.Current("mp")) Then
                         TABELABindingSource.Current("mp") = 0
                     End If
 
                     ' minpokosn is filled only when the row has that field.
-                    If CYTEREN.Jefield(TABELABindingSource.Current, "MINPOKOSN") Then
+                    If WNDATA.Jefield(TABELABindingSource.Current, "MINPOKOSN") Then
                         If IsDBNull(TABELABindingSource.Current("minpokosn")) Then
                             TABELABindingSource.Current("minpokosn") = 0
                         End If
@@ -181,7 +181,7 @@ Partial Public Class OBRACUNI
             ' Boolean values and columns 3 and 4 do not count as entered data, so checkbox
             ' defaults alone never force a date.
             For i = 1 To DGtabela.Columns.Count - 2
-                If Not cytania.IsnullE(DGtabela.Rows(e.RowIndex).Cells(i).Value) AndAlso Not DGtabela.Rows(e.RowIndex).Cells(i).Value.GetType.Name = "Boolean" And Not i = 3 And Not i = 4 Then
+                If Not vbmir.IsnullE(DGtabela.Rows(e.RowIndex).Cells(i).Value) AndAlso Not DGtabela.Rows(e.RowIndex).Cells(i).Value.GetType.Name = "Boolean" And Not i = 3 And Not i = 4 Then
                     jebrezvrednosti = False
                     Exit For
                 End If

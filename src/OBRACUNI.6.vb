@@ -25,7 +25,7 @@ Partial Public Class OBRACUNI
         resp = False
         ' This table is loaded only so that the column check further down can see whether the
         ' chk_do30 field exists.
-        rst1 = CType(CYTEREN.getdt(CYTEREN.ocnod, "select * from sifzaposleni", True), DataTable)
+        rst1 = CType(WNDATA.getdt(WNDATA.ocnod, "select * from sifzaposleni", True), DataTable)
 
         If Fnc(TABELABindingSource.Current("status")) = "Z" Then
             nap = MsgBox("Obračun je zaklenjen!", , "Napaka")
@@ -69,7 +69,7 @@ Partial Public Class OBRACUNI
 
         ' Unless the tax method is "L", a linked earlier calculation must be set and must exist in
         ' datumobr, or nothing is calculated.
-        If (Fnc(TABELABindingSource.Current("nacindoh")) <> "L") And (IsDBNull(TABELABindingSource.Current("predobracun")) OrElse Not CYTEREN.Najdiv(CYTEREN.ocnod, "select datumo from datumobr where datumo=" & CYTEREN.sqlDatevalue(CYTEREN.ocnod, TABELABindingSource.Current("predobracun")))) Then
+        If (Fnc(TABELABindingSource.Current("nacindoh")) <> "L") And (IsDBNull(TABELABindingSource.Current("predobracun")) OrElse Not WNDATA.Najdiv(WNDATA.ocnod, "select datumo from datumobr where datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, TABELABindingSource.Current("predobracun")))) Then
             nap = MsgBox("Za obračun dohodnine po povprečni stopnji mora predhodno obstajati povezani obračun! OBRAČUN SE NI IZVRŠIL! ", , "Napaka")
             Exit Sub
         End If
@@ -79,7 +79,7 @@ Partial Public Class OBRACUNI
                 Exit Sub
             End If
         End If
-        If Not CYTEREN.Jefield(rst1, "chk_do30") Then
+        If Not WNDATA.Jefield(rst1, "chk_do30") Then
             MsgBox("Podatkovna baza ni usklajena z zadnjo nadgradnjo (manjkajo polja posebnih pogojev)! Potrebna ja posodobitev podatkovnih baz. Kontaktirajte vzdrževalca programske opreme.", MsgBoxStyle.Exclamation, "Opozorilo - obračun ni možen")
             Exit Sub
 
@@ -117,13 +117,13 @@ Partial Public Class OBRACUNI
                     MsgBox("Minimalna plača ali število mesečnih ur ni vnešeno - dodatek do minimalne plače se ne bo obračunal!", , "Napaka")
                 Else
                     strsql = "Select * from vp where AOPREK='DOD'"
-                    If CYTEREN.NajdivDR(CYTEREN.ocnod, strsql, rstdod) Then
+                    If WNDATA.NajdivDR(WNDATA.ocnod, strsql, rstdod) Then
                         dodatek_do_minimalne = True
                         ' In the public sector the top-up needs both the DOD and MIN pay types,
                         ' and it is dropped if MIN is not found.
                         If JEjavnauprava Then
                             strsql = "Select * from vp where AOPREK='MIN'"
-                            If Not CYTEREN.NajdivDR(CYTEREN.ocnod, strsql, rstmin) Then
+                            If Not WNDATA.NajdivDR(WNDATA.ocnod, strsql, rstmin) Then
                                 dodatek_do_minimalne = False
                             End If
                         End If
@@ -139,7 +139,7 @@ Partial Public Class OBRACUNI
                     MsgBox("Minimalna pok. osnova ali število mesečnih ur ni vnešeno - razlika do minimalne pokojninska osnove se ne bo obračunala!", , "Napaka")
                 Else
 
-                    If CYTEREN.NajdivDR(CYTEREN.ocnod, "Select * from vp where AOPREK='MIN'", rstmin) Then
+                    If WNDATA.NajdivDR(WNDATA.ocnod, "Select * from vp where AOPREK='MIN'", rstmin) Then
                         razlika_do_minimalne = True
                     Else
                         MsgBox("VP za razliko do minimalne pokojninske osnove ni pravilno označen, razlika do minimalne pokojninske osnove se ne bo obračunala!", , "Napaka")
@@ -161,7 +161,7 @@ Partial Public Class OBRACUNI
                 strsql = strsql & " and oznaka<='" & Replace(Zap1.Text, "'", "''") & "'"
             End If
             strsql = strsql & " and aktiven<>0 order by oznaka"
-            rst = CType(CYTEREN.getdt(CYTEREN.ocnod, strsql), DataTable)
+            rst = CType(WNDATA.getdt(WNDATA.ocnod, strsql), DataTable)
             If Not IsNothing(rst) Then
                 SetHourglass()
                 m_Frmstatus = New Frmstatus(rst)
@@ -256,7 +256,7 @@ Partial Public Class OBRACUNI
                             Call obrac_VDC(rowdel, CDate(TABELABindingSource.Current("datumo")))
 
                             Dim xx As Decimal = 0
-                            If CYTEREN.Najdiv(CYTEREN.ocnod, CYTEREN.Sqlpar("select sum(znesek) from prometvdc where delavec=@delavec and datumo=@datumo", New Object() {rowdel("oznaka"), TABELABindingSource.Current("datumo")}), xx) Then
+                            If WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sum(znesek) from prometvdc where delavec=@delavec and datumo=@datumo", New Object() {rowdel("oznaka"), TABELABindingSource.Current("datumo")}), xx) Then
                                 ' A difference of up to 0.5 is tolerated for rounding, and a
                                 ' larger one only warns without stopping the run.
                                 If Math.Abs(sumposebnaolajsava - xx) > 0.5 Then

@@ -28,24 +28,24 @@ Partial Public Class OBRACUNI
                 'NAJPREJ NAJDEM VISINO PROCENTNEGA ZMNOZKA
                 jepromet = True
                 If WNDATA.NajdivDR(ocnod, WNDATA.Sqlpar("select * from VP where sifra=@sifra", rsprometvpure!vp), rsnasp) Then
-                    If InStr("MSL", wneva2.vbmir.Fnc(rsnasp.Item("ure_proc"))) > 0 Then
+                    If InStr("MSL", vbmir.Fnc(rsnasp.Item("ure_proc"))) > 0 Then
                         ' Items of type M, S or L and items with Pretmes "+" each add their
                         ' percent once.
-                        procenti = procenti + wneva2.vbmir.Fn(rsprometvpure!procent)
+                        procenti = procenti + vbmir.Fn(rsprometvpure!procent)
                     End If
-                    If wneva2.vbmir.Fnc(rsnasp.Item("Pretmes")) = "+" Then
-                        procenti = procenti + wneva2.vbmir.Fn(rsprometvpure!procent)
+                    If vbmir.Fnc(rsnasp.Item("Pretmes")) = "+" Then
+                        procenti = procenti + vbmir.Fn(rsprometvpure!procent)
                     End If
                 End If
             Next
             'IZRACUN PROCENTOV DOPLACILA ZA BRUTO JIH MUZE IMETI VEC KOT ENO
-            tocka = wneva2.vbmir.Fn(TABELABindingSource.Current!tocka)
-            mbruto = wneva2.vbmir.Fn(rsdel!brutoura)
-            mosnove = wneva2.vbmir.Round(tocka * mbruto, mdec)
+            tocka = vbmir.Fn(TABELABindingSource.Current!tocka)
+            mbruto = vbmir.Fn(rsdel!brutoura)
+            mosnove = vbmir.Round(tocka * mbruto, mdec)
             ' The first pass must finish before this line, because the gross rate needs the
             ' percentages of all items. Example: tocka 2 and brutoura 5 give mosnove 10, and
             ' procenti 20 then gives procBRUTO 12.
-            procBRUTO = wneva2.vbmir.Round(mosnove * ((100 + procenti) / 100), mdec)
+            procBRUTO = vbmir.Round(mosnove * ((100 + procenti) / 100), mdec)
 
             For Each rsprometvpure In rsprometvp.Rows
                 If WNDATA.NajdivDR(ocnod, WNDATA.Sqlpar("select * from VP where sifra=@sifra", rsprometvpure!vp), rsnasp) Then
@@ -56,27 +56,27 @@ Partial Public Class OBRACUNI
                     ' usable rate.
                     nurna = mosnove
                     delmestoZaMIN = ""
-                    If wneva2.vbmir.JEjavnauprava Then
+                    If vbmir.JEjavnauprava Then
                         sqlpro = "select * from deldelmesto where delavec=@delavec and delmesto=@delmesto"
-                        If wneva2.vbmir.Fnc(rsprometvpure!del_mesto) > " " AndAlso WNDATA.NajdivDR(ocnod, WNDATA.Sqlpar(sqlpro, rsprometvpure!delavec, rsprometvpure!del_mesto), rsdelmesto) Then
+                        If vbmir.Fnc(rsprometvpure!del_mesto) > " " AndAlso WNDATA.NajdivDR(ocnod, WNDATA.Sqlpar(sqlpro, rsprometvpure!delavec, rsprometvpure!del_mesto), rsdelmesto) Then
                             'NAJDEMO TUDI DEL ZA PRETMESEV DELEZ MORMA BITI DELEZ >0
-                            If wneva2.vbmir.Fn(rsdelmesto.Item("delez")) > 0 And wneva2.vbmir.Fn(TABELABindingSource.Current!mbod) > 0 Then
+                            If vbmir.Fn(rsdelmesto.Item("delez")) > 0 And vbmir.Fn(TABELABindingSource.Current!mbod) > 0 Then
                                 'jav.nep ali neposredni
                                 delmestoZaMIN = CType(rsprometvpure!del_mesto, String)
                                 izrac_pretmes_PO_DM(rsdel, rsdelmesto)
-                                If wneva2.vbmir.Fnb(rsdel!javnadela) Or rsdelmesto!jerazlika Then
-                                    delezVP = wneva2.vbmir.Round(
-                                        wneva2.vbmir.Fn(TABELABindingSource.Current!delezrazlike) / 100 * (wneva2.vbmir.Fn(rsdelmesto.Item("placaosnovna")) - wneva2.vbmir.Fn(rsdelmesto.Item("placaprevedena"))), 2)
+                                If vbmir.Fnb(rsdel!javnadela) Or rsdelmesto!jerazlika Then
+                                    delezVP = vbmir.Round(
+                                        vbmir.Fn(TABELABindingSource.Current!delezrazlike) / 100 * (vbmir.Fn(rsdelmesto.Item("placaosnovna")) - vbmir.Fn(rsdelmesto.Item("placaprevedena"))), 2)
                                     ' The enclosing check keeps delez and mbod above zero.
                                     ' Example: placaosnovna 1000, placaprevedena 800 and
                                     ' delezrazlike 50 give delezVP 100. With mbod 174 and delez 50
                                     ' the divisor is 87, so nurna is 900/87 = 10.34...
-                                    nurna = (wneva2.vbmir.Fn(rsdelmesto.Item("placaosnovna")) - delezVP) / wneva2.vbmir.Round(wneva2.vbmir.Fn(TABELABindingSource.Current!mbod) * wneva2.vbmir.Fn(rsdelmesto.Item("delez")) / 100, 2)
+                                    nurna = (vbmir.Fn(rsdelmesto.Item("placaosnovna")) - delezVP) / vbmir.Round(vbmir.Fn(TABELABindingSource.Current!mbod) * vbmir.Fn(rsdelmesto.Item("delez")) / 100, 2)
                                 Else
                                     ' Here the base pay is cut by zmanjsanjeprocent of itself
                                     ' instead of a share of the difference.
-                                    delezVP = wneva2.vbmir.Round(wneva2.vbmir.Fn(rsdelmesto.Item("zmanjsanjeprocent")) / 100 * wneva2.vbmir.Fn(rsdelmesto.Item("placaosnovna")), 2)
-                                    nurna = (wneva2.vbmir.Fn(rsdelmesto.Item("placaosnovna")) - delezVP) / wneva2.vbmir.Round(wneva2.vbmir.Fn(TABELABindingSource.Current!mbod) * wneva2.vbmir.Fn(rsdelmesto.Item("delez")) / 100, 2)
+                                    delezVP = vbmir.Round(vbmir.Fn(rsdelmesto.Item("zmanjsanjeprocent")) / 100 * vbmir.Fn(rsdelmesto.Item("placaosnovna")), 2)
+                                    nurna = (vbmir.Fn(rsdelmesto.Item("placaosnovna")) - delezVP) / vbmir.Round(vbmir.Fn(TABELABindingSource.Current!mbod) * vbmir.Fn(rsdelmesto.Item("delez")) / 100, 2)
                                 End If
                             Else
                                 MsgBox("V podatkih o delovnem mestu " & rsprometvpure!del_mesto & " za delavca " & rsprometvpure!delavec & " ni vnešen delež zaposlitve!", MsgBoxStyle.OkOnly, _
@@ -84,41 +84,41 @@ Partial Public Class OBRACUNI
 
                             End If
                         Else
-                            MsgBox("Manjkajo podatki o delovnem mestu " & wneva2.vbmir.Fnc(rsprometvpure!del_mesto) & " za delavca " & rsprometvpure!delavec & " !", MsgBoxStyle.OkOnly, _
+                            MsgBox("Manjkajo podatki o delovnem mestu " & vbmir.Fnc(rsprometvpure!del_mesto) & " za delavca " & rsprometvpure!delavec & " !", MsgBoxStyle.OkOnly, _
                                            "Napaka v obračunu!")
 
                         End If
-                        procBRUTO = wneva2.vbmir.Round(nurna * ((100 + procenti) / 100), mdec)
+                        procBRUTO = vbmir.Round(nurna * ((100 + procenti) / 100), mdec)
                     End If
-                    normaur = wneva2.vbmir.Fn(rsprometvpure!osnova)
-                    If InStr("UNDT", wneva2.vbmir.Fnc(rsnasp.Item("ure_proc"))) > 0 Then
+                    normaur = vbmir.Fn(rsprometvpure!osnova)
+                    If InStr("UNDT", vbmir.Fnc(rsnasp.Item("ure_proc"))) > 0 Then
                         'NUR
-                        If wneva2.vbmir.Fnc(rsnasp.Item("ure_proc")) = "T" Then
+                        If vbmir.Fnc(rsnasp.Item("ure_proc")) = "T" Then
                             'MNOZIM Z TOCKO
-                            nurna = wneva2.vbmir.Round(wneva2.vbmir.Fn(rsnasp.Item("tock")) * tocka, mdec)
-                        ElseIf wneva2.vbmir.Fnc(rsnasp.Item("ure_proc")) = "D" Then
+                            nurna = vbmir.Round(vbmir.Fn(rsnasp.Item("tock")) * tocka, mdec)
+                        ElseIf vbmir.Fnc(rsnasp.Item("ure_proc")) = "D" Then
 
                             rsur = Nothing
                             If WNDATA.NajdivDR(ocnod, WNDATA.Sqlpar("select * from delproc where sifra=@sifra and delavec =@delavec", rsprometvpure!vp, rsprometvpure!delavec), rsur) Then
                                 'MNOZIM Z TOCKO
-                                nurna = wneva2.vbmir.Round(wneva2.vbmir.Fn(rsur!tock) * tocka, mdec)
+                                nurna = vbmir.Round(vbmir.Fn(rsur!tock) * tocka, mdec)
                             Else
                                 nurna = 0
                             End If
                         End If
 
-                        If wneva2.vbmir.Fnc(rsnasp.Item("Pretmes")) = "D" Then
+                        If vbmir.Fnc(rsnasp.Item("Pretmes")) = "D" Then
                             nurna = pretmesd
 
                             If pretmesd = 0 Then nurna = procBRUTO
-                        ElseIf wneva2.vbmir.Fnc(rsnasp.Item("Pretmes")) = "R" Then
+                        ElseIf vbmir.Fnc(rsnasp.Item("Pretmes")) = "R" Then
                             nurna = pretmes
 
                             If pretmes = 0 Then nurna = procBRUTO
-                        ElseIf wneva2.vbmir.Fnc(rsnasp.Item("Pretmes")) = "T" Then
+                        ElseIf vbmir.Fnc(rsnasp.Item("Pretmes")) = "T" Then
                             nurna = procBRUTO
-                        ElseIf wneva2.vbmir.Fnc(rsnasp.Item("Pretmes")) = "P" Then
-                            If wneva2.vbmir.JEjavnauprava Then
+                        ElseIf vbmir.Fnc(rsnasp.Item("Pretmes")) = "P" Then
+                            If vbmir.JEjavnauprava Then
                                 ' In public administration pretmespn is taken even when it is 0,
                                 ' with no fallback to the gross rate.
                                 nurna = pretmespn
@@ -127,16 +127,16 @@ Partial Public Class OBRACUNI
 
                                 If pretmesp = 0 Then nurna = procBRUTO
                             End If
-                        ElseIf wneva2.vbmir.Fnc(rsnasp.Item("Pretmes")) = "F" Then ' Povprasevanje za refundacijo za menjalnikom delodajalca
+                        ElseIf vbmir.Fnc(rsnasp.Item("Pretmes")) = "F" Then ' Povprasevanje za refundacijo za menjalnikom delodajalca
                             nurna = PretmesPF
 
                             If PretmesPF = 0 Then nurna = procBRUTO
-                        ElseIf wneva2.vbmir.Fnc(rsnasp.Item("TIP")) = "F" Then ' Povrarevanje za refundacijo za menjalnikom drzave
-                            inotura = wneva2.vbmir.Fn(TABELABindingSource.Current!indref)
+                        ElseIf vbmir.Fnc(rsnasp.Item("TIP")) = "F" Then ' Povrarevanje za refundacijo za menjalnikom drzave
+                            inotura = vbmir.Fn(TABELABindingSource.Current!indref)
                             ' A positive pokzneskep replaces indref. Example: brutolani 1500 with
                             ' inotura 1 gives a rate of 15.
-                            If wneva2.vbmir.Fn(rsdel.Item("pokzneskep")) > 0 Then inotura = wneva2.vbmir.Fn(rsdel.Item("pokzneskep"))
-                            nurna = wneva2.vbmir.Round(wneva2.vbmir.Fn(rsdel.Item("brutolani")) * inotura / 100, mdec)
+                            If vbmir.Fn(rsdel.Item("pokzneskep")) > 0 Then inotura = vbmir.Fn(rsdel.Item("pokzneskep"))
+                            nurna = vbmir.Round(vbmir.Fn(rsdel.Item("brutolani")) * inotura / 100, mdec)
                             ' A refund item without a rate is paid at the gross rate after a
                             ' warning.
                             If nurna = 0 Then
@@ -149,36 +149,36 @@ Partial Public Class OBRACUNI
 
                         ' An entered hourly rate replaces every computed rate. The procent scaling
                         ' below still applies to it.
-                        If wneva2.vbmir.Fn(rsprometvpure!vnesenaurna) <> 0 Then
-                            nurna = wneva2.vbmir.Fn(rsprometvpure!vnesenaurna)
+                        If vbmir.Fn(rsprometvpure!vnesenaurna) <> 0 Then
+                            nurna = vbmir.Fn(rsprometvpure!vnesenaurna)
                         End If
-                        If wneva2.vbmir.Fn(rsprometvpure!procent) <> 0 Then
-                            nurna = wneva2.vbmir.Round(nurna * wneva2.vbmir.Fn(rsprometvpure!procent) / 100, mdec)
+                        If vbmir.Fn(rsprometvpure!procent) <> 0 Then
+                            nurna = vbmir.Round(nurna * vbmir.Fn(rsprometvpure!procent) / 100, mdec)
                             ' Outside public administration, the scaled rate of an hourly item
                             ' with Pretmes D, R, P or F may not go above the gross rate.
-                            If Not wneva2.vbmir.JEjavnauprava And wneva2.vbmir.Fnc(rsnasp.Item("ure_proc")) = "U" And InStr("DRPF", wneva2.vbmir.Fnc(rsnasp.Item("pretmes"))) > 0 And nurna > procBRUTO Then
+                            If Not vbmir.JEjavnauprava And vbmir.Fnc(rsnasp.Item("ure_proc")) = "U" And InStr("DRPF", vbmir.Fnc(rsnasp.Item("pretmes"))) > 0 And nurna > procBRUTO Then
                                 nurna = procBRUTO
                             End If
                         End If
-                        If wneva2.vbmir.JEjavnauprava Then
+                        If vbmir.JEjavnauprava Then
                             ' Public administration counts normaur hours. Otherwise ur hours are
                             ' used.
-                            mosnova = wneva2.vbmir.Fn(rsprometvpure!normaur) * nurna
+                            mosnova = vbmir.Fn(rsprometvpure!normaur) * nurna
                         Else
-                            mosnova = wneva2.vbmir.Fn(rsprometvpure!ur) * nurna
+                            mosnova = vbmir.Fn(rsprometvpure!ur) * nurna
                         End If
                         'preskoci tocke ' AKO JE PROCENT 0 , JE BILO TUDI MNOZENO Z 0 IN SE POPOLNOMA POBRISE!!!!!!!!!
-                        If wneva2.vbmir.Fn(rsprometvpure!procent) = 0 Then
-                            mostevilka = wneva2.vbmir.Round(mosnova, decmest)
+                        If vbmir.Fn(rsprometvpure!procent) = 0 Then
+                            mostevilka = vbmir.Round(mosnova, decmest)
                             mosnova = 0
                         Else
-                            mosnova = wneva2.vbmir.Round(mosnova, decmest)
+                            mosnova = vbmir.Round(mosnova, decmest)
                         End If
 
                     ElseIf InStr("PMSL", rsnasp!ure_proc) > 0 Then
                         rsvsota = Nothing
                         Dim najdeno As Boolean
-                        If wneva2.vbmir.JEjavnauprava Then
+                        If vbmir.JEjavnauprava Then
                             ' In public administration the base is limited to the same nalog and
                             ' workplace.
                             sqlpro = "Select sum(vrednost) as mosnova from prometvp where delavec=@delavec" & _
@@ -189,7 +189,7 @@ Partial Public Class OBRACUNI
                         Else 'OBICAJNI DEL
                             ' Items of type M, S or L, or with a 100 percent share, sum the base
                             ' over the whole period. Others sum only within the same nalog.
-                            If InStr("MSL", rsnasp!ure_proc) > 0 Or wneva2.vbmir.Fn(rsnasp!procent) = 100 Then
+                            If InStr("MSL", rsnasp!ure_proc) > 0 Or vbmir.Fn(rsnasp!procent) = 100 Then
                                 sqlpro = "Select sum(vrednost) as mosnova from prometvp where delavec=@delavec" & _
                                     " and datumo =@datumo"
                                 sqlpro = sqlpro & " and vp in (select vp from sk_osnov where sifra =@sifra)"
@@ -202,35 +202,35 @@ Partial Public Class OBRACUNI
                             End If
                         End If
                         If najdeno AndAlso Not IsDBNull(rsvsota.Item("mosnova")) Then
-                            normaur = wneva2.vbmir.Fn(rsvsota.Item("mosnova"))
-                            mosnova = wneva2.vbmir.Round(normaur * wneva2.vbmir.Fn(rsprometvpure!procent) / 100, decmest)
+                            normaur = vbmir.Fn(rsvsota.Item("mosnova"))
+                            mosnova = vbmir.Round(normaur * vbmir.Fn(rsprometvpure!procent) / 100, decmest)
                         End If
                     Else
                         ' For all other types, osnova is taken as an amount and procent as its
                         ' share. With procent 0 the full amount is kept as unpaid.
-                        mosnova = wneva2.vbmir.Fn(rsprometvpure!osnova)
-                        If wneva2.vbmir.Fn(rsprometvpure!procent) = 0 Then
-                            mostevilka = wneva2.vbmir.Round(mosnova, decmest)
+                        mosnova = vbmir.Fn(rsprometvpure!osnova)
+                        If vbmir.Fn(rsprometvpure!procent) = 0 Then
+                            mostevilka = vbmir.Round(mosnova, decmest)
                         End If
-                        mosnova = wneva2.vbmir.Round(mosnova * wneva2.vbmir.Fn(rsprometvpure!procent) / 100, decmest)
+                        mosnova = vbmir.Round(mosnova * vbmir.Fn(rsprometvpure!procent) / 100, decmest)
 
                     End If
-                    rsprometvpure!vrednost = wneva2.vbmir.Round(mosnova, decmest)
+                    rsprometvpure!vrednost = vbmir.Round(mosnova, decmest)
                     rsprometvpure!Status = "O"
                     ' An item with no nalog takes the employee's Strm.
-                    If wneva2.vbmir.IsnullE(rsprometvpure!nalog) Then rsprometvpure!nalog = wneva2.vbmir.Fnc(rsdel!Strm)
+                    If vbmir.IsnullE(rsprometvpure!nalog) Then rsprometvpure!nalog = vbmir.Fnc(rsdel!Strm)
                     rsprometvpure!osnova = normaur
 
-                    rsprometvpure!sk_prisp = wneva2.vbmir.Fnc(rsnasp!sk_prisp)
-                    rsprometvpure!sk_za_doh = wneva2.vbmir.Fnc(rsnasp!sk_za_doh)
-                    rsprometvpure!vredtock = wneva2.vbmir.Fn(tocka)
-                    rsprometvpure!tock = wneva2.vbmir.Fn(procBRUTO)
+                    rsprometvpure!sk_prisp = vbmir.Fnc(rsnasp!sk_prisp)
+                    rsprometvpure!sk_za_doh = vbmir.Fnc(rsnasp!sk_za_doh)
+                    rsprometvpure!vredtock = vbmir.Fn(tocka)
+                    rsprometvpure!tock = vbmir.Fn(procBRUTO)
 
-                    rsprometvpure!urna = wneva2.vbmir.Fn(nurna)
+                    rsprometvpure!urna = vbmir.Fn(nurna)
                     rsprometvpure!pretmes = pretmespn
-                    rsprometvpure!neizplacano = wneva2.vbmir.Fn(mostevilka)
-                    rsprometvpure!Tipobracuna = wneva2.vbmir.Fnc(TABELABindingSource.Current!TIP)
-                    rsprometvpure!uporabnik = wneva2.vbmir.m_userlog
+                    rsprometvpure!neizplacano = vbmir.Fn(mostevilka)
+                    rsprometvpure!Tipobracuna = vbmir.Fnc(TABELABindingSource.Current!TIP)
+                    rsprometvpure!uporabnik = vbmir.m_userlog
                     rsprometvpure!datum_spremembe = Now
 
 
@@ -238,18 +238,18 @@ Partial Public Class OBRACUNI
 
                     'START_SBP
                     'TO JE BIL NOV DEL KI JE DOLOČIL NAJVIŠJO DOVOLJENO ODTEGLJAJO DO KI JE MOGOCE
-                    If wneva2.vbmir.Fnc(rsprometvpure!sk_za_doh) > "  " And (rsprometvpure!vrednost <> 0 Or rsprometvpure!neizplacano <> 0) And (old_sk_zadoh <= "  " Or wneva2.vbmir.Fnc(rsnasp!sk_za_doh) < old_sk_zadoh) Then
-                        old_sk_zadoh = wneva2.vbmir.Fnc(rsnasp!sk_za_doh)
+                    If vbmir.Fnc(rsprometvpure!sk_za_doh) > "  " And (rsprometvpure!vrednost <> 0 Or rsprometvpure!neizplacano <> 0) And (old_sk_zadoh <= "  " Or vbmir.Fnc(rsnasp!sk_za_doh) < old_sk_zadoh) Then
+                        old_sk_zadoh = vbmir.Fnc(rsnasp!sk_za_doh)
                     End If
                     'end_sbp
-                    If wneva2.vbmir.Fnc(rsnasp!TIP) = "I" Then
+                    If vbmir.Fnc(rsnasp!TIP) = "I" Then
                         minvalidnina = minvalidnina + mosnova
                     End If
                     'NOV DE NEKATERE POSTAVKE ES ALI MIN V SVOJI VREDNOSTI NE NAJDEJO
-                    If ((Not dodatek_do_minimalne) Or wneva2.vbmir.Fnc(rsnasp!aoprek) <> "DOD") And _
-                        ((Not razlika_do_minimalne) Or wneva2.vbmir.Fnc(rsnasp!aoprek) <> "MIN") And _
-                        wneva2.vbmir.Fnc(rsnasp!sifra) <> vppok Then
-                        mbrutoosnova = mbrutoosnova + wneva2.vbmir.Fn(rsprometvpure!vrednost)
+                    If ((Not dodatek_do_minimalne) Or vbmir.Fnc(rsnasp!aoprek) <> "DOD") And _
+                        ((Not razlika_do_minimalne) Or vbmir.Fnc(rsnasp!aoprek) <> "MIN") And _
+                        vbmir.Fnc(rsnasp!sifra) <> vppok Then
+                        mbrutoosnova = mbrutoosnova + vbmir.Fn(rsprometvpure!vrednost)
                     End If
                 End If
             Next
