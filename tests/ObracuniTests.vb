@@ -1,0 +1,160 @@
+Imports System.Data.OleDb
+''' <summary>
+''' Payroll periods and the calculation (OBRACUNI) through the form's own buttons, on a temp copy
+''' of the built OD.MDB with the code-list rows each test inserts: two employees, one pay type by
+''' hours, three contributions of group 01, a tax scale, the general relief and a meal allowance.
+''' </summary>
+Public Class ObracuniTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String
+    Private Shared ReadOnly Datumo As New Date(2026, 1, 31)
+
+    Public Sub New()
+        dir = Path.Combine(Path.GetTempPath(), "obr_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(dir)
+        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB"))
+            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
+        Next
+        WNDATA.ocnod = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "OD.MDB"))
+        WNDATA.ocnwis = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "WISSIF.MDB"))
+        WNDATA.ocnODlog = Nothing
+
+        Vstavi("vp", "sifra,naziv,ure_proc,procent,sk_prisp,sk_za_doh,tip,pretmes,prehrana", "R01", "Redno delo", "U", 100, "01", "1001", "R", "N", 1)
+        Vstavi("vp", "sifra,naziv,ure_proc,procent,sk_prisp,sk_za_doh,tip,aoprek", "DOD", "Dodatek do minimalne plače", "N", 100, "01", "1001", "R", "DOD")
+        Vstavi("prisp", "sifra,naziv,procent,tip,ben", "01", "PIZ delavec", 15.5, "1", "N")
+        Vstavi("prisp", "sifra,naziv,procent,tip,ben", "02", "ZZ delavec", 6.36, "1", "N")
+        Vstavi("prisp", "sifra,naziv,procent,tip,ben", "05", "PIZ delodajalec", 8.85, "2", "N")
+        For Each p As String In New String() {"01", "02", "05"}
+            Vstavi("sk_prisp", "sifra,sifra_p,placan", "01", p, "D")
+        Next
+        Vstavi("davek", "zg_meja,procent", 12000, 16)
+        Vstavi("davek", "zg_meja,procent", 24000, 26)
+        Vstavi("davek", "zg_meja,procent", 99999999, 50)
+        Vstavi("olajsave", "sifra,opis,tip,znesek,procent", "01", "Splošna olajšava", "S", 4000, 0)
+        Vstavi("dodatki", "sifra,naziv,na_dan,izracun", "P1", "Prehrana", 7.96, "1")
+        Vstavi("sifzaposleni", "oznaka,priimek,ime,aktiven,brutoura,strm,solajsava", "A1", "Novak", "Ana", 1, 10, "S1", "01")
+        Vstavi("sifzaposleni", "oznaka,priimek,ime,aktiven,brutoura,strm,solajsava", "B2", "Kos", "Bor", 1, 5, "S1", "01")
+        Vstavi("datumobr", "datumo,tip,opis,tocka,nacindoh,odtegljaji,pppm,mp,status", Datumo, "P", "PLAČA", 1, "L", "D", 160, 1200, " ")
+        ' Hours entered for the period: 160 hours in 20 days at 100 %.
+        For Each d As String In New String() {"A1", "B2"}
+            Vstavi("prometvp", "delavec,datumo,vp,ur,dni,procent,vrednost,neizplacano,status", d, Datumo, "R01", 160, 20, 100, 0, 0, " ")
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        WNDATA.ocnod.Close()
+        WNDATA.ocnwis.Close()
+        Try
+            Directory.Delete(dir, True)
+        Catch
+        End Try
+    End Sub
+
+    Private Shared Sub Vstavi(ByVal tabela As String, ByVal stolpci As String, ByVal ParamArray vrednosti() As Object)
+        WNDATA.INSERTDR(WNDATA.ocnod, tabela, stolpci.Split(","c), vrednosti)
+    End Sub
+
+    Private Shared Function Vrednost(ByVal sql As String, ByVal ParamArray par() As Object) As Decimal
+        Dim v As Decimal = 0
+        WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar(sql, par), v)
+        Return v
+    End Function
+
+    ''' <summary>Contribution or tax of an employee for the period, by code.</summary>
+    Private Shared Function Prometp(ByVal delavec As String, ByVal sifra As String) As Decimal
+        Return Vrednost("select vrednost from prometp where delavec=@delavec and datumo=@datumo and sifra=@sifra", delavec, Datumo, sifra)
+    End Function
+
+    ''' <summary>Rows of the movement tables for the period, as text, to compare states.</summary>
+    Private Shared Function Stanje() As String
+        Dim s As New System.Text.StringBuilder
+        For Each sql As String In New String() {
+            "select delavec,vp,ur,procent,vrednost,neizplacano,status from prometvp where datumo=@datumo order by delavec,vp",
+            "select delavec,sifra,vrednost from prometp where datumo=@datumo order by delavec,sifra",
+            "select delavec,sifra,vrednost,status from prometd where datumo=@datumo order by delavec,sifra",
+            "select delavec,znesek,placnik from odpp where datum=@datumo order by delavec"}
+            For Each r As DataRow In WNDATA.getdt(WNDATA.ocnod, WNDATA.Sqlpar(sql, Datumo)).Rows
+                s.AppendLine(String.Join(";", r.ItemArray.Select(Function(x) vbmir.Fnc(x).Trim)))
+            Next
+            s.AppendLine("--")
+        Next
+        Return s.ToString
+    End Function
+
+    ''' <summary>Runs act while every message box it shows is answered with OK / Yes.</summary>
+    Private Shared Sub Potrdi(ByVal act As Action)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+                                   If f.GetType.Name = "MessageBoxForm" Then
+                                       For Each b As Button In f.Controls.OfType(Of Button)()
+                                           If b.DialogResult = DialogResult.OK OrElse b.DialogResult = DialogResult.Yes Then b.PerformClick() : Exit For
+                                       Next
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Stop()
+            t.Dispose()
+        End Try
+    End Sub
+
+    ''' <summary>Opens OBRACUNI on the period and presses the calculate button (with the DOD top-up).</summary>
+    Private Shared Sub Obracunaj(ByVal frm As OBRACUNI)
+        frm.dodaj_dod.Checked = True
+        Potrdi(Sub() frm.GumbObracunaj.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub Calculation_gives_gross_contributions_tax_net_and_the_minimum_wage_top_up()
+        Using frm As New OBRACUNI
+            frm.Show()
+            Obracunaj(frm)
+        End Using
+        ' A1: 160 h x 10.00 = 1600.00; contributions 15.5 %, 6.36 % (employee) and 8.85 % (employer).
+        Assert.Equal(1600D, Vrednost("select sum(vrednost) from prometvp where delavec=@d and datumo=@datumo and status='O'", "A1", Datumo))
+        Assert.Equal(248D, Prometp("A1", "01"))
+        Assert.Equal(101.76D, Prometp("A1", "02"))
+        Assert.Equal(141.6D, Prometp("A1", "05"))
+        ' Tax: (1600 - 349.76 - 4000/12) = 916.91 lies in the first twelfth of the scale: 16 % = 146.71.
+        Assert.Equal(146.71D, Prometp("A1", "99"))
+        Assert.Equal(916.91D, Vrednost("select osnova from prometp where delavec=@d and datumo=@datumo and sifra='99'", "A1", Datumo))
+        ' Net = gross - employee contributions - tax.
+        Assert.Equal(1103.53D, 1600D - Prometp("A1", "01") - Prometp("A1", "02") - Prometp("A1", "99"))
+        ' Meal allowance: 20 days x 7.96.
+        Assert.Equal(159.2D, Vrednost("select vrednost from prometd where delavec=@d and datumo=@datumo and sifra='P1' and status='O'", "A1", Datumo))
+        ' B2 earns 800.00 for full hours and is topped up to the minimum wage 1200.00 with pay type DOD.
+        Assert.Equal(400D, Vrednost("select vrednost from prometvp where delavec=@d and datumo=@datumo and vp='DOD'", "B2", Datumo))
+        Assert.Equal(186D, Prometp("B2", "01"))
+        Assert.Equal(96.7D, Prometp("B2", "99"))
+    End Sub
+
+    <Fact>
+    Public Sub Storno_leaves_the_period_as_it_was_before_the_calculation()
+        Dim prej As String = Stanje()
+        Using frm As New OBRACUNI
+            frm.Show()
+            Obracunaj(frm)
+            Assert.NotEqual(prej, Stanje())
+            Potrdi(Sub() frm.DeleteItem.PerformClick())
+        End Using
+        Assert.Equal(prej, Stanje())
+    End Sub
+
+    <Fact>
+    Public Sub A_locked_period_refuses_a_second_calculation()
+        Using frm As New OBRACUNI
+            frm.Show()
+            Obracunaj(frm)
+            Dim prej As String = Stanje()
+            WNDATA.updateDR(WNDATA.ocnod, "prometvp", New String() {"ur"}, New Object() {80}, "where delavec='A1'")
+            frm.TABELABindingSource.Current("status") = "Z"
+            Obracunaj(frm)
+            Assert.Equal(prej.Replace("A1;R01;160", "A1;R01;80"), Stanje())
+        End Using
+    End Sub
+End Class
