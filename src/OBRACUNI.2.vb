@@ -19,7 +19,7 @@ Partial Public Class OBRACUNI
                     odg = MsgBox("Obračun je zaklenjen!", MsgBoxStyle.OkOnly, "Napaka")
                     Exit Sub
                 End If
-                sSQL = "Select * from prometp where datumo=" & ocnod.sqlDatevalue(TABELABindingSource.Current("datumo"))
+                sSQL = "Select * from prometp where datumo=" & sqlDatevalue(ocnod, TABELABindingSource.Current("datumo"))
                 ' This is only a warning. If rows for the date remain in prometp, the run has not
                 ' been reversed, but deletion still goes ahead once confirmed.
                 If Najdiv(ocnod, sSQL) Then odg = MsgBox("Obračun ni storniran!", MsgBoxStyle.OkOnly, "Opozorilo!")
@@ -29,28 +29,28 @@ Partial Public Class OBRACUNI
                     ' stay before the prometvp delete. Logging is skipped when ocnODlog is not
                     ' set.
                     If Not IsNothing(ocnODlog) Then
-                        dt = getdt(ocnod, "select * from prometvp  where datumo=" & ocnod.sqlDatevalue(TABELABindingSource.Current("datumo")))
+                        dt = getdt(ocnod, "select * from prometvp  where datumo=" & sqlDatevalue(ocnod, TABELABindingSource.Current("datumo")))
                         For Each dr In dt.Rows
                             Pisi_DBlog(ocnODlog, "PROMETVP", StatementType.Delete, dr, True)
                         Next
                     End If
-                    sSQL = "delete from prometvp where datumo=" & ocnod.sqlDatevalue(TABELABindingSource.Current("datumo"))
+                    sSQL = "delete from prometvp where datumo=" & sqlDatevalue(ocnod, TABELABindingSource.Current("datumo"))
                     CNexecute(ocnod, sSQL)
-                    sSQL = "delete from prometp where datumo=" & ocnod.sqlDatevalue(TABELABindingSource.Current("datumo"))
+                    sSQL = "delete from prometp where datumo=" & sqlDatevalue(ocnod, TABELABindingSource.Current("datumo"))
                     CNexecute(ocnod, sSQL)
-                    sSQL = "delete from prometo where datumo=" & ocnod.sqlDatevalue(TABELABindingSource.Current("datumo"))
+                    sSQL = "delete from prometo where datumo=" & sqlDatevalue(ocnod, TABELABindingSource.Current("datumo"))
                     CNexecute(ocnod, sSQL)
 
                     If Not IsNothing(ocnODlog) Then
-                        dtl = getdt(ocnod, "select * from prometd  where datumo=" & ocnod.sqlDatevalue(TABELABindingSource.Current("datumo")))
+                        dtl = getdt(ocnod, "select * from prometd  where datumo=" & sqlDatevalue(ocnod, TABELABindingSource.Current("datumo")))
                         For Each drl In dtl.Rows
                             Pisi_DBlog(ocnODlog, "PROMETD", StatementType.Delete, drl, True)
                         Next
                     End If
-                    sSQL = "delete from prometd where datumo=" & ocnod.sqlDatevalue(TABELABindingSource.Current("datumo"))
+                    sSQL = "delete from prometd where datumo=" & sqlDatevalue(ocnod, TABELABindingSource.Current("datumo"))
                     CNexecute(ocnod, sSQL)
                     ' ODPP keys the run on its column datum, not datumo.
-                    sSQL = "delete from ODPP where datum=" & ocnod.sqlDatevalue(TABELABindingSource.Current("datumo"))
+                    sSQL = "delete from ODPP where datum=" & sqlDatevalue(ocnod, TABELABindingSource.Current("datumo"))
                     CNexecute(ocnod, sSQL)
                     Setnormal()
                     Try
