@@ -140,7 +140,7 @@ Partial Public Class OBRACUNI
         Dim sqlt As String
 
         WNDATA.CNexecute(WNDATA.ocnod, WNDATA.Sqlpar(IZRACUNANI_DODATKI, rsdel("oznaka"), TABELABindingSource.Current("datumo")))
-        WNDATA.updateDR(WNDATA.ocnod, "prometd", New String() {"status"}, New Object() {"O"}, "where delavec=" & WNDATA.SqlStr(rsdel("oznaka"), True) & " and datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, TABELABindingSource.Current("datumo")))
+        WNDATA.CNexecute(WNDATA.ocnod, WNDATA.Sqlpar("update prometd set status='O' where delavec=@delavec and datumo=@datumo", rsdel("oznaka"), TABELABindingSource.Current("datumo")))
 
         sqlt = "Select sum(dni) from prometvp inner join vp on prometvp.vp=vp.sifra where delavec=@delavec and datumo=@datumo and vp.prehrana<>0"
         WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar(sqlt, rsdel("oznaka"), TABELABindingSource.Current("datumo")), dniprehrana)

@@ -107,8 +107,8 @@ Public Module WNDATA
         Return cmd
     End Function
 
-    ''' <summary>Executes a statement that returns no rows (UPDATE, DELETE, CREATE/DROP VIEW ...).</summary>
-    Public Sub CNexecute(ByVal cn As Object, ByVal sql As String)
+    ''' <summary>Executes a statement that returns no rows (UPDATE, DELETE, CREATE/DROP VIEW ...), from SQL text or a Sqlpar command.</summary>
+    Public Sub CNexecute(ByVal cn As Object, ByVal sql As Object)
         Izvedi(cn, Ukaz(cn, sql))
     End Sub
 

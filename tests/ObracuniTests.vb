@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 ''' <summary>
 ''' Payroll periods and the calculation (OBRACUNI) through the form's own buttons, on a temp copy
 ''' of the built OD.MDB with the code-list rows each test inserts: two employees, one pay type by
@@ -16,8 +15,8 @@ Public Class ObracuniTests
         For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB"))
             File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
         Next
-        WNDATA.ocnod = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "OD.MDB"))
-        WNDATA.ocnwis = New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "WISSIF.MDB"))
+        WNDATA.ocnod = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "OD.MDB"))
+        WNDATA.ocnwis = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "WISSIF.MDB"))
         WNDATA.ocnODlog = Nothing
 
         Vstavi("vp", "sifra,naziv,ure_proc,procent,sk_prisp,sk_za_doh,tip,pretmes,prehrana", "R01", "Redno delo", "U", 100, "01", "1001", "R", "N", 1)
@@ -89,7 +88,7 @@ Public Class ObracuniTests
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
                                    If f.GetType.Name = "MessageBoxForm" Then
                                        For Each b As Button In f.Controls.OfType(Of Button)()
-                                           If b.DialogResult = DialogResult.OK OrElse b.DialogResult = DialogResult.Yes Then b.PerformClick() : Exit For
+                                           If b.Text.Replace("&", "") = "OK" OrElse b.Text.Replace("&", "") = "Yes" Then b.PerformClick() : Exit For
                                        Next
                                    End If
                                Next
@@ -112,7 +111,7 @@ Public Class ObracuniTests
     <Fact>
     Public Sub Calculation_gives_gross_contributions_tax_net_and_the_minimum_wage_top_up()
         Using frm As New OBRACUNI
-            frm.Show()
+            Potrdi(Sub() frm.Show())
             Obracunaj(frm)
         End Using
         ' A1: 160 h x 10.00 = 1600.00; contributions 15.5 %, 6.36 % (employee) and 8.85 % (employer).
@@ -137,7 +136,7 @@ Public Class ObracuniTests
     Public Sub Storno_leaves_the_period_as_it_was_before_the_calculation()
         Dim prej As String = Stanje()
         Using frm As New OBRACUNI
-            frm.Show()
+            Potrdi(Sub() frm.Show())
             Obracunaj(frm)
             Assert.NotEqual(prej, Stanje())
             Potrdi(Sub() frm.DeleteItem.PerformClick())
@@ -148,7 +147,7 @@ Public Class ObracuniTests
     <Fact>
     Public Sub A_locked_period_refuses_a_second_calculation()
         Using frm As New OBRACUNI
-            frm.Show()
+            Potrdi(Sub() frm.Show())
             Obracunaj(frm)
             Dim prej As String = Stanje()
             WNDATA.updateDR(WNDATA.ocnod, "prometvp", New String() {"ur"}, New Object() {80}, "where delavec='A1'")
