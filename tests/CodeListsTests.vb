@@ -1,0 +1,297 @@
+''' <summary>
+''' The code-list forms (sif*, VprenosSIF, FrmSpremembaOznake) through their own handlers, on temp
+''' copies of OD.MDB and its change log. Message boxes the handlers ask are answered in turn.
+''' </summary>
+Public Class CodeListsTests
+    Implements IDisposable
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "codelists_" & Guid.NewGuid.ToString("N"))
+    Private vrsta As New Queue(Of String)
+    Private WithEvents ura As New Timer With {.Interval = 50}
+
+    Public Sub New()
+        Directory.CreateDirectory(dir)
+        For Each f In {"OD.MDB", "OD_log.mdb"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
+        Next
+        WNDATA.ocnod = Odpri("OD.MDB")
+        WNDATA.ocnODlog = Odpri("OD_log.mdb")
+        vbmir.M_nivo = "01"
+        ura.Start()
+    End Sub
+
+    Private Function Odpri(ime As String) As Object
+        Dim cn = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, ime))
+        cn.Open()
+        Return cn
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ura.Dispose()
+        WNDATA.ocnod.Close()
+        WNDATA.ocnODlog.Close()
+        Directory.Delete(dir, True)
+    End Sub
+
+    ''' <summary>Clicks the button with the next queued text on an open message box.</summary>
+    Private Sub ura_Tick(sender As Object, e As EventArgs) Handles ura.Tick
+        If vrsta.Count = 0 Then Exit Sub
+        For Each f As Form In Application.OpenForms
+            If f.GetType.Name = "MessageBoxForm" Then
+                For Each c As Control In f.Controls
+                    If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = vrsta.Peek Then
+                        vrsta.Dequeue()
+                        CType(c, Button).PerformClick()
+                        Exit Sub
+                    End If
+                Next
+            End If
+        Next
+    End Sub
+
+    Private Sub Odgovori(ParamArray gumbi() As String)
+        For Each g In gumbi
+            vrsta.Enqueue(g)
+        Next
+    End Sub
+
+    Private Shared Function Vrednost(cn As Object, sql As String) As Object
+        Dim v As Object = Nothing
+        WNDATA.Najdiv(cn, sql, v)
+        Return v
+    End Function
+
+    Private Shared Function Stevilo(sql As String) As Integer
+        Return CInt(Vrednost(WNDATA.ocnod, sql))
+    End Function
+
+    Private Shared Function Dnevnik(tabela As String, dogodek As String) As Integer
+        Return CInt(Vrednost(WNDATA.ocnODlog, "select count(*) from dblog where tabela='" & tabela & "' and dogodek='" & dogodek & "'"))
+    End Function
+
+    ''' <summary>A control or field of the form, by name (the designers' Friend fields).</summary>
+    Private Shared Function Clan(frm As Form, ime As String) As Object
+        Return frm.GetType.GetProperty(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase).GetValue(frm)
+    End Function
+
+    Private Shared Function Pokazi(ime As String, ParamArray args() As Object) As Form
+        Dim frm As Form = Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("CYTELIO." & ime, True), args)
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+
+    <Theory>
+    <InlineData("sifdodatki", "dodatki", "sifra", "T1", "naziv", "DODATKI")>
+    <InlineData("sifdohodnine", "doh", "sifra", "T1", "naziv", "doh")>
+    <InlineData("sifprispevki", "prisp", "sifra", "T1", "naziv", "PRISP")>
+    <InlineData("sifolajsave", "olajsave", "sifra", "T1", "opis", "olajsave")>
+    <InlineData("siflestvica", "davek", "zg_meja", "99999", "procent", "davek")>
+    <InlineData("sifminulo", "lestvica", "let", "77", "min_delo", "lestvica")>
+    <InlineData("sifrelacije", "relacije", "relacija", "T1", "opis", "Relacije")>
+    <InlineData("sifrazredi", "razredi", "razred", "T1", "opis", "Razredi")>
+    <InlineData("sifSPprisp", "zasprisp", "sifra", "T1", "naziv", "zasprisp")>
+    <InlineData("sifREK2prisp", "prisprek", "sifra", "T1", "naziv", "prisprek")>
+    <InlineData("sifosnvsebina", "sk_osnov", "vp", "T1", "sifra", "sk_osnov")>
+    <InlineData("sifskprisp", "sk_prisp", "sifra_p", "T1", "sifra", "sk_prisp")>
+    Public Sub Code_list_rows_added_changed_and_deleted_are_saved_with_the_change_log(forma As String, tabela As String, kljuc As String, sifra As String, polje As String, log As String)
+        Dim besedilo As Boolean = Not {"procent", "min_delo"}.Contains(polje)
+        Dim pogoj As String = " from " & tabela & " where " & kljuc & "=" & If(besedilo, "'" & sifra & "'", sifra)
+        ' One row there already: Mono's grid fails when the first row of an empty list is added.
+        WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {If(besedilo, "T0", "1")})
+        Using frm = Pokazi(forma)
+            ' ucTabela grids keep their own binding source and save themselves.
+            Dim o As Object = If(TypeOf Clan(frm, "DGtabela") Is ucTabela, Clan(frm, "DGtabela"), frm)
+            Dim bs As BindingSource = If(o Is frm, Clan(frm, "TABELABindingSource"), o.BS)
+            Dim drv As DataRowView = bs.AddNew()
+            drv(kljuc) = sifra
+            drv(polje) = If(besedilo, "Ab", "1")
+            drv.EndEdit()
+            o.sqlupdate()
+            Assert.Equal(1, Stevilo("select count(*)" & pogoj))
+            drv(polje) = If(besedilo, "Cd", "2")
+            drv.EndEdit()
+            o.sqlupdate()
+            Assert.Equal(If(besedilo, "Cd", "2"), CStr(Vrednost(WNDATA.ocnod, "select " & polje & pogoj)))
+            Assert.Equal(1, Dnevnik(log, "Update"))
+            ' The row delete takes is the first one: Mono's CancelEdit, which two forms call first, moves to it.
+            Dim grid As DataGridView = Clan(frm, "DGtabela")
+            grid.CurrentCell = grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+            Dim prva As String = bs.Current(kljuc).ToString
+            Odgovori("Yes")
+            CType(Clan(frm, "DeleteItem"), ToolStripButton).PerformClick()
+            Assert.Equal(0, Stevilo("select count(*) from " & tabela & " where " & kljuc & "='" & prva & "'"))
+            Assert.Equal(1, Stevilo("select count(*)" & pogoj))
+            Assert.Equal(1, Dnevnik(log, "Delete"))
+        End Using
+    End Sub
+
+    <Theory>
+    <InlineData("sifprispevki", "ToolStripButtonPonastavi", "Yes|OK", "prisp", "sifra", "select procent from prisp where sifra='02'", "15.5", "prisp")>
+    <InlineData("sifolajsave", "ToolStripButtonPaste", "OK", "olajsave", "sifra", "select znesek from olajsave where sifra='D6'", "1769.3", "olajsave")>
+    <InlineData("siflestvica", "ToolStripButtonPaste", "", "davek", "zg_meja", "select zg_meja from davek where procent=50", "99999999", "davek")>
+    <InlineData("siflestvica", "ToolStripButtonWord", "", "davek", "zg_meja", "select zg_meja from davek where procent=27", "15681.03", "")>
+    <InlineData("sifminulo", "ToolStripButtonPonastavi", "Yes", "lestvica", "let", "select min_delo from lestvica where let=30", "15", "lestvica")>
+    Public Sub Resets_replace_the_list_and_log_the_old_rows(forma As String, gumb As String, odgovor As String, tabela As String, kljuc As String, sql As String, pricakovano As String, log As String)
+        WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {If(kljuc = "sifra", "ZZ", "999")})
+        Using frm = Pokazi(forma)
+            If odgovor > "" Then Odgovori(odgovor.Split("|"c))
+            CType(Clan(frm, gumb), ToolStripButton).PerformClick()
+            Assert.Equal(Decimal.Parse(pricakovano, Globalization.CultureInfo.InvariantCulture), CDec(Vrednost(WNDATA.ocnod, sql)))
+            Assert.Equal(0, Stevilo("select count(*) from " & tabela & " where " & kljuc & If(kljuc = "sifra", "='ZZ'", "=999")))
+            Assert.Equal(Stevilo("select count(*) from " & tabela), CType(Clan(frm, "TABELABindingSource"), BindingSource).Count)
+            If log > "" Then Assert.Equal(1, Dnevnik(log, "Delete"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Daily_amounts_of_travel_relations_are_the_monthly_amount_over_the_days()
+        WNDATA.INSERTDR(WNDATA.ocnod, "relacije", {"relacija", "znesekmes"}, {"R1", 300})
+        WNDATA.INSERTDR(WNDATA.ocnod, "relacije", {"relacija", "znesekmes"}, {"R2", 100})
+        Using frm As New sifrelacije
+            frm.Show()
+            frm.mdni.Value = 30
+            Odgovori("Yes", "OK")
+            frm.ButtonIzracunajDnevno.PerformClick()
+            Assert.Equal(10D, CDec(Vrednost(WNDATA.ocnod, "select znesekdan from relacije where relacija='R1'")))
+            Assert.Equal(3.33D, CDec(Vrednost(WNDATA.ocnod, "select znesekdan from relacije where relacija='R2'")))
+            Assert.Equal(2, Dnevnik("Relacije", "Update"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Pay_grades_recalculate_from_grade_0_and_into_hourly_rates()
+        WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "faktor", "vrednost"}, {"0", 1, 1000})
+        WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "faktor", "vrednost"}, {"5", 1.25, 0})
+        Zaposleni("001", "razred", "5")
+        Zaposleni("002", "razred", "5", "aktiven", False)
+        Using frm As New sifrazredi
+            frm.Show()
+            Odgovori("Yes")
+            frm.Buttonpreracunrazredov.PerformClick()
+            Assert.Equal(1250D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from razredi where razred='5'")))
+            ' Four decimals without an STDEC grade: 1250 / 168 = 7.4405 (x 168 is not short of 1250).
+            frm.Mur.Text = "168"
+            Odgovori("Yes", "OK")
+            frm.Buttonpreracunurnih.PerformClick()
+            Assert.Equal(7.4405D, CDec(Vrednost(WNDATA.ocnod, "select brutoura from sifzaposleni where oznaka='001'")))
+            Assert.Equal(0D, vbmir.Fn(Vrednost(WNDATA.ocnod, "select brutoura from sifzaposleni where oznaka='002'")))
+            Assert.Equal(1, Dnevnik("sifzaposleni", "Update"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Toolbar_searches_filters_locks_and_opens_the_history()
+        For Each r In {({"A1", "Alfa"}), ({"B2", "Beta"}), ({"C3", "Gama"})}
+            WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, r)
+        Next
+        Using frm As New sifrazredi
+            frm.Show()
+            Dim bs = frm.TABELABindingSource
+            frm.iscitext.Text = "b"
+            frm.ToolStripButtonIsci.PerformClick()
+            Assert.Equal("B2", bs.Current("razred"))
+            frm.DGtabela.CurrentCell = frm.DGtabela(frm.dgcolopis.Index, 2)
+            frm.filtertext.Text = "am"
+            frm.FilterToolStripMenuItem.PerformClick()
+            Assert.Equal(1, bs.Count)
+            Assert.Contains("Filter", frm.Text)
+            frm.OdstraniFilterToolStripMenuItem.PerformClick()
+            Assert.Equal(3, bs.Count)
+            frm.Pisigumb.PerformClick()
+            Assert.True(frm.DGtabela.ReadOnly)
+            Assert.False(frm.AddNewItem.Enabled)
+            frm.Citajgumb.PerformClick()
+            Assert.False(frm.DGtabela.ReadOnly)
+            bs.Position = 0
+            bs.Current("opis") = "Alfa 2"
+            bs.EndEdit()
+            frm.sqlupdate()
+            frm.ToolStripButtonZgodovina.PerformClick()
+            Dim zg As sifzgodovinaTAB = Application.OpenForms.OfType(Of sifzgodovinaTAB).Single
+            Assert.Equal("Alfa", zg.Napolni().Rows(0)("opis"))
+            zg.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Rows_pasted_into_a_code_list_change_its_codes_and_add_new_ones()
+        WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, {"A1", "Alfa"})
+        Using frm As New sifrazredi
+            frm.Show()
+            frm.ToolStripButtonPaste.PerformClick()
+            Dim pr As VprenosSIF = Application.OpenForms.OfType(Of VprenosSIF).Single
+            pr.Vsebina.Text = "A1" & vbTab & "Prvi" & vbCrLf & "B2;Drugi;2;300" & vbCrLf
+            pr.Prenesi.PerformClick()
+            Assert.True(pr.IsDisposed)
+            Assert.Equal("Prvi", Vrednost(WNDATA.ocnod, "select opis from razredi where razred='A1'"))
+            Assert.Equal(300D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from razredi where razred='B2'")))
+            Assert.Equal(1, Dnevnik("Razredi", "Update"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Income_type_opens_its_REK2_contributions()
+        WNDATA.INSERTDR(WNDATA.ocnod, "doh", {"sifra", "naziv"}, {"D1", "Avtorski honorar"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prisprek", {"sd", "sifra"}, {"D1", "P1"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prisprek", {"sd", "sifra"}, {"D2", "P2"})
+        Using frm As New sifdohodnine
+            frm.Show()
+            frm.Buttonprispevki.PerformClick()
+            Using rek As sifREK2prisp = Application.OpenForms.OfType(Of sifREK2prisp).Single
+                Assert.Equal("P1", rek.DGtabela.BS.Cast(Of DataRowView).Single()("sifra"))
+            End Using
+        End Using
+    End Sub
+
+    Private Shared Sub Zaposleni(oznaka As String, ParamArray stolpci() As Object)
+        Dim cols As New List(Of String) From {"oznaka", "priimek", "ime", "aktiven"}
+        Dim vals As New List(Of Object) From {oznaka, "Novak", "Ana", True}
+        For i = 0 To stolpci.Length - 1 Step 2
+            If cols.Contains(stolpci(i)) Then vals(cols.IndexOf(stolpci(i))) = stolpci(i + 1) : Continue For
+            cols.Add(stolpci(i))
+            vals.Add(stolpci(i + 1))
+        Next
+        WNDATA.INSERTDR(WNDATA.ocnod, "sifzaposleni", cols.ToArray, vals.ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub Leave_left_from_last_year_is_carried_to_last_years_leave()
+        Zaposleni("001", "dopust", 160, "letnidopust", 160, "prisotnost", 8)
+        WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "naziv", "dopust"}, {"D01", "Dopust", True})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "datumo", "vp", "ur"}, {"001", New Date(Today.Year - 1, 5, 31), "D01", 24})
+        Using frm As New sifdopust
+            frm.Show()
+            frm.Leto.Value = Today.Year - 1
+            Assert.Equal(136D, CDec(frm.TABELABindingSource(0)("ostaneur")))
+            Odgovori("Yes")
+            frm.Prenos.PerformClick()
+            Assert.Equal(136D, CDec(Vrednost(WNDATA.ocnod, "select lanskidopust from sifzaposleni where oznaka='001'")))
+            Assert.Equal(296D, CDec(Vrednost(WNDATA.ocnod, "select dopust from sifzaposleni where oznaka='001'")))
+            Assert.False(frm.Prenos.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Changing_an_employee_code_moves_all_the_employees_rows()
+        Zaposleni("001")
+        Zaposleni("002")
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "vp", "ur"}, {"001", "R01", 8})
+        WNDATA.INSERTDR(WNDATA.ocnod, "vzdrzevani", {"delavec", "ime"}, {"001", "Jan"})
+        Dim frm As New FrmSpremembaOznake("001")
+        frm.Show()
+        frm.OznakaNova.Text = "009"
+        frm.Button1.PerformClick()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal(0, Stevilo("select count(*) from sifzaposleni where oznaka='001'"))
+        Assert.Equal(1, Stevilo("select count(*) from sifzaposleni where oznaka='009'"))
+        Assert.Equal(1, Stevilo("select count(*) from prometvp where delavec='009'"))
+        Assert.Equal(1, Stevilo("select count(*) from vzdrzevani where delavec='009'"))
+        ' A code already in use is refused and nothing moves.
+        frm = New FrmSpremembaOznake("002")
+        frm.Show()
+        frm.OznakaNova.Text = "009"
+        frm.Button1.PerformClick()
+        Assert.Equal(1, Stevilo("select count(*) from sifzaposleni where oznaka='002'"))
+    End Sub
+End Class
