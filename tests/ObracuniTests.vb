@@ -156,4 +156,40 @@ Public Class ObracuniTests
             Assert.Equal(prej.Replace("A1;R01;160", "A1;R01;80"), Stanje())
         End Using
     End Sub
+
+    <Fact>
+    Public Sub A_new_period_locks_the_earlier_ones()
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            frm.Gumbnovi.PerformClick()
+            Assert.Equal("Z", vbmir.Fnc(WNDATA.getdt(WNDATA.ocnod, WNDATA.Sqlpar("select status from datumobr where datumo=@datumo", Datumo)).Rows(0)(0)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Deleting_a_period_removes_its_entries_and_the_period()
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            Obracunaj(frm)
+            Potrdi(Sub() frm.ToolStripButtonBrisi.PerformClick())
+        End Using
+        Assert.Equal(String.Concat(Enumerable.Repeat("--" & Environment.NewLine, 4)), Stanje())
+        Assert.Equal(0D, Vrednost("select count(*) from datumobr where datumo=@datumo", Datumo))
+    End Sub
+
+    <Fact>
+    Public Sub Hours_entered_in_Vnosur_go_to_the_period_with_the_percentage_of_their_pay_type()
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            Using vnos As New Vnosur(frm.TABELABindingSource.Current, frm)
+                vnos.Show()
+                Assert.Equal(2, vnos.TABELABindingSource.Count)
+                Dim r As DataRowView = vnos.TABELABindingSource.AddNew()
+                r("delavec") = "A1" : r("vp") = "R01" : r("ur") = 8
+                r.EndEdit()
+                vnos.sqlupdate()
+            End Using
+        End Using
+        Assert.Equal(100D, Vrednost("select procent from prometvp where delavec='A1' and ur=8 and datumo=@datumo", Datumo))
+    End Sub
 End Class
