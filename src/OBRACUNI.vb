@@ -137,6 +137,7 @@ Partial Public Class OBRACUNI
             dsTABELA = getds(ocnod, sql, DAtabela, True, dsTABELA)
             DGtabela.AutoGenerateColumns = False
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
             DGtabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource
         Catch ex As Exception

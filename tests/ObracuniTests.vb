@@ -161,6 +161,7 @@ Public Class ObracuniTests
     Public Sub A_new_period_locks_the_earlier_ones()
         Using frm As New OBRACUNI
             Potrdi(Sub() frm.Show())
+            Assert.Equal(Datumo, frm.DGtabela.Rows(0).Cells("dgcoldatumo").Value)
             frm.Gumbnovi.PerformClick()
             Assert.Equal("Z", vbmir.Fnc(WNDATA.getdt(WNDATA.ocnod, WNDATA.Sqlpar("select status from datumobr where datumo=@datumo", Datumo)).Rows(0)(0)))
         End Using
