@@ -193,4 +193,21 @@ Public Class ObracuniTests
         End Using
         Assert.Equal(100D, Vrednost("select procent from prometvp where delavec='A1' and ur=8 and datumo=@datumo", Datumo))
     End Sub
+
+    <Fact>
+    Public Sub Hours_from_production_work_orders_are_added_to_the_period()
+        Dim wpc As Object = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "WPC.MDB"))
+        For Each dan As Integer In New Integer() {5, 6}
+            WNDATA.INSERTDR(wpc, "dnprooperacije", New String() {"delavec", "datum", "op", "nalog", "normaur"}, New Object() {"A1", New Date(2026, 1, dan), "R01", "N1", 8})
+        Next
+        wpc.Close()
+        OD.deldir = dir & Path.DirectorySeparatorChar
+        Dim prenos As New VprenosProure("Provider=Microsoft.Jet.OLEDB.4.0;Data source=WPC.MDB", Datumo, "PLAČA")
+        prenos.Show()
+        prenos.MASVP.Text = "R01"
+        Potrdi(Sub() prenos.Dodaj.PerformClick())
+        Assert.True(prenos.IsDisposed)
+        ' One row per operation, order and day: 8 hours, one day, the pay type's percentage.
+        Assert.Equal(2D, Vrednost("select count(*) from prometvp where delavec='A1' and datumo=@datumo and nalog='N1' and ur=8 and dni=1 and procent=100", Datumo))
+    End Sub
 End Class
