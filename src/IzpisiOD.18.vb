@@ -377,8 +377,8 @@ Partial Public Class IzpisiOD
     Private Sub ButtonPrispevki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrispevki.Click
         If Not Preveri_obracun(UCdateTemeljnicao) Then Exit Sub
         Dim tabela As String = If(prispevkisorazmerno.Checked, "strmprometp", "prometp")
-        Prikazi_seznam("RAZDELITEV PRISPEVKOV", Obdobje(UCdateTemeljnicao.Value), getdt(ocnod, "select nalog, " & tabela & ".sifra, max(naziv) as naziv, tip, sum(osnova) as osnova, sum(vrednost) as vrednost from " & tabela &
-            " left join prisp on " & tabela & ".sifra=prisp.sifra where " & tabela & ".tip<>'5' and datumo=" & sqlDatevalue(ocnod, UCdateTemeljnicao.Value) & " group by nalog, " & tabela & ".sifra, tip order by nalog, " & tabela & ".sifra"))
+        Prikazi_seznam("RAZDELITEV PRISPEVKOV", Obdobje(UCdateTemeljnicao.Value), getdt(ocnod, "select nalog, " & tabela & ".sifra, max(naziv) as naziv, " & tabela & ".tip, sum(osnova) as osnova, sum(vrednost) as vrednost from " & tabela &
+            " left join prisp on " & tabela & ".sifra=prisp.sifra where " & tabela & ".tip<>'5' and datumo=" & sqlDatevalue(ocnod, UCdateTemeljnicao.Value) & " group by nalog, " & tabela & ".sifra, " & tabela & ".tip order by nalog, " & tabela & ".sifra"))
     End Sub
 
     ''' <summary>Income of the year (Leto) per recipient for the annual income tax (Dohodnina tab).</summary>
