@@ -174,4 +174,16 @@ Public Class IzpisiODTests
         Assert.Equal({"2800;0.00;2400.00", "2810;0.00;212.40", "4700;2400.00;0.00", "4840;212.40;0.00"},
                      promet.Rows.Cast(Of DataRow).Select(Function(r) r("konto") & ";" & vbmir.Fn(r("debet")).ToString("0.00", Globalization.CultureInfo.InvariantCulture) & ";" & vbmir.Fn(r("kredit")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)).ToArray)
     End Sub
+
+    <Fact>
+    Public Sub Bankart_package_holds_the_nets_and_is_made_anew_on_yes()
+        Dim f As IzpisiOD = Odpri("TabBanke")
+        f.Stevilkapaketa.Text = "1"
+        Potrdi(Sub() f.Button2.PerformClick())
+        Potrdi(Sub() f.Button2.PerformClick())
+        Dim b As DataTable = WNDATA.getdt(WNDATA.ocnod, "select paket, datum, delavec, znesek from bankart order by delavec")
+        Assert.Equal({"001;A1;1003.53", "001;B2;578.43"}, b.Rows.Cast(Of DataRow).Select(Function(r) r("paket") & ";" & r("delavec") & ";" & vbmir.Fn(r("znesek")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)).ToArray)
+        Assert.Equal(Datumi, b.Rows(0)("datum"))
+        Assert.Equal("POR_bankart", Okno(Of Frmotisk)().Imeizpisa)
+    End Sub
 End Class
