@@ -123,28 +123,35 @@ Partial Public Class IzpisiOD
         Return vr
     End Function
 
-    ''' <summary>Payment order of an amount to an employee's account (net or material costs).</summary>
-    Private Sub Virman_delavcu(ByVal r As DataRow, ByVal znesek As Decimal, ByVal namen As String, ByVal vp5 As String, ByVal koda5 As String)
-        RS = GetVirmanDR(UCdateVirmani.Value, "")
+    ''' <summary>Payment order of an amount to a recipient's account (employee or creditor).</summary>
+    Private Sub Virman_prejemniku(ByVal naziv As String, ByVal naslov As String, ByVal kraj As String, ByVal racun As Object, ByVal namen As String, ByVal sklic As String,
+                                  ByVal vp5 As String, ByVal koda5 As String, ByVal delavec As Object, ByVal znesek As Decimal, Optional ByVal idepa As String = "")
+        RS = GetVirmanDR(UCdateVirmani.Value, idepa)
         RS("nacin") = "PL"
-        RS("dob1") = Strings.Left(vbmir.Fnc(r("priimek")) & " " & vbmir.Fnc(r("ime")), 25)
-        RS("dob2") = Strings.Left(vbmir.Fnc(r("ulica")), 30)
-        RS("dob3") = Strings.Left(vbmir.Fnc(r("posta")) & " " & vbmir.Fnc(r("kraj")), 30)
-        RS("zrdob") = vbmir.TrkfunOLD(r("tek_racun"))
-        RS("model2") = "99"
+        RS("dob1") = Strings.Left(naziv, 25)
+        RS("dob2") = Strings.Left(naslov, 30)
+        RS("dob3") = Strings.Left(kraj, 30)
+        RS("zrdob") = vbmir.TrkfunOLD(racun)
+        If sklic > " " Then
+            RS("model2") = "00"
+            RS("modcifra2") = Strings.Left(sklic, 30)
+        Else
+            RS("model2") = "99"
+        End If
         RS("namen1") = Strings.Left(namen & " " & Format(UCdateVirmano.Value, "MM/yyyy"), 50)
         RS("SIF1") = "A "
         RS("SIF2") = Mid(vp5, 2, 2)
         RS("SIF3") = Mid(vp5, 4, 2)
         If Jefield(RS.Table, "kodanamena") Then RS("kodanamena") = koda5
-        RS("stevdok") = vbmir.Fnc(r("delavec"))
+        RS("stevdok") = vbmir.Fnc(delavec)
         RS("saldo") = znesek
         INSERTDR(ocngk, "VIRMANI", RS)
     End Sub
 
     ''' <summary>
-    ''' Payment orders of a period (tab Priprava nalogov): nets and material costs to the employees'
-    ''' accounts, then the contributions and tax (sestavi_RS3sp) to the tax authority's accounts.
+    ''' Payment orders of a period (tab Priprava nalogov), as the settings (defvir, sifvnosnastavitev)
+    ''' say: nets and material costs to the employees' accounts, deductions to the creditors
+    ''' (odtegdel.prejemnik, reference stevilka), contributions and tax (sestavi_RS3sp).
     ''' </summary>
     Private Sub Pripravi_naloge()
         If Not Preveri_obracun(UCdateVirmano, UCdateVirmani) Then Exit Sub
@@ -154,22 +161,42 @@ Partial Public Class IzpisiOD
             Exit Sub
         End If
         Dim dv As DataRow = getDR(ocnod, "select * from defvir")
-        If IsNothing(dv) Then dv = getdt(ocnod, "select * from defvir", True).NewRow
+        If IsNothing(dv) Then
+            ' Without settings the defaults of the settings form hold.
+            dv = getdt(ocnod, "select * from defvir", True).NewRow
+            dv("naracune") = True : dv("zaprispevke") = True : dv("zaodtegljaje") = True
+        End If
+        Dim d As String = sqlDatevalue(ocnod, UCdateVirmano.Value)
         Dim omejitev As String = Pogoj_od_do("oznaka", ZapVirman0, ZapVirman1)
         SetHourglass()
-        For Each r As DataRow In Neto_po_delavcih(UCdateVirmano.Value, omejitev & Pogoj_od_do("banka", BankaVirmanod, BankaVirmando)).Rows
-            Dim neto As Decimal = vbmir.Round(vbmir.Fn(r("neto")) - vbmir.Fn(r("odtegljaji")), 2)
-            If ChkNeto.Checked AndAlso neto > 0 Then Virman_delavcu(r, neto, "Plača", vbmir.Fnc(dv("VPneto")), vbmir.Fnc(dv("KodaNeto")))
-            Dim materialni As Decimal = vbmir.Round(vbmir.Fn(r("materialni")), 2)
-            If ChkMaterialni.Checked AndAlso materialni > 0 Then Virman_delavcu(r, materialni, "Povračila stroškov", vbmir.Fnc(dv("VPmaterialni")), vbmir.Fnc(dv("Kodamaterialni")))
-        Next
-        Dim mzasebnik As String = ""
-        Najdiv(ocnod, "select oznaka from sifZaposleni where razmerje='Z'", mzasebnik)
-        ReDim par(3)
-        par(1) = "prometp.datumo=" & sqlDatevalue(ocnod, UCdateVirmano.Value)
-        If Checkomejitev.Checked Then par(1) = par(1) & omejitev.Replace("oznaka", "prometp.delavec")
-        par(3) = If(IsNothing(UCdateVirmanP.Value), UCdateVirmani.Value, UCdateVirmanP.Value)
-        sestavi_RS3sp(vbmir.Fnc(dv("VPprispevki")), mzasebnik, vbmir.Fnc(dv("kodaprispevki")))
+        If vbmir.Fnb(dv("naracune")) Then
+            For Each r As DataRow In Neto_po_delavcih(UCdateVirmano.Value, omejitev & Pogoj_od_do("banka", BankaVirmanod, BankaVirmando)).Rows
+                Dim ime As String = vbmir.Fnc(r("priimek")) & " " & vbmir.Fnc(r("ime"))
+                Dim kraj As String = vbmir.Fnc(r("posta")) & " " & vbmir.Fnc(r("kraj"))
+                Dim neto As Decimal = vbmir.Round(vbmir.Fn(r("neto")) - vbmir.Fn(r("odtegljaji")), 2)
+                If ChkNeto.Checked AndAlso neto > 0 Then Virman_prejemniku(ime, vbmir.Fnc(r("ulica")), kraj, r("tek_racun"), "Plača", "", vbmir.Fnc(dv("VPneto")), vbmir.Fnc(dv("KodaNeto")), r("delavec"), neto)
+                Dim materialni As Decimal = vbmir.Round(vbmir.Fn(r("materialni")), 2)
+                If ChkMaterialni.Checked AndAlso materialni > 0 Then Virman_prejemniku(ime, vbmir.Fnc(r("ulica")), kraj, r("tek_racun"), "Povračila stroškov", "", vbmir.Fnc(dv("VPmaterialni")), vbmir.Fnc(dv("Kodamaterialni")), r("delavec"), materialni)
+            Next
+        End If
+        If Not Checkomejitev.Checked Then omejitev = ""
+        If vbmir.Fnb(dv("zaodtegljaje")) Then
+            For Each o As DataRow In getdt(ocnod, "select prometo.delavec, prometo.vrednost, odtegdel.prejemnik, odtegdel.stevilka from prometo inner join odtegdel on prometo.kljucodteg=odtegdel.kljuc where prometo.datumo=" & d & omejitev.Replace("oznaka", "prometo.delavec")).Rows
+                Dim p As DataRow = getDR(ocnPART, Sqlpar("select * from partner where idepa=@idepa", vbmir.Fnc(o("prejemnik"))))
+                If Not IsNothing(p) AndAlso vbmir.Fn(o("vrednost")) > 0 Then
+                    Virman_prejemniku(vbmir.Fnc(p("naziv")), vbmir.Fnc(p("ulica")), vbmir.Fnc(p("posta")) & " " & vbmir.Fnc(p("kraj")), p("ziro"), "Odtegljaj " & vbmir.Fnc(o("delavec")), vbmir.Fnc(o("stevilka")),
+                                      vbmir.Fnc(dv("VPodtegljaji")), vbmir.Fnc(dv("kodaodtegljaji")), o("delavec"), vbmir.Round(vbmir.Fn(o("vrednost")), 2), vbmir.Fnc(o("prejemnik")))
+                End If
+            Next
+        End If
+        If vbmir.Fnb(dv("zaprispevke")) Then
+            Dim mzasebnik As String = ""
+            Najdiv(ocnod, "select oznaka from sifZaposleni where razmerje='Z'", mzasebnik)
+            ReDim par(3)
+            par(1) = "prometp.datumo=" & d & omejitev.Replace("oznaka", "prometp.delavec")
+            par(3) = If(IsNothing(UCdateVirmanP.Value), UCdateVirmani.Value, UCdateVirmanP.Value)
+            sestavi_RS3sp(vbmir.Fnc(dv("VPprispevki")), mzasebnik, vbmir.Fnc(dv("kodaprispevki")))
+        End If
         Setnormal()
         MsgBox("Plačilni nalogi so pripravljeni.", MsgBoxStyle.Information, "Priprava nalogov")
     End Sub

@@ -4,7 +4,7 @@ Imports System.Xml.Linq
 ''' Reports, payment orders and ledger posting (IzpisiOD) through the form's own buttons, on temp
 ''' copies of the built databases holding one calculated period (January 2026): A1 earns 1600.00,
 ''' B2 800.00; employee contributions 01/02 (tip 1), employer 05 (tip 2), tax 99 (tip 5); a
-''' deduction of 100.00 from A1 and a meal allowance of 50.00 to B2.
+''' deduction of 100.00 from A1 for creditor K1 and a meal allowance of 50.00 to B2.
 ''' </summary>
 Public Class IzpisiODTests
     Implements IDisposable
@@ -36,7 +36,7 @@ Public Class IzpisiODTests
         Vstavi("prisp", "sifra,naziv,tip,ziro,model,sklic", "02", "ZZ delavec", "1", "SI56 0110 0100 0017 191", "19", "45004")
         Vstavi("prisp", "sifra,naziv,tip,ziro,model,sklic", "05", "PIZ delodajalec", "2", "SI56 0110 0100 0016 900", "19", "44008")
         Vstavi("prisp", "sifra,naziv,tip,ziro,model,sklic", "99", "Akontacija dohodnine", "5", "SI56 0110 0100 0015 900", "19", "40002")
-        Vstavi("defvir", "VPneto,KodaNeto,VPprispevki,kodaprispevki,VPmaterialni,Kodamaterialni", "A1001", "SALA", "A2011", "TAXS", "A1003", "OTHR")
+        Vstavi("defvir", "VPneto,KodaNeto,VPprispevki,kodaprispevki,VPmaterialni,Kodamaterialni,VPodtegljaji,kodaodtegljaji,naracune,zaprispevke,zaodtegljaje", "A1001", "SALA", "A2011", "TAXS", "A1003", "OTHR", "A1009", "LOAN", 1, 1, 1)
         ' delavec, gross, employee contributions 01 and 02, employer 05, tax base and tax
         For Each d As Object() In {New Object() {"A1", 1600D, 248D, 101.76D, 141.6D, 916.91D, 146.71D},
                                    New Object() {"B2", 800D, 124D, 50.88D, 70.8D, 291.79D, 46.69D}}
@@ -47,7 +47,9 @@ Public Class IzpisiODTests
             Vstavi("prometp", "delavec,datumo,nalog,sifra,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "05", d(4), "2", "O", "P", "01")
             Vstavi("prometp", "delavec,datumo,nalog,sifra,osnova,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "99", d(5), d(6), "5", "O", "P", "01")
         Next
-        Vstavi("prometo", "delavec,datumo,sifra,vrednost", "A1", Datumo, "K1", 100D)
+        WNDATA.INSERTDR(WNDATA.ocnPART, "partner", {"idepa", "naziv", "ulica", "posta", "kraj", "ziro"}, {"K1", "Kreditor d.o.o.", "Trg 3", "3000", "Celje", "SI56 0510 0801 0486 080"})
+        Vstavi("odtegdel", "delavec,sifra,prejemnik,stevilka", "A1", "K1", "K1", "2026-7")
+        Vstavi("prometo", "delavec,datumo,sifra,vrednost,kljucodteg", "A1", Datumo, "K1", 100D, 1)
         Vstavi("prometd", "delavec,datumo,sifra,vrednost,status,nalog", "B2", Datumo, "P1", 50D, "O", "S1")
     End Sub
 
@@ -144,18 +146,19 @@ Public Class IzpisiODTests
     End Sub
 
     <Fact>
-    Public Sub Payment_orders_pay_nets_less_deductions_allowances_and_contributions_by_reference()
+    Public Sub Payment_orders_pay_nets_allowances_deductions_and_contributions_by_reference()
         Dim f As IzpisiOD = Odpri("TabPagePriprava")
         Potrdi(Sub() f.GumbVredu.PerformClick())
         Dim v As DataTable = WNDATA.getdt(WNDATA.ocngk, "select dob1, zrdob, modcifra2, namen1, kodanamena, saldo, datum from virmani order by kljuc")
         Dim vrstice = v.Rows.Cast(Of DataRow).Select(Function(r) vbmir.Fnc(r("dob1")) & ";" & vbmir.Fnc(r("kodanamena")) & ";" & vbmir.Fn(r("saldo")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)).OrderBy(Function(s) s, StringComparer.Ordinal).ToArray
         ' A1: 1103.53 - 100.00 deduction; B2: net 578.43 and the allowance 50.00;
-        ' contributions grouped by reference: 44008 (01 + 05), 45004 (02), 40002 (tax).
-        Assert.Equal({"Kos Bor;OTHR;50.00", "Kos Bor;SALA;578.43", "Novak Ana;SALA;1003.53",
+        ' the deduction to the creditor; contributions grouped by reference: 44008 (01 + 05), 45004 (02), 40002 (tax).
+        Assert.Equal({"Kos Bor;OTHR;50.00", "Kos Bor;SALA;578.43", "Kreditor d.o.o.;LOAN;100.00", "Novak Ana;SALA;1003.53",
                       "Plačilo prispevkov;TAXS;152.64", "Plačilo prispevkov;TAXS;193.40", "Plačilo prispevkov;TAXS;584.40"}, vrstice)
         Assert.Equal("0201 0001 2345 641", v.Rows(0)("zrdob"))
         Assert.Equal(Datumi, v.Rows(0)("datum"))
         Assert.Equal(1, v.Select("modcifra2='12345678-40002' and namen1='Akontacija dohodnine'").Length)
+        Assert.Equal(1, v.Select("modcifra2='2026-7' and zrdob='0510 0801 0486 080'").Length)
     End Sub
 
     <Fact>
