@@ -50,7 +50,7 @@ Public Class sifprispevki
         tab1.Columns.Add("opis")
         tab1.Rows.Add("D", "D-Da ben.doba")
         tab1.Rows.Add("N", "N-Ne ben.doba")
-        Dim BenColumn As DataGridViewComboBoxColumn = CType(DGtabela.Columns("dgcolben"), DataGridViewComboBoxColumn)
+        Dim BenColumn As DataGridViewComboBoxColumn = CType(DGtabela.Columns("dgcolBen"), DataGridViewComboBoxColumn)
         BenColumn.DataSource = tab1
         BenColumn.ValueMember = tab1.Columns(0).ColumnName
         BenColumn.DisplayMember = tab1.Columns(1).ColumnName
@@ -60,6 +60,7 @@ Public Class sifprispevki
             dsTABELA = WNDATA.getds(ocnod, Selstring, DAtabela, True, dsTABELA)
             DGtabela.AutoGenerateColumns = False
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
             DGtabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource
 
