@@ -74,11 +74,14 @@ Public Class DGcombo
         End Set
     End Property
 
-    ''' <summary>Sets the code and shows its name.</summary>
+    ''' <summary>Sets the code, shows its name and writes it to the bound field at once.</summary>
     <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
     Public WriteOnly Property SetText As String
         Set(value As String)
             Text = value
+            For Each b As Binding In DataBindings
+                b.WriteValue()
+            Next
         End Set
     End Property
 

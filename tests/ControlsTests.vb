@@ -47,18 +47,24 @@ Public Class ControlsTests
     End Function
 
     <Fact>
-    Public Sub DGcombo_shows_the_name_found_by_SQLvalid()
+    Public Sub DGcombo_shows_the_name_found_by_SQLvalid_and_writes_the_bound_field()
         Dim pot = Baza()
         Dim c = Zaposleni()
         Dim f = Obrazec(c, New TextBox)
+        Dim dt As New DataTable
+        dt.Columns.Add("delavec")
+        dt.Rows.Add(DBNull.Value)
         Try
+            WNDATA.Bind(c, New BindingSource(dt, ""), "delavec")
             Dim potrjeno As Integer = 0
             AddHandler c.Validated, Sub() potrjeno += 1
             Assert.True(Vnesi(c, "002"))
             Assert.Equal("Kranjc Ana", c.lbltext)
             Assert.Equal(1, potrjeno)
+            Assert.Equal("002", dt.Rows(0)("delavec"))
             c.SetText = "001"
             Assert.Equal("Novak Janez", c.lbltext)
+            Assert.Equal("001", dt.Rows(0)("delavec"))
         Finally
             f.Dispose()
             Zapri(pot)
