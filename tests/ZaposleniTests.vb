@@ -1,0 +1,380 @@
+''' <summary>
+''' Employees: the list (sifzaposleni), the card (Vkadri), the split by cost centre (sifdelstrm) and
+''' the forms opened from them, through their own handlers on temp copies of the databases.
+''' Message boxes are answered in turn (else OK/Yes) and their texts kept; modal forms get the
+''' queued action for their type.
+''' </summary>
+Public Class ZaposleniTests
+    Implements IDisposable
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "zaposleni_" & Guid.NewGuid.ToString("N"))
+    Private odgovori As New Queue(Of String)
+    Private sporocila As New List(Of String)
+    Private dialogi As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
+    Private izpisi As New List(Of Frmotisk)
+    Private WithEvents ura As New Timer With {.Interval = 50}
+
+    Public Sub New()
+        Directory.CreateDirectory(dir)
+        For Each f In {"OD.MDB", "OD_log.mdb", "PARTNER.MDB", "WISSIF.MDB"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
+        Next
+        WNDATA.ocnod = Odpri("OD.MDB")
+        WNDATA.ocnODlog = Odpri("OD_log.mdb")
+        WNDATA.ocnPART = Odpri("PARTNER.MDB")
+        WNDATA.ocnwis = Odpri("WISSIF.MDB")
+        vbmir.M_nivo = "01"
+        INIAccess.iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
+        ura.Start()
+    End Sub
+
+    Private Function Odpri(ime As String) As Object
+        Dim cn = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, ime))
+        cn.Open()
+        Return cn
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ura.Dispose()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+        For Each cn In {WNDATA.ocnod, WNDATA.ocnODlog, WNDATA.ocnPART, WNDATA.ocnwis}
+            cn.Close()
+        Next
+        Directory.Delete(dir, True)
+    End Sub
+
+    Private Sub ura_Tick(sender As Object, e As EventArgs) Handles ura.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If TypeOf f Is Frmotisk AndAlso Not izpisi.Contains(f) Then izpisi.Add(f)
+            If f.GetType.Name = "MessageBoxForm" Then
+                Dim besedilo As String = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+                Dim gumbi = f.Controls.OfType(Of Button).ToList
+                Dim izbran = gumbi.FirstOrDefault(Function(b) odgovori.Count > 0 AndAlso b.Text.Replace("&", "") = odgovori.Peek)
+                If izbran Is Nothing Then izbran = gumbi.FirstOrDefault(Function(b) b.Text.Replace("&", "") = "OK" OrElse b.Text.Replace("&", "") = "Yes")
+                If izbran IsNot Nothing AndAlso izbran.Visible Then
+                    If odgovori.Count > 0 AndAlso izbran.Text.Replace("&", "") = odgovori.Peek Then odgovori.Dequeue()
+                    sporocila.Add(besedilo)
+                    izbran.PerformClick()
+                End If
+                Exit Sub
+            ElseIf dialogi.Count > 0 AndAlso f.GetType.Name = dialogi.Peek.Key AndAlso f.Modal AndAlso f.Visible Then
+                ura.Stop()
+                Dim d = dialogi.Dequeue
+                d.Value.Invoke(f)
+                ura.Start()
+                Exit Sub
+            End If
+        Next
+    End Sub
+
+    Private Shared Function Vrednost(cn As Object, sql As String) As Object
+        Dim v As Object = Nothing
+        WNDATA.Najdiv(cn, sql, v)
+        Return v
+    End Function
+
+    Private Shared Function Stevilo(sql As String) As Integer
+        Return CInt(Vrednost(WNDATA.ocnod, sql))
+    End Function
+
+    ''' <summary>A private handler or member of the form, called by name.</summary>
+    Private Shared Function Klic(obj As Object, ime As String, ParamArray args() As Object) As Object
+        Return obj.GetType.GetMethod(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).Invoke(obj, args)
+    End Function
+
+    ''' <summary>Types the value into the control and writes it through its bindings, as leaving it does.</summary>
+    Private Shared Sub Vpisi(ctl As Control, v As Object)
+        If TypeOf v Is String Then ctl.Text = v Else CallByName(ctl, "Value", CallType.Let, v)
+        For Each b As Binding In ctl.DataBindings
+            b.WriteValue()
+        Next
+    End Sub
+
+    Private Shared Function Odprt(Of T As Form)() As T
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T).LastOrDefault
+    End Function
+
+    Private Shared Sub Zaposleni(oznaka As String, ParamArray stolpci() As Object)
+        Dim cols As New List(Of String) From {"oznaka", "priimek", "ime", "razmerje", "aktiven"}
+        Dim vals As New List(Of Object) From {oznaka, "Novak", "Ana", "D", True}
+        For i = 0 To stolpci.Length - 1 Step 2
+            Dim k = cols.IndexOf(stolpci(i))
+            If k >= 0 Then vals(k) = stolpci(i + 1) Else cols.Add(stolpci(i)) : vals.Add(stolpci(i + 1))
+        Next
+        WNDATA.INSERTDR(WNDATA.ocnod, "sifzaposleni", cols.ToArray, vals.ToArray)
+    End Sub
+
+    Private Shared Function Seznam() As sifzaposleni
+        Dim frm As New sifzaposleni
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    <Fact>
+    Public Sub List_filters_by_status_and_code_range_and_finds_an_employee()
+        Zaposleni("001")
+        Zaposleni("002", "razmerje", "P")
+        Zaposleni("003", "razmerje", "N", "aktiven", False)
+        Using frm = Seznam()
+            Assert.Equal(2, frm.TABELABindingSource.Count)
+            frm.CheckBoxN.Checked = True
+            Klic(frm, "CheckBoxD_Click", frm.CheckBoxN, EventArgs.Empty)
+            Assert.Equal(3, frm.TABELABindingSource.Count)
+            frm.Zap0.Text = "002"
+            Klic(frm, "Zap0_Validated", frm.Zap0, EventArgs.Empty)
+            Assert.Equal(2, frm.TABELABindingSource.Count)
+            frm.iscitext.Text = "003"
+            frm.ToolStripButtonIsci.PerformClick()
+            Assert.Equal("003", frm.TABELABindingSource.Current("oznaka"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_new_employee_is_saved_from_the_card_after_its_checks()
+        Using frm = Seznam()
+            frm.ToolNovvnos.PerformClick()
+            Dim k = Odprt(Of Vkadri)()
+            Vpisi(k.oznaka, "010")
+            Vpisi(k.priimek, "Kos")
+            Vpisi(k.ime, "Janez")
+            Vpisi(k.razmerje, "D")
+            ' Without an account number the card refuses to save.
+            k.Gumb_posodobi.Enabled = True
+            k.Gumb_posodobi.PerformClick()
+            Assert.Contains(sporocila, Function(s) s.Contains("TRK"))
+            Assert.Equal(0, Stevilo("select count(*) from sifzaposleni where oznaka='010'"))
+            Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
+            Vpisi(k.prihod, New Date(2020, 1, 1))
+            k.Gumb_posodobi.Enabled = True
+            k.Gumb_posodobi.PerformClick()
+            Assert.Equal("Kos", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='010'"))
+            ' A fixed-term contract from 12.4.2013 without the 5-times contribution mark is pointed out.
+            Assert.Contains(sporocila, Function(s) s.Contains("5 kratno"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub The_card_refuses_a_bad_EMSO()
+        Zaposleni("001")
+        Using k As New Vkadri("001")
+            k.Show()
+            k.emso.Text = "01019905000001"
+            Dim e As New System.ComponentModel.CancelEventArgs
+            Klic(k, "emso_Validating", k.emso, e)
+            Assert.True(e.Cancel)
+            k.emso.Text = "0101990500000"
+            Klic(k, "emso_Validated", k.emso, EventArgs.Empty)
+            Assert.Contains(sporocila, Function(s) s.StartsWith("NAPAČNA KONTROLNA ŠTEVILKA"))
+            sporocila.Clear()
+            k.emso.Text = "0101990500003"
+            Klic(k, "emso_Validated", k.emso, EventArgs.Empty)
+            Assert.Empty(sporocila)
+        End Using
+    End Sub
+    <Fact>
+    Public Sub A_change_on_the_card_is_saved_logged_and_shown_in_the_history()
+        Zaposleni("001")
+        Using frm = Seznam()
+            frm.ToolStripVnos.PerformClick()
+            Dim k = Odprt(Of Vkadri)()
+            Vpisi(k.priimek, "Horvat")
+            Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
+            Vpisi(k.prihod, New Date(2010, 1, 1))
+            k.Gumb_posodobi.Enabled = True
+            k.Gumb_posodobi.PerformClick()
+            Assert.Equal("Horvat", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='001'"))
+            frm.ToolStripButtonZgodovina.PerformClick()
+            Dim z = Odprt(Of sifzgodovinaTAB)().Napolni
+            Assert.Equal("Novak", z.Rows(0)("priimek"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub The_card_keeps_workplaces_funding_shares_and_opens_the_code_lists()
+        Zaposleni("001", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
+        Using k As New Vkadri("001")
+            k.Show()
+            k.TabControl1.SelectedIndex = 4
+            Application.DoEvents()
+            Assert.Equal(100D, k.dmdelez.Value)
+            Vpisi(k.DMdelmesto, "DM1")
+            k.DMGumbShrani.Enabled = True
+            k.DMGumbShrani.PerformClick()
+            Assert.Equal(1, Stevilo("select count(*) from deldelmesto where delavec='001' and delmesto='DM1' and delez=100"))
+            k.FP1.Value = 60
+            k.FP2.Value = 40
+            Klic(k, "FP1_Validated", k.FP1, EventArgs.Empty)
+            Assert.Equal(60D, CDec(Vrednost(WNDATA.ocnod, "select f01 from financerji where oznaka='001'")))
+            Assert.True(k.fINTEST)
+            For Each g In {"Buttoniscipart_Click", "Buttonisciobcine_Click", "Buttoniscidrzave_Click", "Buttoniscidavcne_Click", "Buttoniscistrm_Click", "ButtonRazredi_Click", "ButtonisciPoste_Click", "Buttonrel_Click"}
+                Klic(k, g, Nothing, EventArgs.Empty)
+            Next
+            Application.DoEvents()
+            For Each t In {GetType(sifpartner), GetType(sifobcine), GetType(sifdrzave), GetType(sifdavcne), GetType(Sifstrm), GetType(sifrazredi), GetType(sifposta), GetType(sifrelacije)}
+                Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) f.GetType Is t)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Allowances_and_deductions_are_those_of_the_chosen_employee()
+        Zaposleni("001")
+        Zaposleni("002")
+        For Each z In {"001", "002"}
+            WNDATA.INSERTDR(WNDATA.ocnod, "delproc", {"delavec", "vp"}, {z, "D10"})
+            WNDATA.INSERTDR(WNDATA.ocnod, "odtegdel", {"delavec", "sifra"}, {z, "O1"})
+        Next
+        ' Each list shows the employee's one row; a row added there is his.
+        Dim dodaj = Sub(f As sifTabela, stolpec As String, vrednost As String)
+                        Assert.Equal(1, f.TABELABindingSource.Count)
+                        f.AddNewItem.PerformClick()
+                        f.TABELABindingSource.Current(stolpec) = vrednost
+                        f.Close()
+                    End Sub
+        Using frm = Seznam()
+            frm.TABELABindingSource.Position = frm.TABELABindingSource.Find("oznaka", "001")
+            frm.ButtonStimulacije.PerformClick()
+            dodaj(Odprt(Of sifdelproc)(), "vp", "D20")
+            frm.Gumbodtegdel.PerformClick()
+            dodaj(Odprt(Of sifodtegdel)(), "sifra", "O2")
+        End Using
+        Assert.Equal(1, Stevilo("select count(*) from delproc where delavec='001' and vp='D20'"))
+        Assert.Equal(1, Stevilo("select count(*) from odtegdel where delavec='001' and sifra='O2'"))
+    End Sub
+
+    <Fact>
+    Public Sub Registration_periods_refuse_an_overlapping_period()
+        Zaposleni("001")
+        WNDATA.INSERTDR(WNDATA.ocnod, "prijave", {"id", "delavec", "prijava", "odjava"}, {5, "001", New Date(2024, 1, 1), New Date(2024, 6, 30)})
+        Using p As New sifprijave("001")
+            p.Show()
+            p.DGtabela.BS.AddNew()
+            p.DGtabela.BS.Position = p.DGtabela.BS.Count - 1
+            p.DGtabela.BS.Current("prijava") = New Date(2024, 3, 1)
+            Dim e As New DataGridViewCellCancelEventArgs(0, p.DGtabela.BS.Position)
+            Klic(p, "DGtabela_DGROWValidating", p.DGtabela, e)
+            Assert.True(e.Cancel)
+            Assert.Contains("Obdobje je že zajeto!", sporocila)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Letters_are_made_for_the_listed_employees()
+        Zaposleni("001", "ulica", "Glavna 1")
+        Zaposleni("002", "razmerje", "N", "aktiven", False)
+        Using frm = Seznam()
+            frm.ToolStripButtonkuverta.PerformClick()
+            Dim d = Odprt(Of sifDopisi)()
+            Assert.Equal(1, d.DGtabela.Rows.Count)
+            d.Predloga.Text = "Spoštovani [Naziv], [Ulica]"
+            d.ButtonPripravi.PerformClick()
+            Assert.Equal("Spoštovani Novak Ana, Glavna 1" & vbFormFeed, File.ReadAllText(d.Datoteka))
+            File.Delete(d.Datoteka)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Change_of_code_leaves_the_list_on_the_employee()
+        Zaposleni("001")
+        Zaposleni("002")
+        dialogi.Enqueue(New KeyValuePair(Of String, Action(Of Form))("FrmSpremembaOznake", Sub(f)
+                                                                                              CType(f, FrmSpremembaOznake).OznakaNova.Text = "009"
+                                                                                              CType(f, FrmSpremembaOznake).Button1.PerformClick()
+                                                                                          End Sub))
+        Using frm = Seznam()
+            frm.TABELABindingSource.Position = frm.TABELABindingSource.Find("oznaka", "001")
+            frm.ToolStripButtonSprmeniSifro.PerformClick()
+            Assert.Equal("009", frm.TABELABindingSource.Current("oznaka"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Leavers_are_marked_inactive_and_only_employees_without_entries_are_deleted()
+        Zaposleni("001", "odhod", New Date(2024, 5, 31))
+        Zaposleni("002")
+        Zaposleni("003")
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "vp"}, {"002", "R01"})
+        Using frm = Seznam()
+            frm.ToolStripButtonOznaciNeaktivne.PerformClick()
+            Assert.Equal("N", Vrednost(WNDATA.ocnod, "select razmerje from sifzaposleni where oznaka='001'"))
+            Assert.Equal(2, frm.TABELABindingSource.Count)
+            frm.TABELABindingSource.Position = frm.TABELABindingSource.Find("oznaka", "002")
+            frm.DeleteItem.PerformClick()
+            frm.TABELABindingSource.Position = frm.TABELABindingSource.Find("oznaka", "003")
+            frm.DeleteItem.PerformClick()
+        End Using
+        Assert.Equal(1, Stevilo("select count(*) from sifzaposleni where oznaka='002'"))
+        Assert.Equal(0, Stevilo("select count(*) from sifzaposleni where oznaka='003'"))
+        Assert.Equal(1, CInt(Vrednost(WNDATA.ocnODlog, "select count(*) from dblog where tabela='sifzaposleni' and dogodek='Delete'")))
+    End Sub
+
+    <Fact>
+    Public Sub The_list_and_the_evidence_list_are_printed_with_the_lists_filter()
+        Zaposleni("001")
+        Zaposleni("002", "priimek", "Zupan")
+        For Each z In {"001", "002"}
+            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "datumo", "vp", "ur", "status"}, {z, New Date(2024, 1, 31), "R01", 8, "O"})
+        Next
+        Using frm = Seznam()
+            frm.Zap0.Text = "002"
+            frm.ToolStripButtonizpis.PerformClick()
+            frm.ToolStripButtonizpis2.PerformClick()
+            Application.DoEvents()
+        End Using
+        Assert.Equal({"POR_zaposleni", "POR_evidencazap"}, izpisi.Select(Function(r) r.Imeizpisa))
+        For Each r In izpisi
+            Assert.Equal({"Zupan"}, r.Podatki.Cast(Of DataRowView).Select(Function(v) CStr(v("priimek"))))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Employees_come_over_from_the_linked_company_with_deductions_and_dependants()
+        File.Copy(Path.Combine(dir, "OD.MDB"), Path.Combine(dir, "ODP.MDB"))
+        Dim cnp As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "ODP.MDB")
+        Dim ocnp = OleDb.Nov("OleDbConnection", cnp)
+        WNDATA.INSERTDR(ocnp, "sifzaposleni", {"oznaka", "priimek", "ime", "razmerje", "prihod"}, {"050", "Zupan", "Eva", "D", New Date(2015, 3, 1)})
+        WNDATA.INSERTDR(ocnp, "odtegdel", {"delavec", "sifra", "aktiven"}, {"050", "O1", "D"})
+        WNDATA.INSERTDR(ocnp, "vzdrzevani", {"delavec", "ime"}, {"050", "Tim"})
+        INIAccess.INIF = Path.Combine(dir, "OD.INI")
+        OD.M_Se = "FIRMA1"
+        INIAccess.INIWrite(INIAccess.INIF, "FIRMA1", "odp", cnp)
+        dialogi.Enqueue(New KeyValuePair(Of String, Action(Of Form))("VprenosPovezani", Sub(f)
+                                                                                           Dim v As VprenosPovezani = f
+                                                                                           v.Vstop.Value = New Date(2025, 1, 1)
+                                                                                           v.Button1.PerformClick()
+                                                                                       End Sub))
+        Using frm = Seznam()
+            frm.ToolStripButtonPovezani.PerformClick()
+            Assert.Equal(1, frm.TABELABindingSource.Find("oznaka", "050") + 1 - frm.TABELABindingSource.Find("oznaka", "050"))
+        End Using
+        Assert.Equal(9, CInt(Vrednost(WNDATA.ocnod, "select ddizven_podjetja_let from sifzaposleni where oznaka='050'")))
+        Assert.Equal(1, Stevilo("select count(*) from odtegdel where delavec='050'"))
+        Assert.Equal(1, Stevilo("select count(*) from vzdrzevani where delavec='050'"))
+    End Sub
+
+    <Fact>
+    Public Sub The_periods_entries_are_split_by_the_cost_centre_shares()
+        Zaposleni("001")
+        Zaposleni("002")
+        WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S1", 60})
+        WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S2", 40})
+        Dim mesec As New Date(2024, 1, 31)
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "datumo", "vp", "vrednost", "nalog", "status"}, {"001", mesec, "R01", 1000.01D, "S9", "O"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "datumo", "vp", "vrednost", "nalog", "status"}, {"002", mesec, "R01", 500D, "S9", "O"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometp", {"delavec", "datumo", "sifra", "vrednost"}, {"001", mesec, "01", 100D})
+        Using frm As New sifdelstrm(mesec)
+            frm.Show()
+            frm.CheckDelitevPlacil.Checked = True
+            frm.Buttonpripravi.PerformClick()
+            frm.Buttonpripravi.PerformClick()
+        End Using
+        Assert.Equal(600.01D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from strmprometvp where delavec='001' and nalog='S1'")))
+        Assert.Equal(400D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from strmprometvp where delavec='001' and nalog='S2'")))
+        Assert.Equal(500D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from strmprometvp where delavec='002' and nalog='S9'")))
+        Assert.Equal(40D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from strmprometp where nalog='S2'")))
+        Assert.Equal(3, Stevilo("select count(*) from strmprometvp"))
+    End Sub
+End Class
