@@ -529,6 +529,7 @@ Public Module WNDATA
         If b IsNot Nothing Then ctl.DataBindings.Remove(b)
         b = New Binding(lastnost, source, field, True)
         If lastnost = "Checked" Then b.NullValue = False
+        If lastnost = "Value" AndAlso TypeOf ctl Is NumericTextbox Then b.NullValue = 0D
         ctl.DataBindings.Add(b)
     End Sub
 

@@ -53,6 +53,7 @@ Partial Class sifTabela
         Me.DGtabela.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DGtabela.Name = "DGtabela"
         Me.DGtabela.AutoGenerateColumns = True
+        Me.DGtabela.AllowUserToAddRows = False
         '
         'sifTabela
         '
