@@ -118,6 +118,7 @@ Partial Public Class sifdelstrm
 
 
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
+            DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
             DGtabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource
 

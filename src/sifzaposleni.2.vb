@@ -286,7 +286,7 @@ Partial Public Class sifzaposleni
         Pokazizap(DGtabela.Item(0, DGtabela.CurrentCellAddress.Y).Value)
     End Sub
 
-    Private Sub ToolNovvnos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolNovvnos.Click
+    Private Sub ToolNovvnos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolNovvnos.Click, AddNewItem.Click
         Pokazizap("")
     End Sub
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown

@@ -114,7 +114,7 @@ Public Class ZaposleniTests
     End Function
 
     <Fact>
-    Public Sub List_filters_by_status_and_code_range_and_finds_an_employee()
+    Public Sub List_filters_by_status_and_code_range_finds_an_employee_and_shows_its_card()
         Zaposleni("001")
         Zaposleni("002", "razmerje", "P")
         Zaposleni("003", "razmerje", "N", "aktiven", False)
@@ -126,9 +126,16 @@ Public Class ZaposleniTests
             frm.Zap0.Text = "002"
             Klic(frm, "Zap0_Validated", frm.Zap0, EventArgs.Empty)
             Assert.Equal(2, frm.TABELABindingSource.Count)
+            Assert.Equal("002", frm.DGtabela.Rows(0).Cells("dgcoloznaka").Value)
             frm.iscitext.Text = "003"
             frm.ToolStripButtonIsci.PerformClick()
             Assert.Equal("003", frm.TABELABindingSource.Current("oznaka"))
+            ' The card of the current employee below the list.
+            frm.Chkpostavke.Checked = True
+            Application.DoEvents()
+            Assert.Equal("003", frm.PanelPostavke.Controls.OfType(Of Vkadri).Single.oznaka.Text)
+            frm.ToolUvoz.PerformClick()
+            Assert.NotNull(Odprt(Of VprenosSIF)())
         End Using
     End Sub
 
@@ -323,6 +330,8 @@ Public Class ZaposleniTests
             frm.ToolStripButtonizpis.PerformClick()
             frm.ToolStripButtonizpis2.PerformClick()
             Application.DoEvents()
+            frm.ToolStripButtonTiskaj.PerformClick()
+            Assert.Same(frm.DGtabela, Odprt(Of Frmtisk)().PRINTGRID)
         End Using
         Assert.Equal({"POR_zaposleni", "POR_evidencazap"}, izpisi.Select(Function(r) r.Imeizpisa))
         For Each r In izpisi
@@ -367,6 +376,7 @@ Public Class ZaposleniTests
         WNDATA.INSERTDR(WNDATA.ocnod, "prometp", {"delavec", "datumo", "sifra", "vrednost"}, {"001", mesec, "01", 100D})
         Using frm As New sifdelstrm(mesec)
             frm.Show()
+            Assert.Equal("S1", frm.DGtabela.Rows(0).Cells("dgcolstrm").Value)
             frm.CheckDelitevPlacil.Checked = True
             frm.Buttonpripravi.PerformClick()
             frm.Buttonpripravi.PerformClick()
