@@ -66,7 +66,7 @@ Partial Public Class sifprometn
         AddNewItem.Enabled = False
     End Sub
 
-    Private Sub Citajgumb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Citajgumb.Click
+    Private Sub Citajgumb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Citajgumb.Click, ToolStripVnos.Click
         TabelaZapisanje()
     End Sub
 
@@ -87,8 +87,9 @@ Partial Public Class sifprometn
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
 
     End Sub
-    Public Sub novi()
-
+    Public Sub novi() Handles ToolNovvnos.Click
+        TabelaZapisanje()
+        DGtabela.NoviZapis(True)
     End Sub
     Private Sub DGtabela_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGtabela.CellFormatting
         If e.ColumnIndex >= 0 Then
@@ -420,4 +421,31 @@ Partial Public Class sifprometn
             sifxml.Show()
         End If
     End Sub
+
+    ''' <summary>
+    ''' REK rows of the payments in the filter (ParWhere) and, with Vkljucidodatke, of the allowances of
+    ''' the payroll dated m_datump (prometd): the amounts by REK field (dodatki.boznaka, B04..B017), per
+    ''' recipient when individualni, else for the company. These payments carry no tax or contributions,
+    ''' so the REK holds amounts only (* 1.0: a sum of whole amounts stays a real number in every
+    ''' database). row receives the first row (Nothing when there are none).
+    ''' </summary>
+    Public Function sestaviRSREKn(ByRef row As DataRow) As DataTable
+        Dim vir As String = "select delavec, sifra, vrednost from prometn where " & ParWhere()
+        If Vkljucidodatke.Checked Then vir &= " union all select delavec, sifra, vrednost from prometd where datumo=@datumo"
+        Dim skupina As String = "dodatki.boznaka"
+        Dim stolpci As String = ""
+        If individualni Then
+            skupina = "sifzaposleni.oznaka, dodatki.boznaka"
+            stolpci = "sifzaposleni.oznaka as delavec, max(sifzaposleni.davcna) as davcna, max(sifzaposleni.priimek) as priimek, max(sifzaposleni.ime) as ime, "
+        End If
+        Dim dt As DataTable = getdt(ocnod, Sqlpar("select " & stolpci & "dodatki.boznaka as oznaka, sum(r.vrednost * 1.0) as znesek" &
+            " from ((" & vir & ") as r inner join dodatki on r.sifra=dodatki.sifra) inner join sifzaposleni on r.delavec=sifzaposleni.oznaka" &
+            " group by " & skupina & " order by " & skupina, m_datump))
+        dt.TableName = "TABELA0"
+        For Each r As DataRow In dt.Rows
+            r("znesek") = Math.Round(vbmir.Fn(r("znesek")), CInt(decmestrek))
+        Next
+        If dt.Rows.Count > 0 Then row = dt.Rows(0) Else row = Nothing
+        Return dt
+    End Function
 End Class
