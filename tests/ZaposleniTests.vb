@@ -201,13 +201,14 @@ Public Class ZaposleniTests
 
     <Fact>
     Public Sub The_card_keeps_workplaces_funding_shares_and_opens_the_code_lists()
-        Zaposleni("001", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
+        Zaposleni("001", "dm", "DM1", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
         Using k As New Vkadri("001")
             k.Show()
             k.TabControl1.SelectedIndex = 4
             Application.DoEvents()
+            ' A new workplace starts with the employee's own and the share left to 100.
+            Assert.Equal("DM1", k.DMdelmesto.Text)
             Assert.Equal(100D, k.dmdelez.Value)
-            Vpisi(k.DMdelmesto, "DM1")
             k.DMGumbShrani.Enabled = True
             k.DMGumbShrani.PerformClick()
             Assert.Equal(1, Stevilo("select count(*) from deldelmesto where delavec='001' and delmesto='DM1' and delez=100"))
