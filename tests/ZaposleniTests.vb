@@ -45,8 +45,8 @@ Public Class ZaposleniTests
     End Sub
 
     Private Sub ura_Tick(sender As Object, e As EventArgs) Handles ura.Tick
+        izpisi.AddRange(Application.OpenForms.OfType(Of Frmotisk).Except(izpisi).ToList)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            If TypeOf f Is Frmotisk AndAlso Not izpisi.Contains(f) Then izpisi.Add(f)
             If f.GetType.Name = "MessageBoxForm" Then
                 Dim besedilo As String = f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
                 Dim gumbi = f.Controls.OfType(Of Button).ToList
