@@ -91,6 +91,7 @@ Public Class CodeListsTests
     <InlineData("sifrelacije", "relacije", "relacija", "T1", "opis", "Relacije")>
     <InlineData("sifrazredi", "razredi", "razred", "T1", "opis", "Razredi")>
     <InlineData("sifSPprisp", "zasprisp", "sifra", "T1", "naziv", "zasprisp")>
+    <InlineData("Sifvp", "vp", "sifra", "T1", "naziv", "VP")>
     <InlineData("sifREK2prisp", "prisprek", "sifra", "T1", "naziv", "prisprek")>
     <InlineData("sifosnvsebina", "sk_osnov", "vp", "T1", "sifra", "sk_osnov")>
     <InlineData("sifskprisp", "sk_prisp", "sifra_p", "T1", "sifra", "sk_prisp")>
@@ -243,6 +244,47 @@ Public Class CodeListsTests
             Using rek As sifREK2prisp = Application.OpenForms.OfType(Of sifREK2prisp).Single
                 Assert.Equal("P1", rek.DGtabela.BS.Cast(Of DataRowView).Single()("sifra"))
             End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Dependants_relief_rows_are_kept_for_the_period_they_were_opened_for()
+        Dim d As New Date(2026, 3, 31)
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvdc", {"datumo", "delavec", "ime"}, {d, "001", "Ana"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvdc", {"datumo", "delavec", "ime"}, {d.AddMonths(-1), "001", "Ana"})
+        Using frm As New sifprometvdc(d, "P")
+            frm.Show()
+            Dim bs = frm.TABELABindingSource
+            Assert.Equal(1, bs.Count)
+            Dim drv As DataRowView = bs.AddNew()
+            drv("delavec") = "002"
+            drv("ime") = "Jan"
+            drv.EndEdit()
+            bs.Position = bs.IndexOf(drv) ' Mono's grid moves back to the row it was on
+            frm.sqlupdate()
+            Assert.Equal(1, Stevilo("select count(*) from prometvdc where delavec='002' and datumo=#03/31/2026#"))
+            drv("ime") = "Janez"
+            drv.EndEdit()
+            frm.sqlupdate()
+            Assert.Equal("Janez", Vrednost(WNDATA.ocnod, "select ime from prometvdc where delavec='002'"))
+            Assert.Equal(1, Dnevnik("PROMETVDC", "Update"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Payment_order_settings_start_from_defaults_and_are_saved()
+        Using frm As New sifvnosnastavitev
+            frm.Show()
+            Assert.Equal("SALA", Vrednost(WNDATA.ocnod, "select KodaNeto from defvir"))
+            frm.VPneto.Text = "N01"
+            frm.gumbpotrdi.PerformClick()
+            Assert.True(frm.IsDisposed)
+        End Using
+        Assert.Equal(1, Stevilo("select count(*) from defvir"))
+        Assert.Equal("N01", Vrednost(WNDATA.ocnod, "select VPneto from defvir"))
+        Using frm As New sifvnosnastavitev
+            frm.Show()
+            Assert.Equal("N01", frm.VPneto.Text)
         End Using
     End Sub
 
