@@ -73,11 +73,20 @@ Public Class CodeListsTests
         Return frm.GetType.GetProperty(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase).GetValue(frm)
     End Function
 
-    Private Shared Function Pokazi(ime As String, ParamArray args() As Object) As Form
-        Dim frm As Form = Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("CYTELIO." & ime, True), args)
+    ''' <summary>
+    ''' Shows the form at one size, whatever layout an earlier run kept (Citaj_TABformo), so that
+    ''' every toolbar button is on the bar and can be pressed.
+    ''' </summary>
+    Private Shared Function Prikazi(Of T As Form)(frm As T) As T
         frm.Show()
+        frm.WindowState = FormWindowState.Normal
+        frm.Bounds = New System.Drawing.Rectangle(0, 0, 1200, 700)
         Application.DoEvents()
         Return frm
+    End Function
+
+    Private Shared Function Pokazi(ime As String, ParamArray args() As Object) As Form
+        Return Prikazi(CType(Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("CYTELIO." & ime, True), args), Form))
     End Function
 
 
@@ -149,8 +158,7 @@ Public Class CodeListsTests
     Public Sub Daily_amounts_of_travel_relations_are_the_monthly_amount_over_the_days()
         WNDATA.INSERTDR(WNDATA.ocnod, "relacije", {"relacija", "znesekmes"}, {"R1", 300})
         WNDATA.INSERTDR(WNDATA.ocnod, "relacije", {"relacija", "znesekmes"}, {"R2", 100})
-        Using frm As New sifrelacije
-            frm.Show()
+        Using frm = Prikazi(New sifrelacije)
             frm.mdni.Value = 30
             Odgovori("Yes", "OK")
             frm.ButtonIzracunajDnevno.PerformClick()
@@ -166,8 +174,7 @@ Public Class CodeListsTests
         WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "faktor", "vrednost"}, {"5", 1.25, 0})
         Zaposleni("001", "razred", "5")
         Zaposleni("002", "razred", "5", "aktiven", False)
-        Using frm As New sifrazredi
-            frm.Show()
+        Using frm = Prikazi(New sifrazredi)
             Odgovori("Yes")
             frm.Buttonpreracunrazredov.PerformClick()
             Assert.Equal(1250D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from razredi where razred='5'")))
@@ -186,8 +193,7 @@ Public Class CodeListsTests
         For Each r In {({"A1", "Alfa"}), ({"B2", "Beta"}), ({"C3", "Gama"})}
             WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, r)
         Next
-        Using frm As New sifrazredi
-            frm.Show()
+        Using frm = Prikazi(New sifrazredi)
             Dim bs = frm.TABELABindingSource
             frm.iscitext.Text = "b"
             frm.ToolStripButtonIsci.PerformClick()
@@ -218,8 +224,7 @@ Public Class CodeListsTests
     <Fact>
     Public Sub Rows_pasted_into_a_code_list_change_its_codes_and_add_new_ones()
         WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, {"A1", "Alfa"})
-        Using frm As New sifrazredi
-            frm.Show()
+        Using frm = Prikazi(New sifrazredi)
             frm.ToolStripButtonPaste.PerformClick()
             Dim pr As VprenosSIF = Application.OpenForms.OfType(Of VprenosSIF).Single
             pr.Vsebina.Text = "A1" & vbTab & "Prvi" & vbCrLf & "B2;Drugi;2;300" & vbCrLf
@@ -236,8 +241,7 @@ Public Class CodeListsTests
         WNDATA.INSERTDR(WNDATA.ocnod, "doh", {"sifra", "naziv"}, {"D1", "Avtorski honorar"})
         WNDATA.INSERTDR(WNDATA.ocnod, "prisprek", {"sd", "sifra"}, {"D1", "P1"})
         WNDATA.INSERTDR(WNDATA.ocnod, "prisprek", {"sd", "sifra"}, {"D2", "P2"})
-        Using frm As New sifdohodnine
-            frm.Show()
+        Using frm = Prikazi(New sifdohodnine)
             frm.Buttonprispevki.PerformClick()
             Using rek As sifREK2prisp = Application.OpenForms.OfType(Of sifREK2prisp).Single
                 Assert.Equal("P1", rek.DGtabela.BS.Cast(Of DataRowView).Single()("sifra"))
@@ -250,8 +254,7 @@ Public Class CodeListsTests
         Dim d As New Date(2026, 3, 31)
         WNDATA.INSERTDR(WNDATA.ocnod, "prometvdc", {"datumo", "delavec", "ime"}, {d, "001", "Ana"})
         WNDATA.INSERTDR(WNDATA.ocnod, "prometvdc", {"datumo", "delavec", "ime"}, {d.AddMonths(-1), "001", "Ana"})
-        Using frm As New sifprometvdc(d, "P")
-            frm.Show()
+        Using frm = Prikazi(New sifprometvdc(d, "P"))
             Dim bs = frm.TABELABindingSource
             Assert.Equal(1, bs.Count)
             Dim drv As DataRowView = bs.AddNew()
@@ -271,8 +274,7 @@ Public Class CodeListsTests
 
     <Fact>
     Public Sub Payment_order_settings_start_from_defaults_and_are_saved()
-        Using frm As New sifvnosnastavitev
-            frm.Show()
+        Using frm = Prikazi(New sifvnosnastavitev)
             Assert.Equal("SALA", Vrednost(WNDATA.ocnod, "select KodaNeto from defvir"))
             frm.VPneto.Text = "N01"
             frm.gumbpotrdi.PerformClick()
@@ -280,8 +282,7 @@ Public Class CodeListsTests
         End Using
         Assert.Equal(1, Stevilo("select count(*) from defvir"))
         Assert.Equal("N01", Vrednost(WNDATA.ocnod, "select VPneto from defvir"))
-        Using frm As New sifvnosnastavitev
-            frm.Show()
+        Using frm = Prikazi(New sifvnosnastavitev)
             Assert.Equal("N01", frm.VPneto.Text)
         End Using
     End Sub
@@ -302,8 +303,7 @@ Public Class CodeListsTests
         Zaposleni("001", "dopust", 160, "letnidopust", 160, "prisotnost", 8)
         WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "naziv", "dopust"}, {"D01", "Dopust", True})
         WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "datumo", "vp", "ur"}, {"001", New Date(Today.Year - 1, 5, 31), "D01", 24})
-        Using frm As New sifdopust
-            frm.Show()
+        Using frm = Prikazi(New sifdopust)
             frm.Leto.Value = Today.Year - 1
             Assert.Equal(136D, CDec(frm.TABELABindingSource(0)("ostaneur")))
             Odgovori("Yes")
@@ -320,8 +320,7 @@ Public Class CodeListsTests
         Zaposleni("002")
         WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "vp", "ur"}, {"001", "R01", 8})
         WNDATA.INSERTDR(WNDATA.ocnod, "vzdrzevani", {"delavec", "ime"}, {"001", "Jan"})
-        Dim frm As New FrmSpremembaOznake("001")
-        frm.Show()
+        Dim frm = Prikazi(New FrmSpremembaOznake("001"))
         frm.OznakaNova.Text = "009"
         frm.Button1.PerformClick()
         Assert.True(frm.IsDisposed)
@@ -330,8 +329,7 @@ Public Class CodeListsTests
         Assert.Equal(1, Stevilo("select count(*) from prometvp where delavec='009'"))
         Assert.Equal(1, Stevilo("select count(*) from vzdrzevani where delavec='009'"))
         ' A code already in use is refused and nothing moves.
-        frm = New FrmSpremembaOznake("002")
-        frm.Show()
+        frm = Prikazi(New FrmSpremembaOznake("002"))
         frm.OznakaNova.Text = "009"
         frm.Button1.PerformClick()
         Assert.Equal(1, Stevilo("select count(*) from sifzaposleni where oznaka='002'"))
