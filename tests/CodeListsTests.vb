@@ -287,6 +287,25 @@ Public Class CodeListsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Registration_periods_refuse_overlaps_and_are_saved_on_closing()
+        Zaposleni("001")
+        WNDATA.INSERTDR(WNDATA.ocnod, "prijave", {"delavec", "prijava", "odjava"}, {"001", New Date(2026, 1, 1), New Date(2026, 3, 31)})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prijave", {"delavec", "prijava"}, {"001", New Date(2026, 5, 1)})
+        Dim frm = Prikazi(New sifprijave("001"))
+        Dim bs = frm.DGtabela.BS
+        bs.Position = 1
+        bs.Current("prijava") = New Date(2026, 3, 15)
+        Odgovori("OK")
+        frm.Close()
+        Assert.False(frm.IsDisposed)
+        Assert.Equal(0, vrsta.Count)
+        bs.Current("prijava") = New Date(2026, 4, 1)
+        frm.Close()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal(1, Stevilo("select count(*) from prijave where prijava=#04/01/2026# and odjava is null"))
+    End Sub
+
     Private Shared Sub Zaposleni(oznaka As String, ParamArray stolpci() As Object)
         Dim cols As New List(Of String) From {"oznaka", "priimek", "ime", "aktiven"}
         Dim vals As New List(Of Object) From {oznaka, "Novak", "Ana", True}
