@@ -53,10 +53,14 @@ Public Class PrometnTests
     End Sub
 
     ''' <summary>Runs act while every message box it shows is answered with its first button (a
-    ''' report window without a printer says so and closes; its rows stay in Rs0).</summary>
-    Friend Shared Sub Potrdi(ByVal act As Action)
+    ''' report window without a printer says so and closes); returns the report window it opened,
+    ''' taken before its message box is answered (its rows stay in Rs0).</summary>
+    Friend Shared Function Potrdi(ByVal act As Action) As Frmotisk
+        Dim prej As List(Of Frmotisk) = Application.OpenForms.OfType(Of Frmotisk).ToList
+        Dim nov As Frmotisk = Nothing
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
+                               nov = If(Application.OpenForms.OfType(Of Frmotisk).Except(prej).LastOrDefault, nov)
                                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
                                    Dim b As Button = f.Controls.OfType(Of Button)().OrderBy(Function(g) g.Left).FirstOrDefault()
                                    If b IsNot Nothing Then b.PerformClick()
@@ -69,7 +73,8 @@ Public Class PrometnTests
             t.Stop()
             t.Dispose()
         End Try
-    End Sub
+        Return If(Application.OpenForms.OfType(Of Frmotisk).Except(prej).LastOrDefault, nov)
+    End Function
 
     Friend Shared Function Okno(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Last()
@@ -96,8 +101,7 @@ Public Class PrometnTests
         f.odpriDS()
         Assert.Equal(1, f.DGtabela.BS.Count)
         Assert.Equal("Kos Bor", CStr(f.DGtabela.BS.Current("nazivdelavca")))
-        Potrdi(Sub() f.Izpisiobraun.PerformClick())
-        Dim rep As Frmotisk = Okno(Of Frmotisk)()
+        Dim rep As Frmotisk = Potrdi(Sub() f.Izpisiobraun.PerformClick())
         Assert.Equal("POR_DRUGAIZPL", rep.Imeizpisa)
         Assert.Equal({"B2 P1 40.00"}, Vrstice(rep.Rs0, "delavec", "sifra", "vrednost"))
     End Sub
@@ -105,14 +109,12 @@ Public Class PrometnTests
     <Fact>
     Public Sub Rek_rows_hold_the_payments_amounts_by_field_per_recipient_and_in_xml()
         Dim f As sifprometn = Odpri()
-        Potrdi(Sub() f.IzpisiREK.PerformClick())
-        Dim rep As Frmotisk = Okno(Of Frmotisk)()
+        Dim rep As Frmotisk = Potrdi(Sub() f.IzpisiREK.PerformClick())
         Assert.Equal("POR_REK1", rep.Imeizpisa)
         Assert.Equal({"B04 70.00", "B05 20.50"}, Vrstice(rep.Rs0, "oznaka", "znesek"))
         f.Vkljucidodatke.Checked = True
         f.Datump.Value = New Date(2026, 1, 31)
-        Potrdi(Sub() f.IzpisiIrek.PerformClick())
-        rep = Okno(Of Frmotisk)()
+        rep = Potrdi(Sub() f.IzpisiIrek.PerformClick())
         Assert.Equal("POR_rek1ana", rep.Imeizpisa)
         Assert.Equal({"A1 11111111 B04 30.00", "A1 11111111 B05 20.50", "B2 22222222 B04 55.00"}, Vrstice(rep.Rs0, "delavec", "davcna", "oznaka", "znesek"))
         f.PripraviXML.PerformClick()
