@@ -148,18 +148,17 @@ Public Class VirmaniTests
     End Sub
 
     <Fact>
-    Sub Nalog_prejemnik_iz_partnerja()
+    Sub Nov_nalog_prejemnik_iz_partnerja()
         WNDATA.CNexecute(WNDATA.ocnPART, "insert into partner (idepa, naziv, ulica, kraj, ziro) values ('P1', 'Partner d.o.o.', 'Cesta 5', 'Maribor', '290000012345629')")
         Seznam("RBtkdis", "TKDIS.TXT")
-        Dim bs As BindingSource = Clan(frm, "TABELABindingSource")
-        bs.Position = bs.Find("kljuc", 1)
-        CType(Clan(frm, "ToolStripVnos"), ToolStripButton).PerformClick()
+        CType(Clan(frm, "ToolNovvnos"), ToolStripButton).PerformClick()
         Application.DoEvents()
         Dim v As Form = Application.OpenForms("Virman")
         Clan(v, "Idepa").Text = "P1"
         v.GetType.GetMethod("Idepa_Validated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(v, {Nothing, EventArgs.Empty})
         Assert.Equal("BACXSI22", Clan(v, "BIC").Text)
         CType(Clan(v, "GumbPosodobi"), Button).PerformClick()
-        Assert.Equal("Partner d.o.o.|290000012345629|BACXSI22", Vrednost(WNDATA.ocngk, "select dob1 & '|' & zrdob & '|' & kraj from virmani where kljuc=1"))
+        ' A new order: the company as payer (from maticni), the partner as payee.
+        Assert.Equal("Podjetje d.o.o.|020100012345641|Partner d.o.o.|290000012345629|BACXSI22", Vrednost(WNDATA.ocngk, "select ime1 & '|' & zr & '|' & dob1 & '|' & zrdob & '|' & kraj from virmani where kljuc=3"))
     End Sub
 End Class
