@@ -56,13 +56,13 @@ Partial Public Class izpis_virmanov
         Fr.Show()
     End Sub
 
-    ''' <summary>The listed orders as the domestic payment XML.</summary>
     Private xmlns As XNamespace
 
     Private Function El(ByVal ime As String, ByVal ParamArray vsebina() As Object) As XElement
         Return New XElement(xmlns + ime, vsebina)
     End Function
 
+    ''' <summary>The listed orders as the domestic payment XML.</summary>
     Sub zapisiXML()
         ZapisiXMLdatoteko(False)
     End Sub
