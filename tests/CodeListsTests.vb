@@ -189,15 +189,15 @@ Public Class CodeListsTests
     End Sub
 
     <Fact>
-    Public Sub Toolbar_searches_filters_locks_and_opens_the_history()
+    Public Sub Toolbar_searches_filters_locks_exports_and_opens_the_history()
         For Each r In {({"A1", "Alfa"}), ({"B2", "Beta"}), ({"C3", "Gama"})}
-            WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, r)
+            WNDATA.INSERTDR(WNDATA.ocnod, "olajsave", {"sifra", "opis"}, r)
         Next
-        Using frm = Prikazi(New sifrazredi)
+        Using frm = Prikazi(New sifolajsave)
             Dim bs = frm.TABELABindingSource
             frm.iscitext.Text = "b"
             frm.ToolStripButtonIsci.PerformClick()
-            Assert.Equal("B2", bs.Current("razred"))
+            Assert.Equal("B2", bs.Current("sifra"))
             frm.DGtabela.CurrentCell = frm.DGtabela(frm.dgcolopis.Index, 2)
             frm.filtertext.Text = "am"
             frm.FilterToolStripMenuItem.PerformClick()
@@ -215,9 +215,15 @@ Public Class CodeListsTests
             bs.EndEdit()
             frm.sqlupdate()
             frm.ToolStripButtonZgodovina.PerformClick()
-            Dim zg As sifzgodovinaTAB = Application.OpenForms.OfType(Of sifzgodovinaTAB).Single
-            Assert.Equal("Alfa", zg.Napolni().Rows(0)("opis"))
-            zg.Dispose()
+            Using zg As sifzgodovinaTAB = Application.OpenForms.OfType(Of sifzgodovinaTAB).Single
+                Assert.Equal("Alfa", zg.Napolni().Rows(0)("opis"))
+            End Using
+            ' Excel: the rows go to a CSV file in the temp folder (opening it may fail here: OK).
+            Dim prej As Date = Now.AddSeconds(-1)
+            Odgovori("OK")
+            frm.ToolStripButtonExcel.PerformClick()
+            Dim csv = New DirectoryInfo(Path.GetTempPath).GetFiles("Tabela_*.csv").Where(Function(f) f.LastWriteTime >= prej).OrderBy(Function(f) f.LastWriteTime).Last
+            Assert.Contains("Alfa 2", File.ReadAllText(csv.FullName))
         End Using
     End Sub
 
