@@ -169,23 +169,33 @@ Public Class CodeListsTests
     End Sub
 
     <Fact>
-    Public Sub Pay_grades_recalculate_from_grade_0_and_into_hourly_rates()
+    Public Sub Pay_grades_recalculate_from_grade_0_and_into_hourly_rates_and_base_pay()
         WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "faktor", "vrednost"}, {"0", 1, 1000})
         WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "faktor", "vrednost"}, {"5", 1.25, 0})
         Zaposleni("001", "razred", "5")
         Zaposleni("002", "razred", "5", "aktiven", False)
-        Using frm = Prikazi(New sifrazredi)
-            Odgovori("Yes")
-            frm.Buttonpreracunrazredov.PerformClick()
-            Assert.Equal(1250D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from razredi where razred='5'")))
-            ' Four decimals without an STDEC grade: 1250 / 168 = 7.4405 (x 168 is not short of 1250).
-            frm.Mur.Text = "168"
-            Odgovori("Yes", "OK")
-            frm.Buttonpreracunurnih.PerformClick()
-            Assert.Equal(7.4405D, CDec(Vrednost(WNDATA.ocnod, "select brutoura from sifzaposleni where oznaka='001'")))
-            Assert.Equal(0D, vbmir.Fn(Vrednost(WNDATA.ocnod, "select brutoura from sifzaposleni where oznaka='002'")))
-            Assert.Equal(1, Dnevnik("sifzaposleni", "Update"))
-        End Using
+        WNDATA.INSERTDR(WNDATA.ocnod, "deldelmesto", {"delavec", "delmesto", "aktivno", "razred", "delez"}, {"001", "DM1", True, "5", 80})
+        ' Base pay is a public-sector job: its button shows only there.
+        vbmir.JEjavnauprava = True
+        Try
+            Using frm = Prikazi(New sifrazredi)
+                Odgovori("Yes")
+                frm.Buttonpreracunrazredov.PerformClick()
+                Assert.Equal(1250D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from razredi where razred='5'")))
+                ' Four decimals without an STDEC grade: 1250 / 168 = 7.4405 (x 168 is not short of 1250).
+                frm.Mur.Text = "168"
+                Odgovori("Yes", "OK")
+                frm.Buttonpreracunurnih.PerformClick()
+                Assert.Equal(7.4405D, CDec(Vrednost(WNDATA.ocnod, "select brutoura from sifzaposleni where oznaka='001'")))
+                Assert.Equal(0D, vbmir.Fn(Vrednost(WNDATA.ocnod, "select brutoura from sifzaposleni where oznaka='002'")))
+                Assert.Equal(1, Dnevnik("sifzaposleni", "Update"))
+                Odgovori("Yes", "OK")
+                frm.ButtonVosnovneplace.PerformClick()
+                Assert.Equal(1000D, CDec(Vrednost(WNDATA.ocnod, "select placaosnovna from deldelmesto where delavec='001'")))
+            End Using
+        Finally
+            vbmir.JEjavnauprava = False
+        End Try
     End Sub
 
     <Fact>
