@@ -171,9 +171,8 @@ Public Class AkazaloTests
         For Each g In gumbi
             Pritisni(g.Key)
             Dim odprti = Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = g.Value).ToList
-            Assert.True(odprti.Count = 1, g.Key.Name & " -> " & g.Value)
-            odprti(0).Close()
-            Application.DoEvents()
+            Assert.True(odprti.Count = 1, g.Key.Name & " -> " & g.Value & " " & odprti.Count & " " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(o) o.GetType.Name & ":" & o.Visible)))
+            odprti(0).Dispose()
         Next
     End Sub
 End Class
