@@ -189,15 +189,15 @@ Public Class CodeListsTests
     End Sub
 
     <Fact>
-    Public Sub Toolbar_searches_filters_locks_and_opens_the_history()
+    Public Sub Toolbar_searches_filters_locks_exports_and_opens_the_history()
         For Each r In {({"A1", "Alfa"}), ({"B2", "Beta"}), ({"C3", "Gama"})}
-            WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, r)
+            WNDATA.INSERTDR(WNDATA.ocnod, "olajsave", {"sifra", "opis"}, r)
         Next
-        Using frm = Prikazi(New sifrazredi)
+        Using frm = Prikazi(New sifolajsave)
             Dim bs = frm.TABELABindingSource
             frm.iscitext.Text = "b"
             frm.ToolStripButtonIsci.PerformClick()
-            Assert.Equal("B2", bs.Current("razred"))
+            Assert.Equal("B2", bs.Current("sifra"))
             frm.DGtabela.CurrentCell = frm.DGtabela(frm.dgcolopis.Index, 2)
             frm.filtertext.Text = "am"
             frm.FilterToolStripMenuItem.PerformClick()
@@ -215,9 +215,15 @@ Public Class CodeListsTests
             bs.EndEdit()
             frm.sqlupdate()
             frm.ToolStripButtonZgodovina.PerformClick()
-            Dim zg As sifzgodovinaTAB = Application.OpenForms.OfType(Of sifzgodovinaTAB).Single
-            Assert.Equal("Alfa", zg.Napolni().Rows(0)("opis"))
-            zg.Dispose()
+            Using zg As sifzgodovinaTAB = Application.OpenForms.OfType(Of sifzgodovinaTAB).Single
+                Assert.Equal("Alfa", zg.Napolni().Rows(0)("opis"))
+            End Using
+            ' Excel: the rows go to a CSV file in the temp folder (opening it may fail here: OK).
+            Dim prej As Date = Now.AddSeconds(-1)
+            Odgovori("OK")
+            frm.ToolStripButtonExcel.PerformClick()
+            Dim csv = New DirectoryInfo(Path.GetTempPath).GetFiles("Tabela_*.csv").Where(Function(f) f.LastWriteTime >= prej).OrderBy(Function(f) f.LastWriteTime).Last
+            Assert.Contains("Alfa 2", File.ReadAllText(csv.FullName))
         End Using
     End Sub
 
@@ -285,6 +291,25 @@ Public Class CodeListsTests
         Using frm = Prikazi(New sifvnosnastavitev)
             Assert.Equal("N01", frm.VPneto.Text)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Registration_periods_refuse_overlaps_and_are_saved_on_closing()
+        Zaposleni("001")
+        WNDATA.INSERTDR(WNDATA.ocnod, "prijave", {"delavec", "prijava", "odjava"}, {"001", New Date(2026, 1, 1), New Date(2026, 3, 31)})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prijave", {"delavec", "prijava"}, {"001", New Date(2026, 5, 1)})
+        Dim frm = Prikazi(New sifprijave("001"))
+        Dim bs = frm.DGtabela.BS
+        bs.Position = 1
+        bs.Current("prijava") = New Date(2026, 3, 15)
+        Odgovori("OK")
+        frm.Close()
+        Assert.False(frm.IsDisposed)
+        Assert.Equal(0, vrsta.Count)
+        bs.Current("prijava") = New Date(2026, 4, 1)
+        frm.Close()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal(1, Stevilo("select count(*) from prijave where prijava=#04/01/2026# and odjava is null"))
     End Sub
 
     Private Shared Sub Zaposleni(oznaka As String, ParamArray stolpci() As Object)
