@@ -21,7 +21,7 @@ Partial Public Class sifzapSP
     ''' The proprietor must be selected first. EndEdit and sqlupdate run before the form opens, so
     ''' the printout shows the latest edits.
     ''' </summary>
-    Private Sub PripraviXML_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PripraviXML_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PripraviXML.Click
         If Not IsNothing(TABELABindingSource.Current) Then
             SetHourglass()
             TABELABindingSource.EndEdit()
@@ -76,10 +76,12 @@ Partial Public Class sifzapSP
     ''' <summary>
     ''' Asks for confirmation because the rate table is cleared before it is refilled.
     ''' </summary>
-    Private Sub ToolStripButtonNapolni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonNapolni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonNapolni.Click
         If MsgBox("Ste prepričani, da želite ponastaviti šifrant prispevkov - obstoječa vsebina se bo prekrila?", MsgBoxStyle.YesNo, "Opozorilo") = MsgBoxResult.Yes Then
             SetHourglass()
             NapolniPrispevke()
+            NapolniIzpostave()
+            NapolniKonstante()
             Setnormal()
             MsgBox("Prispevki so ponastavljeni.", MsgBoxStyle.Information, "Opravilo je končano!")
         End If
@@ -88,7 +90,7 @@ Partial Public Class sifzapSP
     ''' The filter only lists gk*.ini files from the startup folder. iz_iniValidated is called
     ''' directly because setting Text in code does not raise Validated.
     ''' </summary>
-    Private Sub Gumbini_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Gumbini_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gumbini.Click
         Dim opd As New OpenFileDialog
         opd.Title = "Izberite menijsko datoteko "
         opd.InitialDirectory = Application.StartupPath
@@ -103,7 +105,7 @@ Partial Public Class sifzapSP
     ''' <summary>
     ''' Applies a path the user typed by hand.
     ''' </summary>
-    Private Sub iz_ini_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub iz_ini_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles iz_ini.Validated
         iz_iniValidated()
     End Sub
 End Class

@@ -103,7 +103,7 @@ Partial Public Class sifzapSP
             Else
                 cn = New OleDb.OleDbConnection(CNOP)
             End If
-            Dim dr As DataRow = CYTEREN.getDR(cn, "Select * from maticni")
+            Dim dr As DataRow = WNDATA.getDR(cn, "Select * from maticni")
             i = Fnc(dr("pottkdis"))
             If Trim(i) = "" Then
                 i = "TKDIS.TXT"
@@ -119,7 +119,7 @@ Partial Public Class sifzapSP
         Catch e As Exception
         End Try
     End Function
-    Private Sub iz_firma_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub iz_firma_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles iz_firma.SelectedIndexChanged
         ' Writes the chosen ledger path and its derived tkdis path into the current record.
         iz_imedat.Text = DirectCast(iz_firma.SelectedItem, ValueDescriptionPair2).Value
         Me.TABELABindingSource.Current("Potzagk") = iz_imedat.Text
@@ -128,29 +128,36 @@ Partial Public Class sifzapSP
     End Sub
 
 #End Region
-    Private Sub Prikazinaloge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim ocnodg As Object
+    ''' <summary>
+    ''' Opens ocnvir on the proprietor's own ledger (potzagk); says so and returns False when it can't.
+    ''' </summary>
+    Private Function Odprivirmane() As Boolean
         Dim ctekgk, Scn As String
+        Try
+            ' For SQL Server, potzagk holds "Initial Catalog=name". Only the catalog part of
+            ' cngk is replaced, so the server and login stay those of the current ledger.
+            If InStr(TABELABindingSource.Current("potzagk"), "Initial catalog", CompareMethod.Text) > 0 Then
+                ctekgk = "Initial Catalog=" & izloci_sqlime(ocngk.ConnectionString)
+                Scn = cngk.Replace(ctekgk, TABELABindingSource.Current("potzagk"))
+                ocnvir = New SqlClient.SqlConnection(Scn)
+                ocnvir.open()
+            Else
+                ' For Jet, potzagk is a folder; GK.MDB is appended here, mirroring its removal
+                ' when the list is built.
+                ocnvir = New OleDb.OleDbConnection("Provider=Microsoft.jet.OLEDB.4.0; Data source=" & TABELABindingSource.Current("potzagk") & "GK.MDB; User id=admin; Password=;")
+                ocnvir.open()
+            End If
+        Catch ex As Exception
+            MsgBox("Napaka pri odpiranju povezane baze za GK! " & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Napaka")
+            Return False
+        End Try
+        Return True
+    End Function
+    Private Sub Prikazinaloge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Prikazinaloge.Click
+        Dim ocnodg As Object
         If IsNothing(TABELABindingSource.Current) Then Exit Sub
         If Fnb(TABELABindingSource.Current("PRENESIVIRMAN")) Then
-            Try
-                ' For SQL Server, potzagk holds "Initial Catalog=name". Only the catalog part of
-                ' cngk is replaced, so the server and login stay those of the current ledger.
-                If InStr(TABELABindingSource.Current("potzagk"), "Initial catalog", CompareMethod.Text) > 0 Then
-                    ctekgk = "Initial Catalog=" & izloci_sqlime(ocngk.ConnectionString)
-                    Scn = cngk.Replace(ctekgk, TABELABindingSource.Current("potzagk"))
-                    ocnvir = New SqlClient.SqlConnection(Scn)
-                    ocnvir.open()
-                Else
-                    ' For Jet, potzagk is a folder; GK.MDB is appended here, mirroring its removal
-                    ' when the list is built.
-                    ocnvir = New OleDb.OleDbConnection("Provider=Microsoft.jet.OLEDB.4.0; Data source=" & TABELABindingSource.Current("potzagk") & "GK.MDB; User id=admin; Password=;")
-                    ocnvir.open()
-                End If
-            Catch ex As Exception
-                MsgBox("Napaka pri odpiranju povezane baze za GK! " & ex.Message, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly, "Napaka")
-                Exit Sub
-            End Try
+            If Not Odprivirmane() Then Exit Sub
             ' ocngk is swapped for the linked ledger only while the modal dialog is open, then
             ' restored. The dialog must therefore stay ShowDialog here.
             ocnodg = ocngk
@@ -176,14 +183,14 @@ Partial Public Class sifzapSP
             End If
         End If
     End Sub
-    Private Sub Datum_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Datum_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Datum.Validated
         If IsDate(Me.Datum.Value) Then
-            Dim kviz = "select * from zasprometsp where zasebnik='" & oznaka.Text.Replace("'", "''") & "' and datumo=" & CYTEREN.sqlDatevalue(ocnod, Me.Datum.Value)
+            Dim kviz = "select * from zasprometsp where zasebnik='" & oznaka.Text.Replace("'", "''") & "' and datumo=" & WNDATA.sqlDatevalue(ocnod, Me.Datum.Value)
             Dim dpdatum As DataRow = Nothing
             Dim csn As String = kviz & ""
             ' When no row exists for this proprietor and date, the hour fields keep their previous
             ' values. A null payment date also leaves Datumizpl unchanged.
-            If CYTEREN.NajdivDR(ocnod, csn, dpdatum) Then
+            If WNDATA.NajdivDR(ocnod, csn, dpdatum) Then
                 If Not IsDBNull(dpdatum("datumizpl")) Then
                     Me.Datumizpl.SetValue = dpdatum("datumizpl")
                 End If
@@ -195,7 +202,7 @@ Partial Public Class sifzapSP
             End If
         End If
     End Sub
-    Private Sub tek_racun_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub tek_racun_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles tek_racun.Validating
         Dim kons As String = sender.Text
         ' Checks only the shape of the account number: the 11th character from the end must be a
         ' hyphen, so exactly ten characters follow it. "12345-1234567890" passes. The x padding
@@ -207,11 +214,11 @@ Partial Public Class sifzapSP
         End If
     End Sub
 
-    Private Sub Datum_Load_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Datum_Load_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Datum.Load
 
     End Sub
 
-    Private Sub Zapri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Zapri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Zapri.Click
         ' Without an oznaka the record is cancelled instead of saved.
         If oznaka.Text <= " " Then
             Preklici.Enabled = True
@@ -224,29 +231,29 @@ Partial Public Class sifzapSP
         End If
         Me.Dispose()
     End Sub
-    Private Sub ToolStripButtonZgodovina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripButtonZgodovina_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonZgodovina.Click
         ' This is a string comparison, so it holds only for two-digit zero-padded levels.
-        If cytania.M_nivo() <= "03" Then
-            If Not IsNothing(CYTEREN.ocnODlog) Then
+        If vbmir.M_nivo <= "03" Then
+            If Not IsNothing(WNDATA.ocnODlog) Then
                 Dim Sd As sifzgodovinaTAB
                 Dim INIod As String = ""
                 If Not IsNothing(TABELABindingSource.Current) Then
                     INIod = Fnc(TABELABindingSource.Current("oznaka"))
                 End If
-                Sd = New sifzgodovinaTAB("OD", CYTEREN.ocnODlog, "zasebniki", "oznaka", "priimek", "Oznaka zasebnika", INIod, "")
+                Sd = New sifzgodovinaTAB("OD", WNDATA.ocnODlog, "zasebniki", "oznaka", "priimek", "Oznaka zasebnika", INIod, "")
                 Sd.Show()
             End If
         End If
     End Sub
     Private vSELECTING As Boolean
-    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
         ' vSELECTING is True only between a tab's Selecting and SelectedIndexChanged events.
         vSELECTING = False
     End Sub
-    Private Sub TabControl1_Selecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs)
+    Private Sub TabControl1_Selecting(ByVal sender As System.Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles TabControl1.Selecting
         vSELECTING = True
     End Sub
-    Private Sub Panel3_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub Panel3_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Panel3.Paint
 
     End Sub
 End Class

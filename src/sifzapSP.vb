@@ -1,6 +1,6 @@
-Imports wn.WNDATA
+Imports CYTELIO.WNDATA
 Imports System.Data.SqlClient
-Imports wn
+Imports CYTELIO
 
 Partial Public Class sifzapSP
     Inherits System.Windows.Forms.Form
@@ -119,7 +119,7 @@ Partial Public Class sifzapSP
         INSERTDR(ocnvir, "virmani", md)
     End Sub
 
-    Private Sub Knjizi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Knjizi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Knjizi.Click
         Dim sdob1, sql, swhere As String
         Dim rrs As DataRowView
         Dim rsprisp As DataRow = Nothing

@@ -63,7 +63,7 @@ Public Class PrometnTests
                                nov = If(Application.OpenForms.OfType(Of Frmotisk).Except(prej).LastOrDefault, nov)
                                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
                                    Dim b As Button = f.Controls.OfType(Of Button)().OrderBy(Function(g) g.Left).FirstOrDefault()
-                                   If b IsNot Nothing Then b.PerformClick()
+                                                              If b IsNot Nothing Then b.PerformClick()
                                Next
                            End Sub
         t.Start()
@@ -122,6 +122,111 @@ Public Class PrometnTests
         Okno(Of frmOXML)().Zapisi(pot)
         Dim x As XElement = XElement.Load(pot)
         Assert.Equal({"30.00", "20.50", "55.00"}, x.Elements("Dohodek").Select(Function(e) e.Element("znesek").Value).ToArray)
+    End Sub
+
+End Class
+
+''' <summary>
+''' Sole proprietors (sifzapSP) through the form's own buttons, on temp copies of the built
+''' databases: proprietor Z1 (tax number 33333333) with the contribution list reset by the form and
+''' a base of 1000.00 for 160 hours a month.
+''' </summary>
+Public Class ZasebnikiTests
+    Implements IDisposable
+
+    Private ReadOnly dir As String
+    Private Shared ReadOnly Datum As New Date(2026, 1, 31)
+
+    Public Sub New()
+        dir = Path.Combine(Path.GetTempPath(), "zas_" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(dir)
+        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB"))
+            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
+        Next
+        WNDATA.ocnod = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "OD.MDB"))
+        WNDATA.ocngk = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "gk.MDB"))
+        WNDATA.ocnODlog = Nothing
+        iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
+        WNDATA.INSERTDR(WNDATA.ocnod, "zasebniki", {"oznaka", "priimek", "osebnoime", "ime", "davcna", "razmerje", "tek_racun", "kontoB1", "kontoD1"},
+                        {"Z1", "Zupan", "Zala", "Zala Zupan s.p.", "33333333", "Z", "SI56020100012345641", "4840", "2840"})
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            f.Dispose()
+        Next
+        WNDATA.ocnod.Close()
+        WNDATA.ocngk.Close()
+        Try
+            Directory.Delete(dir, True)
+        Catch
+        End Try
+    End Sub
+
+    Private Shared Function Vrednost(ByVal cn As Object, ByVal sql As String) As Object
+        Dim v As Object = Nothing
+        WNDATA.Najdiv(cn, sql, v)
+        Return v
+    End Function
+
+    ''' <summary>Opens the form with the list reset and the base set, the date and 80 of 160 hours entered.</summary>
+    Private Shared Function Odpri() As sifzapSP
+        Dim f As New sifzapSP
+        f.Show()
+        PrometnTests.Potrdi(Sub() f.ToolStripButtonNapolni.PerformClick())
+        WNDATA.CNexecute(WNDATA.ocnod, "update zaskonst set vrednost=1000 where sifra='01'")
+        WNDATA.CNexecute(WNDATA.ocnod, "update zaskonst set vrednost=160 where sifra='02'")
+        f.TabControl1.SelectedTab = f.TabPage2
+        f.Datum.Value = Datum
+        f.mur.Value = 80
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Contributions_for_a_date_follow_the_rates_and_make_one_payment_order_per_payee()
+        Dim f As sifzapSP = Odpri()
+        Assert.Equal(6L, CLng(Vrednost(WNDATA.ocnod, "select count(*) from zasprisp")))
+        Assert.Equal("Dav. izp. Žalec", Vrednost(WNDATA.ocnod, "select naziv from zasdavcne where sifra='04062'"))
+        f.TabControl1.SelectedTab = f.TabPage1
+        f.priimek.Focus()
+        f.priimek.Text = "Zupančič"
+        f.Shrani.Focus()
+        f.Shrani.PerformClick()
+        f.TabControl1.SelectedTab = f.TabPage2
+        Assert.Equal("Zupančič", Vrednost(WNDATA.ocnod, "select priimek from zasebniki where oznaka='Z1'"))
+        Dim z As DataRow = WNDATA.getDR(WNDATA.ocnod, "select * from zasprometsp")
+        ' half the month: 1000 x rate / 2
+        Assert.Equal({121.75D, 0D, 64.6D, 2.65D, 1D, 1D}, {"z01", "z02", "z03", "z04", "z05", "z06"}.Select(Function(c) vbmir.Fn(z(c))).ToArray)
+        Assert.Equal(80D, vbmir.Fn(z("ur")))
+        Assert.Equal(1, f.DGobracuni.Rows.Count)
+        PrometnTests.Potrdi(Sub() f.Pripravinaloge.PerformClick())
+        PrometnTests.Potrdi(Sub() f.Pripravinaloge.PerformClick())
+        Dim nalogi As DataTable = WNDATA.getdt(WNDATA.ocngk, "select saldo, zrdob, modcifra2 from virmani where zasebnik='Z1' order by kljuc")
+        Assert.Equal({"121.75 01100-8882000003 33333333-44008", "67.25 01100-8883000073 33333333-45004", "2.00 01100-8881000030 33333333-99996"},
+                     nalogi.Rows.Cast(Of DataRow).Select(Function(r) vbmir.Fn(r("saldo")).ToString("0.00", Globalization.CultureInfo.InvariantCulture) & " " & r("zrdob") & " " & r("modcifra2")).ToArray)
+        f.ToolStripButtonPrispevki.PerformClick()
+        Assert.Equal(6, Application.OpenForms.OfType(Of sifSPprisp).Single.TABELABindingSource.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Contributions_are_posted_to_the_ledger_and_shown_on_the_form_and_in_xml()
+        Dim f As sifzapSP = Odpri()
+        f.Shrani.PerformClick()
+        f.Temelj.Text = "ZAS1"
+        PrometnTests.Potrdi(Sub() f.Knjizi.PerformClick())
+        Assert.Equal({191D, 191D}, {"debet", "kredit"}.Select(Function(c) vbmir.Fn(Vrednost(WNDATA.ocngk, "select " & c & " from temelj where temeljnica='ZAS1'"))).ToArray)
+        Assert.Equal(2L, CLng(Vrednost(WNDATA.ocngk, "select count(*) from promet where temeljnica='ZAS1'")))
+        Assert.Equal("ZAS1", Vrednost(WNDATA.ocnod, "select temeljnica from zasprometsp where zasebnik='Z1'"))
+        f.PripraviXML.PerformClick()
+        Dim obrazec As izpisZAS = Application.OpenForms.OfType(Of izpisZAS).Single
+        Assert.Equal(191D, obrazec.Rs0.Cast(Of DataRowView).Sum(Function(r) vbmir.Fn(r("znesek"))))
+        Assert.Equal("POR_ZAS", PrometnTests.Potrdi(Sub() obrazec.Izpisi.PerformClick()).Imeizpisa)
+        obrazec.PripraviXML.PerformClick()
+        Dim pot As String = Path.Combine(dir, "zas.xml")
+        PrometnTests.Okno(Of frmOXML)().Zapisi(pot)
+        Dim x As XElement = XElement.Load(pot)
+        Assert.Equal("33333333", x.Element("DavcnaStevilka").Value)
+        Assert.Equal("121.75", x.Elements("Prispevek").First.Element("znesek").Value)
     End Sub
 
 End Class
