@@ -39,7 +39,7 @@ Partial Public Class Vrek2
             If znesek.Value = 0 Then
                 Dim ocnod As Decimal = 0
 
-                If CYTEREN.Najdiv(CYTEREN.ocnod, "select sum(vrednost) from rekdetajli where  rek2id=" & TABELABindingSource.Current("id"), ocnod) Then
+                If WNDATA.Najdiv(WNDATA.ocnod, "select sum(vrednost) from rekdetajli where  rek2id=" & TABELABindingSource.Current("id"), ocnod) Then
                     znesek.SetValue = ocnod
                     znesek.Focus()
                 End If

@@ -103,7 +103,7 @@ Partial Public Class Vrek2
 
 
   End Sub
-  Private Sub sif_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub sif_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     odpriDS()
     DGtabela.Focus()
 
@@ -139,12 +139,12 @@ Partial Public Class Vrek2
     AddHandler sifrabonitete.KeyDown, AddressOf vbmir.Enter_KeyDown
   End Sub
 
-  Private Sub mybase_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub mybase_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
     DGtabela.Focus()
 
   End Sub
 
-  Private Sub Sif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+  Private Sub Sif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
     Shrani_TABformo(Me, DGtabela)
     ' A blank worker (empty, or starting with a space or control character) means nothing worth
     ' keeping was entered, so the row is cancelled and the form is allowed to close.

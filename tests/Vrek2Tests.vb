@@ -1,0 +1,140 @@
+Imports System.Xml.Linq
+''' <summary>
+''' Contracts and other income (Vrek2) through the form's own handlers, on temp copies of the
+''' databases: a payment of 1000 with income type 1101 (normirani stroški 10 %, contributions
+''' from it 15.5 % + 6.36 %, on it 25 %, tax 25 %). Message boxes are answered OK.
+''' </summary>
+Public Class Vrek2Tests
+    Implements IDisposable
+    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "vrek2_" & Guid.NewGuid.ToString("N"))
+    Private WithEvents ura As New Timer With {.Interval = 50}
+    Private ReadOnly frm As Vrek2
+
+    Public Sub New()
+        Directory.CreateDirectory(dir)
+        For Each f In {"OD.MDB", "OD_log.mdb", "WISSIF.MDB", "gk.MDB"}
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
+        Next
+        WNDATA.ocnod = Odpri("OD.MDB")
+        WNDATA.ocnODlog = Odpri("OD_log.mdb")
+        WNDATA.ocnwis = Odpri("WISSIF.MDB")
+        WNDATA.ocngk = Odpri("gk.MDB")
+        INIAccess.iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
+        WNDATA.CNexecute(WNDATA.ocnod, "insert into sifzaposleni (oznaka, priimek, ime, ulica, posta, kraj, tek_racun, davcna, aktiven) values ('P1', 'Novak', 'Ana', 'Cesta 2', '2000', 'Maribor', 'SI56020100012345641', '11111111', 1)")
+        WNDATA.CNexecute(WNDATA.ocnod, "insert into doh (sifra, naziv, rek, normirani, kodanamena, kontostr, kontoneto, kontodavek, kontoprispiz, kontoprispna) values ('1101', 'Podjemna pogodba', '1101', 10, 'SALA', '4170', '2750', '2610', '2600', '2620')")
+        For Each p In {"'01','PIZ iz','1',15.5,'44008'", "'02','ZZ iz','1',6.36,'45004'", "'03','PIZ na','2',25,'44008'", "'05','Akontacija','5',25,'40002'"}
+            WNDATA.CNexecute(WNDATA.ocnod, "insert into prisprek (sd, sifra, naziv, tip, procent, sklic, ziro, model) values ('1101'," & p & ", 'SI56011008881000030', '19')")
+        Next
+        frm = New Vrek2
+        frm.Show()
+        Application.DoEvents()
+        ura.Start()
+    End Sub
+
+    Private Function Odpri(ime As String) As Object
+        Dim cn = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, ime))
+        cn.Open()
+        Return cn
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ura.Dispose()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
+            If f.GetType.Assembly Is GetType(INIAccess).Assembly Then f.Dispose()
+        Next
+        For Each cn In {WNDATA.ocnod, WNDATA.ocnODlog, WNDATA.ocnwis, WNDATA.ocngk}
+            cn.Close()
+        Next
+        Directory.Delete(dir, True)
+    End Sub
+
+    Private Sub ura_Tick(sender As Object, e As EventArgs) Handles ura.Tick
+        For Each f As Form In Application.OpenForms
+            If f.GetType.Name = "MessageBoxForm" Then
+                For Each c As Control In f.Controls
+                    If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "OK" Then CType(c, Button).PerformClick() : Exit Sub
+                Next
+            End If
+        Next
+    End Sub
+
+    Private Function Clan(ime As String) As Object
+        Return frm.GetType.GetProperty(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(frm)
+    End Function
+    Private Sub Klikni(ime As String)
+        CType(Clan(ime), Button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Vrednost(cn As Object, sql As String) As Decimal
+        Dim v As Object = Nothing
+        WNDATA.Najdiv(cn, sql, v)
+        Return vbmir.Fn(v)
+    End Function
+
+    ''' <summary>
+    ''' A new payment entered in the fields (the income type through its own Validated) and saved;
+    ''' with prazen, first saved empty: refused, the form stays in edit mode.
+    ''' </summary>
+    Private Sub Nov_zapis(Optional prazen As Boolean = False)
+        CType(Clan("ToolNovvnos"), ToolStripButton).PerformClick()
+        If prazen Then
+            Klikni("Shrani")
+            Assert.True(CType(Clan("Shrani"), Button).Enabled)
+            Assert.Equal(0D, Vrednost(WNDATA.ocnod, "select count(*) from rek2"))
+        End If
+        CType(Clan("delavec"), DGcombo).SetText = "P1"
+        Dim sd As DGcombo = Clan("sd")
+        sd.Focus()
+        sd.SetText = "1101"
+        CType(Clan("znesek"), NumericTextbox).Focus()
+        Application.DoEvents()
+        CType(Clan("znesek"), NumericTextbox).SetValue = 1000D
+        CType(Clan("datumo"), UCdate).SetValue = New Date(2024, 3, 31)
+        CType(Clan("Datumi"), UCdate).SetValue = New Date(2024, 4, 5)
+        Klikni("Shrani")
+    End Sub
+
+    <Fact>
+    Sub Prispevki_in_davek_po_stopnjah_vrste_dohodka_in_REK2()
+        Nov_zapis(True)
+        Assert.False(CType(Clan("Shrani"), Button).Enabled)
+        Assert.Equal(10D, Vrednost(WNDATA.ocnod, "select olajsava from rek2"))
+        ' 155 + 63.60 from it, 250 on it; tax 25 % of 1000 - 100 - 218.60 = 681.40.
+        For Each p In {"'01', 155", "'02', 63.6", "'03', 250", "'05', 170.35"}
+            Dim d = p.Split(","c)
+            Assert.Equal(CDec(Val(d(1))), Vrednost(WNDATA.ocnod, "select vrednost from rek2promet where sifra=" & d(0)))
+        Next
+        Assert.Equal(611.05D, Vrednost(WNDATA.ocnod, "select neto from rek2"))
+        ' The REK-2 XML per recipient.
+        CType(Clan("PripraviXML"), Button).PerformClick()
+        Dim x = Application.OpenForms.OfType(Of frmOXML).Single
+        x.Zapisi(Path.Combine(dir, "irek2.xml"))
+        Dim dohodek = XDocument.Load(Path.Combine(dir, "irek2.xml")).Root.Element("Dohodek")
+        Assert.Equal("11111111", dohodek.Element("davcna").Value)
+        Assert.Equal("218.60", dohodek.Element("prispevki").Value)
+        Assert.Equal("681.40", dohodek.Element("osnova").Value)
+        Assert.Equal("170.35", dohodek.Element("akontacija").Value)
+    End Sub
+
+    <Fact>
+    Sub Nalogi_in_knjizba_v_glavno_knjigo()
+        Nov_zapis()
+        Klikni("pripravinaloge")
+        ' The net to the recipient; contributions and tax by account and reference (PIZ together).
+        Assert.Equal(611.05D, Vrednost(WNDATA.ocngk, "select saldo from virmani where stevdok='P1'"))
+        Assert.Equal(405D, Vrednost(WNDATA.ocngk, "select saldo from virmani where modcifra2='12345679-44008'"))
+        Assert.Equal(4D, Vrednost(WNDATA.ocngk, "select count(*) from virmani"))
+        Assert.Equal(1250D, Vrednost(WNDATA.ocngk, "select sum(saldo) from virmani"))
+        CType(Clan("Temelj"), TextBox).Text = "T1"
+        Klikni("Knjizi")
+        Assert.Equal(1250D, Vrednost(WNDATA.ocngk, "select sum(debet) from promet where temeljnica='T1'"))
+        Assert.Equal(1250D, Vrednost(WNDATA.ocngk, "select sum(kredit) from promet where temeljnica='T1'"))
+        Assert.Equal(1250D, Vrednost(WNDATA.ocngk, "select debet from temelj where temeljnica='T1' and kredit=1250"))
+        Assert.Equal(170.35D, Vrednost(WNDATA.ocngk, "select kredit from promet where konto='2610'"))
+        ' Posted once: the payment keeps the journal.
+        Klikni("Knjizi")
+        Assert.Equal(5D, Vrednost(WNDATA.ocngk, "select count(*) from promet"))
+        Assert.Equal(1D, Vrednost(WNDATA.ocnod, "select count(*) from rek2 where temeljnica='T1'"))
+    End Sub
+End Class
