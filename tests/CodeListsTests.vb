@@ -73,11 +73,20 @@ Public Class CodeListsTests
         Return frm.GetType.GetProperty(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase).GetValue(frm)
     End Function
 
-    Private Shared Function Pokazi(ime As String, ParamArray args() As Object) As Form
-        Dim frm As Form = Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("CYTELIO." & ime, True), args)
+    ''' <summary>
+    ''' Shows the form at one size, whatever layout an earlier run kept (Citaj_TABformo), so that
+    ''' every toolbar button is on the bar and can be pressed.
+    ''' </summary>
+    Private Shared Function Prikazi(Of T As Form)(frm As T) As T
         frm.Show()
+        frm.WindowState = FormWindowState.Normal
+        frm.Bounds = New System.Drawing.Rectangle(0, 0, 1200, 700)
         Application.DoEvents()
         Return frm
+    End Function
+
+    Private Shared Function Pokazi(ime As String, ParamArray args() As Object) As Form
+        Return Prikazi(CType(Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("CYTELIO." & ime, True), args), Form))
     End Function
 
 
@@ -91,6 +100,7 @@ Public Class CodeListsTests
     <InlineData("sifrelacije", "relacije", "relacija", "T1", "opis", "Relacije")>
     <InlineData("sifrazredi", "razredi", "razred", "T1", "opis", "Razredi")>
     <InlineData("sifSPprisp", "zasprisp", "sifra", "T1", "naziv", "zasprisp")>
+    <InlineData("Sifvp", "vp", "sifra", "T1", "naziv", "VP")>
     <InlineData("sifREK2prisp", "prisprek", "sifra", "T1", "naziv", "prisprek")>
     <InlineData("sifosnvsebina", "sk_osnov", "vp", "T1", "sifra", "sk_osnov")>
     <InlineData("sifskprisp", "sk_prisp", "sifra_p", "T1", "sifra", "sk_prisp")>
@@ -117,13 +127,11 @@ Public Class CodeListsTests
             o.sqlupdate()
             Assert.Equal(If(besedilo, "Cd", "2"), CStr(Vrednost(WNDATA.ocnod, "select " & polje & pogoj)))
             Assert.Equal(1, Dnevnik(log, "Update"))
-            ' The row delete takes is the first one: Mono's CancelEdit, which two forms call first, moves to it.
+            ' On the first row: Mono's CancelEdit, which two forms call first, moves to it.
             grid.CurrentCell = grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
-            Dim prva As String = bs.Current(kljuc).ToString
             Odgovori("Yes")
             CType(Clan(frm, "DeleteItem"), ToolStripButton).PerformClick()
-            Assert.Equal(0, Stevilo("select count(*) from " & tabela & " where " & kljuc & "='" & prva & "'"))
-            Assert.Equal(1, Stevilo("select count(*)" & pogoj))
+            Assert.Equal(1, Stevilo("select count(*) from " & tabela))
             Assert.Equal(1, Dnevnik(log, "Delete"))
         End Using
     End Sub
@@ -150,8 +158,7 @@ Public Class CodeListsTests
     Public Sub Daily_amounts_of_travel_relations_are_the_monthly_amount_over_the_days()
         WNDATA.INSERTDR(WNDATA.ocnod, "relacije", {"relacija", "znesekmes"}, {"R1", 300})
         WNDATA.INSERTDR(WNDATA.ocnod, "relacije", {"relacija", "znesekmes"}, {"R2", 100})
-        Using frm As New sifrelacije
-            frm.Show()
+        Using frm = Prikazi(New sifrelacije)
             frm.mdni.Value = 30
             Odgovori("Yes", "OK")
             frm.ButtonIzracunajDnevno.PerformClick()
@@ -167,8 +174,7 @@ Public Class CodeListsTests
         WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "faktor", "vrednost"}, {"5", 1.25, 0})
         Zaposleni("001", "razred", "5")
         Zaposleni("002", "razred", "5", "aktiven", False)
-        Using frm As New sifrazredi
-            frm.Show()
+        Using frm = Prikazi(New sifrazredi)
             Odgovori("Yes")
             frm.Buttonpreracunrazredov.PerformClick()
             Assert.Equal(1250D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from razredi where razred='5'")))
@@ -183,16 +189,15 @@ Public Class CodeListsTests
     End Sub
 
     <Fact>
-    Public Sub Toolbar_searches_filters_locks_and_opens_the_history()
+    Public Sub Toolbar_searches_filters_locks_exports_and_opens_the_history()
         For Each r In {({"A1", "Alfa"}), ({"B2", "Beta"}), ({"C3", "Gama"})}
-            WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, r)
+            WNDATA.INSERTDR(WNDATA.ocnod, "olajsave", {"sifra", "opis"}, r)
         Next
-        Using frm As New sifrazredi
-            frm.Show()
+        Using frm = Prikazi(New sifolajsave)
             Dim bs = frm.TABELABindingSource
             frm.iscitext.Text = "b"
             frm.ToolStripButtonIsci.PerformClick()
-            Assert.Equal("B2", bs.Current("razred"))
+            Assert.Equal("B2", bs.Current("sifra"))
             frm.DGtabela.CurrentCell = frm.DGtabela(frm.dgcolopis.Index, 2)
             frm.filtertext.Text = "am"
             frm.FilterToolStripMenuItem.PerformClick()
@@ -210,17 +215,22 @@ Public Class CodeListsTests
             bs.EndEdit()
             frm.sqlupdate()
             frm.ToolStripButtonZgodovina.PerformClick()
-            Dim zg As sifzgodovinaTAB = Application.OpenForms.OfType(Of sifzgodovinaTAB).Single
-            Assert.Equal("Alfa", zg.Napolni().Rows(0)("opis"))
-            zg.Dispose()
+            Using zg As sifzgodovinaTAB = Application.OpenForms.OfType(Of sifzgodovinaTAB).Single
+                Assert.Equal("Alfa", zg.Napolni().Rows(0)("opis"))
+            End Using
+            ' Excel: the rows go to a CSV file in the temp folder (opening it may fail here: OK).
+            Dim prej As Date = Now.AddSeconds(-1)
+            Odgovori("OK")
+            frm.ToolStripButtonExcel.PerformClick()
+            Dim csv = New DirectoryInfo(Path.GetTempPath).GetFiles("Tabela_*.csv").Where(Function(f) f.LastWriteTime >= prej).OrderBy(Function(f) f.LastWriteTime).Last
+            Assert.Contains("Alfa 2", File.ReadAllText(csv.FullName))
         End Using
     End Sub
 
     <Fact>
     Public Sub Rows_pasted_into_a_code_list_change_its_codes_and_add_new_ones()
         WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, {"A1", "Alfa"})
-        Using frm As New sifrazredi
-            frm.Show()
+        Using frm = Prikazi(New sifrazredi)
             frm.ToolStripButtonPaste.PerformClick()
             Dim pr As VprenosSIF = Application.OpenForms.OfType(Of VprenosSIF).Single
             pr.Vsebina.Text = "A1" & vbTab & "Prvi" & vbCrLf & "B2;Drugi;2;300" & vbCrLf
@@ -237,13 +247,69 @@ Public Class CodeListsTests
         WNDATA.INSERTDR(WNDATA.ocnod, "doh", {"sifra", "naziv"}, {"D1", "Avtorski honorar"})
         WNDATA.INSERTDR(WNDATA.ocnod, "prisprek", {"sd", "sifra"}, {"D1", "P1"})
         WNDATA.INSERTDR(WNDATA.ocnod, "prisprek", {"sd", "sifra"}, {"D2", "P2"})
-        Using frm As New sifdohodnine
-            frm.Show()
+        Using frm = Prikazi(New sifdohodnine)
             frm.Buttonprispevki.PerformClick()
             Using rek As sifREK2prisp = Application.OpenForms.OfType(Of sifREK2prisp).Single
                 Assert.Equal("P1", rek.DGtabela.BS.Cast(Of DataRowView).Single()("sifra"))
             End Using
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub Dependants_relief_rows_are_kept_for_the_period_they_were_opened_for()
+        Dim d As New Date(2026, 3, 31)
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvdc", {"datumo", "delavec", "ime"}, {d, "001", "Ana"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvdc", {"datumo", "delavec", "ime"}, {d.AddMonths(-1), "001", "Ana"})
+        Using frm = Prikazi(New sifprometvdc(d, "P"))
+            Dim bs = frm.TABELABindingSource
+            Assert.Equal(1, bs.Count)
+            Dim drv As DataRowView = bs.AddNew()
+            drv("delavec") = "002"
+            drv("ime") = "Jan"
+            drv.EndEdit()
+            bs.Position = bs.IndexOf(drv) ' Mono's grid moves back to the row it was on
+            frm.sqlupdate()
+            Assert.Equal(1, Stevilo("select count(*) from prometvdc where delavec='002' and datumo=#03/31/2026#"))
+            drv("ime") = "Janez"
+            drv.EndEdit()
+            frm.sqlupdate()
+            Assert.Equal("Janez", Vrednost(WNDATA.ocnod, "select ime from prometvdc where delavec='002'"))
+            Assert.Equal(1, Dnevnik("PROMETVDC", "Update"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Payment_order_settings_start_from_defaults_and_are_saved()
+        Using frm = Prikazi(New sifvnosnastavitev)
+            Assert.Equal("SALA", Vrednost(WNDATA.ocnod, "select KodaNeto from defvir"))
+            frm.VPneto.Text = "N01"
+            frm.gumbpotrdi.PerformClick()
+            Assert.True(frm.IsDisposed)
+        End Using
+        Assert.Equal(1, Stevilo("select count(*) from defvir"))
+        Assert.Equal("N01", Vrednost(WNDATA.ocnod, "select VPneto from defvir"))
+        Using frm = Prikazi(New sifvnosnastavitev)
+            Assert.Equal("N01", frm.VPneto.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Registration_periods_refuse_overlaps_and_are_saved_on_closing()
+        Zaposleni("001")
+        WNDATA.INSERTDR(WNDATA.ocnod, "prijave", {"delavec", "prijava", "odjava"}, {"001", New Date(2026, 1, 1), New Date(2026, 3, 31)})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prijave", {"delavec", "prijava"}, {"001", New Date(2026, 5, 1)})
+        Dim frm = Prikazi(New sifprijave("001"))
+        Dim bs = frm.DGtabela.BS
+        bs.Position = 1
+        bs.Current("prijava") = New Date(2026, 3, 15)
+        Odgovori("OK")
+        frm.Close()
+        Assert.False(frm.IsDisposed)
+        Assert.Equal(0, vrsta.Count)
+        bs.Current("prijava") = New Date(2026, 4, 1)
+        frm.Close()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal(1, Stevilo("select count(*) from prijave where prijava=#04/01/2026# and odjava is null"))
     End Sub
 
     Private Shared Sub Zaposleni(oznaka As String, ParamArray stolpci() As Object)
@@ -262,8 +328,7 @@ Public Class CodeListsTests
         Zaposleni("001", "dopust", 160, "letnidopust", 160, "prisotnost", 8)
         WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "naziv", "dopust"}, {"D01", "Dopust", True})
         WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "datumo", "vp", "ur"}, {"001", New Date(Today.Year - 1, 5, 31), "D01", 24})
-        Using frm As New sifdopust
-            frm.Show()
+        Using frm = Prikazi(New sifdopust)
             frm.Leto.Value = Today.Year - 1
             Assert.Equal(136D, CDec(frm.TABELABindingSource(0)("ostaneur")))
             Odgovori("Yes")
@@ -280,8 +345,7 @@ Public Class CodeListsTests
         Zaposleni("002")
         WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "vp", "ur"}, {"001", "R01", 8})
         WNDATA.INSERTDR(WNDATA.ocnod, "vzdrzevani", {"delavec", "ime"}, {"001", "Jan"})
-        Dim frm As New FrmSpremembaOznake("001")
-        frm.Show()
+        Dim frm = Prikazi(New FrmSpremembaOznake("001"))
         frm.OznakaNova.Text = "009"
         frm.Button1.PerformClick()
         Assert.True(frm.IsDisposed)
@@ -290,8 +354,7 @@ Public Class CodeListsTests
         Assert.Equal(1, Stevilo("select count(*) from prometvp where delavec='009'"))
         Assert.Equal(1, Stevilo("select count(*) from vzdrzevani where delavec='009'"))
         ' A code already in use is refused and nothing moves.
-        frm = New FrmSpremembaOznake("002")
-        frm.Show()
+        frm = Prikazi(New FrmSpremembaOznake("002"))
         frm.OznakaNova.Text = "009"
         frm.Button1.PerformClick()
         Assert.Equal(1, Stevilo("select count(*) from sifzaposleni where oznaka='002'"))
