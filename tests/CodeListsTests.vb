@@ -85,10 +85,9 @@ Public Class CodeListsTests
         Return frm
     End Function
 
-    Private Shared Function Pokazi(ime As String, ParamArray args() As Object) As Form
-        Return Prikazi(CType(Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("CYTELIO." & ime, True), args), Form))
+    Private Shared Function Pokazi(ime As String) As Form
+        Return Prikazi(CType(Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("CYTELIO." & ime, True)), Form))
     End Function
-
 
     <Theory>
     <InlineData("sifdodatki", "dodatki", "sifra", "T1", "naziv", "DODATKI")>
