@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports CYTELIO.CRM
+Imports CYTELIO.WNDATA
 Partial Public Class OBRACUNI
     Inherits System.Windows.Forms.Form
 

@@ -210,4 +210,30 @@ Public Class ObracuniTests
         ' One row per operation, order and day: 8 hours, one day, the pay type's percentage.
         Assert.Equal(2D, Vrednost("select count(*) from prometvp where delavec='A1' and datumo=@datumo and nalog='N1' and ur=8 and dni=1 and procent=100", Datumo))
     End Sub
+
+    <Fact>
+    Public Sub An_employee_chosen_in_the_range_is_calculated_alone()
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            frm.Zap0.Text = "B2"
+            Obracunaj(frm)
+        End Using
+        Assert.Equal(800D, Vrednost("select vrednost from prometvp where delavec='B2' and vp='R01' and datumo=@datumo", Datumo))
+        Assert.Equal(0D, Vrednost("select count(*) from prometp where delavec='A1'"))
+    End Sub
+
+    <Fact>
+    Public Sub The_period_views_show_its_allowances_and_its_tax_and_contribution_lines()
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            Obracunaj(frm)
+        End Using
+        Using dodatki As New sifprometa(Datumo), dohodnina As New sifpopravekdoh(Datumo, "P")
+            dodatki.Show()
+            dohodnina.Show()
+            Assert.Equal(2, dodatki.TABELABindingSource.Count)
+            ' Three contributions and the tax for each of the two employees.
+            Assert.Equal(8, dohodnina.TABELABindingSource.Count)
+        End Using
+    End Sub
 End Class
