@@ -123,28 +123,35 @@ Partial Public Class IzpisiOD
         Return vr
     End Function
 
-    ''' <summary>Payment order of an amount to an employee's account (net or material costs).</summary>
-    Private Sub Virman_delavcu(ByVal r As DataRow, ByVal znesek As Decimal, ByVal namen As String, ByVal vp5 As String, ByVal koda5 As String)
-        RS = GetVirmanDR(UCdateVirmani.Value, "")
+    ''' <summary>Payment order of an amount to a recipient's account (employee or creditor).</summary>
+    Private Sub Virman_prejemniku(ByVal naziv As String, ByVal naslov As String, ByVal kraj As String, ByVal racun As Object, ByVal namen As String, ByVal sklic As String,
+                                  ByVal vp5 As String, ByVal koda5 As String, ByVal delavec As Object, ByVal znesek As Decimal, Optional ByVal idepa As String = "")
+        RS = GetVirmanDR(UCdateVirmani.Value, idepa)
         RS("nacin") = "PL"
-        RS("dob1") = Strings.Left(vbmir.Fnc(r("priimek")) & " " & vbmir.Fnc(r("ime")), 25)
-        RS("dob2") = Strings.Left(vbmir.Fnc(r("ulica")), 30)
-        RS("dob3") = Strings.Left(vbmir.Fnc(r("posta")) & " " & vbmir.Fnc(r("kraj")), 30)
-        RS("zrdob") = vbmir.TrkfunOLD(r("tek_racun"))
-        RS("model2") = "99"
+        RS("dob1") = Strings.Left(naziv, 25)
+        RS("dob2") = Strings.Left(naslov, 30)
+        RS("dob3") = Strings.Left(kraj, 30)
+        RS("zrdob") = vbmir.TrkfunOLD(racun)
+        If sklic > " " Then
+            RS("model2") = "00"
+            RS("modcifra2") = Strings.Left(sklic, 30)
+        Else
+            RS("model2") = "99"
+        End If
         RS("namen1") = Strings.Left(namen & " " & Format(UCdateVirmano.Value, "MM/yyyy"), 50)
         RS("SIF1") = "A "
         RS("SIF2") = Mid(vp5, 2, 2)
         RS("SIF3") = Mid(vp5, 4, 2)
         If Jefield(RS.Table, "kodanamena") Then RS("kodanamena") = koda5
-        RS("stevdok") = vbmir.Fnc(r("delavec"))
+        RS("stevdok") = vbmir.Fnc(delavec)
         RS("saldo") = znesek
         INSERTDR(ocngk, "VIRMANI", RS)
     End Sub
 
     ''' <summary>
-    ''' Payment orders of a period (tab Priprava nalogov): nets and material costs to the employees'
-    ''' accounts, then the contributions and tax (sestavi_RS3sp) to the tax authority's accounts.
+    ''' Payment orders of a period (tab Priprava nalogov), as the settings (defvir, sifvnosnastavitev)
+    ''' say: nets and material costs to the employees' accounts, deductions to the creditors
+    ''' (odtegdel.prejemnik, reference stevilka), contributions and tax (sestavi_RS3sp).
     ''' </summary>
     Private Sub Pripravi_naloge()
         If Not Preveri_obracun(UCdateVirmano, UCdateVirmani) Then Exit Sub
@@ -154,22 +161,42 @@ Partial Public Class IzpisiOD
             Exit Sub
         End If
         Dim dv As DataRow = getDR(ocnod, "select * from defvir")
-        If IsNothing(dv) Then dv = getdt(ocnod, "select * from defvir", True).NewRow
+        If IsNothing(dv) Then
+            ' Without settings the defaults of the settings form hold.
+            dv = getdt(ocnod, "select * from defvir", True).NewRow
+            dv("naracune") = True : dv("zaprispevke") = True : dv("zaodtegljaje") = True
+        End If
+        Dim d As String = sqlDatevalue(ocnod, UCdateVirmano.Value)
         Dim omejitev As String = Pogoj_od_do("oznaka", ZapVirman0, ZapVirman1)
         SetHourglass()
-        For Each r As DataRow In Neto_po_delavcih(UCdateVirmano.Value, omejitev & Pogoj_od_do("banka", BankaVirmanod, BankaVirmando)).Rows
-            Dim neto As Decimal = vbmir.Round(vbmir.Fn(r("neto")) - vbmir.Fn(r("odtegljaji")), 2)
-            If ChkNeto.Checked AndAlso neto > 0 Then Virman_delavcu(r, neto, "Plača", vbmir.Fnc(dv("VPneto")), vbmir.Fnc(dv("KodaNeto")))
-            Dim materialni As Decimal = vbmir.Round(vbmir.Fn(r("materialni")), 2)
-            If ChkMaterialni.Checked AndAlso materialni > 0 Then Virman_delavcu(r, materialni, "Povračila stroškov", vbmir.Fnc(dv("VPmaterialni")), vbmir.Fnc(dv("Kodamaterialni")))
-        Next
-        Dim mzasebnik As String = ""
-        Najdiv(ocnod, "select oznaka from sifZaposleni where razmerje='Z'", mzasebnik)
-        ReDim par(3)
-        par(1) = "prometp.datumo=" & sqlDatevalue(ocnod, UCdateVirmano.Value)
-        If Checkomejitev.Checked Then par(1) = par(1) & omejitev.Replace("oznaka", "prometp.delavec")
-        par(3) = If(IsNothing(UCdateVirmanP.Value), UCdateVirmani.Value, UCdateVirmanP.Value)
-        sestavi_RS3sp(vbmir.Fnc(dv("VPprispevki")), mzasebnik, vbmir.Fnc(dv("kodaprispevki")))
+        If vbmir.Fnb(dv("naracune")) Then
+            For Each r As DataRow In Neto_po_delavcih(UCdateVirmano.Value, omejitev & Pogoj_od_do("banka", BankaVirmanod, BankaVirmando)).Rows
+                Dim ime As String = vbmir.Fnc(r("priimek")) & " " & vbmir.Fnc(r("ime"))
+                Dim kraj As String = vbmir.Fnc(r("posta")) & " " & vbmir.Fnc(r("kraj"))
+                Dim neto As Decimal = vbmir.Round(vbmir.Fn(r("neto")) - vbmir.Fn(r("odtegljaji")), 2)
+                If ChkNeto.Checked AndAlso neto > 0 Then Virman_prejemniku(ime, vbmir.Fnc(r("ulica")), kraj, r("tek_racun"), "Plača", "", vbmir.Fnc(dv("VPneto")), vbmir.Fnc(dv("KodaNeto")), r("delavec"), neto)
+                Dim materialni As Decimal = vbmir.Round(vbmir.Fn(r("materialni")), 2)
+                If ChkMaterialni.Checked AndAlso materialni > 0 Then Virman_prejemniku(ime, vbmir.Fnc(r("ulica")), kraj, r("tek_racun"), "Povračila stroškov", "", vbmir.Fnc(dv("VPmaterialni")), vbmir.Fnc(dv("Kodamaterialni")), r("delavec"), materialni)
+            Next
+        End If
+        If Not Checkomejitev.Checked Then omejitev = ""
+        If vbmir.Fnb(dv("zaodtegljaje")) Then
+            For Each o As DataRow In getdt(ocnod, "select prometo.delavec, prometo.vrednost, odtegdel.prejemnik, odtegdel.stevilka from prometo inner join odtegdel on prometo.kljucodteg=odtegdel.kljuc where prometo.datumo=" & d & omejitev.Replace("oznaka", "prometo.delavec")).Rows
+                Dim p As DataRow = getDR(ocnPART, Sqlpar("select * from partner where idepa=@idepa", vbmir.Fnc(o("prejemnik"))))
+                If Not IsNothing(p) AndAlso vbmir.Fn(o("vrednost")) > 0 Then
+                    Virman_prejemniku(vbmir.Fnc(p("naziv")), vbmir.Fnc(p("ulica")), vbmir.Fnc(p("posta")) & " " & vbmir.Fnc(p("kraj")), p("ziro"), "Odtegljaj " & vbmir.Fnc(o("delavec")), vbmir.Fnc(o("stevilka")),
+                                      vbmir.Fnc(dv("VPodtegljaji")), vbmir.Fnc(dv("kodaodtegljaji")), o("delavec"), vbmir.Round(vbmir.Fn(o("vrednost")), 2), vbmir.Fnc(o("prejemnik")))
+                End If
+            Next
+        End If
+        If vbmir.Fnb(dv("zaprispevke")) Then
+            Dim mzasebnik As String = ""
+            Najdiv(ocnod, "select oznaka from sifZaposleni where razmerje='Z'", mzasebnik)
+            ReDim par(3)
+            par(1) = "prometp.datumo=" & d & omejitev.Replace("oznaka", "prometp.delavec")
+            par(3) = If(IsNothing(UCdateVirmanP.Value), UCdateVirmani.Value, UCdateVirmanP.Value)
+            sestavi_RS3sp(vbmir.Fnc(dv("VPprispevki")), mzasebnik, vbmir.Fnc(dv("kodaprispevki")))
+        End If
         Setnormal()
         MsgBox("Plačilni nalogi so pripravljeni.", MsgBoxStyle.Information, "Priprava nalogov")
     End Sub
@@ -239,12 +266,7 @@ Partial Public Class IzpisiOD
         Dim brez As String = ""
         If CheckIzkljuciDodatkeREK.Checked Then brez = " and vp in (select sifra from vp where tip<>'D')"
         SetHourglass()
-        Dim rek As DataTable = getdt(ocnod, "select sifzaposleni.oznaka as delavec, max(davcna) as davcna, max(priimek) as priimek, max(ime) as ime," &
-            " sum(bruto) as bruto, sum(prispevki) as prispevki, sum(osnova) as osnova, sum(akontacija) as akontacija, sum(prispevkidelodajalca) as prispevkidelodajalca" &
-            " from sifzaposleni inner join (" &
-            "select delavec, vrednost + " & IIFISNULL(ocnod, "neizplacano") & " as bruto, 0 as prispevki, 0 as osnova, 0 as akontacija, 0 as prispevkidelodajalca from prometvp where " & pogoj & brez &
-            " union all select delavec, 0, " & SQLIIF("tip='1'", "vrednost", "0") & ", " & SQLIIF("tip='5'", "osnova", "0") & ", " & SQLIIF("tip='5'", "vrednost", "0") & ", " & SQLIIF("tip='2'", "vrednost", "0") & " from prometp where " & pogoj &
-            ") as r on sifzaposleni.oznaka=r.delavec group by sifzaposleni.oznaka order by sifzaposleni.oznaka")
+        Dim rek As DataTable = Rek_po_prejemnikih(pogoj, brez)
         If Tipizpisa = 1 Then
             Dim skupaj As DataTable = rek.Clone
             Dim vsota As DataRow = skupaj.NewRow
@@ -281,6 +303,16 @@ Partial Public Class IzpisiOD
             sifxml.Show()
         End If
     End Sub
+
+    ''' <summary>Per recipient: gross (prometvp), employee (tip 1) and employer (tip 2) contributions, tax base and tax (tip 5, prometp) of the rows that meet pogoj.</summary>
+    Private Function Rek_po_prejemnikih(ByVal pogoj As String, ByVal brez As String) As DataTable
+        Return getdt(ocnod, "select sifzaposleni.oznaka as delavec, max(davcna) as davcna, max(priimek) as priimek, max(ime) as ime," &
+            " sum(bruto) as bruto, sum(prispevki) as prispevki, sum(osnova) as osnova, sum(akontacija) as akontacija, sum(prispevkidelodajalca) as prispevkidelodajalca" &
+            " from sifzaposleni inner join (" &
+            "select delavec, vrednost + " & IIFISNULL(ocnod, "neizplacano") & " as bruto, 0 as prispevki, 0 as osnova, 0 as akontacija, 0 as prispevkidelodajalca from prometvp where " & pogoj & brez &
+            " union all select delavec, 0, " & SQLIIF("tip='1'", "vrednost", "0") & ", " & SQLIIF("tip='5'", "osnova", "0") & ", " & SQLIIF("tip='5'", "vrednost", "0") & ", " & SQLIIF("tip='2'", "vrednost", "0") & " from prometp where " & pogoj &
+            ") as r on sifzaposleni.oznaka=r.delavec group by sifzaposleni.oznaka order by sifzaposleni.oznaka")
+    End Function
 
     ''' <summary>Shows rows in the plain list report POR_zbir with a title and the period.</summary>
     Private Sub Prikazi_seznam(ByVal naslov As String, ByVal obdobje As String, ByVal dt As DataTable)
@@ -330,6 +362,8 @@ Partial Public Class IzpisiOD
                 Prikazi_seznam("STROŠKI DELA PO ZAPOSLENIH", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, sum(bruto) as bruto, sum(prispevkidelodajalca) as prispevkidelodajalca, sum(bruto) + sum(prispevkidelodajalca) as stroski from (" &
                     "select delavec, vrednost as bruto, 0 as prispevkidelodajalca from prometvp where " & par1 & " union all select delavec, 0, vrednost from prometp where tip='2' and " & par1 &
                     ") as s inner join sifzaposleni on s.delavec=sifzaposleni.oznaka group by delavec order by " & vrstni.Replace("priimek", "max(priimek)")))
+            ElseIf RadioButtonDPZ.Checked Then
+                Prikazi_seznam("SEZNAM DPZ", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, placnik, sum(znesek) as znesek from odpp inner join sifzaposleni on odpp.delavec=sifzaposleni.oznaka where " & par1.Replace("datumo", "datum") & " group by delavec, placnik order by " & vrstni.Replace("priimek", "max(priimek)") & ", placnik"))
             Else
                 MsgBox("Ta izpis ni na voljo.", MsgBoxStyle.Information, "Opozorilo!")
             End If
@@ -364,6 +398,24 @@ Partial Public Class IzpisiOD
             Dim neto As Decimal = vbmir.Round(vbmir.Fn(r("neto")) - vbmir.Fn(r("odtegljaji")), 2)
             If neto > 0 Then INSERTDR(ocnod, "bankart", New String() {"datum", "paket", "delavec", "znesek"}, New Object() {datumIzpl, paket, r("delavec"), neto})
         Next
+    End Sub
+
+    ''' <summary>Contributions of the posting sheet's period by cost centre and code (Temeljnica tab).</summary>
+    Private Sub ButtonPrispevki_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrispevki.Click
+        If Not Preveri_obracun(UCdateTemeljnicao) Then Exit Sub
+        Dim tabela As String = If(prispevkisorazmerno.Checked, "strmprometp", "prometp")
+        Prikazi_seznam("RAZDELITEV PRISPEVKOV", Obdobje(UCdateTemeljnicao.Value), getdt(ocnod, "select nalog, " & tabela & ".sifra, max(naziv) as naziv, " & tabela & ".tip, sum(osnova) as osnova, sum(vrednost) as vrednost from " & tabela &
+            " left join prisp on " & tabela & ".sifra=prisp.sifra where " & tabela & ".tip<>'5' and datumo=" & sqlDatevalue(ocnod, UCdateTemeljnicao.Value) & " group by nalog, " & tabela & ".sifra, " & tabela & ".tip order by nalog, " & tabela & ".sifra"))
+    End Sub
+
+    ''' <summary>Income of the year (Leto) per recipient for the annual income tax (Dohodnina tab).</summary>
+    Private Sub ButtonPregledDOH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPregledDOH.Click
+        Prikazi_seznam("PODATKI O DOHODKIH ZA LETO " & Leto.Value, "", Rek_po_prejemnikih("year(datumo)=" & CInt(Leto.Value) & " and tipobracuna<>'A'", ""))
+    End Sub
+
+    ''' <summary>Voluntary pension (DPZ) premiums of the year (Leto) per employee and payer (Dohodnina tab).</summary>
+    Private Sub ButtonPregledDPZ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPregledDPZ.Click
+        Prikazi_seznam("PODATKI O VPLAČANIH PREMIJAH DPZ ZA LETO " & Leto.Value, "", getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, max(davcna) as davcna, placnik, sum(znesek) as znesek from odpp inner join sifzaposleni on odpp.delavec=sifzaposleni.oznaka where year(datum)=" & CInt(Leto.Value) & " group by delavec, placnik order by delavec, placnik"))
     End Sub
 
 End Class

@@ -110,18 +110,55 @@ Public Class VirmaniTests
     End Sub
 
     <Fact>
-    Sub Nalog_prejemnik_iz_partnerja()
-        WNDATA.CNexecute(WNDATA.ocnPART, "insert into partner (idepa, naziv, ulica, kraj, ziro) values ('P1', 'Partner d.o.o.', 'Cesta 5', 'Maribor', '290000012345629')")
+    Sub Izbor_po_prejemniku_in_kopija_naloga()
+        WNDATA.CNexecute(WNDATA.ocngk, "update virmani set datum=#01/10/2020# where dob1='Dobavitelj B'")
         Seznam("RBtkdis", "TKDIS.TXT")
         Dim bs As BindingSource = Clan(frm, "TABELABindingSource")
-        bs.Position = bs.Find("kljuc", 1)
-        CType(Clan(frm, "ToolStripVnos"), ToolStripButton).PerformClick()
+        Assert.Equal(2, bs.Count)
+        ' The dates run from the newest order on; Prikaži shows those orders only, then those of one payee.
+        CType(Clan(frm, "Datpla0"), UCdate).Value = New Date(2020, 1, 1)
+        CType(Clan(frm, "Command3"), Button).PerformClick()
+        Assert.Equal(2, bs.Count)
+        CType(Clan(frm, "DGprejemnik"), DGcombobox).Text = "Dobavitelj B"
+        CType(Clan(frm, "Command3"), Button).PerformClick()
+        Assert.Equal("Dobavitelj B", bs.Cast(Of DataRowView).Single()("dob1"))
+        CType(Clan(frm, "ToolStripButtonKopiraj"), ToolStripButton).PerformClick()
+        Assert.Equal(1, CInt(Vrednost(WNDATA.ocngk, "select count(*) from virmani where dob1='Dobavitelj B' and saldo=200 and datum=#" & Today.ToString("MM\/dd\/yyyy") & "#")))
+        CType(Clan(frm, "Datpla0"), UCdate).Value = Today
+        CType(Clan(frm, "Command3"), Button).PerformClick()
+        Assert.Equal(1, bs.Count)
+        CType(Clan(frm, "Option1"), RadioButton).Checked = True
+        Assert.Equal(2, bs.Count)
+    End Sub
+
+    <Fact>
+    Sub Tiskanje_izbranih_in_vseh_nalogov()
+        INIAccess.iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
+        Seznam("RBtkdis", "TKDIS.TXT")
+        Dim dg As DataGridView = Clan(frm, "DGTabela")
+        dg.ClearSelection()
+        dg.Rows(0).Cells(1).Selected = True
+        CType(Clan(frm, "ToolStripButtonTiskaj"), ToolStripButton).PerformClick()
+        Dim izpis As Frmotisk = Application.OpenForms.OfType(Of Frmotisk).Single
+        Assert.Equal("DOK_VIRMAN", izpis.Imeizpisa)
+        Assert.Equal(dg.Rows(0).Cells("dgcoldob1").Value, izpis.Podatki.Cast(Of DataRowView).Single()("dob1"))
+        izpis.Dispose()
+        CType(Clan(frm, "Command1"), Button).PerformClick()
+        Assert.Equal(2, Application.OpenForms.OfType(Of Frmotisk).Single.Podatki.Count)
+    End Sub
+
+    <Fact>
+    Sub Nov_nalog_prejemnik_iz_partnerja()
+        WNDATA.CNexecute(WNDATA.ocnPART, "insert into partner (idepa, naziv, ulica, kraj, ziro) values ('P1', 'Partner d.o.o.', 'Cesta 5', 'Maribor', '290000012345629')")
+        Seznam("RBtkdis", "TKDIS.TXT")
+        CType(Clan(frm, "ToolNovvnos"), ToolStripButton).PerformClick()
         Application.DoEvents()
         Dim v As Form = Application.OpenForms("Virman")
         Clan(v, "Idepa").Text = "P1"
         v.GetType.GetMethod("Idepa_Validated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(v, {Nothing, EventArgs.Empty})
         Assert.Equal("BACXSI22", Clan(v, "BIC").Text)
         CType(Clan(v, "GumbPosodobi"), Button).PerformClick()
-        Assert.Equal("Partner d.o.o.|290000012345629|BACXSI22", Vrednost(WNDATA.ocngk, "select dob1 & '|' & zrdob & '|' & kraj from virmani where kljuc=1"))
+        ' A new order: the company as payer (from maticni), the partner as payee.
+        Assert.Equal("Podjetje d.o.o.|020100012345641|Partner d.o.o.|290000012345629|BACXSI22", Vrednost(WNDATA.ocngk, "select ime1 & '|' & zr & '|' & dob1 & '|' & zrdob & '|' & kraj from virmani where kljuc=3"))
     End Sub
 End Class
