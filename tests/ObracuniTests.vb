@@ -236,4 +236,16 @@ Public Class ObracuniTests
             Assert.Equal(8, dohodnina.TABELABindingSource.Count)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Double_click_on_the_first_column_locks_and_after_a_yes_unlocks_the_period()
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            Dim dvoklik = Sub() frm.GetType.GetMethod("DGtabela_CellContentDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, New Object() {frm.DGtabela, New DataGridViewCellEventArgs(0, 0)})
+            dvoklik()
+            Assert.Equal("Z", frm.TABELABindingSource.Current("status"))
+            Potrdi(dvoklik)
+            Assert.Equal("", vbmir.Fnc(frm.TABELABindingSource.Current("status")))
+        End Using
+    End Sub
 End Class
