@@ -52,11 +52,14 @@ Public Class PrometnTests
         WNDATA.INSERTDR(WNDATA.ocnod, tabela, stolpci.Split(","c), vrednosti)
     End Sub
 
-    ''' <summary>Runs act while every message box it shows is answered with its first button (a
-    ''' report window without a printer says so and closes); returns the report window it opened,
-    ''' taken before its message box is answered (its rows stay in Rs0).</summary>
+    ''' <summary>Closes the report windows still open, then runs act while every message box it shows
+    ''' is answered with its first button (a report window without a printer says so and closes);
+    ''' returns the report window it opened, taken before its message box is answered (rows in Rs0).</summary>
     Friend Shared Function Potrdi(ByVal act As Action) As Frmotisk
-        Dim prej As List(Of Frmotisk) = Application.OpenForms.OfType(Of Frmotisk).ToList
+        For Each r As Frmotisk In Application.OpenForms.OfType(Of Frmotisk).ToList
+            r.Dispose()
+        Next
+        Dim prej As New List(Of Frmotisk)
         Dim nov As Frmotisk = Nothing
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
@@ -227,6 +230,41 @@ Public Class ZasebnikiTests
         Dim x As XElement = XElement.Load(pot)
         Assert.Equal("33333333", x.Element("DavcnaStevilka").Value)
         Assert.Equal("121.75", x.Elements("Prispevek").First.Element("znesek").Value)
+    End Sub
+
+    <Fact>
+    Public Sub Orders_go_to_and_are_shown_from_the_ledger_of_the_company_picked_in_its_ini()
+        Dim lastna As String = Path.Combine(dir, "lastna")
+        Directory.CreateDirectory(lastna)
+        File.Copy(Path.Combine(dir, "gk.MDB"), Path.Combine(lastna, "GK.MDB"))
+        File.Copy(Path.Combine(dir, "WISSIF.MDB"), Path.Combine(lastna, "WISSIF.MDB"))
+        WNDATA.ocnwis = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "WISSIF.MDB"))
+        Dim ini As String = Path.Combine(dir, "gkzas.ini")
+        File.WriteAllLines(ini, {"[POTI]", "firma=Zupan s.p.", "gk=Provider=Microsoft.Jet.OLEDB.4.0;Data source=" & lastna & "/GK.MDB",
+                                 "wissif=Provider=Microsoft.Jet.OLEDB.4.0;Data source=" & lastna & "/WISSIF.MDB"})
+        Dim f As sifzapSP = Odpri()
+        f.Shrani.PerformClick()
+        f.iz_ini.Text = ini
+        f.iz_iniValidated()
+        Assert.Equal({lastna & "/", "TKDIS.TXT"}, {f.TABELABindingSource.Current("potzagk"), f.TABELABindingSource.Current("potzatkdis")})
+        f.TABELABindingSource.Current("prenesivirman") = True
+        PrometnTests.Potrdi(Sub() f.Pripravinaloge.PerformClick())
+        Dim gk As Object = WNDATA.ocngk
+        Assert.Equal(0L, CLng(Vrednost(gk, "select count(*) from virmani")))
+        Dim prikazani As Integer = -1
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each v As izpis_virmanov In Application.OpenForms.OfType(Of izpis_virmanov).ToList
+                                   prikazani = v.DGTabela.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+                                   v.Close()
+                               Next
+                           End Sub
+        t.Start()
+        f.Prikazinaloge.PerformClick()
+        t.Dispose()
+        Assert.Equal(3, prikazani)
+        Assert.Same(gk, WNDATA.ocngk)
+        WNDATA.ocnwis.Close()
     End Sub
 
 End Class
