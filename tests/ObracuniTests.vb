@@ -248,4 +248,19 @@ Public Class ObracuniTests
             Assert.Equal("", vbmir.Fnc(frm.TABELABindingSource.Current("status")))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Changing_the_period_date_moves_its_entries_to_the_new_date()
+        Dim nov As New Date(2026, 2, 28)
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            frm.DGtabela.Focus()
+            frm.DGtabela.CurrentCell = frm.DGtabela.Rows(0).Cells("dgcoldatumo")
+            frm.DGtabela.BeginEdit(True)
+            frm.DGtabela.EditingControl.Text = nov.ToString("d")
+            Potrdi(Sub() frm.DGtabela.EndEdit())
+        End Using
+        Assert.Equal(0D, Vrednost("select count(*) from prometvp where datumo=@datumo", Datumo))
+        Assert.Equal(2D, Vrednost("select count(*) from prometvp where datumo=@datumo", nov))
+    End Sub
 End Class
