@@ -9,6 +9,8 @@ Public Class Vrek2Tests
     Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "vrek2_" & Guid.NewGuid.ToString("N"))
     Private WithEvents ura As New Timer With {.Interval = 50}
     Private ReadOnly frm As Vrek2
+    Private podrobnosti As Integer = -1
+    Private izpisi As New List(Of Frmotisk)
 
     Public Sub New()
         Directory.CreateDirectory(dir)
@@ -48,8 +50,17 @@ Public Class Vrek2Tests
         Directory.Delete(dir, True)
     End Sub
 
+    ''' <summary>Answers OK on message boxes (reports are taken first); the rental details dialog is counted and closed.</summary>
     Private Sub ura_Tick(sender As Object, e As EventArgs) Handles ura.Tick
         For Each f As Form In Application.OpenForms
+            If TypeOf f Is Frmotisk AndAlso Not izpisi.Contains(f) Then izpisi.Add(f)
+        Next
+        For Each f As Form In Application.OpenForms
+            If TypeOf f Is sifrekdetajli AndAlso f.Visible Then
+                podrobnosti = CType(f.GetType.GetProperty("TABELABindingSource", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), BindingSource).Count
+                f.Close()
+                Exit Sub
+            End If
             If f.GetType.Name = "MessageBoxForm" Then
                 For Each c As Control In f.Controls
                     If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "OK" Then CType(c, Button).PerformClick() : Exit Sub
@@ -76,7 +87,7 @@ Public Class Vrek2Tests
     ''' A new payment entered in the fields (the income type through its own Validated) and saved;
     ''' with prazen, first saved empty: refused, the form stays in edit mode.
     ''' </summary>
-    Private Sub Nov_zapis(Optional prazen As Boolean = False)
+    Private Sub Nov_zapis(Optional prazen As Boolean = False, Optional vrsta As String = "1101", Optional bruto As Decimal = 1000D)
         CType(Clan("ToolNovvnos"), ToolStripButton).PerformClick()
         If prazen Then
             Klikni("Shrani")
@@ -86,17 +97,18 @@ Public Class Vrek2Tests
         CType(Clan("delavec"), DGcombo).SetText = "P1"
         Dim sd As DGcombo = Clan("sd")
         sd.Focus()
-        sd.SetText = "1101"
+        sd.SetText = vrsta
         CType(Clan("znesek"), NumericTextbox).Focus()
         Application.DoEvents()
-        CType(Clan("znesek"), NumericTextbox).SetValue = 1000D
         CType(Clan("datumo"), UCdate).SetValue = New Date(2024, 3, 31)
         CType(Clan("Datumi"), UCdate).SetValue = New Date(2024, 4, 5)
+        If bruto = 0 Then Exit Sub
+        CType(Clan("znesek"), NumericTextbox).SetValue = bruto
         Klikni("Shrani")
     End Sub
 
     <Fact>
-    Sub Prispevki_in_davek_po_stopnjah_vrste_dohodka_in_REK2()
+    Sub Prispevki_in_davek_po_stopnjah_vrste_dohodka_REK2_in_XML()
         Nov_zapis(True)
         Assert.False(CType(Clan("Shrani"), Button).Enabled)
         Assert.Equal(10D, Vrednost(WNDATA.ocnod, "select olajsava from rek2"))
@@ -106,7 +118,13 @@ Public Class Vrek2Tests
             Assert.Equal(CDec(Val(d(1))), Vrednost(WNDATA.ocnod, "select vrednost from rek2promet where sifra=" & d(0)))
         Next
         Assert.Equal(611.05D, Vrednost(WNDATA.ocnod, "select neto from rek2"))
-        ' The REK-2 XML per recipient.
+        Assert.Equal("P1", CType(Clan("DGtabela"), DataGridView).Rows(0).Cells("dgcoldelavec").Value)
+        ' REK-2 by income type, and the XML per recipient.
+        Klikni("IzpisiREK")
+        Dim rek = izpisi.Single.Rs0
+        Assert.Equal(1, rek.Count)
+        Assert.Equal(1000D, vbmir.Fn(rek(0)("bruto")))
+        Assert.Equal(250D, vbmir.Fn(rek(0)("prispevkidelodajalca")))
         CType(Clan("PripraviXML"), Button).PerformClick()
         Dim x = Application.OpenForms.OfType(Of frmOXML).Single
         x.Zapisi(Path.Combine(dir, "irek2.xml"))
@@ -136,5 +154,19 @@ Public Class Vrek2Tests
         Klikni("Knjizi")
         Assert.Equal(5D, Vrednost(WNDATA.ocngk, "select count(*) from promet"))
         Assert.Equal(1D, Vrednost(WNDATA.ocnod, "select count(*) from rek2 where temeljnica='T1'"))
+    End Sub
+
+    <Fact>
+    Sub Najemnina_iz_podrobnosti_nepremicnin()
+        WNDATA.CNexecute(WNDATA.ocnod, "insert into doh (sifra, naziv, rek, normirani) values ('1701', 'Najemnina', '1701', 10)")
+        For Each v In {"1, 300", "1, 200", "9, 1000"}
+            WNDATA.CNexecute(WNDATA.ocnod, "insert into rekdetajli (rek2id, vrednost) values (" & v & ")")
+        Next
+        Nov_zapis(vrsta:="1701", bruto:=0D)
+        Assert.True(CType(Clan("GumbNepremicnine"), Button).Visible)
+        ' The details of this payment only; their sum becomes the amount (0 until then).
+        Klikni("GumbNepremicnine")
+        Assert.Equal(2, podrobnosti)
+        Assert.Equal(500D, CType(Clan("znesek"), NumericTextbox).Value)
     End Sub
 End Class
