@@ -72,9 +72,13 @@ Public Class Vrek2Tests
     Private Function Clan(ime As String) As Object
         Return frm.GetType.GetProperty(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(frm)
     End Function
+    ''' <summary>Clicks a button; a message box it showed keeps the form disabled a moment after it is answered.</summary>
     Private Sub Klikni(ime As String)
         CType(Clan(ime), Button).PerformClick()
-        Application.DoEvents()
+        Dim konec = Now.AddSeconds(5)
+        Do
+            Application.DoEvents()
+        Loop Until frm.Enabled OrElse Now > konec
     End Sub
 
     Private Shared Function Vrednost(cn As Object, sql As String) As Decimal
@@ -89,6 +93,7 @@ Public Class Vrek2Tests
     ''' </summary>
     Private Sub Nov_zapis(Optional prazen As Boolean = False, Optional vrsta As String = "1101", Optional bruto As Decimal = 1000D)
         CType(Clan("ToolNovvnos"), ToolStripButton).PerformClick()
+        Application.DoEvents()
         If prazen Then
             Klikni("Shrani")
             Assert.True(CType(Clan("Shrani"), Button).Enabled)
