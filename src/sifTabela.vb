@@ -118,7 +118,7 @@ Public Class sifTabela
     Private Sub TabelaBindingSource_ListChanged(ByVal sender As Object, ByVal e As System.ComponentModel.ListChangedEventArgs) Handles TABELABindingSource.ListChanged
         If dsTABELA IsNot Nothing AndAlso dsTABELA.HasChanges Then TabelaUpdate = True
     End Sub
-    Private Sub DGTabelaRowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGtabela.RowValidated, DGtabela.Validated
+    Private Sub DGTabelaRowValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGtabela.RowValidated, DGtabela.Validated
         If TabelaUpdate Then sqlupdate()
     End Sub
 
