@@ -174,4 +174,19 @@ Public Class Vrek2Tests
         Assert.Equal(2, podrobnosti)
         Assert.Equal(500D, CType(Clan("znesek"), NumericTextbox).Value)
     End Sub
+
+    <Fact>
+    Sub Zgodovina_sprememb_in_tisk_tabele()
+        vbmir.M_nivo = "01"
+        Nov_zapis()
+        CType(Clan("Temelj"), TextBox).Text = "T2"
+        Klikni("Knjizi")
+        ' The posting changed the payment: the history shows the row as it was before.
+        CType(Clan("ToolStripButtonZgodovina"), ToolStripButton).PerformClick()
+        Dim zg = Application.OpenForms.OfType(Of sifzgodovinaTAB).Single.Napolni()
+        Assert.Equal("Update", zg.Rows.Cast(Of DataRow).Single()("dogodek"))
+        Assert.Equal("P1", zg.Rows(0)("delavec"))
+        CType(Clan("ToolStripButtonTiskaj"), ToolStripButton).PerformClick()
+        Assert.Same(Clan("DGtabela"), Application.OpenForms.OfType(Of Frmtisk).Single.PRINTGRID)
+    End Sub
 End Class
