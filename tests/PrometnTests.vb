@@ -127,6 +127,28 @@ Public Class PrometnTests
         Assert.Equal({"30.00", "20.50", "55.00"}, x.Elements("Dohodek").Select(Function(e) e.Element("znesek").Value).ToArray)
     End Sub
 
+    <Fact>
+    Public Sub A_new_payment_is_saved_stamped_and_its_change_is_in_the_history()
+        WNDATA.ocnODlog = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "OD_log.mdb"))
+        vbmir.m_userlog = "tester"
+        Dim f As sifprometn = Odpri()
+        f.ToolNovvnos.PerformClick()
+        Dim r As DataRowView = f.DGtabela.BS.Current
+        r("delavec") = "A1" : r("sifra") = "T1" : r("vrednost") = 12.5D : r("datumi") = New Date(2026, 2, 20)
+        f.DGtabela.sqlupdate()
+        Dim v As Object = Nothing
+        WNDATA.Najdiv(WNDATA.ocnod, "select uporabnik from prometn where vrednost=12.5", v)
+        Assert.Equal("tester", v)
+        r("vrednost") = 13D
+        f.DGtabela.sqlupdate()
+        WNDATA.Najdiv(WNDATA.ocnODlog, "select count(*) from dblog where tabela='prometn' and dogodek='Update'", v)
+        Assert.Equal(1L, CLng(v))
+        f.ToolStripButtonZgodovina.PerformClick()
+        Assert.Single(Application.OpenForms.OfType(Of sifzgodovinaTAB))
+        WNDATA.ocnODlog.Close()
+        WNDATA.ocnODlog = Nothing
+    End Sub
+
 End Class
 
 ''' <summary>
@@ -187,6 +209,7 @@ Public Class ZasebnikiTests
 
     <Fact>
     Public Sub Contributions_for_a_date_follow_the_rates_and_make_one_payment_order_per_payee()
+        WNDATA.ocnODlog = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "OD_log.mdb"))
         Dim f As sifzapSP = Odpri()
         Assert.Equal(6L, CLng(Vrednost(WNDATA.ocnod, "select count(*) from zasprisp")))
         Assert.Equal("Dav. izp. Žalec", Vrednost(WNDATA.ocnod, "select naziv from zasdavcne where sifra='04062'"))
@@ -197,6 +220,11 @@ Public Class ZasebnikiTests
         f.Shrani.PerformClick()
         f.TabControl1.SelectedTab = f.TabPage2
         Assert.Equal("Zupančič", Vrednost(WNDATA.ocnod, "select priimek from zasebniki where oznaka='Z1'"))
+        Assert.Equal(1L, CLng(Vrednost(WNDATA.ocnODlog, "select count(*) from dblog where tabela='zasebniki' and dogodek='Update'")))
+        f.ToolStripButtonZgodovina.PerformClick()
+        Assert.Single(Application.OpenForms.OfType(Of sifzgodovinaTAB))
+        WNDATA.ocnODlog.Close()
+        WNDATA.ocnODlog = Nothing
         Dim z As DataRow = WNDATA.getDR(WNDATA.ocnod, "select * from zasprometsp")
         ' half the month: 1000 x rate / 2
         Assert.Equal({121.75D, 0D, 64.6D, 2.65D, 1D, 1D}, {"z01", "z02", "z03", "z04", "z05", "z06"}.Select(Function(c) vbmir.Fn(z(c))).ToArray)
