@@ -228,12 +228,13 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
-    Public Sub Allowances_and_deductions_are_those_of_the_chosen_employee()
+    Public Sub Allowances_deductions_and_dependants_are_those_of_the_chosen_employee()
         Zaposleni("001")
         Zaposleni("002")
         For Each z In {"001", "002"}
             WNDATA.INSERTDR(WNDATA.ocnod, "delproc", {"delavec", "vp"}, {z, "D10"})
             WNDATA.INSERTDR(WNDATA.ocnod, "odtegdel", {"delavec", "sifra"}, {z, "O1"})
+            WNDATA.INSERTDR(WNDATA.ocnod, "vzdrzevani", {"delavec", "ime"}, {z, "Ana"})
         Next
         ' Each list shows the employee's one row; a row added there is his.
         Dim dodaj = Sub(f As sifTabela, stolpec As String, vrednost As String)
@@ -248,9 +249,12 @@ Public Class ZaposleniTests
             dodaj(Odprt(Of sifdelproc)(), "vp", "D20")
             frm.Gumbodtegdel.PerformClick()
             dodaj(Odprt(Of sifodtegdel)(), "sifra", "O2")
+            dialogi.Enqueue(New KeyValuePair(Of String, Action(Of Form))("sifvzdrzevani", Sub(f) dodaj(f, "ime", "Jan")))
+            frm.Buttonvzdrzevani.PerformClick()
         End Using
         Assert.Equal(1, Stevilo("select count(*) from delproc where delavec='001' and vp='D20'"))
         Assert.Equal(1, Stevilo("select count(*) from odtegdel where delavec='001' and sifra='O2'"))
+        Assert.Equal(1, Stevilo("select count(*) from vzdrzevani where delavec='001' and ime='Jan'"))
     End Sub
 
     <Fact>
