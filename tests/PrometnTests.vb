@@ -243,6 +243,10 @@ Public Class ZasebnikiTests
     Public Sub Contributions_are_posted_to_the_ledger_and_shown_on_the_form_and_in_xml()
         Dim f As sifzapSP = Odpri()
         f.Shrani.PerformClick()
+        f.mur.Value = 0
+        f.Datum.Focus()
+        f.Temelj.Focus()
+        Assert.Equal(80D, f.mur.Value) ' the saved hours of the date come back when the date is left
         f.Temelj.Text = "ZAS1"
         PrometnTests.Potrdi(Sub() f.Knjizi.PerformClick())
         Assert.Equal({191D, 191D}, {"debet", "kredit"}.Select(Function(c) vbmir.Fn(Vrednost(WNDATA.ocngk, "select " & c & " from temelj where temeljnica='ZAS1'"))).ToArray)
