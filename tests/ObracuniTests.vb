@@ -263,4 +263,29 @@ Public Class ObracuniTests
         Assert.Equal(0D, Vrednost("select count(*) from prometvp where datumo=@datumo", Datumo))
         Assert.Equal(2D, Vrednost("select count(*) from prometvp where datumo=@datumo", nov))
     End Sub
+
+    <Fact>
+    Public Sub The_toolbar_and_buttons_open_their_forms_for_the_period()
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            Dim odpre = Function(gumb As ToolStripItem, ime As String) As Boolean
+                            Potrdi(Sub() gumb.PerformClick())
+                            Dim f As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType.Name = ime)
+                            If f IsNot Nothing Then f.Dispose()
+                            Return f IsNot Nothing
+                        End Function
+            Assert.True(odpre(frm.ToolStripButtonDoh, "sifpopravekdoh"))
+            Assert.True(odpre(frm.ToolStripButtonPromet, "sifprometa"))
+            Assert.True(odpre(frm.ToolStripButtonDPZ, "Sifpokpregled"))
+            Assert.True(odpre(frm.ToolStripButtonVzdrzevani, "sifprometvdc"))
+            Assert.True(odpre(frm.delitevstrm, "sifdelstrm"))
+            Potrdi(Sub() frm.GumbVnosplacil.PerformClick())
+            Assert.True(Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType.Name = "Vnosur"))
+            Potrdi(Sub() frm.Gumbizpisi.PerformClick())
+            Assert.True(Application.OpenForms.Cast(Of Form).Any(Function(x) x.GetType.Name = "IzpisiOD"))
+            For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(x) x IsNot frm).ToList
+                f.Dispose()
+            Next
+        End Using
+    End Sub
 End Class
