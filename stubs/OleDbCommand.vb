@@ -507,8 +507,15 @@ Namespace Global.System.Data.OleDb
             Return _r.GetDataTypeName(ordinal)
         End Function
 
+        ''' <summary>
+        ''' A computed column (sum, expression) has no declared type, and SQLite would type it by its
+        ''' first row: a whole first sum would make the column Long and cut the cents of the next.
+        ''' Numbers of computed columns are Decimal, as Jet gives sums of Currency.
+        ''' </summary>
         Public Overrides Function GetFieldType(ordinal As Integer) As Type
-            Return _r.GetFieldType(ordinal)
+            Dim t As Type = _r.GetFieldType(ordinal)
+            If _r.GetDataTypeName(ordinal) = "" AndAlso (t Is GetType(Long) OrElse t Is GetType(Double)) Then Return GetType(Decimal)
+            Return t
         End Function
 
         Public Overrides Function GetValue(ordinal As Integer) As Object

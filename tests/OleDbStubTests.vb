@@ -77,6 +77,11 @@ Public Class OleDbStubTests
         Assert.Equal("002", Scalar(cn, "select oznaka from sifzaposleni where priimek=@p0", "ČEH"))
         Assert.Equal(2, Ukaz(cn, "DELETE * FROM prometp where delavec=@p0", "001").ExecuteNonQuery())
         Assert.Equal(1L, Scalar(cn, "select count(*) from prometp"))
+        ' Sums of money filled into a table keep their cents, also when the first group's sum is whole.
+        Ukaz(cn, "insert into prometp (delavec, vrednost) values ('003', 200), ('004', 200), ('004', 12.4)").ExecuteNonQuery()
+        Dim dt As New DataTable
+        OleDb.Nov("OleDbDataAdapter", "select delavec, sum(vrednost) as s from prometp where delavec>'002' group by delavec order by delavec", cn).Fill(dt)
+        Assert.Equal(212.4D, CDec(dt.Rows(1)("s")))
     End Sub
 
     ''' <summary>As the sif* forms do: grid rows saved through an adapter, the new key read back in RowUpdated.</summary>
