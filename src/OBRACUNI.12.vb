@@ -126,7 +126,7 @@ Partial Public Class OBRACUNI
     End If
   End Sub
 
-  Private Function po_lestvici(ByVal mosnova As Decimal) As Decimal
+  Friend Function po_lestvici(ByVal mosnova As Decimal) As Decimal
     Dim dohodnina, odmeno As Decimal
     Dim rsV As DataTable
     Dim rsP As DataRow

@@ -103,4 +103,26 @@ Public Class SifrantiTests
         WNDATA.INSERTDR(WNDATA.ocnod, "lestvica", New String() {"let", "min_delo"}, New Object() {5, 2.5D})
         Assert.True(WNDATA.Jefield(WNDATA.getdt(WNDATA.ocnod, "select * from vp"), "dodatninaziv"))
     End Sub
+
+    <Fact>
+    Public Sub netovbruto_finds_the_gross_whose_contributions_and_tax_leave_the_net()
+        For Each p As Object() In {New Object() {"01", 15.5D, "1"}, New Object() {"02", 6.36D, "1"}, New Object() {"03", 8.85D, "2"}}
+            WNDATA.INSERTDR(WNDATA.ocnod, "prisp", New String() {"sifra", "procent", "tip"}, p)
+            WNDATA.INSERTDR(WNDATA.ocnod, "sk_prisp", New String() {"sifra", "sifra_p"}, New Object() {"01", p(0)})
+        Next
+        For Each d As Decimal() In {New Decimal() {8755D, 16D}, New Decimal() {25750D, 26D}, New Decimal() {99999999D, 50D}}
+            WNDATA.INSERTDR(WNDATA.ocnod, "davek", New String() {"zg_meja", "procent"}, New Object() {d(0), d(1)})
+        Next
+        WNDATA.INSERTDR(WNDATA.ocnod, "olajsave", New String() {"sifra", "tip", "znesek"}, New Object() {"01", "S", 3500D})
+        Using f As New netovbruto
+            f.IzBruto(1000D, "01", "01", "")
+            Assert.Equal(1000D, f.Izracunanneto)
+            ' Back: 15.5 % and 6.36 % of the gross, then the scale on the gross less them and 3500/12.
+            Dim prispevki As Decimal = vbmir.Round(f.Bruto * 0.155D, 2) + vbmir.Round(f.Bruto * 0.0636D, 2)
+            Dim osnova As Decimal = f.Bruto - prispevki - vbmir.Round(3500D / 12, 2)
+            Dim davek As Decimal = vbmir.Round(Math.Min(osnova, 8755D / 12) * 0.16D, 2) + If(osnova > 8755D / 12, vbmir.Round((osnova - 8755D / 12) * 0.26D, 2), 0)
+            Assert.Equal(1000D, f.Bruto - prispevki - davek)
+            Assert.Equal(vbmir.Round(f.Bruto * 0.0885D, 2), f.PrispevkiDelodajalca)
+        End Using
+    End Sub
 End Class
