@@ -304,13 +304,13 @@ Partial Public Class IzpisiOD
         End If
     End Sub
 
-    ''' <summary>Per recipient: gross (prometvp), employee (tip 1) and employer (tip 2) contributions, tax base and tax (tip 5, prometp) of the rows that meet pogoj.</summary>
+    ''' <summary>Per recipient: gross (prometvp), employee (tip 1) and employer (tip 2) contributions, tax base, reliefs and tax (tip 5, prometp) of the rows that meet pogoj.</summary>
     Private Function Rek_po_prejemnikih(ByVal pogoj As String, ByVal brez As String) As DataTable
         Return getdt(ocnod, "select sifzaposleni.oznaka as delavec, max(davcna) as davcna, max(priimek) as priimek, max(ime) as ime," &
-            " sum(bruto) as bruto, sum(prispevki) as prispevki, sum(osnova) as osnova, sum(akontacija) as akontacija, sum(prispevkidelodajalca) as prispevkidelodajalca" &
+            " sum(bruto) as bruto, sum(prispevki) as prispevki, sum(osnova) as osnova, sum(olajsave) as olajsave, sum(akontacija) as akontacija, sum(prispevkidelodajalca) as prispevkidelodajalca" &
             " from sifzaposleni inner join (" &
-            "select delavec, vrednost + " & IIFISNULL(ocnod, "neizplacano") & " as bruto, 0 as prispevki, 0 as osnova, 0 as akontacija, 0 as prispevkidelodajalca from prometvp where " & pogoj & brez &
-            " union all select delavec, 0, " & SQLIIF("tip='1'", "vrednost", "0") & ", " & SQLIIF("tip='5'", "osnova", "0") & ", " & SQLIIF("tip='5'", "vrednost", "0") & ", " & SQLIIF("tip='2'", "vrednost", "0") & " from prometp where " & pogoj &
+            "select delavec, vrednost + " & IIFISNULL(ocnod, "neizplacano") & " as bruto, 0 as prispevki, 0 as osnova, 0 as olajsave, 0 as akontacija, 0 as prispevkidelodajalca from prometvp where " & pogoj & brez &
+            " union all select delavec, 0, " & SQLIIF("tip='1'", "vrednost", "0") & ", " & SQLIIF("tip='5'", "osnova", "0") & ", " & SQLIIF("tip='5'", IIFISNULL(ocnod, "olajsava"), "0") & ", " & SQLIIF("tip='5'", "vrednost", "0") & ", " & SQLIIF("tip='2'", "vrednost", "0") & " from prometp where " & pogoj &
             ") as r on sifzaposleni.oznaka=r.delavec group by sifzaposleni.oznaka order by sifzaposleni.oznaka")
     End Function
 
@@ -408,14 +408,14 @@ Partial Public Class IzpisiOD
             " left join prisp on " & tabela & ".sifra=prisp.sifra where " & tabela & ".tip<>'5' and datumo=" & sqlDatevalue(ocnod, UCdateTemeljnicao.Value) & " group by nalog, " & tabela & ".sifra, " & tabela & ".tip order by nalog, " & tabela & ".sifra"))
     End Sub
 
-    ''' <summary>Income of the year (Leto) per recipient for the annual income tax (Dohodnina tab).</summary>
+    ''' <summary>The annual income data of the year (Leto) prepared into dohodnina (Dohodnina tab).</summary>
     Private Sub ButtonPregledDOH_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPregledDOH.Click
-        Prikazi_seznam("PODATKI O DOHODKIH ZA LETO " & Leto.Value, "", Rek_po_prejemnikih("year(datumo)=" & CInt(Leto.Value) & " and tipobracuna<>'A'", ""))
+        Prikazi_seznam("PODATKI O DOHODKIH ZA LETO " & Leto.Value, "", getdt(ocnod, Sqlpar("select delavec, davcna, priimek, ime, bruto, prispevki, osnova, olajsave, akontacija from dohodnina where leto=@leto order by delavec", CInt(Leto.Value))))
     End Sub
 
-    ''' <summary>Voluntary pension (DPZ) premiums of the year (Leto) per employee and payer (Dohodnina tab).</summary>
+    ''' <summary>The voluntary pension (DPZ) premiums of the year (Leto) prepared into dpz, per employee and payer (Dohodnina tab).</summary>
     Private Sub ButtonPregledDPZ_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPregledDPZ.Click
-        Prikazi_seznam("PODATKI O VPLAČANIH PREMIJAH DPZ ZA LETO " & Leto.Value, "", getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, max(davcna) as davcna, placnik, sum(znesek) as znesek from odpp inner join sifzaposleni on odpp.delavec=sifzaposleni.oznaka where year(datum)=" & CInt(Leto.Value) & " group by delavec, placnik order by delavec, placnik"))
+        Prikazi_seznam("PODATKI O VPLAČANIH PREMIJAH DPZ ZA LETO " & Leto.Value, "", getdt(ocnod, Sqlpar("select delavec, priimek, ime, davcna, placnik, znesek from dpz where leto=@leto order by delavec, placnik", CInt(Leto.Value))))
     End Sub
 
 End Class

@@ -4,7 +4,7 @@ Imports System.Xml.Linq
 ''' Reports, payment orders and ledger posting (IzpisiOD) through the form's own buttons, on temp
 ''' copies of the built databases holding one calculated period (January 2026): A1 earns 1600.00,
 ''' B2 800.00; employee contributions 01/02 (tip 1), employer 05 (tip 2), tax 99 (tip 5); a
-''' deduction of 100.00 from A1 for creditor K1 and a meal allowance of 50.00 to B2.
+''' deduction of 100.00 from A1 for creditor K1 and a meal allowance of 50.00 to B2; reliefs 333.33 each.
 ''' </summary>
 Public Class IzpisiODTests
     Implements IDisposable
@@ -31,7 +31,7 @@ Public Class IzpisiODTests
         Vstavi("datumobr", "datumo,datumi,datump,tip,opis,pppm,mp", Datumo, Datumi, Datumi, "P", "PLAČA", 160, 1200)
         Vstavi("vp", "sifra,naziv,tip", "R01", "Redno delo", "R")
         Vstavi("sifzaposleni", "oznaka,priimek,ime,davcna,aktiven,strm,ulica,posta,kraj,tek_racun", "A1", "Novak", "Ana", "11111111", 1, "S1", "Cesta 1", "1000", "Ljubljana", "SI56 0201 0001 2345 641")
-        Vstavi("sifzaposleni", "oznaka,priimek,ime,davcna,aktiven,strm,ulica,posta,kraj,tek_racun", "B2", "Kos", "Bor", "22222222", 1, "S1", "Pot 2", "2000", "Maribor", "SI56 0400 0000 0000 076")
+        Vstavi("sifzaposleni", "oznaka,priimek,ime,davcna,aktiven,strm,ulica,posta,kraj,tek_racun", "B2", "Kos", "Bor", "22222222", 1, "S1", "Pot 2", "2000", "Maribor", "SI56 0400 0000 0000 135")
         Vstavi("prisp", "sifra,naziv,tip,ziro,model,sklic", "01", "PIZ delavec", "1", "SI56 0110 0100 0016 900", "19", "44008")
         Vstavi("prisp", "sifra,naziv,tip,ziro,model,sklic", "02", "ZZ delavec", "1", "SI56 0110 0100 0017 191", "19", "45004")
         Vstavi("prisp", "sifra,naziv,tip,ziro,model,sklic", "05", "PIZ delodajalec", "2", "SI56 0110 0100 0016 900", "19", "44008")
@@ -45,7 +45,7 @@ Public Class IzpisiODTests
             Vstavi("prometp", "delavec,datumo,nalog,sifra,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "01", d(2), "1", "O", "P", "01")
             Vstavi("prometp", "delavec,datumo,nalog,sifra,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "02", d(3), "1", "O", "P", "01")
             Vstavi("prometp", "delavec,datumo,nalog,sifra,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "05", d(4), "2", "O", "P", "01")
-            Vstavi("prometp", "delavec,datumo,nalog,sifra,osnova,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "99", d(5), d(6), "5", "O", "P", "01")
+            Vstavi("prometp", "delavec,datumo,nalog,sifra,osnova,vrednost,olajsava,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "99", d(5), d(6), 333.33D, "5", "O", "P", "01")
         Next
         WNDATA.INSERTDR(WNDATA.ocnPART, "partner", {"idepa", "naziv", "ulica", "posta", "kraj", "ziro"}, {"K1", "Kreditor d.o.o.", "Trg 3", "3000", "Celje", "SI56 0510 0801 0486 080"})
         Vstavi("odtegdel", "delavec,sifra,prejemnik,stevilka", "A1", "K1", "K1", "2026-7")
@@ -188,5 +188,103 @@ Public Class IzpisiODTests
         Assert.Equal({"001;A1;1003.53", "001;B2;578.43"}, b.Rows.Cast(Of DataRow).Select(Function(r) r("paket") & ";" & r("delavec") & ";" & vbmir.Fn(r("znesek")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)).ToArray)
         Assert.Equal(Datumi, b.Rows(0)("datum"))
         Assert.Equal("POR_bankart", Okno(Of Frmotisk)().Imeizpisa)
+        Dim pot As String = Path.Combine(dir, "bankart.txt")
+        Potrdi(Sub() f.Zapisi_Bankart(pot))
+        Assert.Equal({"001;10.02.2026;A1;1003.53", "001;10.02.2026;B2;578.43"}, File.ReadAllLines(pot))
+    End Sub
+
+    <Fact>
+    Public Sub Mass_payment_xml_holds_the_periods_nets_and_allowances_as_sepa_and_domestic()
+        Dim f As IzpisiOD = Odpri("TabPagePriprava")
+        Potrdi(Sub() f.GumbVredu.PerformClick())
+        f.TabIzpisi.SelectedTab = f.TabBanke
+        f.RBISO.Checked = True
+        Dim pot As String = Path.Combine(dir, "sepa.xml")
+        Potrdi(Sub() f.Pripravi_XML_banke(pot))
+        Dim ns As XNamespace = "urn:iso:std:iso:20022:tech:xsd:pain.001.001.03"
+        Dim x As XElement = XElement.Load(pot)
+        Assert.Equal("3", x.Descendants(ns + "GrpHdr").Elements(ns + "NbOfTxs").Single.Value)
+        Assert.Equal("1631.96", x.Descendants(ns + "GrpHdr").Elements(ns + "CtrlSum").Single.Value)
+        Assert.Equal({"1003.53", "578.43", "50.00"}, x.Descendants(ns + "InstdAmt").Select(Function(a) a.Value).OrderByDescending(Function(v) CDec(Val(v))).ToArray)
+        f.RBxml.Checked = True
+        pot = Path.Combine(dir, "domaci.xml")
+        Potrdi(Sub() f.Pripravi_XML_banke(pot))
+        x = XElement.Load(pot)
+        Assert.Equal("1631.96", x.Element("Glava").Element("Znesek").Value)
+        Assert.Equal(3, x.Elements("Nalog").Count)
+    End Sub
+
+    ''' <summary>DPZ premiums of the period: A1 30.00 by the company and 20.00 by herself, B2 30.00 by the company.</summary>
+    Private Shared Sub Premije()
+        For Each p As Object() In {New Object() {"A1", 30D, "P"}, New Object() {"A1", 20D, "D"}, New Object() {"B2", 30D, "P"}}
+            Vstavi("odpp", "delavec,datum,nalog,znesek,placnik", p(0), Datumo, "S1", p(1), p(2))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Annual_income_and_dpz_data_are_prepared_anew_for_the_year_and_reviewed()
+        Premije()
+        Dim f As IzpisiOD = Odpri("TabPageDohodnina")
+        f.Leto.Value = 2026
+        Potrdi(Sub() f.ButtonPripravaDOH.PerformClick())
+        Potrdi(Sub() f.ButtonPripravaDOH.PerformClick())
+        Potrdi(Sub() f.ButtonPripravaDPZ.PerformClick())
+        Dim d As DataTable = WNDATA.getdt(WNDATA.ocnod, "select delavec, davcna, bruto, prispevki, osnova, olajsave, akontacija from dohodnina where leto=2026 order by delavec")
+        Assert.Equal({"A1;11111111;1600.00;349.76;916.91;333.33;146.71", "B2;22222222;800.00;174.88;291.79;333.33;46.69"},
+                     d.Rows.Cast(Of DataRow).Select(Function(r) String.Join(";", r.ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.00", Globalization.CultureInfo.InvariantCulture), CStr(v))))).ToArray)
+        Potrdi(Sub() f.ButtonPregledDPZ.PerformClick())
+        Dim rep As Frmotisk = Okno(Of Frmotisk)()
+        Assert.Equal({"A1;D", "A1;P", "B2;P"}, rep.Rs0.Cast(Of DataRowView).Select(Function(r) r("delavec") & ";" & r("placnik")).ToArray)
+        Assert.Equal(80D, Vsota(rep.Rs0, "znesek"))
+        Potrdi(Sub() f.ButtonPregledDOH.PerformClick())
+        Assert.Equal(2400D, Vsota(Okno(Of Frmotisk)().Rs0, "bruto"))
+    End Sub
+
+    <Fact>
+    Public Sub Dependants_report_lists_those_still_kept_by_the_years_employees()
+        Vstavi("vzdrzevani", "delavec,oznaka,priimek,ime,davcna,datumr", "A1", "O", "Novak", "Eva", "33333333", New Date(2015, 5, 1))
+        Vstavi("vzdrzevani", "delavec,oznaka,priimek,ime,davcna,datumr,konec", "B2", "O", "Kos", "Lan", "44444444", New Date(2000, 1, 1), New Date(2024, 9, 30))
+        Vstavi("vzdrzevani", "delavec,oznaka,priimek,ime,davcna,datumr", "C3", "O", "Zupan", "Tim", "55555555", New Date(2018, 3, 1))
+        Dim f As IzpisiOD = Odpri("TabPageDohodnina")
+        f.Leto.Value = 2026
+        Potrdi(Sub() f.ButtonVzdrzevani.PerformClick())
+        Dim rep As Frmotisk = Okno(Of Frmotisk)()
+        Assert.Equal("POR_vzdrzevani", rep.Imeizpisa)
+        Assert.Equal({"A1;Novak;Eva"}, rep.Rs0.Cast(Of DataRowView).Select(Function(r) r("delavec") & ";" & r("priimek") & ";" & r("ime")).ToArray)
+    End Sub
+
+    <Fact>
+    Public Sub Dpz_m4_and_ispap_files_hold_the_periods_totals()
+        Premije()
+        Dim f As IzpisiOD = Odpri("TabPageDPZ")
+        Dim pot As String = Path.Combine(dir, "dpz.xml")
+        f.StevilkapaketaDPZ.Text = "2"
+        f.imeDPZ.Text = pot
+        f.gumbpripraviDPZ.PerformClick()
+        Dim o As frmOXML = Okno(Of frmOXML)()
+        o.Zapisi(o.Datoteka.Text)
+        Dim x As XElement = XElement.Load(pot)
+        Assert.Equal({"002", "2026-01", "2026-02-10"}, {"Paket", "Obdobje", "DatumPlacila"}.Select(Function(e) x.Element(e).Value).ToArray)
+        Assert.Equal(3, x.Elements("Premija").Count)
+        Assert.Equal(80D, x.Elements("Premija").Sum(Function(e) CDec(Val(e.Element("znesek").Value))))
+
+        f.TabIzpisi.SelectedTab = f.TabPageM4
+        f.UCdatumOdM4.Value = Datumo
+        f.RegstevM4.Text = "5012345678"
+        f.GumbPripravipodatkeM4.PerformClick()
+        pot = Path.Combine(dir, "m4.xml")
+        Okno(Of frmOXML)().Zapisi(pot)
+        x = XElement.Load(pot)
+        Assert.Equal("5012345678", x.Element("RegistrskaStevilka").Value)
+        Assert.Equal({"A1;160.00;1600.00", "B2;160.00;800.00"}, x.Elements("Zavarovanec").Select(Function(e) e.Element("delavec").Value & ";" & e.Element("ure").Value & ";" & e.Element("osnova").Value).ToArray)
+
+        f.TabIzpisi.SelectedTab = f.TabPageizplacilne
+        Potrdi(Sub() f.ButtonISPAP.PerformClick())
+        pot = Path.Combine(dir, "ispap.xml")
+        Okno(Of frmOXML)().Zapisi(pot)
+        x = XElement.Load(pot)
+        Assert.Equal({"0", "2026-01"}, {"Oznaka", "Obdobje"}.Select(Function(e) x.Element(e).Value).ToArray)
+        Assert.Equal(2400D, x.Elements("Izplacilo").Sum(Function(e) CDec(Val(e.Element("znesek").Value))))
+        Assert.Equal("PODATKI ISPAP", Okno(Of Frmotisk)().Par(0))
     End Sub
 End Class
