@@ -65,6 +65,9 @@ Public Class sifTabela
     End Sub
     Private Sub Sif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Validate()
+        ' A new row left without its key (e.g. "Novi partnerji" closed at once) is dropped.
+        Dim drv As DataRowView = TryCast(TABELABindingSource.Current, DataRowView)
+        If drv IsNot Nothing AndAlso drv.IsNew AndAlso IsnullE(drv(sifkljuc)) Then TABELABindingSource.CancelEdit()
         TABELABindingSource.EndEdit()
         sqlupdate()
         vbmir.Shrani_TABformo(Me, DGtabela)

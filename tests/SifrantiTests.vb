@@ -63,6 +63,12 @@ Public Class SifrantiTests
         f.SamoNovi = True
         f.Show()
         f.Pokazipart("")
+        f.Close()
+        Assert.Equal(0, f.TABELABindingSource.Count)
+        f = New sifpartner
+        f.SamoNovi = True
+        f.Show()
+        f.Pokazipart("")
         Dim drv As DataRowView = f.TABELABindingSource.Current
         drv("idepa") = "P1" : drv("naziv") = "Dobavitelj d.o.o."
         f.Close()
