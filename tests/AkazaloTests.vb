@@ -60,11 +60,9 @@ Public Class AkazaloTests
     End Sub
 
     Private Shared Function Vrednost(ByVal baza As String, ByVal sql As String) As Object
-        Dim v As Object = Nothing
         Dim cn As Object = OleDb.Nov("OleDbConnection", "Data Source=" & baza)
-        WNDATA.Najdiv(cn, sql, v)
+        Vrednost = Pomoc.Vrednost(cn, sql)
         cn.Dispose()
-        Return v
     End Function
 
     <Fact>

@@ -3,47 +3,30 @@
 ''' copies of OD.MDB and its change log. Message boxes the handlers ask are answered in turn.
 ''' </summary>
 Public Class CodeListsTests
-    Implements IDisposable
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "codelists_" & Guid.NewGuid.ToString("N"))
+    Inherits Baze
     Private vrsta As New Queue(Of String)
     Private WithEvents ura As New Timer With {.Interval = 50}
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        For Each f In {"OD.MDB", "OD_log.mdb"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
-        Next
-        WNDATA.ocnod = Odpri("OD.MDB")
-        WNDATA.ocnODlog = Odpri("OD_log.mdb")
+        MyBase.New(True, "OD.MDB", "OD_log.mdb")
         vbmir.M_nivo = "01"
         ura.Start()
     End Sub
 
-    Private Function Odpri(ime As String) As Object
-        Dim cn = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, ime))
-        cn.Open()
-        Return cn
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         ura.Dispose()
-        WNDATA.ocnod.Close()
-        WNDATA.ocnODlog.Close()
-        Directory.Delete(dir, True)
+        MyBase.Dispose()
     End Sub
 
     ''' <summary>Clicks the button with the next queued text on an open message box.</summary>
     Private Sub ura_Tick(sender As Object, e As EventArgs) Handles ura.Tick
         If vrsta.Count = 0 Then Exit Sub
         For Each f As Form In Application.OpenForms
-            If f.GetType.Name = "MessageBoxForm" Then
-                For Each c As Control In f.Controls
-                    If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = vrsta.Peek Then
-                        vrsta.Dequeue()
-                        CType(c, Button).PerformClick()
-                        Exit Sub
-                    End If
-                Next
+            Dim b As Button = Gumb(f, vrsta.Peek)
+            If b IsNot Nothing Then
+                vrsta.Dequeue()
+                b.PerformClick()
+                Exit Sub
             End If
         Next
     End Sub
@@ -54,23 +37,8 @@ Public Class CodeListsTests
         Next
     End Sub
 
-    Private Shared Function Vrednost(cn As Object, sql As String) As Object
-        Dim v As Object = Nothing
-        WNDATA.Najdiv(cn, sql, v)
-        Return v
-    End Function
-
-    Private Shared Function Stevilo(sql As String) As Integer
-        Return CInt(Vrednost(WNDATA.ocnod, sql))
-    End Function
-
     Private Shared Function Dnevnik(tabela As String, dogodek As String) As Integer
         Return CInt(Vrednost(WNDATA.ocnODlog, "select count(*) from dblog where tabela='" & tabela & "' and dogodek='" & dogodek & "'"))
-    End Function
-
-    ''' <summary>A control or field of the form, by name (the designers' Friend fields).</summary>
-    Private Shared Function Clan(frm As Form, ime As String) As Object
-        Return frm.GetType.GetProperty(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase).GetValue(frm)
     End Function
 
     ''' <summary>

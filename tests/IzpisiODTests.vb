@@ -7,22 +7,14 @@ Imports System.Xml.Linq
 ''' deduction of 100.00 from A1 for creditor K1 and a meal allowance of 50.00 to B2; reliefs 333.33 each.
 ''' </summary>
 Public Class IzpisiODTests
-    Implements IDisposable
+    Inherits Baze
 
-    Private ReadOnly dir As String
     Private Shared ReadOnly Datumo As New Date(2026, 1, 31)
     Private Shared ReadOnly Datumi As New Date(2026, 2, 10)
 
     Public Sub New()
-        dir = Path.Combine(Path.GetTempPath(), "izp_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        WNDATA.ocnod = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "OD.MDB"))
-        WNDATA.ocnwis = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "WISSIF.MDB"))
-        WNDATA.ocnPART = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "PARTNER.MDB"))
-        WNDATA.ocngk = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "gk.MDB"))
+        MyBase.New(False, "OD.MDB", "WISSIF.MDB", "PARTNER.MDB", "gk.MDB")
+        zapriOkna = True
         WNDATA.ocnODlog = Nothing
         WNDATA.ocngklog = Nothing
         iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
@@ -53,23 +45,6 @@ Public Class IzpisiODTests
         Vstavi("prometd", "delavec,datumo,sifra,vrednost,status,nalog", "B2", Datumo, "P1", 50D, "O", "S1")
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            f.Dispose()
-        Next
-        For Each cn As Object In {WNDATA.ocnod, WNDATA.ocnwis, WNDATA.ocnPART, WNDATA.ocngk}
-            cn.Close()
-        Next
-        Try
-            Directory.Delete(dir, True)
-        Catch
-        End Try
-    End Sub
-
-    Private Shared Sub Vstavi(ByVal tabela As String, ByVal stolpci As String, ByVal ParamArray vrednosti() As Object)
-        WNDATA.INSERTDR(WNDATA.ocnod, tabela, stolpci.Split(","c), vrednosti)
-    End Sub
-
     ''' <summary>Opens the form on the period (as OBRACUNI does) with the given tab chosen.</summary>
     Private Shared Function Odpri(ByVal tab As String) As IzpisiOD
         Dim dt As DataTable = WNDATA.getdt(WNDATA.ocnod, "select * from datumobr")
@@ -78,32 +53,6 @@ Public Class IzpisiODTests
         f.TabIzpisi.SelectedTab = CType(f.TabIzpisi.TabPages(tab), TabPage)
         Return f
     End Function
-
-    ''' <summary>The last opened window of a type (the report or the XML export a button opened).</summary>
-    Private Shared Function Okno(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
-
-    ''' <summary>
-    ''' Runs act while every message box it shows is answered with its first button (OK / Yes);
-    ''' a report window without a printer says so in one and closes, its rows (Rs0) are read.
-    ''' </summary>
-    Private Shared Sub Potrdi(ByVal act As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
-                                   Dim b As Button = f.Controls.OfType(Of Button)().OrderBy(Function(g) g.Left).FirstOrDefault()
-                                   If b IsNot Nothing Then b.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-    End Sub
 
     Private Shared Function Vsota(ByVal dv As DataView, ByVal stolpec As String) As Decimal
         Return dv.Cast(Of DataRowView).Sum(Function(r) vbmir.Fn(r(stolpec)))

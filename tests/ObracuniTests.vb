@@ -4,19 +4,12 @@
 ''' hours, three contributions of group 01, a tax scale, the general relief and a meal allowance.
 ''' </summary>
 Public Class ObracuniTests
-    Implements IDisposable
+    Inherits Baze
 
-    Private ReadOnly dir As String
     Private Shared ReadOnly Datumo As New Date(2026, 1, 31)
 
     Public Sub New()
-        dir = Path.Combine(Path.GetTempPath(), "obr_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        WNDATA.ocnod = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "OD.MDB"))
-        WNDATA.ocnwis = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "WISSIF.MDB"))
+        MyBase.New(False, "OD.MDB", "WISSIF.MDB")
         WNDATA.ocnODlog = Nothing
 
         Vstavi("vp", "sifra,naziv,ure_proc,procent,sk_prisp,sk_za_doh,tip,pretmes,prehrana", "R01", "Redno delo", "U", 100, "01", "1001", "R", "N", 1)
@@ -39,19 +32,6 @@ Public Class ObracuniTests
         For Each d As String In New String() {"A1", "B2"}
             Vstavi("prometvp", "delavec,datumo,vp,ur,dni,procent,vrednost,neizplacano,status", d, Datumo, "R01", 160, 20, 100, 0, 0, " ")
         Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        WNDATA.ocnod.Close()
-        WNDATA.ocnwis.Close()
-        Try
-            Directory.Delete(dir, True)
-        Catch
-        End Try
-    End Sub
-
-    Private Shared Sub Vstavi(ByVal tabela As String, ByVal stolpci As String, ByVal ParamArray vrednosti() As Object)
-        WNDATA.INSERTDR(WNDATA.ocnod, tabela, stolpci.Split(","c), vrednosti)
     End Sub
 
     Private Shared Function Vrednost(ByVal sql As String, ByVal ParamArray par() As Object) As Decimal
@@ -80,27 +60,6 @@ Public Class ObracuniTests
         Next
         Return s.ToString
     End Function
-
-    ''' <summary>Runs act while every message box it shows is answered with OK / Yes.</summary>
-    Private Shared Sub Potrdi(ByVal act As Action)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-                                   If f.GetType.Name = "MessageBoxForm" Then
-                                       For Each b As Button In f.Controls.OfType(Of Button)()
-                                           If b.Text.Replace("&", "") = "OK" OrElse b.Text.Replace("&", "") = "Yes" Then b.PerformClick() : Exit For
-                                       Next
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-    End Sub
 
     ''' <summary>Opens OBRACUNI on the period and presses the calculate button (with the DOD top-up).</summary>
     Private Shared Sub Obracunaj(ByVal frm As OBRACUNI)
@@ -196,7 +155,7 @@ Public Class ObracuniTests
 
     <Fact>
     Public Sub Hours_from_production_work_orders_are_added_to_the_period()
-        Dim wpc As Object = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "WPC.MDB"))
+        Dim wpc As Object = Povezava("WPC.MDB")
         For Each dan As Integer In New Integer() {5, 6}
             WNDATA.INSERTDR(wpc, "dnprooperacije", New String() {"delavec", "datum", "op", "nalog", "normaur"}, New Object() {"A1", New Date(2026, 1, dan), "R01", "N1", 8})
         Next

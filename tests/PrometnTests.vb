@@ -7,19 +7,11 @@ Imports System.Xml.Linq
 ''' of 31.1.2026.
 ''' </summary>
 Public Class PrometnTests
-    Implements IDisposable
-
-    Private ReadOnly dir As String
+    Inherits Baze
 
     Public Sub New()
-        dir = Path.Combine(Path.GetTempPath(), "prn_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        WNDATA.ocnod = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "OD.MDB"))
-        WNDATA.ocnwis = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "WISSIF.MDB"))
-        WNDATA.ocngk = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "gk.MDB"))
+        MyBase.New(False, "OD.MDB", "WISSIF.MDB", "gk.MDB")
+        zapriOkna = True
         WNDATA.ocnODlog = Nothing
         iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
         WNDATA.updateDR(WNDATA.ocnwis, "maticni", New String() {"davcna"}, New Object() {"SI12345678"})
@@ -34,54 +26,6 @@ Public Class PrometnTests
         Vstavi("prometn", "delavec,sifra,vrednost,datumn,datumi", "B2", "P1", 99D, d, New Date(2026, 3, 5))
         Vstavi("prometd", "delavec,datumo,sifra,vrednost", "B2", New Date(2026, 1, 31), "P1", 15D)
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            f.Dispose()
-        Next
-        For Each cn As Object In {WNDATA.ocnod, WNDATA.ocnwis, WNDATA.ocngk}
-            cn.Close()
-        Next
-        Try
-            Directory.Delete(dir, True)
-        Catch
-        End Try
-    End Sub
-
-    Private Shared Sub Vstavi(ByVal tabela As String, ByVal stolpci As String, ByVal ParamArray vrednosti() As Object)
-        WNDATA.INSERTDR(WNDATA.ocnod, tabela, stolpci.Split(","c), vrednosti)
-    End Sub
-
-    ''' <summary>Closes the report windows still open, then runs act while every message box it shows
-    ''' is answered with its first button (a report window without a printer says so and closes);
-    ''' returns the report window it opened, taken before its message box is answered (rows in Rs0).</summary>
-    Friend Shared Function Potrdi(ByVal act As Action) As Frmotisk
-        For Each r As Frmotisk In Application.OpenForms.OfType(Of Frmotisk).ToList
-            r.Dispose()
-        Next
-        Dim prej As New List(Of Frmotisk)
-        Dim nov As Frmotisk = Nothing
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               nov = If(Application.OpenForms.OfType(Of Frmotisk).Except(prej).LastOrDefault, nov)
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
-                                   Dim b As Button = f.Controls.OfType(Of Button)().OrderBy(Function(g) g.Left).FirstOrDefault()
-                                                              If b IsNot Nothing Then b.PerformClick()
-                               Next
-                           End Sub
-        t.Start()
-        Try
-            act()
-        Finally
-            t.Stop()
-            t.Dispose()
-        End Try
-        Return If(Application.OpenForms.OfType(Of Frmotisk).Except(prej).LastOrDefault, nov)
-    End Function
-
-    Friend Shared Function Okno(Of T As Form)() As T
-        Return Application.OpenForms.OfType(Of T)().Last()
-    End Function
 
     Private Shared Function Vrstice(ByVal dv As DataView, ByVal ParamArray stolpci() As String) As String()
         Return dv.Cast(Of DataRowView).Select(Function(r) String.Join(" ", stolpci.Select(Function(c) If(TypeOf r(c) Is String, CStr(r(c)), vbmir.Fn(r(c)).ToString("0.00", Globalization.CultureInfo.InvariantCulture))))).ToArray
@@ -129,20 +73,17 @@ Public Class PrometnTests
 
     <Fact>
     Public Sub A_new_payment_is_saved_stamped_and_its_change_is_in_the_history()
-        WNDATA.ocnODlog = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "OD_log.mdb"))
+        WNDATA.ocnODlog = Povezava("OD_log.mdb")
         vbmir.m_userlog = "tester"
         Dim f As sifprometn = Odpri()
         f.ToolNovvnos.PerformClick()
         Dim r As DataRowView = f.DGtabela.BS.Current
         r("delavec") = "A1" : r("sifra") = "T1" : r("vrednost") = 12.5D : r("datumi") = New Date(2026, 2, 20)
         f.DGtabela.sqlupdate()
-        Dim v As Object = Nothing
-        WNDATA.Najdiv(WNDATA.ocnod, "select uporabnik from prometn where vrednost=12.5", v)
-        Assert.Equal("tester", v)
+        Assert.Equal("tester", Vrednost(WNDATA.ocnod, "select uporabnik from prometn where vrednost=12.5"))
         r("vrednost") = 13D
         f.DGtabela.sqlupdate()
-        WNDATA.Najdiv(WNDATA.ocnODlog, "select count(*) from dblog where tabela='prometn' and dogodek='Update'", v)
-        Assert.Equal(1L, CLng(v))
+        Assert.Equal(1L, CLng(Vrednost(WNDATA.ocnODlog, "select count(*) from dblog where tabela='prometn' and dogodek='Update'")))
         f.ToolStripButtonZgodovina.PerformClick()
         Assert.Single(Application.OpenForms.OfType(Of sifzgodovinaTAB))
         WNDATA.ocnODlog.Close()
@@ -157,48 +98,24 @@ End Class
 ''' a base of 1000.00 for 160 hours a month.
 ''' </summary>
 Public Class ZasebnikiTests
-    Implements IDisposable
+    Inherits Baze
 
-    Private ReadOnly dir As String
     Private Shared ReadOnly Datum As New Date(2026, 1, 31)
 
     Public Sub New()
-        dir = Path.Combine(Path.GetTempPath(), "zas_" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(dir)
-        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
-        WNDATA.ocnod = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "OD.MDB"))
-        WNDATA.ocngk = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "gk.MDB"))
+        MyBase.New(False, "OD.MDB", "gk.MDB")
+        zapriOkna = True
         WNDATA.ocnODlog = Nothing
         iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
         WNDATA.INSERTDR(WNDATA.ocnod, "zasebniki", {"oznaka", "priimek", "osebnoime", "ime", "davcna", "razmerje", "tek_racun", "kontoB1", "kontoD1"},
                         {"Z1", "Zupan", "Zala", "Zala Zupan s.p.", "33333333", "Z", "SI56020100012345641", "4840", "2840"})
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            f.Dispose()
-        Next
-        WNDATA.ocnod.Close()
-        WNDATA.ocngk.Close()
-        Try
-            Directory.Delete(dir, True)
-        Catch
-        End Try
-    End Sub
-
-    Private Shared Function Vrednost(ByVal cn As Object, ByVal sql As String) As Object
-        Dim v As Object = Nothing
-        WNDATA.Najdiv(cn, sql, v)
-        Return v
-    End Function
-
     ''' <summary>Opens the form with the list reset and the base set, the date and 80 of 160 hours entered.</summary>
     Private Shared Function Odpri() As sifzapSP
         Dim f As New sifzapSP
         f.Show()
-        PrometnTests.Potrdi(Sub() f.ToolStripButtonNapolni.PerformClick())
+        Potrdi(Sub() f.ToolStripButtonNapolni.PerformClick())
         WNDATA.CNexecute(WNDATA.ocnod, "update zaskonst set vrednost=1000 where sifra='01'")
         WNDATA.CNexecute(WNDATA.ocnod, "update zaskonst set vrednost=160 where sifra='02'")
         f.TabControl1.SelectedTab = f.TabPage2
@@ -209,7 +126,7 @@ Public Class ZasebnikiTests
 
     <Fact>
     Public Sub Contributions_for_a_date_follow_the_rates_and_make_one_payment_order_per_payee()
-        WNDATA.ocnODlog = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "OD_log.mdb"))
+        WNDATA.ocnODlog = Povezava("OD_log.mdb")
         Dim f As sifzapSP = Odpri()
         Assert.Equal(6L, CLng(Vrednost(WNDATA.ocnod, "select count(*) from zasprisp")))
         Assert.Equal("Dav. izp. Žalec", Vrednost(WNDATA.ocnod, "select naziv from zasdavcne where sifra='04062'"))
@@ -230,8 +147,8 @@ Public Class ZasebnikiTests
         Assert.Equal({121.75D, 0D, 64.6D, 2.65D, 1D, 1D}, {"z01", "z02", "z03", "z04", "z05", "z06"}.Select(Function(c) vbmir.Fn(z(c))).ToArray)
         Assert.Equal(80D, vbmir.Fn(z("ur")))
         Assert.Equal(1, f.DGobracuni.Rows.Count)
-        PrometnTests.Potrdi(Sub() f.Pripravinaloge.PerformClick())
-        PrometnTests.Potrdi(Sub() f.Pripravinaloge.PerformClick())
+        Potrdi(Sub() f.Pripravinaloge.PerformClick())
+        Potrdi(Sub() f.Pripravinaloge.PerformClick())
         Dim nalogi As DataTable = WNDATA.getdt(WNDATA.ocngk, "select saldo, zrdob, modcifra2 from virmani where zasebnik='Z1' order by kljuc")
         Assert.Equal({"121.75 01100-8882000003 33333333-44008", "67.25 01100-8883000073 33333333-45004", "2.00 01100-8881000030 33333333-99996"},
                      nalogi.Rows.Cast(Of DataRow).Select(Function(r) vbmir.Fn(r("saldo")).ToString("0.00", Globalization.CultureInfo.InvariantCulture) & " " & r("zrdob") & " " & r("modcifra2")).ToArray)
@@ -248,17 +165,17 @@ Public Class ZasebnikiTests
         f.Temelj.Focus()
         Assert.Equal(80D, f.mur.Value) ' the saved hours of the date come back when the date is left
         f.Temelj.Text = "ZAS1"
-        PrometnTests.Potrdi(Sub() f.Knjizi.PerformClick())
+        Potrdi(Sub() f.Knjizi.PerformClick())
         Assert.Equal({191D, 191D}, {"debet", "kredit"}.Select(Function(c) vbmir.Fn(Vrednost(WNDATA.ocngk, "select " & c & " from temelj where temeljnica='ZAS1'"))).ToArray)
         Assert.Equal(2L, CLng(Vrednost(WNDATA.ocngk, "select count(*) from promet where temeljnica='ZAS1'")))
         Assert.Equal("ZAS1", Vrednost(WNDATA.ocnod, "select temeljnica from zasprometsp where zasebnik='Z1'"))
         f.PripraviXML.PerformClick()
         Dim obrazec As izpisZAS = Application.OpenForms.OfType(Of izpisZAS).Single
         Assert.Equal(191D, obrazec.Rs0.Cast(Of DataRowView).Sum(Function(r) vbmir.Fn(r("znesek"))))
-        Assert.Equal("POR_ZAS", PrometnTests.Potrdi(Sub() obrazec.Izpisi.PerformClick()).Imeizpisa)
+        Assert.Equal("POR_ZAS", Potrdi(Sub() obrazec.Izpisi.PerformClick()).Imeizpisa)
         obrazec.PripraviXML.PerformClick()
         Dim pot As String = Path.Combine(dir, "zas.xml")
-        PrometnTests.Okno(Of frmOXML)().Zapisi(pot)
+        Okno(Of frmOXML)().Zapisi(pot)
         Dim x As XElement = XElement.Load(pot)
         Assert.Equal("33333333", x.Element("DavcnaStevilka").Value)
         Assert.Equal("121.75", x.Elements("Prispevek").First.Element("znesek").Value)
@@ -270,7 +187,7 @@ Public Class ZasebnikiTests
         Directory.CreateDirectory(lastna)
         File.Copy(Path.Combine(dir, "gk.MDB"), Path.Combine(lastna, "GK.MDB"))
         File.Copy(Path.Combine(dir, "WISSIF.MDB"), Path.Combine(lastna, "WISSIF.MDB"))
-        WNDATA.ocnwis = OleDb.Nov("OleDbConnection", "Data Source=" & Path.Combine(dir, "WISSIF.MDB"))
+        WNDATA.ocnwis = Povezava("WISSIF.MDB")
         Dim ini As String = Path.Combine(dir, "gkzas.ini")
         File.WriteAllLines(ini, {"[POTI]", "firma=Zupan s.p.", "gk=Provider=Microsoft.Jet.OLEDB.4.0;Data source=" & lastna & "/GK.MDB",
                                  "wissif=Provider=Microsoft.Jet.OLEDB.4.0;Data source=" & lastna & "/WISSIF.MDB"})
@@ -280,7 +197,7 @@ Public Class ZasebnikiTests
         f.iz_iniValidated()
         Assert.Equal({lastna & "/", "TKDIS.TXT"}, {f.TABELABindingSource.Current("potzagk"), f.TABELABindingSource.Current("potzatkdis")})
         f.TABELABindingSource.Current("prenesivirman") = True
-        PrometnTests.Potrdi(Sub() f.Pripravinaloge.PerformClick())
+        Potrdi(Sub() f.Pripravinaloge.PerformClick())
         Dim gk As Object = WNDATA.ocngk
         Assert.Equal(0L, CLng(Vrednost(gk, "select count(*) from virmani")))
         Dim prikazani As Integer = -1

@@ -1,23 +1,10 @@
 ''' <summary>The built databases (ODMDB beside the exe) against the program's own queries and OD.INI.</summary>
 Public Class SchemaTests
-    Implements IDisposable
-
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "schema_" & Guid.NewGuid.ToString("N"))
+    Inherits Baze
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        For Each f As String In Directory.GetFiles(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB"))
-            File.Copy(f, Path.Combine(dir, Path.GetFileName(f)))
-        Next
+        MyBase.New(False)
     End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Directory.Delete(dir, True)
-    End Sub
-
-    Private Function Povezava(ByVal baza As String) As Object
-        Return OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, baza))
-    End Function
 
     <Fact>
     Public Sub OD_MDB_answers_the_calculation_and_posting_queries()

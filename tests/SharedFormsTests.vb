@@ -2,27 +2,13 @@ Imports System.Xml.Linq
 
 ''' <summary>The shared forms: report data, XML export, progress, change history, upgrades.</summary>
 Public Class SharedFormsTests
-    Implements IDisposable
+    Inherits Baze
 
     Private Shared ReadOnly Izpisi As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "sharedforms_" & Guid.NewGuid.ToString("N"))
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        For Each f As String In {"OD.MDB", "OD_log.mdb"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
-        Next
-        WNDATA.ocnod = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "OD.MDB"))
-        WNDATA.ocnODlog = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "OD_log.mdb"))
+        MyBase.New(False, "OD.MDB", "OD_log.mdb")
         iniP = Izpisi
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        WNDATA.ocnod.Dispose()
-        WNDATA.ocnODlog.Dispose()
-        WNDATA.ocnod = Nothing
-        WNDATA.ocnODlog = Nothing
-        Directory.Delete(dir, True)
     End Sub
 
     <Fact>

@@ -3,32 +3,11 @@
 ''' databases.
 ''' </summary>
 Public Class SifrantiTests
-    Implements IDisposable
-
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "sifranti_" & Guid.NewGuid.ToString("N"))
+    Inherits Baze
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        For Each f As String In {"OD.MDB", "PARTNER.MDB", "WISSIF.MDB", "OD_log.mdb", "PARTNER_log.mdb", "WISSIF_log.mdb"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
-        Next
-        WNDATA.ocnod = Cn("OD.MDB")
-        WNDATA.ocnPART = Cn("PARTNER.MDB")
-        WNDATA.ocnwis = Cn("WISSIF.MDB")
-        WNDATA.ocnODlog = Cn("OD_log.mdb")
-        WNDATA.ocnPARTlog = Cn("PARTNER_log.mdb")
-        WNDATA.ocnWISlog = Cn("WISSIF_log.mdb")
+        MyBase.New(False, "OD.MDB", "PARTNER.MDB", "WISSIF.MDB", "OD_log.mdb", "PARTNER_log.mdb", "WISSIF_log.mdb")
         vbmir.M_PROGRAM = "OD"
-    End Sub
-    Private Function Cn(ByVal f As String) As Object
-        Return OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, f))
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each c As Object In {WNDATA.ocnod, WNDATA.ocnPART, WNDATA.ocnwis, WNDATA.ocnODlog, WNDATA.ocnPARTlog, WNDATA.ocnWISlog}
-            c.Dispose()
-        Next
-        Directory.Delete(dir, True)
     End Sub
 
     Private Shared Sub Vnesi(ByVal f As sifTabela, ByVal ParamArray pari() As Object)

@@ -4,20 +4,12 @@ Imports System.Xml.Linq
 ''' WISSIF.MDB and PARTNER.MDB. Message boxes are answered OK.
 ''' </summary>
 Public Class VirmaniTests
-    Implements IDisposable
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "virmani_" & Guid.NewGuid.ToString("N"))
+    Inherits Baze
     Private WithEvents ura As New Timer With {.Interval = 50}
     Private frm As Form
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        For Each f In {"gk.MDB", "gk_log.mdb", "WISSIF.MDB", "PARTNER.MDB"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
-        Next
-        WNDATA.ocngk = Odpri("gk.MDB")
-        WNDATA.ocngklog = Odpri("gk_log.mdb")
-        WNDATA.ocnwis = Odpri("WISSIF.MDB")
-        WNDATA.ocnPART = Odpri("PARTNER.MDB")
+        MyBase.New(True, "gk.MDB", "gk_log.mdb", "WISSIF.MDB", "PARTNER.MDB")
         ' The company's accounts are a list of words: one account, no blanks inside.
         WNDATA.CNexecute(WNDATA.ocnwis, "update maticni set ziro='SI56020100012345641', stmedija=41")
         For Each v In {"'Dobavitelj A','051008012345667',10.5,'00','2024-1'", "'Dobavitelj B','SI56 2900 0001 2345 629',200,'12','555-7'"}
@@ -26,43 +18,21 @@ Public Class VirmaniTests
         ura.Start()
     End Sub
 
-    Private Function Odpri(ime As String) As Object
-        Dim cn = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, ime))
-        cn.Open()
-        Return cn
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         ura.Dispose()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If f.GetType.Assembly Is GetType(INIAccess).Assembly Then f.Dispose()
         Next
-        For Each cn In {WNDATA.ocngk, WNDATA.ocngklog, WNDATA.ocnwis, WNDATA.ocnPART}
-            cn.Close()
-        Next
-        Directory.Delete(dir, True)
+        MyBase.Dispose()
     End Sub
 
     ''' <summary>Answers OK on any message box.</summary>
     Private Sub ura_Tick(sender As Object, e As EventArgs) Handles ura.Tick
         For Each f As Form In Application.OpenForms
-            If f.GetType.Name = "MessageBoxForm" Then
-                For Each c As Control In f.Controls
-                    If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "OK" Then CType(c, Button).PerformClick() : Exit Sub
-                Next
-            End If
+            Dim b As Button = Gumb(f, "OK")
+            If b IsNot Nothing Then b.PerformClick() : Exit Sub
         Next
     End Sub
-
-    Private Shared Function Clan(o As Object, ime As String) As Object
-        Return o.GetType.GetProperty(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.IgnoreCase).GetValue(o)
-    End Function
-
-    Private Shared Function Vrednost(cn As Object, sql As String) As Object
-        Dim v As Object = Nothing
-        WNDATA.Najdiv(cn, sql, v)
-        Return v
-    End Function
 
     ''' <summary>The list of orders, shown; the file goes to the temp folder in the format of the radio button.</summary>
     Private Function Seznam(oblika As String, datoteka As String) As Form

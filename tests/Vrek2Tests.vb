@@ -5,22 +5,14 @@ Imports System.Xml.Linq
 ''' from it 15.5 % + 6.36 %, on it 25 %, tax 25 %). Message boxes are answered OK.
 ''' </summary>
 Public Class Vrek2Tests
-    Implements IDisposable
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "vrek2_" & Guid.NewGuid.ToString("N"))
+    Inherits Baze
     Private WithEvents ura As New Timer With {.Interval = 50}
     Private ReadOnly frm As Vrek2
     Private podrobnosti As Integer = -1
     Private izpisi As New List(Of Frmotisk)
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        For Each f In {"OD.MDB", "OD_log.mdb", "WISSIF.MDB", "gk.MDB"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
-        Next
-        WNDATA.ocnod = Odpri("OD.MDB")
-        WNDATA.ocnODlog = Odpri("OD_log.mdb")
-        WNDATA.ocnwis = Odpri("WISSIF.MDB")
-        WNDATA.ocngk = Odpri("gk.MDB")
+        MyBase.New(True, "OD.MDB", "OD_log.mdb", "WISSIF.MDB", "gk.MDB")
         INIAccess.iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
         WNDATA.CNexecute(WNDATA.ocnod, "insert into sifzaposleni (oznaka, priimek, ime, ulica, posta, kraj, tek_racun, davcna, aktiven) values ('P1', 'Novak', 'Ana', 'Cesta 2', '2000', 'Maribor', 'SI56020100012345641', '11111111', 1)")
         WNDATA.CNexecute(WNDATA.ocnod, "insert into doh (sifra, naziv, rek, normirani, kodanamena, kontostr, kontoneto, kontodavek, kontoprispiz, kontoprispna) values ('1101', 'Podjemna pogodba', '1101', 10, 'SALA', '4170', '2750', '2610', '2600', '2620')")
@@ -33,21 +25,12 @@ Public Class Vrek2Tests
         ura.Start()
     End Sub
 
-    Private Function Odpri(ime As String) As Object
-        Dim cn = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, ime))
-        cn.Open()
-        Return cn
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         ura.Dispose()
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If f.GetType.Assembly Is GetType(INIAccess).Assembly Then f.Dispose()
         Next
-        For Each cn In {WNDATA.ocnod, WNDATA.ocnODlog, WNDATA.ocnwis, WNDATA.ocngk}
-            cn.Close()
-        Next
-        Directory.Delete(dir, True)
+        MyBase.Dispose()
     End Sub
 
     ''' <summary>Answers OK on message boxes (reports are taken first); the rental details dialog is counted and closed.</summary>
@@ -57,20 +40,17 @@ Public Class Vrek2Tests
         Next
         For Each f As Form In Application.OpenForms
             If TypeOf f Is sifrekdetajli AndAlso f.Visible Then
-                podrobnosti = CType(f.GetType.GetProperty("TABELABindingSource", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), BindingSource).Count
+                podrobnosti = CType(Pomoc.Clan(f, "TABELABindingSource"), BindingSource).Count
                 f.Close()
                 Exit Sub
             End If
-            If f.GetType.Name = "MessageBoxForm" Then
-                For Each c As Control In f.Controls
-                    If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = "OK" Then CType(c, Button).PerformClick() : Exit Sub
-                Next
-            End If
+            Dim b As Button = Gumb(f, "OK")
+            If b IsNot Nothing Then b.PerformClick() : Exit Sub
         Next
     End Sub
 
     Private Function Clan(ime As String) As Object
-        Return frm.GetType.GetProperty(ime, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic).GetValue(frm)
+        Return Pomoc.Clan(frm, ime)
     End Function
     ''' <summary>Clicks a button; a message box it showed keeps the form disabled a moment after it is answered.</summary>
     Private Sub Klikni(ime As String)
@@ -82,9 +62,7 @@ Public Class Vrek2Tests
     End Sub
 
     Private Shared Function Vrednost(cn As Object, sql As String) As Decimal
-        Dim v As Object = Nothing
-        WNDATA.Najdiv(cn, sql, v)
-        Return vbmir.Fn(v)
+        Return vbmir.Fn(Pomoc.Vrednost(cn, sql))
     End Function
 
     ''' <summary>

@@ -1,24 +1,9 @@
 ''' <summary>Data access through WNDATA on temporary copies of the built OD.MDB and OD_log.mdb.</summary>
 Public Class WndataTests
-    Implements IDisposable
-
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "wndata_" & Guid.NewGuid.ToString("N"))
+    Inherits Baze
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        For Each f As String In {"OD.MDB", "OD_log.mdb"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
-        Next
-        WNDATA.ocnod = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "OD.MDB"))
-        WNDATA.ocnODlog = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, "OD_log.mdb"))
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        WNDATA.ocnod.Dispose()
-        WNDATA.ocnODlog.Dispose()
-        WNDATA.ocnod = Nothing
-        WNDATA.ocnODlog = Nothing
-        Directory.Delete(dir, True)
+        MyBase.New(False, "OD.MDB", "OD_log.mdb")
     End Sub
 
     Private Sub VpisiVP(ByVal sifra As String, ByVal naziv As String, ByVal procent As Decimal)

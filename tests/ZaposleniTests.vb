@@ -5,8 +5,7 @@
 ''' queued action for their type.
 ''' </summary>
 Public Class ZaposleniTests
-    Implements IDisposable
-    Private ReadOnly dir As String = Path.Combine(Path.GetTempPath(), "zaposleni_" & Guid.NewGuid.ToString("N"))
+    Inherits Baze
     Private odgovori As New Queue(Of String)
     Private sporocila As New List(Of String)
     Private dialogi As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
@@ -14,34 +13,16 @@ Public Class ZaposleniTests
     Private WithEvents ura As New Timer With {.Interval = 50}
 
     Public Sub New()
-        Directory.CreateDirectory(dir)
-        For Each f In {"OD.MDB", "OD_log.mdb", "PARTNER.MDB", "WISSIF.MDB"}
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", f), Path.Combine(dir, f))
-        Next
-        WNDATA.ocnod = Odpri("OD.MDB")
-        WNDATA.ocnODlog = Odpri("OD_log.mdb")
-        WNDATA.ocnPART = Odpri("PARTNER.MDB")
-        WNDATA.ocnwis = Odpri("WISSIF.MDB")
+        MyBase.New(True, "OD.MDB", "OD_log.mdb", "PARTNER.MDB", "WISSIF.MDB")
+        zapriOkna = True
         vbmir.M_nivo = "01"
         INIAccess.iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
         ura.Start()
     End Sub
 
-    Private Function Odpri(ime As String) As Object
-        Dim cn = OleDb.Nov("OleDbConnection", "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Path.Combine(dir, ime))
-        cn.Open()
-        Return cn
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overrides Sub Dispose()
         ura.Dispose()
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
-            f.Dispose()
-        Next
-        For Each cn In {WNDATA.ocnod, WNDATA.ocnODlog, WNDATA.ocnPART, WNDATA.ocnwis}
-            cn.Close()
-        Next
-        Directory.Delete(dir, True)
+        MyBase.Dispose()
     End Sub
 
     Private Sub ura_Tick(sender As Object, e As EventArgs) Handles ura.Tick
@@ -67,16 +48,6 @@ Public Class ZaposleniTests
             End If
         Next
     End Sub
-
-    Private Shared Function Vrednost(cn As Object, sql As String) As Object
-        Dim v As Object = Nothing
-        WNDATA.Najdiv(cn, sql, v)
-        Return v
-    End Function
-
-    Private Shared Function Stevilo(sql As String) As Integer
-        Return CInt(Vrednost(WNDATA.ocnod, sql))
-    End Function
 
     ''' <summary>A private handler or member of the form, called by name.</summary>
     Private Shared Function Klic(obj As Object, ime As String, ParamArray args() As Object) As Object
