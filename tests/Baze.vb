@@ -111,3 +111,11 @@ Public Module Pomoc
         Return If(Application.OpenForms.OfType(Of Frmotisk).Except(prej).LastOrDefault, nov)
     End Function
 End Module
+
+''' <summary>The program's OleDb classes (stubs/ off Windows), made by name: the test project sees
+''' System.Data's too, so the names alone would be ambiguous.</summary>
+Friend Module OleDb
+    Function Nov(ime As String, ParamArray args() As Object) As Object
+        Return Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("System.Data.OleDb." & ime, True), args)
+    End Function
+End Module
