@@ -104,8 +104,6 @@ Public Class Frmotisk
     Private Sub Frmotisk_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
             Podatki()
-            ' The preview is made through the printer driver.
-            If PrinterSettings.InstalledPrinters.Count = 0 Then Throw New InvalidPrinterException(New PrinterSettings)
         Catch ex As Exception
             MsgBox("Izpisa " & Imeizpisa & " ni mogoče pripraviti: " & ex.Message, MsgBoxStyle.Exclamation, "Opozorilo")
             BeginInvoke(New MethodInvoker(AddressOf Close))
@@ -113,8 +111,34 @@ Public Class Frmotisk
         End Try
         Me.Text = Vstavi(def.@naslov, Par, sqlpar)
         Dokument.DocumentName = Imeizpisa
-        Dokument.DefaultPageSettings.Landscape = (def.@lezece = "1")
-        PrintPreviewControl1.Document = Dokument
+        ' The preview is made through the printer driver; with no printer installed the pages are
+        ' drawn as pictures (A4 at 100 dots an inch) and cannot be printed.
+        If PrinterSettings.InstalledPrinters.Count = 0 Then
+            Strani(def.@lezece = "1")
+            ToolStripButtonTiskaj.Enabled = False
+        Else
+            Dokument.DefaultPageSettings.Landscape = (def.@lezece = "1")
+            PrintPreviewControl1.Document = Dokument
+        End If
+    End Sub
+
+    Private Sub Strani(ByVal lezece As Boolean)
+        Dim velikost As Size = If(lezece, New Size(1169, 827), New Size(827, 1169))
+        Dim plosca As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False}
+        PrintPreviewControl1.Visible = False
+        Controls.Add(plosca)
+        plosca.BringToFront()
+        Dokument_BeginPrint(Dokument, Nothing)
+        Dim e As PrintPageEventArgs
+        Do
+            Dim slika As New Bitmap(velikost.Width, velikost.Height)
+            Using g As Graphics = Graphics.FromImage(slika)
+                g.Clear(Color.White)
+                e = New PrintPageEventArgs(g, New Rectangle(80, 80, velikost.Width - 160, velikost.Height - 160), New Rectangle(Point.Empty, velikost), Nothing)
+                Dokument_PrintPage(Dokument, e)
+            End Using
+            plosca.Controls.Add(New PictureBox With {.Image = slika, .Size = velikost})
+        Loop While e.HasMorePages
     End Sub
 
     Private Sub ToolStripButtonTiskaj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonTiskaj.Click

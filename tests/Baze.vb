@@ -85,7 +85,7 @@ Public Module Pomoc
     End Function
 
     ''' <summary>Closes the report windows still open, then runs act while every message box it shows
-    ''' is answered with its first button (a report window without a printer says so and closes);
+    ''' is answered with its first button;
     ''' returns the report window it opened, taken before its message box is answered (rows in Rs0).</summary>
     Public Function Potrdi(ByVal act As Action) As Frmotisk
         For Each r As Frmotisk In Application.OpenForms.OfType(Of Frmotisk).ToList

@@ -59,6 +59,7 @@ Public Class Vrek2Tests
         Do
             Application.DoEvents()
         Loop Until frm.Enabled OrElse Now > konec
+        ura_Tick(Nothing, Nothing)
     End Sub
 
     Private Shared Function Vrednost(cn As Object, sql As String) As Decimal

@@ -306,6 +306,7 @@ Public Class ZaposleniTests
             frm.ToolStripButtonizpis.PerformClick()
             frm.ToolStripButtonizpis2.PerformClick()
             Application.DoEvents()
+            ura_Tick(Nothing, Nothing)
             frm.ToolStripButtonTiskaj.PerformClick()
             Assert.Same(frm.DGtabela, Odprt(Of Frmtisk)().PRINTGRID)
         End Using
