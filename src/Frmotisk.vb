@@ -123,22 +123,11 @@ Public Class Frmotisk
     End Sub
 
     Private Sub Strani(ByVal lezece As Boolean)
-        Dim velikost As Size = If(lezece, New Size(1169, 827), New Size(827, 1169))
-        Dim plosca As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False}
         PrintPreviewControl1.Visible = False
+        Dokument_BeginPrint(Dokument, Nothing)
+        Dim plosca As FlowLayoutPanel = vbmir.StraniKotSlike(AddressOf Dokument_PrintPage, lezece)
         Controls.Add(plosca)
         plosca.BringToFront()
-        Dokument_BeginPrint(Dokument, Nothing)
-        Dim e As PrintPageEventArgs
-        Do
-            Dim slika As New Bitmap(velikost.Width, velikost.Height)
-            Using g As Graphics = Graphics.FromImage(slika)
-                g.Clear(Color.White)
-                e = New PrintPageEventArgs(g, New Rectangle(80, 80, velikost.Width - 160, velikost.Height - 160), New Rectangle(Point.Empty, velikost), Nothing)
-                Dokument_PrintPage(Dokument, e)
-            End Using
-            plosca.Controls.Add(New PictureBox With {.Image = slika, .Size = velikost})
-        Loop While e.HasMorePages
     End Sub
 
     Private Sub ToolStripButtonTiskaj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonTiskaj.Click

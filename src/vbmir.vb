@@ -369,9 +369,8 @@ Module vbmir
         Dim naslednja As Integer = 1
         Dim doc As New PrintDocument
         doc.DocumentName = title
-        doc.DefaultPageSettings.Landscape = landscape
         AddHandler doc.BeginPrint, Sub(s, e) naslednja = 1
-        AddHandler doc.PrintPage,
+        Dim risi As PrintPageEventHandler =
             Sub(s As Object, e As PrintPageEventArgs)
                 Dim r As Rectangle = e.MarginBounds
                 Dim k As Single = Math.Min(1.0!, r.Width / Math.Max(1, st.Sum(Function(c) c.Width)))
@@ -397,11 +396,40 @@ Module vbmir
                 End Using
                 e.HasMorePages = naslednja < t.Count
             End Sub
+        If PrinterSettings.InstalledPrinters.Count = 0 Then
+            Using f As New Form With {.Text = title, .Size = New Size(900, 700)}
+                f.Controls.Add(StraniKotSlike(risi, landscape))
+                f.ShowDialog()
+            End Using
+            Exit Sub
+        End If
+        doc.DefaultPageSettings.Landscape = landscape
+        AddHandler doc.PrintPage, risi
         Using dlg As New PrintPreviewDialog
             dlg.Document = doc
             dlg.ShowDialog()
         End Using
     End Sub
+
+    ''' <summary>
+    ''' The pages that risi draws, as pictures of A4 pages at 100 dots an inch in a scrolling panel:
+    ''' the print preview goes through the printer driver, so with no printer installed this shows them.
+    ''' </summary>
+    Public Function StraniKotSlike(ByVal risi As PrintPageEventHandler, ByVal landscape As Boolean) As FlowLayoutPanel
+        Dim velikost As Size = If(landscape, New Size(1169, 827), New Size(827, 1169))
+        Dim plosca As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False}
+        Dim e As PrintPageEventArgs
+        Do
+            Dim slika As New Bitmap(velikost.Width, velikost.Height)
+            Using g As Graphics = Graphics.FromImage(slika)
+                g.Clear(Color.White)
+                e = New PrintPageEventArgs(g, New Rectangle(80, 80, velikost.Width - 160, velikost.Height - 160), New Rectangle(Point.Empty, velikost), Nothing)
+                risi(Nothing, e)
+            End Using
+            plosca.Controls.Add(New PictureBox With {.Image = slika, .Size = velikost})
+        Loop While e.HasMorePages
+        Return plosca
+    End Function
 
     ''' <summary>Writes the visible rows to a CSV file in the temp folder and opens it (Excel).</summary>
     Public Sub TabelaVexcel(ByVal grid As DataGridView)
