@@ -127,6 +127,8 @@ Public Class sifTabela
 
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
         TABELABindingSource.AddNew()
+        DGtabela.Focus()
+        If DGtabela.Rows.Count > TABELABindingSource.Position Then DGtabela.CurrentCell = DGtabela(0, TABELABindingSource.Position)
     End Sub
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
         If TABELABindingSource.Current Is Nothing Then Exit Sub
