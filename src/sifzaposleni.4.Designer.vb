@@ -120,6 +120,7 @@ Partial Class sifzaposleni
         Me.TabelabindingNavigator.MoveLastItem = Me.ToolStripButton20
         Me.TabelabindingNavigator.PositionItem = Me.ToolStripTextBox2
         Me.TabelabindingNavigator.Dock = System.Windows.Forms.DockStyle.Top
+        Me.TabelabindingNavigator.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.Flow
         Me.TabelabindingNavigator.Name = "TabelabindingNavigator"
         Me.TabelabindingNavigator.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripButtonTiskaj, Me.ToolStripButtonPredogled, Me.ToolNovvnos, Me.ToolStripVnos, Me.ToolStripButton15, Me.ToolStripSeparator15, Me.ToolStripButton18, Me.ToolStripSeparator16, Me.ToolStripTextBox2, Me.ToolStripLabel2, Me.ToolStripSeparator17, Me.ToolStripButton19, Me.ToolStripButton20, Me.AddNewItem, Me.DeleteItem, Me.ToolStripSeparator18, Me.ToolStripButtonCopy, Me.ToolStripButtonPaste, Me.iscitext, Me.ToolStripSeparator19, Me.ToolStripButtonIsci, Me.gumbfilter, Me.ToolStripSeparator20, Me.ToolStripButtonExcel, Me.ToolStripButtonizpis, Me.ToolStripButtonizpis2, Me.ToolStripButtonkuverta, Me.ToolStripSeparator21, Me.Pisigumb, Me.Citajgumb, Me.ToolStripSeparator1, Me.ToolUvoz, Me.ToolStripButtonPovezani, Me.ToolStripSeparator3, Me.ToolStripButtonSprmeniSifro, Me.ToolStripButtonOznaciNeaktivne, Me.ToolStripSeparator4, Me.ToolStripButtonZgodovina})
         Dim gumbi() As System.Windows.Forms.ToolStripItem = {Me.ToolStripButtonTiskaj, Me.ToolStripButtonPredogled, Me.ToolNovvnos, Me.ToolStripVnos, Me.ToolStripButton15, Me.ToolStripButton18, Me.ToolStripButton19, Me.ToolStripButton20, Me.AddNewItem, Me.DeleteItem, Me.ToolStripButtonCopy, Me.ToolStripButtonPaste, Me.ToolStripButtonIsci, Me.gumbfilter, Me.ToolStripButtonExcel, Me.ToolStripButtonizpis, Me.ToolStripButtonizpis2, Me.ToolStripButtonkuverta, Me.Pisigumb, Me.Citajgumb, Me.ToolUvoz, Me.ToolStripButtonPovezani, Me.ToolStripButtonSprmeniSifro, Me.ToolStripButtonOznaciNeaktivne, Me.ToolStripButtonZgodovina}
@@ -142,7 +143,7 @@ Partial Class sifzaposleni
         Me.Panel13.Controls.Add(Me.TabelabindingNavigator)
         Me.Panel13.Dock = System.Windows.Forms.DockStyle.Top
         Me.Panel13.Name = "Panel13"
-        Me.Panel13.Size = New System.Drawing.Size(1000, 80)
+        Me.Panel13.Size = New System.Drawing.Size(1000, 105)
         Me.Panel2.Controls.Add(Me.Panelr)
         Me.Panel2.Controls.Add(Me.GroupBox1)
         Me.Panel2.Dock = System.Windows.Forms.DockStyle.Fill
