@@ -89,7 +89,6 @@ Partial Public Class sifprometn
     End Sub
     Public Sub novi() Handles ToolNovvnos.Click
         TabelaZapisanje()
-        DGtabela.Focus() ' a filter left with its change reloads the list before the new row is added
         DGtabela.NoviZapis(True)
     End Sub
     Private Sub DGtabela_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DGtabela.CellFormatting

@@ -91,12 +91,13 @@ Public Class ucTabela
 
     ''' <summary>Adds a new row and moves to it; a new row not yet saved is used as it is.</summary>
     Public Sub NoviZapis(ByVal Fokus As Boolean)
+        ' Focus first: a filter box left with a change reloads the list before the new row is added.
+        If Fokus Then Focus()
         Dim drv = Trenutna()
         If drv Is Nothing OrElse Not drv.IsNew Then
             m_bs.AddNew()
             m_bs.Position = m_bs.Count - 1 ' Mono's grid moves back to the row it was on
         End If
-        If Fokus Then Focus()
     End Sub
 
     Private Sub Brisi()
