@@ -107,6 +107,11 @@ Partial Public Class IzpisiOD
 
     ''' <summary>A new payment order (virmani in the ledger database) with the company as payer.</summary>
     Function GetVirmanDR(ByVal datum As Object, ByVal x As String) As DataRow
+        Return NovVirman(datum, If(IsNothing(rsobracun), Nothing, rsobracun("datumo")), x)
+    End Function
+
+    ''' <summary>A new VIRMANI row (gk) with the company (maticni) as payer, dated datum.</summary>
+    Friend Shared Function NovVirman(ByVal datum As Object, ByVal datumobracuna As Object, ByVal x As String) As DataRow
         Dim rsm As DataRow = getDR(ocnwis, "select * from maticni")
         Dim vr As DataRow = getdt(ocngk, "select * from virmani", True).NewRow
         If Not IsNothing(rsm) Then
@@ -117,7 +122,7 @@ Partial Public Class IzpisiOD
         End If
         vr("datum") = datum
         vr("valutacija") = datum
-        If Not IsNothing(rsobracun) Then vr("datumobracuna") = rsobracun("datumo")
+        If Not IsNothing(datumobracuna) Then vr("datumobracuna") = datumobracuna
         If x > " " Then vr("idepa") = x
         vr("model1") = "99"
         Return vr

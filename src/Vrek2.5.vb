@@ -189,21 +189,11 @@ Partial Public Class Vrek2
             ") as r left join sifzaposleni on r.delavec=sifzaposleni.oznaka) left join doh on r.sd=doh.sifra group by " & skupine & " order by " & skupine)
     End Function
 
-    ''' <summary>A new payment order (virmani in the ledger database) with the company as payer, as IzpisiOD.GetVirmanDR makes it.</summary>
+    ''' <summary>A new payment order (virmani in the ledger database) with the company as payer (IzpisiOD.NovVirman) and its tax number.</summary>
     Private Function Nov_virman(ByVal r As DataRowView) As DataRow
-        Dim rsm As DataRow = getDR(ocnwis, "select * from maticni")
-        Dim vr As DataRow = getdt(ocngk, "select * from virmani", True).NewRow
-        If Not IsNothing(rsm) Then
-            vr("ime1") = Strings.Left(Fnc(rsm("naziv")), 30)
-            vr("ime2") = Strings.Left(Fnc(rsm("naslov")), 30)
-            vr("ime3") = Strings.Left(Fnc(rsm("posta")) & " " & Fnc(rsm("kraj")), 30)
-            vr("zr") = vbmir.TrkfunOLD(rsm("ziro"))
-            vr("davcna") = rsm("davcna")
-        End If
-        vr("datum") = r("datumi")
-        vr("valutacija") = r("datumi")
-        vr("datumobracuna") = r("datumo")
-        vr("model1") = "99"
+        Dim vr As DataRow = IzpisiOD.NovVirman(r("datumi"), r("datumo"), "")
+        Dim davcna As Object = Nothing
+        If Najdiv(ocnwis, "select davcna from maticni", davcna) Then vr("davcna") = davcna
         vr("nacin") = "PL"
         vr("SIF1") = "A "
         Return vr
