@@ -9,6 +9,7 @@ Public Class sifpartner
     Public Sub Pokazipart(ByVal idepa As String)
         If idepa = "" Then
             TABELABindingSource.AddNew()
+            TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
         Else
             TABELABindingSource.Position = TABELABindingSource.Find("idepa", idepa)
         End If

@@ -65,6 +65,22 @@ Public Class SifrantiTests
     End Sub
 
     <Fact>
+    Public Sub Two_partners_added_one_after_the_other_beside_the_first_are_all_saved()
+        WNDATA.INSERTDR(WNDATA.ocnPART, "partner", {"idepa", "naziv"}, {"P1", "Prvi"})
+        Using f As New sifpartner
+            f.Show()
+            For Each p In {"P2", "P3"}
+                f.AddNewItem.PerformClick()
+                f.DGtabela.CurrentRow.Cells("idepa").Value = p
+                f.DGtabela.CurrentRow.Cells("naziv").Value = "Partner " & p
+            Next
+            f.Close()
+        End Using
+        Assert.Equal(3, CInt(Vrednost(WNDATA.ocnPART, "select count(*) from partner")))
+        Assert.Equal("Prvi", Vrednost(WNDATA.ocnPART, "select naziv from partner where idepa='P1'"))
+    End Sub
+
+    <Fact>
     Public Sub sifskupineprisp_opens_the_contributions_of_the_chosen_group()
         Dim f As New sifskupineprisp
         f.Show()
