@@ -105,6 +105,7 @@ Partial Public Class sifzaposleni
             TABELABindingSource.RemoveSort()
 
             TABELABindingSource.AddNew()
+            TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
 
             frmPV.Focus()
             frmPV.initzap(True)
@@ -134,6 +135,7 @@ Partial Public Class sifzaposleni
                 TABELABindingSource.RemoveFilter()
                 TABELABindingSource.RemoveSort()
                 TABELABindingSource.AddNew()
+                TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
                 frmVNovi = frmodprt
             End If
 

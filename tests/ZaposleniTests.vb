@@ -135,6 +135,29 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub Two_new_employees_beside_the_first_are_both_saved_and_the_first_stays()
+        Zaposleni("001")
+        Using frm = Seznam()
+            For Each z In {"010", "011"}
+                frm.ToolNovvnos.PerformClick()
+                Dim k = Odprt(Of Vkadri)()
+                Vpisi(k.oznaka, z)
+                Vpisi(k.priimek, "Kos" & z)
+                Vpisi(k.ime, "Janez")
+                Vpisi(k.razmerje, "D")
+                Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
+                Vpisi(k.prihod, New Date(2020, 1, 1))
+                k.Gumb_posodobi.Enabled = True
+                k.Gumb_posodobi.PerformClick()
+                k.Close()
+            Next
+        End Using
+        Assert.Equal("Novak", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='001'"))
+        Assert.Equal("Kos010", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='010'"))
+        Assert.Equal("Kos011", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='011'"))
+    End Sub
+
+    <Fact>
     Public Sub The_card_refuses_a_bad_EMSO()
         Zaposleni("001")
         Using k As New Vkadri("001")
