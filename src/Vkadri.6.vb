@@ -105,6 +105,7 @@ Partial Public Class Vkadri
             ' Cancelling a record that was never saved closes the form instead of rebinding.
             Me.Dispose() : Exit Sub
         End If
+        rs.Row.RejectChanges() ' Mono writes a typed value into the row with no edit begun
         bindzap()
         System.Windows.Forms.Application.DoEvents()
         Gumb_preklici.Enabled = False

@@ -194,6 +194,24 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub A_change_cancelled_on_the_card_keeps_the_saved_surname()
+        Zaposleni("001")
+        Using frm = Seznam()
+            frm.ToolStripVnos.PerformClick()
+            Dim k = Odprt(Of Vkadri)()
+            ' A second change after a cancel is cancelled too.
+            For Each priimek In {"Horvat", "Zupan"}
+                Vpisi(k.priimek, priimek)
+                k.Gumb_preklici.PerformClick()
+            Next
+            Assert.Equal("Novak", k.priimek.Text)
+            Assert.Equal("Novak", frm.TABELABindingSource.Current("priimek"))
+            k.Close()
+        End Using
+        Assert.Equal("Novak", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='001'"))
+    End Sub
+
+    <Fact>
     Public Sub The_card_keeps_workplaces_funding_shares_and_opens_the_code_lists()
         Zaposleni("001", "dm", "DM1", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
         Using k As New Vkadri("001")
