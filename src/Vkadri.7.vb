@@ -112,6 +112,7 @@ Partial Class Vkadri
         ' new row as edited.
         setDMChangeEvents(True)
         DMBS.AddNew()
+        DMBS.Position = DMBS.Count - 1 ' Mono leaves the position on the row it was on
         initDM()
         DMdelmesto.Focus()
         VnovoDM = True

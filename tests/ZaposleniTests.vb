@@ -224,6 +224,11 @@ Public Class ZaposleniTests
             k.DMGumbShrani.Enabled = True
             k.DMGumbShrani.PerformClick()
             Assert.Equal(1, Stevilo("select count(*) from deldelmesto where delavec='001' and delmesto='DM1' and delez=100"))
+            ' Dodaj: a second workplace goes beside the first.
+            k.BindingNavigatorAddNewItem.PerformClick()
+            Vpisi(k.DMdelmesto, "DM2")
+            k.DMGumbShrani.PerformClick()
+            Assert.Equal({"DM1", "DM2"}, WNDATA.getdt(WNDATA.ocnod, "select delmesto from deldelmesto order by delmesto").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
             k.FP1.Value = 60
             k.FP2.Value = 40
             Klic(k, "FP1_Validated", k.FP1, EventArgs.Empty)
