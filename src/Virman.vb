@@ -226,6 +226,7 @@ Public Class Virman
         If novi Or Not GumbPosodobi.Enabled Then
             Dispose()
         Else
+            rs.Row.RejectChanges() ' Mono writes a typed value into the row with no edit begun
             bindKatalog()
             ' Updates queued by the rebind are processed while the change handlers are still
             ' detached, before the save button is reset.

@@ -118,6 +118,29 @@ Public Class VirmaniTests
     End Sub
 
     <Fact>
+    Sub Preklic_spremembe_naloga_ohrani_shranjene_podatke()
+        Seznam("RBtkdis", "TKDIS.TXT")
+        Dim bs As BindingSource = Clan(frm, "TABELABindingSource")
+        bs.Position = bs.Find("dob1", "Dobavitelj A")
+        CType(Clan(frm, "ToolStripVnos"), ToolStripButton).PerformClick()
+        Dim v As Form = Application.OpenForms("Virman")
+        Dim vpisi = Sub(polje As String, besedilo As String)
+                        Dim c As Control = Clan(v, polje)
+                        c.Text = besedilo
+                        c.DataBindings(0).WriteValue()
+                    End Sub
+        ' A second change after a cancel is cancelled too; the next save keeps the saved payee.
+        For Each ime In {"Preklicani", "Spet preklicani"}
+            vpisi("Dob1", ime)
+            CType(Clan(v, "GumbPrekliči"), Button).PerformClick()
+        Next
+        Assert.Equal("Dobavitelj A", Clan(v, "Dob1").Text)
+        vpisi("Namen1", "Avans")
+        CType(Clan(v, "GumbPosodobi"), Button).PerformClick()
+        Assert.Equal("Dobavitelj A|Avans", Vrednost(WNDATA.ocngk, "select dob1 & '|' & namen1 from virmani where zrdob='051008012345667'"))
+    End Sub
+
+    <Fact>
     Sub Nov_nalog_prejemnik_iz_partnerja()
         WNDATA.CNexecute(WNDATA.ocnPART, "insert into partner (idepa, naziv, ulica, kraj, ziro) values ('P1', 'Partner d.o.o.', 'Cesta 5', 'Maribor', '290000012345629')")
         Seznam("RBtkdis", "TKDIS.TXT")
