@@ -294,6 +294,7 @@ Partial Public Class Vrek2
         TABELABindingSource.RemoveSort()
 
         TABELABindingSource.AddNew()
+        TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
         Call setChangeEvents(False)
         Shrani.Enabled = True
         preklici.Enabled = True

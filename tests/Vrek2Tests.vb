@@ -120,6 +120,13 @@ Public Class Vrek2Tests
     End Sub
 
     <Fact>
+    Sub Drugo_placilo_ob_prvem()
+        Nov_zapis()
+        Nov_zapis(bruto:=2000D)
+        Assert.Equal(3000D, Vrednost(WNDATA.ocnod, "select sum(znesek) from rek2"))
+    End Sub
+
+    <Fact>
     Sub Nalogi_in_knjizba_v_glavno_knjigo()
         Nov_zapis()
         Klikni("pripravinaloge")
