@@ -13,6 +13,7 @@ Partial Public Class sifzapSP
         Next
         Bind(iz_imedat, TABELABindingSource, "potzagk")
         Bind(Temelj, TABELABindingSource, "temeljnica")
+        AddHandler TabelabindingNavigator.AddNewItem.Click, Sub() TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
         If TypeOf DAtabela Is SqlClient.SqlDataAdapter Then
             AddHandler CType(DAtabela, SqlClient.SqlDataAdapter).RowUpdated, Sub(s, a) Pisi_log(a)
         Else

@@ -157,6 +157,22 @@ Public Class ZasebnikiTests
     End Sub
 
     <Fact>
+    Public Sub Proprietors_added_with_the_navigators_Dodaj_go_beside_the_first()
+        Using f As New sifzapSP
+            f.Show()
+            For Each z In {"Z2", "Z3"}
+                f.TabelabindingNavigator.AddNewItem.PerformClick()
+                For Each c As Control In {f.oznaka, f.priimek}
+                    c.Text = z
+                    c.DataBindings(0).WriteValue()
+                Next
+                f.Shrani.PerformClick()
+            Next
+        End Using
+        Assert.Equal({"Z1Zupan", "Z2Z2", "Z3Z3"}, WNDATA.getdt(WNDATA.ocnod, "select oznaka & priimek from zasebniki order by oznaka").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+    End Sub
+
+    <Fact>
     Public Sub Contributions_are_posted_to_the_ledger_and_shown_on_the_form_and_in_xml()
         Dim f As sifzapSP = Odpri()
         f.Shrani.PerformClick()
