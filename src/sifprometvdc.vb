@@ -175,6 +175,7 @@ Public Class sifprometvdc
 
         If DGtabela.ReadOnly Then TabelaZapisanje()
         TABELABindingSource.AddNew()
+        TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
         ' Puts the cursor on the employee column of the new row.
         DGtabela.CurrentCell = DGtabela.Item(0, DGtabela.CurrentCellAddress.Y)
     End Sub

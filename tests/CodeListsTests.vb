@@ -240,11 +240,11 @@ Public Class CodeListsTests
         Using frm = Prikazi(New sifprometvdc(d, "P"))
             Dim bs = frm.TABELABindingSource
             Assert.Equal(1, bs.Count)
-            Dim drv As DataRowView = bs.AddNew()
+            frm.AddNewItem.PerformClick()
+            Dim drv As DataRowView = bs.Current
             drv("delavec") = "002"
             drv("ime") = "Jan"
             drv.EndEdit()
-            bs.Position = bs.IndexOf(drv) ' Mono's grid moves back to the row it was on
             frm.sqlupdate()
             Assert.Equal(1, Stevilo("select count(*) from prometvdc where delavec='002' and datumo=#03/31/2026#"))
             drv("ime") = "Janez"

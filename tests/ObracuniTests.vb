@@ -122,6 +122,8 @@ Public Class ObracuniTests
             Potrdi(Sub() frm.Show())
             Assert.Equal(Datumo, frm.DGtabela.Rows(0).Cells("dgcoldatumo").Value)
             frm.Gumbnovi.PerformClick()
+            ' The new period is the current row, so the date typed next goes into it.
+            Assert.True(CType(frm.TABELABindingSource.Current, DataRowView).IsNew)
             Assert.Equal("Z", vbmir.Fnc(WNDATA.getdt(WNDATA.ocnod, WNDATA.Sqlpar("select status from datumobr where datumo=@datumo", Datumo)).Rows(0)(0)))
         End Using
     End Sub
