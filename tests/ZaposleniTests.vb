@@ -135,6 +135,29 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub Two_new_employees_beside_the_first_are_both_saved_and_the_first_stays()
+        Zaposleni("001")
+        Using frm = Seznam()
+            For Each z In {"010", "011"}
+                frm.ToolNovvnos.PerformClick()
+                Dim k = Odprt(Of Vkadri)()
+                Vpisi(k.oznaka, z)
+                Vpisi(k.priimek, "Kos" & z)
+                Vpisi(k.ime, "Janez")
+                Vpisi(k.razmerje, "D")
+                Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
+                Vpisi(k.prihod, New Date(2020, 1, 1))
+                k.Gumb_posodobi.Enabled = True
+                k.Gumb_posodobi.PerformClick()
+                k.Close()
+            Next
+        End Using
+        Assert.Equal("Novak", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='001'"))
+        Assert.Equal("Kos010", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='010'"))
+        Assert.Equal("Kos011", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='011'"))
+    End Sub
+
+    <Fact>
     Public Sub The_card_refuses_a_bad_EMSO()
         Zaposleni("001")
         Using k As New Vkadri("001")
@@ -171,6 +194,24 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub A_change_cancelled_on_the_card_keeps_the_saved_surname()
+        Zaposleni("001")
+        Using frm = Seznam()
+            frm.ToolStripVnos.PerformClick()
+            Dim k = Odprt(Of Vkadri)()
+            ' A second change after a cancel is cancelled too.
+            For Each priimek In {"Horvat", "Zupan"}
+                Vpisi(k.priimek, priimek)
+                k.Gumb_preklici.PerformClick()
+            Next
+            Assert.Equal("Novak", k.priimek.Text)
+            Assert.Equal("Novak", frm.TABELABindingSource.Current("priimek"))
+            k.Close()
+        End Using
+        Assert.Equal("Novak", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='001'"))
+    End Sub
+
+    <Fact>
     Public Sub The_card_keeps_workplaces_funding_shares_and_opens_the_code_lists()
         Zaposleni("001", "dm", "DM1", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
         Using k As New Vkadri("001")
@@ -183,6 +224,11 @@ Public Class ZaposleniTests
             k.DMGumbShrani.Enabled = True
             k.DMGumbShrani.PerformClick()
             Assert.Equal(1, Stevilo("select count(*) from deldelmesto where delavec='001' and delmesto='DM1' and delez=100"))
+            ' Dodaj: a second workplace goes beside the first.
+            k.BindingNavigatorAddNewItem.PerformClick()
+            Vpisi(k.DMdelmesto, "DM2")
+            k.DMGumbShrani.PerformClick()
+            Assert.Equal({"DM1", "DM2"}, WNDATA.getdt(WNDATA.ocnod, "select delmesto from deldelmesto order by delmesto").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
             k.FP1.Value = 60
             k.FP2.Value = 40
             Klic(k, "FP1_Validated", k.FP1, EventArgs.Empty)
@@ -339,6 +385,22 @@ Public Class ZaposleniTests
         Assert.Equal(9, CInt(Vrednost(WNDATA.ocnod, "select ddizven_podjetja_let from sifzaposleni where oznaka='050'")))
         Assert.Equal(1, Stevilo("select count(*) from odtegdel where delavec='050'"))
         Assert.Equal(1, Stevilo("select count(*) from vzdrzevani where delavec='050'"))
+    End Sub
+
+    <Fact>
+    Public Sub Cost_centre_rows_added_one_after_the_other_go_beside_the_first()
+        WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S1", 100})
+        Using frm As New sifdelstrm(New Date(2024, 1, 31))
+            frm.Show()
+            For Each z In {"002", "003"}
+                frm.AddNewItem.PerformClick()
+                frm.DGtabela.CurrentRow.Cells("dgcoldelavec").Value = z
+                frm.DGtabela.CurrentRow.Cells("dgcolstrm").Value = "S2"
+            Next
+            ' Dodaj saves the row before it.
+            frm.AddNewItem.PerformClick()
+        End Using
+        Assert.Equal({"001S1", "002S2", "003S2"}, WNDATA.getdt(WNDATA.ocnod, "select delavec & strm from strmdel order by delavec").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
     End Sub
 
     <Fact>
