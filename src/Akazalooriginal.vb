@@ -86,10 +86,15 @@ Partial Public Class Akazalo
 
             INIWrite(deldir & "odmdbcreate.ini", "NOVO", "IMENIK", Now.ToString)
         End If
+        ocngklog = Nothing
         If jeCNgksql Then
             ocngk = New SqlClient.SqlConnection(cngk)
+            Dim teco As String = izloci_sqlime(cngk)
+            ocngklog = New SqlClient.SqlConnection(Replace(cngk, teco, teco & "_log", , -1, vbTextCompare))
         Else
             ocngk = New OleDbConnection(cngk)
+            Dim teco As String = izloci_DB(cngk)
+            ocngklog = New OleDbConnection(Replace(cngk, teco & ".mdb", teco & "_log.mdb", , -1, vbTextCompare))
         End If
 
         If jeCNgkshapesql Then

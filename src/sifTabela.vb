@@ -68,7 +68,13 @@ Public Class sifTabela
         ' A new row left without its key (e.g. "Novi partnerji" closed at once) is dropped.
         Dim drv As DataRowView = TryCast(TABELABindingSource.Current, DataRowView)
         If drv IsNot Nothing AndAlso drv.IsNew AndAlso IsnullE(drv(sifkljuc)) Then TABELABindingSource.CancelEdit()
-        TABELABindingSource.EndEdit()
+        Try
+            TABELABindingSource.EndEdit()
+        Catch ex As ConstraintException
+            MsgBox("Takšna šifra že obstaja!", MsgBoxStyle.Exclamation, "Opozorilo")
+            e.Cancel = True
+            Exit Sub
+        End Try
         sqlupdate()
         vbmir.Shrani_TABformo(Me, DGtabela)
     End Sub

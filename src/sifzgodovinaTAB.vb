@@ -77,6 +77,8 @@ Public Class sifzgodovinaTAB
 
     Private Sub sifzgodovinaTAB_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         TABELABindingSource.DataSource = Napolni()
+        DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew
+        DGtabela.DataSource = TABELABindingSource
     End Sub
 
 End Class

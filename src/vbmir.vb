@@ -346,9 +346,9 @@ Module vbmir
         Return caption
     End Function
 
-    ''' <summary>Visible columns in the order shown.</summary>
+    ''' <summary>Visible columns in the order shown, image columns left out (no text).</summary>
     Private Function VidniStolpci(ByVal grid As DataGridView) As List(Of DataGridViewColumn)
-        Return grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList
+        Return grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible AndAlso Not TypeOf c Is DataGridViewImageColumn).OrderBy(Function(c) c.DisplayIndex).ToList
     End Function
 
     ''' <summary>Headers, then the shown text of every visible row.</summary>

@@ -77,6 +77,8 @@ Public Class AkazaloTests
         Assert.Equal("14", Vrednost(Path.Combine(dir, "OD.MDB"), "select sifra from prisp where sifra='14'"))
         Dim od As String = Path.Combine(dir, "OD.MDB")
         Assert.Equal(1L, CLng(Vrednost(od, "select count(*) from ulog where datum_izstopa is null")))
+        ' The ledger's change log, named from the ledger's connection as OD's is (izpis_virmanov's Zgodovina).
+        Assert.Equal(dir & "\gk_log.mdb", WNDATA.ocngklog.DataSource)
         f.Close()
         Assert.Equal(0L, CLng(Vrednost(od, "select count(*) from ulog where datum_izstopa is null")))
         Assert.Equal(1L, CLng(Vrednost(od, "select count(*) from ulog")))

@@ -50,6 +50,10 @@ Public Class SharedFormsTests
             Assert.Equal(1, z.Rows.Count)
             Assert.Equal("Staro", z.Rows(0)("naziv"))
             Assert.Equal("Update", z.Rows(0)("dogodek"))
+            ' Opened, its grid shows the row and its values.
+            f.Show()
+            Assert.Equal(1, f.DGtabela.Rows.Count)
+            Assert.Equal("Staro", f.DGtabela.Rows(0).Cells("naziv").Value)
         End Using
         ' No key value: the whole table; a condition in the caller's SQL narrows it (sifprometvdc).
         Using f As New sifzgodovinaTAB("OD", WNDATA.ocnODlog, "VP", "", "", "", New Date(2026, 2, 28), "  where datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, New Date(2026, 2, 28)))
@@ -60,6 +64,35 @@ Public Class SharedFormsTests
         Using f As New sifzgodovinaTAB("OD", WNDATA.ocnODlog, "VP", "", "", "", "")
             Assert.Equal(2, f.Napolni().Rows.Count)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_duplicate_key_on_sifTabela_gets_the_message_and_the_window_stays_open()
+        WNDATA.INSERTDR(WNDATA.ocnod, "drzave", New String() {"sifra", "ime_drzave"}, New Object() {"si", "Slovenija"})
+        Dim sporocila As New List(Of String)
+        Dim ura As New Timer With {.Interval = 50}
+        AddHandler ura.Tick, Sub()
+                                 For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
+                                     sporocila.Add(m.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(m))
+                                     m.Controls.OfType(Of Button).First.PerformClick()
+                                 Next
+                             End Sub
+        ura.Start()
+        Using f As New sifdrzave
+            f.Show()
+            ' Typed into the grid's new row: the values go into the row with no edit ended (Mono).
+            Dim drv As DataRowView = f.TABELABindingSource.AddNew()
+            f.TABELABindingSource.Position = f.TABELABindingSource.IndexOf(drv)
+            drv("sifra") = "SI" : drv("ime_drzave") = "Druga"
+            f.Close()
+            Assert.Equal({"Takšna šifra že obstaja!"}, sporocila)
+            Assert.True(f.Visible)
+            drv("sifra") = "HR"
+            f.Close()
+            Assert.False(f.Visible)
+        End Using
+        ura.Dispose()
+        Assert.Equal(2, Stevilo("select count(*) from drzave"))
     End Sub
 
     <Fact>

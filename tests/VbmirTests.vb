@@ -83,4 +83,19 @@ Public Class VbmirTests
             Assert.Equal(123, grid.Columns("sifra").Width)
         End Using
     End Sub
+    <Fact>
+    Public Sub TabelaVexcel_leaves_image_columns_out()
+        Using frm As New Form, grid As New DataGridView
+            grid.Columns.Add(New DataGridViewImageColumn With {.Name = "zaklep", .HeaderText = "Z"})
+            grid.Columns.Add("naziv", "Naziv")
+            grid.Rows.Add(New Drawing.Bitmap(1, 1), "Januar")
+            frm.Controls.Add(grid)
+            frm.Show()
+            Dim prej As DateTime = Now.AddSeconds(-1)
+            Potrdi(Sub() vbmir.TabelaVexcel(grid))
+            Dim csv As String = New DirectoryInfo(Path.GetTempPath).GetFiles("Tabela_*.csv").Where(Function(d) d.LastWriteTime >= prej).OrderBy(Function(d) d.LastWriteTime).Last.FullName
+            Assert.Equal({"""Naziv""", """Januar"""}, File.ReadAllLines(csv))
+            File.Delete(csv)
+        End Using
+    End Sub
 End Class
