@@ -88,13 +88,14 @@ Public Class VbmirTests
         Using frm As New Form, grid As New DataGridView
             grid.Columns.Add(New DataGridViewImageColumn With {.Name = "zaklep", .HeaderText = "Z"})
             grid.Columns.Add("naziv", "Naziv")
-            grid.Rows.Add(New Drawing.Bitmap(1, 1), "Januar")
+            Dim naziv As String = Guid.NewGuid.ToString("N")
+            grid.Rows.Add(New Drawing.Bitmap(1, 1), naziv)
             frm.Controls.Add(grid)
             frm.Show()
-            Dim prej As DateTime = Now.AddSeconds(-1)
             Potrdi(Sub() vbmir.TabelaVexcel(grid))
-            Dim csv As String = New DirectoryInfo(Path.GetTempPath).GetFiles("Tabela_*.csv").Where(Function(d) d.LastWriteTime >= prej).OrderBy(Function(d) d.LastWriteTime).Last.FullName
-            Assert.Equal({"""Naziv""", """Januar"""}, File.ReadAllLines(csv))
+            ' The temp folder is shared: the file is the one with this row.
+            Dim csv As String = Directory.GetFiles(Path.GetTempPath, "Tabela_*.csv").Single(Function(d) File.ReadAllText(d).Contains(naziv))
+            Assert.Equal({"""Naziv""", """" & naziv & """"}, File.ReadAllLines(csv))
             File.Delete(csv)
         End Using
     End Sub
