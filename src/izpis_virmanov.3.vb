@@ -221,7 +221,8 @@ Partial Public Class izpis_virmanov
             sesto = sesto + Math.Round(Fn(rss("saldo")), 2)
         Next
         ' The batch number is six digits, left-padded with zeros: "12" gives "000012". An empty or
-        ' zero entry gives "000001".
+        ' zero entry takes 1 from the counter, so that the next packet gets 2.
+        If Val(medij.Text) = 0 Then medij.Text = updatestevec(ocnwis, "maticni", "stmedija", "")
         If Val(medij.Text) > 0 Then
             medijdva = PADL(medij.Text.Trim, 6, "0")
         Else

@@ -88,6 +88,7 @@ Partial Public Class izpis_virmanov
             nalogi.Add(rss)
             sesto += Math.Round(Fn(rss("saldo")), 2)
         Next
+        If Val(medij.Text) = 0 Then medij.Text = updatestevec(ocnwis, "maticni", "stmedija", "") ' a counter at 0 gives this packet 1, the next 2
         Dim medijdva As String = If(Val(medij.Text) > 0, PADL(medij.Text.Trim, 6, "0"), "000001")
         Dim datum As Date = If(IsNothing(Datpla2.Value), Today, CDate(Datpla2.Value))
         Dim mnozicno As Boolean = chkmnozicno.Checked

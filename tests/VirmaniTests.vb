@@ -65,6 +65,19 @@ Public Class VirmaniTests
     End Sub
 
     <Fact>
+    Sub Na_novem_podjetju_dobi_vsak_paket_svojo_stevilko()
+        WNDATA.CNexecute(WNDATA.ocnwis, "update maticni set stmedija=0")
+        Seznam("RBISO", "SEPA_ISO.XML")
+        CType(Clan(frm, "EP"), Button).PerformClick()
+        WNDATA.CNexecute(WNDATA.ocngk, "insert into virmani (datum, ime1, dob1, zrdob, saldo, namen1) values (#" & Today.ToString("MM\/dd\/yyyy") & "#, 'Podjetje d.o.o.', 'Dobavitelj C', '051008012345667', 5, 'Plačilo')")
+        Clan(frm, "RBtkdis").Checked = True
+        Clan(frm, "Tkdis").Text = Path.Combine(dir, "TKDIS.TXT")
+        CType(Clan(frm, "EP"), Button).PerformClick()
+        Assert.Equal("000001|000001|000002", String.Join("|", WNDATA.getdt(WNDATA.ocngk, "select sdk from virmani order by kljuc").Rows.Cast(Of DataRow).Select(Function(r) r("sdk"))))
+        Assert.Equal(3, CInt(Vrednost(WNDATA.ocnwis, "select stmedija from maticni")))
+    End Sub
+
+    <Fact>
     Sub TKDIS_vrstice_stalne_dolzine_in_stevec_medija()
         Seznam("RBtkdis", "TKDIS.TXT")
         CType(Clan(frm, "EP"), Button).PerformClick()
