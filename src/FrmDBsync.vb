@@ -39,7 +39,7 @@ Public Class FrmDBsync
                 Not obstojeci.Rows.Cast(Of DataRow).Any(Function(o) String.Compare(o("TABLE_NAME"), tabela, True) = 0 AndAlso String.Compare(o("COLUMN_NAME"), r("COLUMN_NAME"), True) = 0)).ToList
             If novi.Count = 0 Then Continue For
             If Not WNDATA.jetable(cn, tabela) Then
-                WNDATA.CNexecute(cn, "CREATE TABLE [" & tabela & "] (" & String.Join(", ", novi.Select(Function(r) Stolpec(r))) & ")")
+                WNDATA.CNexecute(cn, "CREATE TABLE [" & tabela & "] (" & Definicija(predloga, tabela, novi) & ")")
                 dodano.Add("tabela " & tabela)
             Else
                 For Each r As DataRow In novi
@@ -49,6 +49,24 @@ Public Class FrmDBsync
             End If
         Next
         Return dodano
+    End Function
+    ''' <summary>The template's own definition of a table in Jet DDL: its columns with their defaults,
+    ''' NOT NULL and UNIQUE, the autonumber (COUNTER) and the primary key, as the template's key info gives them.</summary>
+    Private Function Definicija(ByVal predloga As String, ByVal tabela As String, ByVal stolpci As List(Of DataRow)) As String
+        Dim info As DataTable
+        Using cnp As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & predloga)
+            cnp.Open()
+            Using r As OleDbDataReader = New OleDbCommand("SELECT * FROM [" & tabela & "]", cnp).ExecuteReader(CommandBehavior.KeyInfo Or CommandBehavior.SchemaOnly)
+                info = r.GetSchemaTable()
+            End Using
+        End Using
+        Dim Je = Function(ime As Object, lastnost As String) info.Rows.Cast(Of DataRow).Any(Function(i) String.Compare(i("ColumnName"), ime, True) = 0 AndAlso Fnb(i(lastnost)))
+        Dim deli As List(Of String) = stolpci.Select(Function(r) CStr(If(Je(r("COLUMN_NAME"), "IsAutoIncrement"), "[" & r("COLUMN_NAME") & "] COUNTER", Stolpec(r)) &
+            If(IsDBNull(r("COLUMN_DEFAULT")), "", " DEFAULT " & r("COLUMN_DEFAULT")) & If(Fnb(r("IS_NULLABLE")), "", " NOT NULL") &
+            If(Je(r("COLUMN_NAME"), "IsUnique") AndAlso Not Je(r("COLUMN_NAME"), "IsKey"), " UNIQUE", ""))).ToList
+        Dim kljuc = stolpci.Where(Function(r) Je(r("COLUMN_NAME"), "IsKey")).Select(Function(r) "[" & r("COLUMN_NAME") & "]").ToList
+        If kljuc.Count > 0 Then deli.Add("CONSTRAINT PrimaryKey PRIMARY KEY (" & String.Join(", ", kljuc) & ")")
+        Return String.Join(", ", deli)
     End Function
     ''' <summary>The column's definition in Jet DDL from its OLE DB type.</summary>
     Private Function Stolpec(ByVal r As DataRow) As String

@@ -8,6 +8,8 @@
 '   left(x,n) right(x,n) mid(x,s,n) -> substr(x,1,n) substr(x,-(n)) substr(x,s,n)
 '   SELECT [DISTINCT] TOP n ...     -> SELECT ... LIMIT n (at the end of that select)
 '   DELETE * FROM                   -> DELETE FROM;   @@IDENTITY -> last_insert_rowid()
+'   CREATE TABLE ... COUNTER        -> INTEGER (with the one-column primary key, SQLite's autonumber)
+'   CREATE/ALTER TABLE ... TEXT(n), MEMO -> TEXT(n) COLLATE NOCASE (Jet compares text in any case)
 '   a & b                           -> a || b
 '   a + b                           -> a || b when a or b is a quoted text ('x' + b), else +
 '   =true =false <>true <>false     -> <>0 =0 =0 <>0 (=1 / =0 after SET), because Jet keeps -1
@@ -156,6 +158,12 @@ Namespace Global.System.Data.OleDb
                     Case Else
                         If t.Is_("@@identity") Then
                             sb.Append("last_insert_rowid()")
+                        ElseIf t.Is_("counter") AndAlso _t(NextSig(0, _t.Count)).Is_("create") Then
+                            sb.Append("INTEGER") ' an autonumber: SQLite numbers a one-column INTEGER key itself
+                        ElseIf (t.Is_("text") OrElse t.Is_("memo")) AndAlso (_t(NextSig(0, _t.Count)).Is_("create") OrElse _t(NextSig(0, _t.Count)).Is_("alter")) Then
+                            Dim e = If(nx < hi AndAlso _t(nx).S = "(", Closing(nx, hi), i)
+                            sb.Append("TEXT").Append(If(e > i, "(" & Emit(nx + 1, e) & ")", "")).Append(" COLLATE NOCASE")
+                            i = e
                         ElseIf t.S = "*" AndAlso pv >= lo AndAlso _t(pv).Is_("delete") Then
                             ' DELETE * FROM
                         ElseIf t.Is_("top") AndAlso nx < hi AndAlso _t(nx).Kind = K.Number AndAlso pv >= lo AndAlso (_t(pv).Is_("select") OrElse _t(pv).Is_("distinct")) Then

@@ -216,6 +216,7 @@ Namespace Global.System.Data.OleDb
             cols.Columns.Add("DATA_TYPE", GetType(Integer))
             cols.Columns.Add("CHARACTER_MAXIMUM_LENGTH", GetType(Long))
             cols.Columns.Add("IS_NULLABLE", GetType(Boolean))
+            cols.Columns.Add("COLUMN_DEFAULT", GetType(String))
             For Each t As DataRow In tables.Rows
                 Using c As New SqliteCommand("PRAGMA table_info([" & CStr(t("TABLE_NAME")) & "])", Sqlite)
                     Using r = c.ExecuteReader()
@@ -228,7 +229,7 @@ Namespace Global.System.Data.OleDb
                                 If type = OleDbType.Empty AndAlso m.Item1.Any(Function(w) decl.Contains(w)) Then type = m.Item2
                             Next
                             cols.Rows.Add(t("TABLE_NAME"), r("name"), Convert.ToInt64(r("cid")) + 1, CInt(type),
-                                          If(type = OleDbType.WChar, CObj(If(size.Success, CLng(size.Groups(1).Value), 0L)), DBNull.Value), Convert.ToInt64(r("notnull")) = 0)
+                                          If(type = OleDbType.WChar, CObj(If(size.Success, CLng(size.Groups(1).Value), 0L)), DBNull.Value), Convert.ToInt64(r("notnull")) = 0, r("dflt_value"))
                         End While
                     End Using
                 End Using

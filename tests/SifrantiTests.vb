@@ -80,12 +80,17 @@ Public Class SifrantiTests
     Public Sub FrmDBsync_adds_the_table_and_column_that_the_template_has()
         WNDATA.CNexecute(WNDATA.ocnod, "ALTER TABLE vp DROP COLUMN dodatninaziv")
         WNDATA.CNexecute(WNDATA.ocnod, "DROP TABLE lestvica")
+        WNDATA.CNexecute(WNDATA.ocnod, "DROP TABLE deldelmesto")
         Using f As New FrmDBsync
             Dim dodano = f.Uskladi(WNDATA.ocnod, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", "OD.MDB"))
-            Assert.Equal({"vp.dodatninaziv", "tabela lestvica"}.OrderBy(Function(x) x), dodano.OrderBy(Function(x) x))
+            Assert.Equal({"vp.dodatninaziv", "tabela lestvica", "tabela deldelmesto"}.OrderBy(Function(x) x), dodano.OrderBy(Function(x) x))
             Assert.Empty(f.Uskladi(WNDATA.ocnod, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ODMDB", "OD.MDB")))
         End Using
         WNDATA.INSERTDR(WNDATA.ocnod, "lestvica", New String() {"let", "min_delo"}, New Object() {5, 2.5D})
+        ' A table put back has the template's definition: its key, autonumber, defaults and text in any case.
+        Assert.ThrowsAny(Of Exception)(Sub() WNDATA.INSERTDR(WNDATA.ocnod, "lestvica", New String() {"let"}, New Object() {5}))
+        WNDATA.INSERTDR(WNDATA.ocnod, "deldelmesto", New String() {"delavec"}, New Object() {"a01"})
+        Assert.Equal("1|0", Vrednost(WNDATA.ocnod, "select kljuc & '|' & aktivno from deldelmesto where delavec='A01'"))
         Assert.True(WNDATA.Jefield(WNDATA.getdt(WNDATA.ocnod, "select * from vp"), "dodatninaziv"))
     End Sub
 
