@@ -83,4 +83,20 @@ Public Class VbmirTests
             Assert.Equal(123, grid.Columns("sifra").Width)
         End Using
     End Sub
+    <Fact>
+    Public Sub TabelaVexcel_leaves_image_columns_out()
+        Using frm As New Form, grid As New DataGridView
+            grid.Columns.Add(New DataGridViewImageColumn With {.Name = "zaklep", .HeaderText = "Z"})
+            grid.Columns.Add("naziv", "Naziv")
+            Dim naziv As String = Guid.NewGuid.ToString("N")
+            grid.Rows.Add(New Drawing.Bitmap(1, 1), naziv)
+            frm.Controls.Add(grid)
+            frm.Show()
+            Potrdi(Sub() vbmir.TabelaVexcel(grid))
+            ' The temp folder is shared: the file is the one with this row.
+            Dim csv As String = Directory.GetFiles(Path.GetTempPath, "Tabela_*.csv").Single(Function(d) File.ReadAllText(d).Contains(naziv))
+            Assert.Equal({"""Naziv""", """" & naziv & """"}, File.ReadAllLines(csv))
+            File.Delete(csv)
+        End Using
+    End Sub
 End Class
