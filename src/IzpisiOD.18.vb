@@ -98,11 +98,21 @@ Partial Public Class IzpisiOD
     ''' <summary>Employees of a period with their net (less deductions) and material costs.</summary>
     Private Function Neto_po_delavcih(ByVal datumo As Object, ByVal pogoj As String) As DataTable
         Dim d As String = sqlDatevalue(ocnod, datumo)
-        Return getdt(ocnod, "select oznaka as delavec, priimek, ime, ulica, posta, kraj, banka, tek_racun, oznakaaop," &
-            " (select sum(neto) from prometvp where prometvp.delavec=sifzaposleni.oznaka and prometvp.datumo=" & d & ") as neto," &
+        Return getdt(ocnod, "select oznaka as delavec, priimek, ime, ulica, posta, kraj, banka, tek_racun, oznakaaop, n.neto," &
             " (select sum(vrednost) from prometo where prometo.delavec=sifzaposleni.oznaka and prometo.datumo=" & d & ") as odtegljaji," &
             " (select sum(vrednost) from prometd where prometd.delavec=sifzaposleni.oznaka and prometd.datumo=" & d & ") as materialni" &
-            " from sifzaposleni where oznaka in (select delavec from prometvp where datumo=" & d & ")" & pogoj & " order by oznaka")
+            " from sifzaposleni inner join " & Sql_neto("datumo=" & d) & " as n on sifzaposleni.oznaka=n.delavec where oznaka in (select delavec from prometvp where datumo=" & d & ")" & pogoj & " order by oznaka")
+    End Function
+
+    ''' <summary>
+    ''' Per employee of the rows that meet pogoj: hours, gross (prometvp), employee contributions
+    ''' (tip 1) and tax (tip 5) of prometp, and the net = gross - contributions - tax, as Izpis_AJPES
+    ''' and the REK forms count it (prometvp.neto is filled only in the public sector).
+    ''' </summary>
+    Private Function Sql_neto(ByVal pogoj As String) As String
+        Return "(select delavec, sum(ur) as ure, sum(bruto) as bruto, sum(prispevki) as prispevki, sum(davek) as davek, sum(bruto) - sum(prispevki) - sum(davek) as neto from (" &
+            "select delavec, ur, vrednost as bruto, 0 as prispevki, 0 as davek from prometvp where " & pogoj &
+            " union all select delavec, 0, 0, " & SQLIIF("tip='1'", "vrednost", "0") & ", " & SQLIIF("tip='5'", "vrednost", "0") & " from prometp where tip in ('1','5') and " & pogoj & ") as u group by delavec)"
     End Function
 
     ''' <summary>A new payment order (virmani in the ledger database) with the company as payer.</summary>
@@ -349,11 +359,12 @@ Partial Public Class IzpisiOD
         SetHourglass()
         Try
             If RadioButtonRekapitulacija.Checked Then
-                Prikazi_seznam("ZBIRNI PODATKI PODJETJA", obdobje, getdt(ocnod, "select vp, max(vp.naziv) as naziv, sum(ur) as ure, sum(vrednost) as vrednost, sum(neto) as neto from prometvp inner join vp on prometvp.vp=vp.sifra where " & par1 & " group by vp order by vp"))
+                Prikazi_seznam("ZBIRNI PODATKI PODJETJA", obdobje, getdt(ocnod, "select vp, max(naziv) as naziv, sum(ur) as ure, sum(vrednost) as vrednost, sum(neto) as neto from (select vp, vp.naziv, ur, vrednost, vrednost as neto from prometvp inner join vp on prometvp.vp=vp.sifra where " & par1 &
+                    " union all select prometp.sifra, prisp.naziv, 0, 0, -vrednost from prometp left join prisp on prometp.sifra=prisp.sifra where prometp.tip in ('1','5') and " & par1 & ") as r group by vp order by vp"))
             ElseIf RadioButtonSeznam.Checked Then
                 Prikazi_seznam("SEZNAM PREJEMKOV PO OSEBAH", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, vp, sum(ur) as ure, sum(vrednost) as vrednost" & osebe & " group by delavec, vp order by " & vrstni.Replace("priimek", "max(priimek)") & ", vp"))
             ElseIf RadioButtonZbirni.Checked Then
-                Prikazi_seznam("ZBIRNI PODATKI ZAPOSLENIH", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, sum(ur) as ure, sum(vrednost) as bruto, sum(prispevki) as prispevki, sum(prometvp.davek) as davek, sum(neto) as neto" & osebe & " group by delavec order by " & vrstni.Replace("priimek", "max(priimek)")))
+                Prikazi_seznam("ZBIRNI PODATKI ZAPOSLENIH", obdobje, getdt(ocnod, "select delavec, priimek, ime, ure, bruto, prispevki, davek, neto from " & Sql_neto(par1) & " as n inner join sifzaposleni on n.delavec=sifzaposleni.oznaka order by " & vrstni))
             ElseIf RadioButtonVppozaposlenih.Checked Then
                 Prikazi_seznam("VRSTE PLAČIL PO ZAPOSLENIH " & DGVP.Text, obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, vp, sum(ur) as ure, sum(vrednost) as vrednost" & osebe & Pogoj_od_do("vp", DGVP, DGVP) & " group by delavec, vp order by " & vrstni.Replace("priimek", "max(priimek)") & ", vp"))
             ElseIf RadioButtonPrispevki.Checked Then
@@ -367,8 +378,6 @@ Partial Public Class IzpisiOD
                 Prikazi_seznam("STROŠKI DELA PO ZAPOSLENIH", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, sum(bruto) as bruto, sum(prispevkidelodajalca) as prispevkidelodajalca, sum(bruto) + sum(prispevkidelodajalca) as stroski from (" &
                     "select delavec, vrednost as bruto, 0 as prispevkidelodajalca from prometvp where " & par1 & " union all select delavec, 0, vrednost from prometp where tip='2' and " & par1 &
                     ") as s inner join sifzaposleni on s.delavec=sifzaposleni.oznaka group by delavec order by " & vrstni.Replace("priimek", "max(priimek)")))
-            ElseIf RadioButtonDPZ.Checked Then
-                Prikazi_seznam("SEZNAM DPZ", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, placnik, sum(znesek) as znesek from odpp inner join sifzaposleni on odpp.delavec=sifzaposleni.oznaka where " & par1.Replace("datumo", "datum") & " group by delavec, placnik order by " & vrstni.Replace("priimek", "max(priimek)") & ", placnik"))
             Else
                 MsgBox("Ta izpis ni na voljo.", MsgBoxStyle.Information, "Opozorilo!")
             End If

@@ -32,8 +32,8 @@ Public Class IzpisiODTests
         ' delavec, gross, employee contributions 01 and 02, employer 05, tax base and tax
         For Each d As Object() In {New Object() {"A1", 1600D, 248D, 101.76D, 141.6D, 916.91D, 146.71D},
                                    New Object() {"B2", 800D, 124D, 50.88D, 70.8D, 291.79D, 46.69D}}
-            Dim neto As Decimal = d(1) - d(2) - d(3) - d(6)
-            Vstavi("prometvp", "delavec,datumo,vp,ur,vrednost,prispevki,davek,neto,status,tipobracuna,nalog", d(0), Datumo, "R01", 160, d(1), d(2) + d(3), d(6), neto, "O", "P", "S1")
+            ' Outside the public sector the calculation leaves prometvp's prispevki, davek and neto empty.
+            Vstavi("prometvp", "delavec,datumo,vp,ur,vrednost,status,tipobracuna,nalog", d(0), Datumo, "R01", 160, d(1), "O", "P", "S1")
             Vstavi("prometp", "delavec,datumo,nalog,sifra,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "01", d(2), "1", "O", "P", "01")
             Vstavi("prometp", "delavec,datumo,nalog,sifra,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "02", d(3), "1", "O", "P", "01")
             Vstavi("prometp", "delavec,datumo,nalog,sifra,vrednost,tip,status,tipobracuna,sk_prisp", d(0), Datumo, "S1", "05", d(4), "2", "O", "P", "01")
@@ -64,7 +64,9 @@ Public Class IzpisiODTests
         Potrdi(Sub() f.GumbVredu.PerformClick())
         Dim rep As Frmotisk = Okno(Of Frmotisk)()
         Assert.Equal("POR_izpl", rep.Imeizpisa)
-        Assert.Equal({"B2", "A1"}, rep.Rs0.Cast(Of DataRowView).Select(Function(r) CStr(r("oznaka"))).ToArray)
+        Assert.Equal({"B2", "A1"}, rep.Rs0.Cast(Of DataRowView).Select(Function(r) CStr(r("oznaka"))).Distinct.ToArray)
+        ' The pay rows, then the employee's contributions and tax, which the net column takes off.
+        Assert.Equal({"R01", "01", "02", "99"}, rep.Rs0.Cast(Of DataRowView).Where(Function(r) r("oznaka") = "A1").Select(Function(r) CStr(r("vp"))).ToArray)
         Assert.Equal(2400D, Vsota(rep.Rs0, "vrednost"))
         Assert.Equal(1681.96D, Vsota(rep.Rs0, "neto"))
         f.RadioButtonPodpisne.Checked = True
@@ -161,6 +163,22 @@ Public Class IzpisiODTests
         x = XElement.Load(pot)
         Assert.Equal("1631.96", x.Element("Glava").Element("Znesek").Value)
         Assert.Equal(3, x.Elements("Nalog").Count)
+    End Sub
+
+    <Fact>
+    Public Sub Summary_lists_and_the_bank_list_take_the_net_as_gross_less_contributions_and_tax()
+        Dim f As IzpisiOD = Odpri("TabPageZbir")
+        Dim rep As Frmotisk = Potrdi(Sub() f.GumbVredu.PerformClick())
+        Assert.Equal("ZBIRNI PODATKI PODJETJA", rep.Par(0))
+        Assert.Equal({2400D, 1681.96D}, {Vsota(rep.Rs0, "vrednost"), Vsota(rep.Rs0, "neto")})
+        f.RadioButtonZbirni.Checked = True
+        rep = Potrdi(Sub() f.GumbVredu.PerformClick())
+        Assert.Equal({"B2;160.00;800.00;174.88;46.69;578.43", "A1;160.00;1600.00;349.76;146.71;1103.53"}, rep.Rs0.Cast(Of DataRowView).Select(Function(r) r("delavec") & ";" &
+                     String.Join(";", {"ure", "bruto", "prispevki", "davek", "neto"}.Select(Function(c) vbmir.Fn(r(c)).ToString("0.00", Globalization.CultureInfo.InvariantCulture)))).ToArray)
+        ' Bank list: the net less A1's deduction, B2's with the meal allowance.
+        f.TabIzpisi.SelectedTab = f.TabBanke
+        rep = Potrdi(Sub() f.GumbVredu.PerformClick())
+        Assert.Equal({1003.53D, 628.43D}, rep.Rs0.Cast(Of DataRowView).Select(Function(r) vbmir.Fn(r("znesek"))).ToArray)
     End Sub
 
     ''' <summary>DPZ premiums of the period: A1 30.00 by the company and 20.00 by herself, B2 30.00 by the company.</summary>

@@ -9,7 +9,7 @@ Public Class ObracuniTests
     Private Shared ReadOnly Datumo As New Date(2026, 1, 31)
 
     Public Sub New()
-        MyBase.New(False, "OD.MDB", "WISSIF.MDB")
+        MyBase.New(False, "OD.MDB", "WISSIF.MDB", "gk.MDB")
         WNDATA.ocnODlog = Nothing
 
         Vstavi("vp", "sifra,naziv,ure_proc,procent,sk_prisp,sk_za_doh,tip,pretmes,prehrana", "R01", "Redno delo", "U", 100, "01", "1001", "R", "N", 1)
@@ -89,6 +89,24 @@ Public Class ObracuniTests
         Assert.Equal(400D, Vrednost("select vrednost from prometvp where delavec=@d and datumo=@datumo and vp='DOD'", "B2", Datumo))
         Assert.Equal(186D, Prometp("B2", "01"))
         Assert.Equal(96.7D, Prometp("B2", "99"))
+    End Sub
+
+    <Fact>
+    Public Sub Net_of_a_company_outside_the_public_sector_is_on_the_payslip_and_the_payment_order()
+        zapriOkna = True
+        iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            Obracunaj(frm)
+            Dim f As New IzpisiOD(frm.TABELABindingSource.Current, frm)
+            f.Show()
+            f.Zap0.Text = "A1"
+            Assert.Equal(1103.53D, Potrdi(Sub() f.GumbVredu.PerformClick()).Rs0.Cast(Of DataRowView).Sum(Function(r) vbmir.Fn(r("neto"))))
+            f.TabIzpisi.SelectedTab = f.TabPagePriprava
+            f.UCdateVirmani.Value = Datumo
+            Potrdi(Sub() f.GumbVredu.PerformClick())
+        End Using
+        Assert.Equal(1103.53D, vbmir.Fn(Pomoc.Vrednost(WNDATA.ocngk, "select saldo from virmani where stevdok='A1' and namen1 like 'Plača%'")))
     End Sub
 
     <Fact>

@@ -16,9 +16,9 @@ Public Class SharedFormsTests
         Dim d1 As New Date(2026, 1, 31), d2 As New Date(2026, 2, 28)
         For Each z In {({"001", "Zupan"}), ({"002", "Novak"}), ({"003", "Kos"})}
             WNDATA.INSERTDR(WNDATA.ocnod, "sifzaposleni", New String() {"oznaka", "priimek", "ime"}, New Object() {z(0), z(1), "Ana"})
-            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", New String() {"delavec", "datumo", "vp", "neto"}, New Object() {z(0), d1, "R01", 100D})
-            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", New String() {"delavec", "datumo", "vp", "neto"}, New Object() {z(0), d1, "R02", 20.5D})
-            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", New String() {"delavec", "datumo", "vp", "neto"}, New Object() {z(0), d2, "R01", 999D})
+            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", New String() {"delavec", "datumo", "vp", "vrednost"}, New Object() {z(0), d1, "R01", 100D})
+            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", New String() {"delavec", "datumo", "vp", "vrednost"}, New Object() {z(0), d1, "R02", 20.5D})
+            WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", New String() {"delavec", "datumo", "vp", "vrednost"}, New Object() {z(0), d2, "R01", 999D})
         Next
         ' As IZPIS_IZPLACILNE sets them: run date in Par(1), employees in Par(4), order in Par(2).
         Using f As New Frmotisk
