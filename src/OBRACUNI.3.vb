@@ -171,6 +171,8 @@ Partial Public Class OBRACUNI
         If TabelaUpdate Then sqlupdate()
     End Sub
     Private Sub DGTabelaValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGtabela.Validated
+        ' A new period is in the list (and HasChanges) only once its edit ends; one without a date stays open.
+        If Not IsNothing(TABELABindingSource.Current) AndAlso Not IsDBNull(TABELABindingSource.Current("datumo")) Then TABELABindingSource.EndEdit()
         If TabelaUpdate Then sqlupdate()
     End Sub
     Private Sub DGtabela_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DGtabela.RowValidating

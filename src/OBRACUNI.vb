@@ -76,9 +76,11 @@ Partial Public Class OBRACUNI
     End Sub
 
     ''' <summary>
-    ''' Grid layout and form settings are saved on every close, and closing is never cancelled.
+    ''' The period being edited, grid layout and form settings are saved on every close, and closing
+    ''' is never cancelled.
     ''' </summary>
     Private Sub Sif_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        DGTabelaValidated(DGtabela, EventArgs.Empty)
         Shrani_TABformo(Me, DGtabela)
         Shrani_formo(Me)
         e.Cancel = False

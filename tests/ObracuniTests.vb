@@ -110,6 +110,27 @@ Public Class ObracuniTests
     End Sub
 
     <Fact>
+    Public Sub A_new_period_typed_in_the_grid_is_saved_on_leaving_the_grid_and_on_closing()
+        Dim nov As New Date(2026, 2, 28), tretji As New Date(2026, 3, 31)
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            Dim vpisi = Sub(d As Date)
+                            frm.Gumbnovi.PerformClick()
+                            frm.DGtabela.CurrentCell = frm.DGtabela.Rows(frm.TABELABindingSource.Count - 1).Cells("dgcoldatumo")
+                            frm.DGtabela.BeginEdit(True)
+                            frm.DGtabela.EditingControl.Text = d.ToString("d")
+                            frm.DGtabela.EndEdit()
+                        End Sub
+            vpisi(nov)
+            frm.Zap0.Focus()
+            Assert.Equal(1D, Vrednost("select count(*) from datumobr where datumo=@datumo", nov))
+            vpisi(tretji)
+            frm.Close()
+        End Using
+        Assert.Equal(1D, Vrednost("select count(*) from datumobr where datumo=@datumo", tretji))
+    End Sub
+
+    <Fact>
     Public Sub Storno_leaves_the_period_as_it_was_before_the_calculation()
         Dim prej As String = Stanje()
         Using frm As New OBRACUNI
