@@ -133,8 +133,9 @@ Public Class VprenosProure
         Setnormal()
         Dodaj.Enabled = True
         Shrani_formo(Me)
-        ' The form is disposed after one run, so each import needs a new dialog.
-        Me.Dispose()
+        ' The form is closed after one run, so each import needs a new dialog (disposed inside its
+        ' ShowDialog, Mono would leave the other windows disabled).
+        Close()
     End Sub
 
 End Class

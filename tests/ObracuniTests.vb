@@ -193,18 +193,32 @@ Public Class ObracuniTests
     End Sub
 
     <Fact>
-    Public Sub Hours_from_production_work_orders_are_added_to_the_period()
+    Public Sub Hours_from_production_work_orders_are_added_to_the_period_and_the_windows_take_input_again()
         Dim wpc As Object = Povezava("WPC.MDB")
         For Each dan As Integer In New Integer() {5, 6}
             WNDATA.INSERTDR(wpc, "dnprooperacije", New String() {"delavec", "datum", "op", "nalog", "normaur"}, New Object() {"A1", New Date(2026, 1, dan), "R01", "N1", 8})
         Next
         wpc.Close()
         OD.deldir = dir & Path.DirectorySeparatorChar
-        Dim prenos As New VprenosProure("Provider=Microsoft.Jet.OLEDB.4.0;Data source=WPC.MDB", Datumo, "PLAČA")
-        prenos.Show()
-        prenos.MASVP.Text = "R01"
-        Potrdi(Sub() prenos.Dodaj.PerformClick())
-        Assert.True(prenos.IsDisposed)
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            Using vnos As New Vnosur(frm.TABELABindingSource.Current, frm)
+                vnos.Show()
+                ' The import dialog (ShowDialog) as the user fills it: pay type, then Dodaj.
+                Dim t As New Timer With {.Interval = 50}
+                AddHandler t.Tick, Sub()
+                                       For Each p As VprenosProure In Application.OpenForms.OfType(Of VprenosProure).Where(Function(x) x.Visible AndAlso x.Dodaj.Enabled).ToList
+                                           p.MASVP.Text = "R01"
+                                           p.Dodaj.PerformClick()
+                                       Next
+                                   End Sub
+                t.Start()
+                Potrdi(Sub() vnos.TabelabindingNavigator.Items.Cast(Of ToolStripItem).Single(Function(g) g.Text = "Prenos ur iz delovnih nalogov").PerformClick())
+                t.Dispose()
+                ' Mono leaves every window disabled when a dialog is disposed inside its ShowDialog.
+                Assert.True(vnos.Enabled AndAlso frm.Enabled)
+            End Using
+        End Using
         ' One row per operation, order and day: 8 hours, one day, the pay type's percentage.
         Assert.Equal(2D, Vrednost("select count(*) from prometvp where delavec='A1' and datumo=@datumo and nalog='N1' and ur=8 and dni=1 and procent=100", Datumo))
     End Sub
