@@ -137,8 +137,16 @@ Public Module WNDATA
         Dim da As Object = Adapter(Ukaz(cn, sql, p3))
         Dim dt As New DataTable
         If TypeOf p3 Is Boolean AndAlso p3 Then da.FillSchema(dt, SchemaType.Source) Else da.Fill(dt)
+        DaNePrivzeto(dt)
         Return dt
     End Function
+
+    ''' <summary>A yes/no column that the database keeps from NULL (NOT NULL DEFAULT 0) reads False in a new row.</summary>
+    Private Sub DaNePrivzeto(ByVal dt As DataTable)
+        For Each c As DataColumn In dt.Columns
+            If c.DataType Is GetType(Boolean) AndAlso Not c.AllowDBNull Then c.DefaultValue = False
+        Next
+    End Sub
 
     ''' <summary>The first row of the query, or Nothing.</summary>
     Public Function getDR(ByVal cn As Object, ByVal sql As Object, Optional ByVal par As Object = Nothing) As DataRow
@@ -222,6 +230,9 @@ Public Module WNDATA
         End If
         ds = New DataSet
         If samoShema Then da.FillSchema(ds, SchemaType.Source) Else da.Fill(ds)
+        For Each dt As DataTable In ds.Tables
+            DaNePrivzeto(dt)
+        Next
         Return ds
     End Function
 

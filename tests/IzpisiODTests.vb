@@ -181,6 +181,23 @@ Public Class IzpisiODTests
         Assert.Equal({1003.53D, 628.43D}, rep.Rs0.Cast(Of DataRowView).Select(Function(r) vbmir.Fn(r("znesek"))).ToArray)
     End Sub
 
+    <Fact>
+    Public Sub Wages_journal_prints_with_a_template_entered_in_its_form()
+        WNDATA.INSERTDR(WNDATA.ocnod, "deftem", {"sifra", "opis", "vbreme", "vdobro"}, {"01", "Bruto plače", "4700", "2800"})
+        Using t As New sifdeftem
+            t.Show()
+            Dim r As DataRowView = t.TABELABindingSource.AddNew()
+            r("sifra") = "30" : r("opis") = "Prispevki delodajalca" : r("vbreme") = "4840" : r("vdobro") = "2810"
+            r.EndEdit()
+            t.sqlupdate()
+        End Using
+        Assert.Equal(0L, CLng(Vrednost(WNDATA.ocnod, "select vbremepostrm from deftem where sifra='30'")))
+        Dim f As IzpisiOD = Odpri("TabTemeljnica")
+        Dim rep As Frmotisk = Potrdi(Sub() f.GumbVredu.PerformClick())
+        Assert.Equal("POR_temeljnica", rep.Imeizpisa)
+        Assert.Equal({2612.4D, 2612.4D}, {Vsota(rep.Rs0, "breme"), Vsota(rep.Rs0, "dobro")})
+    End Sub
+
     ''' <summary>DPZ premiums of the period: A1 30.00 by the company and 20.00 by herself, B2 30.00 by the company.</summary>
     Private Shared Sub Premije()
         For Each p As Object() In {New Object() {"A1", 30D, "P"}, New Object() {"A1", 20D, "D"}, New Object() {"B2", 30D, "P"}}
