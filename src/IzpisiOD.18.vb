@@ -378,6 +378,12 @@ Partial Public Class IzpisiOD
                 Prikazi_seznam("STROŠKI DELA PO ZAPOSLENIH", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, sum(bruto) as bruto, sum(prispevkidelodajalca) as prispevkidelodajalca, sum(bruto) + sum(prispevkidelodajalca) as stroski from (" &
                     "select delavec, vrednost as bruto, 0 as prispevkidelodajalca from prometvp where " & par1 & " union all select delavec, 0, vrednost from prometp where tip='2' and " & par1 &
                     ") as s inner join sifzaposleni on s.delavec=sifzaposleni.oznaka group by delavec order by " & vrstni.Replace("priimek", "max(priimek)")))
+            ElseIf RadioButtonPrijave.Checked Then
+                ' Registration periods (prijave) that reach into the chosen dates.
+                Prikazi_seznam("PRIJAVE V PROGRAM", obdobje, getdt(ocnod, "select delavec, priimek, ime, prijava, odjava, ur, opomba from prijave inner join sifzaposleni on prijave.delavec=sifzaposleni.oznaka where prijava<=" & sqlDatevalue(ocnod, do_) &
+                    " and (odjava is null or odjava>=" & sqlDatevalue(ocnod, UCDatumodZbir.Value) & ")" & Pogoj_od_do("delavec", Zap0Zbir, Zap1Zbir) & If(CheckBoxAktivni.Checked, " and aktiven<>0", "") & " order by " & vrstni & ", prijava"))
+            ElseIf RadioButtonDPZ.Checked Then
+                Prikazi_seznam("SEZNAM DPZ", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, placnik, sum(znesek) as znesek from odpp inner join sifzaposleni on odpp.delavec=sifzaposleni.oznaka where " & par1.Replace("datumo", "datum") & " group by delavec, placnik order by " & vrstni.Replace("priimek", "max(priimek)") & ", placnik"))
             Else
                 MsgBox("Ta izpis ni na voljo.", MsgBoxStyle.Information, "Opozorilo!")
             End If

@@ -182,6 +182,22 @@ Public Class IzpisiODTests
     End Sub
 
     <Fact>
+    Public Sub Registrations_list_the_periods_reaching_into_the_dates_of_the_chosen_employees()
+        Vstavi("prijave", "delavec,prijava,odjava", "A1", New Date(2020, 1, 1), New Date(2025, 12, 31))
+        Vstavi("prijave", "delavec,prijava", "A1", New Date(2026, 1, 1))
+        Vstavi("prijave", "delavec,prijava,odjava", "B2", New Date(2025, 6, 1), New Date(2026, 1, 15))
+        Vstavi("prijave", "delavec,prijava", "B2", New Date(2026, 2, 1))
+        Dim f As IzpisiOD = Odpri("TabPageZbir")
+        f.UCDatumodZbir.Value = New Date(2026, 1, 1)
+        f.RadioButtonPrijave.Checked = True
+        f.SortStevilkaZbir.Checked = True
+        Dim seznam = Function() Potrdi(Sub() f.GumbVredu.PerformClick()).Rs0.Cast(Of DataRowView).Select(Function(r) r("delavec") & ";" & CDate(r("prijava")).ToString("yyyy-MM-dd")).ToArray
+        Assert.Equal({"A1;2026-01-01", "B2;2025-06-01"}, seznam())
+        f.Zap0Zbir.Text = "B2"
+        Assert.Equal({"B2;2025-06-01"}, seznam())
+    End Sub
+
+    <Fact>
     Public Sub Wages_journal_prints_with_a_template_entered_in_its_form()
         WNDATA.INSERTDR(WNDATA.ocnod, "deftem", {"sifra", "opis", "vbreme", "vdobro"}, {"01", "Bruto plače", "4700", "2800"})
         Using t As New sifdeftem
