@@ -80,6 +80,7 @@ Partial Public Class OBRACUNI
     ''' is never cancelled.
     ''' </summary>
     Private Sub Sif_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        DGtabela.EndEdit()
         DGTabelaValidated(DGtabela, EventArgs.Empty)
         Shrani_TABformo(Me, DGtabela)
         Shrani_formo(Me)

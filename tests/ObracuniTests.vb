@@ -119,7 +119,6 @@ Public Class ObracuniTests
                             frm.DGtabela.CurrentCell = frm.DGtabela.Rows(frm.TABELABindingSource.Count - 1).Cells("dgcoldatumo")
                             frm.DGtabela.BeginEdit(True)
                             frm.DGtabela.EditingControl.Text = d.ToString("d")
-                            frm.DGtabela.EndEdit()
                         End Sub
             vpisi(nov)
             frm.Zap0.Focus()
