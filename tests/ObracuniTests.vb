@@ -9,7 +9,7 @@ Public Class ObracuniTests
     Private Shared ReadOnly Datumo As New Date(2026, 1, 31)
 
     Public Sub New()
-        MyBase.New(False, "OD.MDB", "WISSIF.MDB")
+        MyBase.New(False, "OD.MDB", "WISSIF.MDB", "gk.MDB")
         WNDATA.ocnODlog = Nothing
 
         Vstavi("vp", "sifra,naziv,ure_proc,procent,sk_prisp,sk_za_doh,tip,pretmes,prehrana", "R01", "Redno delo", "U", 100, "01", "1001", "R", "N", 1)
@@ -92,6 +92,44 @@ Public Class ObracuniTests
     End Sub
 
     <Fact>
+    Public Sub Net_of_a_company_outside_the_public_sector_is_on_the_payslip_and_the_payment_order()
+        zapriOkna = True
+        iniP = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "izpisi")
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            Obracunaj(frm)
+            Dim f As New IzpisiOD(frm.TABELABindingSource.Current, frm)
+            f.Show()
+            f.Zap0.Text = "A1"
+            Assert.Equal(1103.53D, Potrdi(Sub() f.GumbVredu.PerformClick()).Rs0.Cast(Of DataRowView).Sum(Function(r) vbmir.Fn(r("neto"))))
+            f.TabIzpisi.SelectedTab = f.TabPagePriprava
+            f.UCdateVirmani.Value = Datumo
+            Potrdi(Sub() f.GumbVredu.PerformClick())
+        End Using
+        Assert.Equal(1103.53D, vbmir.Fn(Pomoc.Vrednost(WNDATA.ocngk, "select saldo from virmani where stevdok='A1' and namen1 like 'Plača%'")))
+    End Sub
+
+    <Fact>
+    Public Sub A_new_period_typed_in_the_grid_is_saved_on_leaving_the_grid_and_on_closing()
+        Dim nov As New Date(2026, 2, 28), tretji As New Date(2026, 3, 31)
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            Dim vpisi = Sub(d As Date)
+                            frm.Gumbnovi.PerformClick()
+                            frm.DGtabela.CurrentCell = frm.DGtabela.Rows(frm.TABELABindingSource.Count - 1).Cells("dgcoldatumo")
+                            frm.DGtabela.BeginEdit(True)
+                            frm.DGtabela.EditingControl.Text = d.ToString("d")
+                        End Sub
+            vpisi(nov)
+            frm.Zap0.Focus()
+            Assert.Equal(1D, Vrednost("select count(*) from datumobr where datumo=@datumo", nov))
+            vpisi(tretji)
+            frm.Close()
+        End Using
+        Assert.Equal(1D, Vrednost("select count(*) from datumobr where datumo=@datumo", tretji))
+    End Sub
+
+    <Fact>
     Public Sub Storno_leaves_the_period_as_it_was_before_the_calculation()
         Dim prej As String = Stanje()
         Using frm As New OBRACUNI
@@ -156,18 +194,32 @@ Public Class ObracuniTests
     End Sub
 
     <Fact>
-    Public Sub Hours_from_production_work_orders_are_added_to_the_period()
+    Public Sub Hours_from_production_work_orders_are_added_to_the_period_and_the_windows_take_input_again()
         Dim wpc As Object = Povezava("WPC.MDB")
         For Each dan As Integer In New Integer() {5, 6}
             WNDATA.INSERTDR(wpc, "dnprooperacije", New String() {"delavec", "datum", "op", "nalog", "normaur"}, New Object() {"A1", New Date(2026, 1, dan), "R01", "N1", 8})
         Next
         wpc.Close()
         OD.deldir = dir & Path.DirectorySeparatorChar
-        Dim prenos As New VprenosProure("Provider=Microsoft.Jet.OLEDB.4.0;Data source=WPC.MDB", Datumo, "PLAČA")
-        prenos.Show()
-        prenos.MASVP.Text = "R01"
-        Potrdi(Sub() prenos.Dodaj.PerformClick())
-        Assert.True(prenos.IsDisposed)
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            Using vnos As New Vnosur(frm.TABELABindingSource.Current, frm)
+                vnos.Show()
+                ' The import dialog (ShowDialog) as the user fills it: pay type, then Dodaj.
+                Dim t As New Timer With {.Interval = 50}
+                AddHandler t.Tick, Sub()
+                                       For Each p As VprenosProure In Application.OpenForms.OfType(Of VprenosProure).Where(Function(x) x.Visible AndAlso x.Dodaj.Enabled).ToList
+                                           p.MASVP.Text = "R01"
+                                           p.Dodaj.PerformClick()
+                                       Next
+                                   End Sub
+                t.Start()
+                Potrdi(Sub() vnos.TabelabindingNavigator.Items.Cast(Of ToolStripItem).Single(Function(g) g.Text = "Prenos ur iz delovnih nalogov").PerformClick())
+                t.Dispose()
+                ' Mono leaves every window disabled when a dialog is disposed inside its ShowDialog.
+                Assert.True(vnos.Enabled AndAlso frm.Enabled)
+            End Using
+        End Using
         ' One row per operation, order and day: 8 hours, one day, the pay type's percentage.
         Assert.Equal(2D, Vrednost("select count(*) from prometvp where delavec='A1' and datumo=@datumo and nalog='N1' and ur=8 and dni=1 and procent=100", Datumo))
     End Sub
