@@ -257,6 +257,8 @@ Partial Public Class Vkadri
 
                 ' The row is matched on OZNAKA, so the code must identify a single employee.
                 updateDR(ocnod, "sifzaposleni", rs.Row, "WHERE OZNAKA=" & SqlStr(Fnc(rs("OZNAKA")), True))
+                ' The row is written: the next save updates it and the list has nothing left to write.
+                rs.Row.AcceptChanges()
 
 
             End If

@@ -131,7 +131,14 @@ Public Class ZaposleniTests
             Assert.Equal("Kos", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='010'"))
             ' A fixed-term contract from 12.4.2013 without the 5-times contribution mark is pointed out.
             Assert.Contains(sporocila, Function(s) s.Contains("5 kratno"))
+            ' Saved again, it is updated, and the list has nothing left to insert.
+            Vpisi(k.priimek, "Kosec")
+            k.Gumb_posodobi.Enabled = True
+            k.Gumb_posodobi.PerformClick()
+            frm.Close()
         End Using
+        Assert.Equal("Kosec", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='010'"))
+        Assert.DoesNotContain(sporocila, Function(s) s.Contains("UNIQUE"))
     End Sub
 
     <Fact>
