@@ -27,27 +27,29 @@ Public Class VprenosSIF
     Private Sub Prenesi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Prenesi.Click
         Dim stolpci As New List(Of String)
         For Each col As DataGridViewColumn In grid.Columns
-            If col.Visible AndAlso Not col.ReadOnly AndAlso col.DataPropertyName > "" Then stolpci.Add(col.DataPropertyName)
+            If col.Visible AndAlso col.DataPropertyName > "" Then stolpci.Add(col.DataPropertyName)
         Next
         stolpci.Sort(Function(a, b) grid.Columns(Ime(a)).DisplayIndex.CompareTo(grid.Columns(Ime(b)).DisplayIndex))
+        ' The caller's own sqlupdate saves each row, as its row validation does; its RowUpdated
+        ' handler writes the change log.
+        Dim frm As Object = grid.FindForm
         For Each vrstica As String In Vsebina.Lines
             If vrstica.Trim = "" Then Continue For
             Dim polja() As String = vrstica.Split(If(vrstica.Contains(vbTab), vbTab, ";"))
             Try
                 Dim k As Integer = bs.Find(stolpci(0), polja(0).Trim)
                 Dim drv As DataRowView = If(k >= 0, bs(k), bs.AddNew())
+                bs.Position = bs.IndexOf(drv)
                 For i As Integer = 0 To Math.Min(polja.Length, stolpci.Count) - 1
                     drv(stolpci(i)) = If(polja(i).Trim = "", DBNull.Value, CObj(polja(i).Trim))
                 Next
                 drv.EndEdit()
+                frm.sqlupdate()
             Catch ex As Exception
                 bs.CancelEdit()
                 MsgBox("Vrstica """ & vrstica & """ ni prenesena: " & ex.Message, MsgBoxStyle.Exclamation, "Napaka")
             End Try
         Next
-        ' The caller's own sqlupdate saves the rows; its RowUpdated handler writes the change log.
-        Dim frm As Object = grid.FindForm
-        frm.sqlupdate()
         Me.Dispose()
     End Sub
 

@@ -142,6 +142,21 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub Employees_are_imported_into_the_list_as_it_opens()
+        Zaposleni("001")
+        Using frm = Seznam()
+            frm.ToolUvoz.PerformClick()
+            Dim v = Odprt(Of VprenosSIF)()
+            v.Vsebina.Text = "001;Horvat" & vbCrLf & "020;Kos;Jan" & vbCrLf & "021;Zupan;Eva"
+            v.Prenesi.PerformClick()
+            Assert.Equal("021", frm.TABELABindingSource.Current("oznaka"))
+        End Using
+        Assert.Empty(sporocila)
+        Assert.Equal("Horvat", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='001'"))
+        Assert.Equal("Kos Jan Zupan Eva", Vrednost(WNDATA.ocnod, "select priimek & ' ' & ime from sifzaposleni where oznaka='020'") & " " & Vrednost(WNDATA.ocnod, "select priimek & ' ' & ime from sifzaposleni where oznaka='021'"))
+    End Sub
+
+    <Fact>
     Public Sub The_card_refuses_a_bad_EMSO()
         Zaposleni("001")
         Using k As New Vkadri("001")
