@@ -118,6 +118,8 @@ Public Class VprenosPovezani
             INSERTDR(ocnod, "sifzaposleni", ddr)
 
             dtodteg = getdt(ocnodp, "Select * FROM odtegdel where delavec=" & SqlStr(Fnc(ddr!oznaka), True))
+            ' The linked company's keys are dropped: the rows get keys of this database.
+            dtodteg.Columns.Remove("kljuc")
             For Each ddrodteg In dtodteg.Rows
                 ' Only deductions marked active are copied. Dependants below are all copied.
                 If Fnc(ddrodteg!aktiven) = "D" Then
@@ -141,6 +143,7 @@ Public Class VprenosPovezani
                 End If
             Next
             dtvzdrzevani = getdt(ocnodp, "Select * FROM vzdrzevani where delavec=" & SqlStr(Fnc(ddr!oznaka), True))
+            dtvzdrzevani.Columns.Remove("kljuc")
             For Each ddrvzdrzevani In dtvzdrzevani.Rows
                 INSERTDR(ocnod, "vzdrzevani", ddrvzdrzevani)
             Next

@@ -346,6 +346,9 @@ Public Class ZaposleniTests
         WNDATA.INSERTDR(ocnp, "sifzaposleni", {"oznaka", "priimek", "ime", "razmerje", "prihod"}, {"050", "Zupan", "Eva", "D", New Date(2015, 3, 1)})
         WNDATA.INSERTDR(ocnp, "odtegdel", {"delavec", "sifra", "aktiven"}, {"050", "O1", "D"})
         WNDATA.INSERTDR(ocnp, "vzdrzevani", {"delavec", "ime"}, {"050", "Tim"})
+        ' Their keys in the linked company are taken here.
+        WNDATA.INSERTDR(WNDATA.ocnod, "odtegdel", {"delavec", "sifra"}, {"001", "O1"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "vzdrzevani", {"delavec", "ime"}, {"001", "Ana"})
         INIAccess.INIF = Path.Combine(dir, "OD.INI")
         OD.M_Se = "FIRMA1"
         INIAccess.INIWrite(INIAccess.INIF, "FIRMA1", "odp", cnp)
