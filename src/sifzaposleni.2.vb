@@ -93,6 +93,7 @@ Partial Public Class sifzaposleni
             ' Only the designer-defined columns are shown. Extra table columns are not added to
             ' the grid.
             DGtabela.AutoGenerateColumns = False
+            DGtabela.DataSource = Nothing ' let go first: Mono's grid, still bound, seeks its old current row in the new list
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
             DGtabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource

@@ -317,6 +317,26 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub A_leaver_leaves_the_grid_when_inactive_employees_are_switched_off()
+        Zaposleni("001")
+        Zaposleni("002", "priimek", "Kos", "odhod", New Date(2024, 5, 31))
+        Zaposleni("003", "priimek", "Zupan")
+        Using frm = Seznam()
+            frm.CheckBoxN.Checked = True
+            Klic(frm, "CheckBoxD_Click", frm.CheckBoxN, EventArgs.Empty)
+            ' Sorted by name, on the last row.
+            frm.DGtabela.Sort(frm.DGtabela.Columns("dgcolpriimek"), System.ComponentModel.ListSortDirection.Ascending)
+            frm.DGtabela.CurrentCell = frm.DGtabela.Rows(2).Cells(0)
+            frm.ToolStripButtonOznaciNeaktivne.PerformClick()
+            frm.CheckBoxN.Checked = False
+            Klic(frm, "CheckBoxD_Click", frm.CheckBoxN, EventArgs.Empty)
+            Application.DoEvents()
+            Assert.Equal({"001", "003"}, frm.DGtabela.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("dgcoloznaka").Value)).OrderBy(Function(o) o))
+        End Using
+        Assert.Equal("Število novo označenih neaktivnih: 1", sporocila.Last)
+    End Sub
+
+    <Fact>
     Public Sub The_list_and_the_evidence_list_are_printed_with_the_lists_filter()
         Zaposleni("001")
         Zaposleni("002", "priimek", "Zupan")
