@@ -34,7 +34,13 @@ Public Class NumericTextbox
             Dim drugacna As Boolean = value <> m_value
             m_value = value
             Pokazi()
-            If drugacna Then RaiseEvent ValueChanged(Me, EventArgs.Empty)
+            If Not drugacna Then Return
+            ' A value the code sets reaches the bound field; one the binding brings from there is there already.
+            For Each b As Binding In DataBindings
+                Dim m As BindingManagerBase = b.BindingManagerBase
+                If m IsNot Nothing AndAlso m.Position >= 0 AndAlso vbmir.Fn(m.GetItemProperties.Find(b.BindingMemberInfo.BindingField, True).GetValue(m.Current)) <> value Then b.WriteValue()
+            Next
+            RaiseEvent ValueChanged(Me, EventArgs.Empty)
         End Set
     End Property
 

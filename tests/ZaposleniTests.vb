@@ -193,6 +193,21 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub Total_leave_the_card_computes_reaches_the_record()
+        Zaposleni("001", "letnidopust", 20, "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
+        Using k As New Vkadri("001")
+            k.Show()
+            Application.DoEvents()
+            ' The leave is on the second tab.
+            k.TabControl1.SelectedIndex = 1
+            Application.DoEvents()
+            Vpisi(k.lanskidopust, 5D)
+            Klic(k, "lanskidopust_Validated", k.lanskidopust, EventArgs.Empty)
+            Assert.Equal(25D, CDec(k.rs("dopust")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub The_card_keeps_workplaces_funding_shares_and_opens_the_code_lists()
         Zaposleni("001", "dm", "DM1", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
         Using k As New Vkadri("001")
