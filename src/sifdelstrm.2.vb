@@ -81,7 +81,7 @@ Partial Public Class sifdelstrm
         Stavek1 = "select delproc.*,vp.naziv as nazivvp, sifzaposleni.priimek+' '+sifzaposleni.ime as nazivdelavca  from (delproc left outer join vp on delproc.vp=vp.sifra) left outer join sifzaposleni on delproc.delavec=sifzaposleni.oznaka "
 
         Stavek1 = " Select strmdel.* , "
-        Stavek1 += " ( select opis from nalogi where strmdel.strm=nalogi.nalog) AS NAZ,"
+        Stavek1 += " ( select opis from nalogi where strmdel.strm=nalogi.nalog) AS nazivstrm,"
         Stavek1 += " ( select priimek + ' ' + ime from sifzaposleni where strmdel.delavec=sifzaposleni.oznaka)  AS Nazivdelavca  from strmdel "
 
         ' When wndata.Najdiv returns False for the unfiltered strmdel query, the table is seeded:
@@ -96,7 +96,7 @@ Partial Public Class sifdelstrm
             Next
 
         End If
-        ' ST names only the strmdel columns, without the NAZ and Nazivdelavca subqueries, and
+        ' ST names only the strmdel columns, without the nazivstrm and Nazivdelavca subqueries, and
         ' getds receives it next to the display query.
         ST = "select *  from strmdel "
         Dim SW As String = ""

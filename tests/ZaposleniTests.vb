@@ -405,6 +405,7 @@ Public Class ZaposleniTests
     Public Sub The_periods_entries_are_split_by_the_cost_centre_shares()
         Zaposleni("001")
         Zaposleni("002")
+        WNDATA.INSERTDR(WNDATA.ocnwis, "nalogi", {"nalog", "opis"}, {"S1", "Uprava"})
         WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S1", 60})
         WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S2", 40})
         Dim mesec As New Date(2024, 1, 31)
@@ -414,6 +415,7 @@ Public Class ZaposleniTests
         Using frm As New sifdelstrm(mesec)
             frm.Show()
             Assert.Equal("S1", frm.DGtabela.Rows(0).Cells("dgcolstrm").Value)
+            Assert.Equal("Uprava", frm.DGtabela.Rows(0).Cells("dgcolnazivstrm").Value)
             frm.CheckDelitevPlacil.Checked = True
             frm.Buttonpripravi.PerformClick()
             frm.Buttonpripravi.PerformClick()
