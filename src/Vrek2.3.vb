@@ -40,6 +40,8 @@ Partial Public Class Vrek2
                 Dim ocnod As Decimal = 0
 
                 If WNDATA.Najdiv(WNDATA.ocnod, "select sum(vrednost) from rekdetajli where  rek2id=" & TABELABindingSource.Current("id"), ocnod) Then
+                    ' The saved row came back with Shrani off: the sum is a change to save.
+                    setChangeEvents(True)
                     znesek.SetValue = ocnod
                     znesek.Focus()
                 End If

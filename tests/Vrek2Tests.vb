@@ -152,6 +152,10 @@ Public Class Vrek2Tests
         Klikni("GumbNepremicnine")
         Assert.Equal(2, podrobnosti)
         Assert.Equal(500D, CType(Clan("znesek"), NumericTextbox).Value)
+        ' The changed amount is saved.
+        Assert.True(CType(Clan("Shrani"), Button).Enabled)
+        Klikni("Shrani")
+        Assert.Equal(500D, Vrednost(WNDATA.ocnod, "select znesek from rek2"))
     End Sub
 
     <Fact>
