@@ -46,9 +46,13 @@ Partial Public Class sifzapSP
         dsTABELA.RejectChanges()
     End Sub
 
-    ''' <summary>The proprietor's saved calculations (zasprometsp), newest first.</summary>
-    Private Sub Prikazi_obracune() Handles TABELABindingSource.PositionChanged
+    ''' <summary>
+    ''' The saved calculations (zasprometsp) of the proprietor shown, newest first, and his saved hours
+    ''' of the date; on his code's change (Mono's PositionChanged comes before the fields show the row).
+    ''' </summary>
+    Private Sub Prikazi_obracune() Handles oznaka.TextChanged
         DGobracuni.DataSource = getdt(ocnod, Sqlpar("select * from zasprometsp where zasebnik=@zasebnik order by datumo desc", oznaka.Text))
+        Datum_Validated(Datum, EventArgs.Empty)
     End Sub
 
     ''' <summary>

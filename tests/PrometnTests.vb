@@ -157,6 +157,18 @@ Public Class ZasebnikiTests
     End Sub
 
     <Fact>
+    Public Sub Each_proprietor_is_saved_with_his_own_hours_of_the_date()
+        WNDATA.INSERTDR(WNDATA.ocnod, "zasebniki", {"oznaka", "priimek", "razmerje"}, {"Z2", "Zorko", "Z"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "zasprometsp", {"zasebnik", "datumo", "ur"}, {"Z2", Datum, 160})
+        Dim f As sifzapSP = Odpri()
+        f.Shrani.PerformClick()
+        f.TABELABindingSource.MoveNext()
+        f.Shrani.PerformClick()
+        Assert.Equal({80D, 160D}, {"Z1", "Z2"}.Select(Function(z) vbmir.Fn(Vrednost(WNDATA.ocnod, "select ur from zasprometsp where zasebnik='" & z & "'"))).ToArray)
+        Assert.Equal(243.5D, vbmir.Fn(Vrednost(WNDATA.ocnod, "select z01 from zasprometsp where zasebnik='Z2'")))
+    End Sub
+
+    <Fact>
     Public Sub Contributions_are_posted_to_the_ledger_and_shown_on_the_form_and_in_xml()
         Dim f As sifzapSP = Odpri()
         f.Shrani.PerformClick()
