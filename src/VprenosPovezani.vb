@@ -150,7 +150,7 @@ Public Class VprenosPovezani
         Next
         Setnormal()
         Button1.Enabled = True
-        Me.Dispose()
+        Me.Close() ' closed, not disposed inside its ShowDialog: Mono then leaves the list disabled
     End Sub
     ''' <summary>
     ''' Returns the partner code to use in the current partner database for the linked company's

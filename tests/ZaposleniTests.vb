@@ -394,6 +394,7 @@ Public Class ZaposleniTests
                                                                                        End Sub))
         Using frm = Seznam()
             frm.ToolStripButtonPovezani.PerformClick()
+            Assert.True(frm.Enabled)
             Assert.Equal(1, frm.TABELABindingSource.Find("oznaka", "050") + 1 - frm.TABELABindingSource.Find("oznaka", "050"))
         End Using
         Assert.Equal(9, CInt(Vrednost(WNDATA.ocnod, "select ddizven_podjetja_let from sifzaposleni where oznaka='050'")))
