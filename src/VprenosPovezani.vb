@@ -118,6 +118,8 @@ Public Class VprenosPovezani
             INSERTDR(ocnod, "sifzaposleni", ddr)
 
             dtodteg = getdt(ocnodp, "Select * FROM odtegdel where delavec=" & SqlStr(Fnc(ddr!oznaka), True))
+            ' The linked company's keys are dropped: the rows get keys of this database.
+            dtodteg.Columns.Remove("kljuc")
             For Each ddrodteg In dtodteg.Rows
                 ' Only deductions marked active are copied. Dependants below are all copied.
                 If Fnc(ddrodteg!aktiven) = "D" Then
@@ -141,13 +143,14 @@ Public Class VprenosPovezani
                 End If
             Next
             dtvzdrzevani = getdt(ocnodp, "Select * FROM vzdrzevani where delavec=" & SqlStr(Fnc(ddr!oznaka), True))
+            dtvzdrzevani.Columns.Remove("kljuc")
             For Each ddrvzdrzevani In dtvzdrzevani.Rows
                 INSERTDR(ocnod, "vzdrzevani", ddrvzdrzevani)
             Next
         Next
         Setnormal()
         Button1.Enabled = True
-        Me.Dispose()
+        Me.Close() ' closed, not disposed inside its ShowDialog: Mono then leaves the list disabled
     End Sub
     ''' <summary>
     ''' Returns the partner code to use in the current partner database for the linked company's

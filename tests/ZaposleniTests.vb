@@ -131,7 +131,29 @@ Public Class ZaposleniTests
             Assert.Equal("Kos", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='010'"))
             ' A fixed-term contract from 12.4.2013 without the 5-times contribution mark is pointed out.
             Assert.Contains(sporocila, Function(s) s.Contains("5 kratno"))
+            ' Saved again, it is updated, and the list has nothing left to insert.
+            Vpisi(k.priimek, "Kosec")
+            k.Gumb_posodobi.Enabled = True
+            k.Gumb_posodobi.PerformClick()
+            frm.Close()
         End Using
+        Assert.Equal("Kosec", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='010'"))
+        Assert.DoesNotContain(sporocila, Function(s) s.Contains("UNIQUE"))
+    End Sub
+
+    <Fact>
+    Public Sub Employees_are_imported_into_the_list_as_it_opens()
+        Zaposleni("001")
+        Using frm = Seznam()
+            frm.ToolUvoz.PerformClick()
+            Dim v = Odprt(Of VprenosSIF)()
+            v.Vsebina.Text = "001;Horvat" & vbCrLf & "020;Kos;Jan" & vbCrLf & "021;Zupan;Eva"
+            v.Prenesi.PerformClick()
+            Assert.Equal("021", frm.TABELABindingSource.Current("oznaka"))
+        End Using
+        Assert.Empty(sporocila)
+        Assert.Equal("Horvat", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='001'"))
+        Assert.Equal("Kos Jan Zupan Eva", Vrednost(WNDATA.ocnod, "select priimek & ' ' & ime from sifzaposleni where oznaka='020'") & " " & Vrednost(WNDATA.ocnod, "select priimek & ' ' & ime from sifzaposleni where oznaka='021'"))
     End Sub
 
     <Fact>
@@ -209,6 +231,21 @@ Public Class ZaposleniTests
             k.Close()
         End Using
         Assert.Equal("Novak", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='001'"))
+    End Sub
+
+    <Fact>
+    Public Sub Total_leave_the_card_computes_reaches_the_record()
+        Zaposleni("001", "letnidopust", 20, "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
+        Using k As New Vkadri("001")
+            k.Show()
+            Application.DoEvents()
+            ' The leave is on the second tab.
+            k.TabControl1.SelectedIndex = 1
+            Application.DoEvents()
+            Vpisi(k.lanskidopust, 5D)
+            Klic(k, "lanskidopust_Validated", k.lanskidopust, EventArgs.Empty)
+            Assert.Equal(25D, CDec(k.rs("dopust")))
+        End Using
     End Sub
 
     <Fact>
@@ -341,6 +378,26 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub A_leaver_leaves_the_grid_when_inactive_employees_are_switched_off()
+        Zaposleni("001")
+        Zaposleni("002", "priimek", "Kos", "odhod", New Date(2024, 5, 31))
+        Zaposleni("003", "priimek", "Zupan")
+        Using frm = Seznam()
+            frm.CheckBoxN.Checked = True
+            Klic(frm, "CheckBoxD_Click", frm.CheckBoxN, EventArgs.Empty)
+            ' Sorted by name, on the last row.
+            frm.DGtabela.Sort(frm.DGtabela.Columns("dgcolpriimek"), System.ComponentModel.ListSortDirection.Ascending)
+            frm.DGtabela.CurrentCell = frm.DGtabela.Rows(2).Cells(0)
+            frm.ToolStripButtonOznaciNeaktivne.PerformClick()
+            frm.CheckBoxN.Checked = False
+            Klic(frm, "CheckBoxD_Click", frm.CheckBoxN, EventArgs.Empty)
+            Application.DoEvents()
+            Assert.Equal({"001", "003"}, frm.DGtabela.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("dgcoloznaka").Value)).OrderBy(Function(o) o))
+        End Using
+        Assert.Equal("Število novo označenih neaktivnih: 1", sporocila.Last)
+    End Sub
+
+    <Fact>
     Public Sub The_list_and_the_evidence_list_are_printed_with_the_lists_filter()
         Zaposleni("001")
         Zaposleni("002", "priimek", "Zupan")
@@ -370,6 +427,9 @@ Public Class ZaposleniTests
         WNDATA.INSERTDR(ocnp, "sifzaposleni", {"oznaka", "priimek", "ime", "razmerje", "prihod"}, {"050", "Zupan", "Eva", "D", New Date(2015, 3, 1)})
         WNDATA.INSERTDR(ocnp, "odtegdel", {"delavec", "sifra", "aktiven"}, {"050", "O1", "D"})
         WNDATA.INSERTDR(ocnp, "vzdrzevani", {"delavec", "ime"}, {"050", "Tim"})
+        ' Their keys in the linked company are taken here.
+        WNDATA.INSERTDR(WNDATA.ocnod, "odtegdel", {"delavec", "sifra"}, {"001", "O1"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "vzdrzevani", {"delavec", "ime"}, {"001", "Ana"})
         INIAccess.INIF = Path.Combine(dir, "OD.INI")
         OD.M_Se = "FIRMA1"
         INIAccess.INIWrite(INIAccess.INIF, "FIRMA1", "odp", cnp)
@@ -380,6 +440,7 @@ Public Class ZaposleniTests
                                                                                        End Sub))
         Using frm = Seznam()
             frm.ToolStripButtonPovezani.PerformClick()
+            Assert.True(frm.Enabled)
             Assert.Equal(1, frm.TABELABindingSource.Find("oznaka", "050") + 1 - frm.TABELABindingSource.Find("oznaka", "050"))
         End Using
         Assert.Equal(9, CInt(Vrednost(WNDATA.ocnod, "select ddizven_podjetja_let from sifzaposleni where oznaka='050'")))
@@ -407,6 +468,7 @@ Public Class ZaposleniTests
     Public Sub The_periods_entries_are_split_by_the_cost_centre_shares()
         Zaposleni("001")
         Zaposleni("002")
+        WNDATA.INSERTDR(WNDATA.ocnwis, "nalogi", {"nalog", "opis"}, {"S1", "Uprava"})
         WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S1", 60})
         WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S2", 40})
         Dim mesec As New Date(2024, 1, 31)
@@ -416,6 +478,7 @@ Public Class ZaposleniTests
         Using frm As New sifdelstrm(mesec)
             frm.Show()
             Assert.Equal("S1", frm.DGtabela.Rows(0).Cells("dgcolstrm").Value)
+            Assert.Equal("Uprava", frm.DGtabela.Rows(0).Cells("dgcolnazivstrm").Value)
             frm.CheckDelitevPlacil.Checked = True
             frm.Buttonpripravi.PerformClick()
             frm.Buttonpripravi.PerformClick()
