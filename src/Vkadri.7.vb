@@ -31,7 +31,9 @@ Partial Class Vkadri
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DMGumbPreklici.Click
+        Dim drv As DataRowView = DMBS.Current
         DMBS.CancelEdit()
+        If drv IsNot Nothing AndAlso drv.Row.RowState = DataRowState.Modified Then drv.Row.RejectChanges() ' Mono writes a typed value into the row with no edit begun
         setDMChangeEvents(True)
     End Sub
 

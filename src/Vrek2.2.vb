@@ -314,7 +314,9 @@ Partial Public Class Vrek2
         preklici.Enabled = False
         Call TabelaEnabled(True)
         Call setChangeEvents(False)
+        Dim drv As DataRowView = TABELABindingSource.Current
         TABELABindingSource.CancelEdit()
+        If drv IsNot Nothing AndAlso drv.Row.RowState = DataRowState.Modified Then drv.Row.RejectChanges() ' Mono writes a typed value into the row with no edit begun
         bindOD()
         preklici.Enabled = False
         Shrani.Enabled = False

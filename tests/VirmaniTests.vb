@@ -1,4 +1,4 @@
-Imports System.Xml.Linq
+﻿Imports System.Xml.Linq
 ''' <summary>
 ''' Payment orders (izpis_virmanov, Virman) through their own handlers, on temp copies of gk.MDB,
 ''' WISSIF.MDB and PARTNER.MDB. Message boxes are answered OK.
@@ -126,8 +126,19 @@ Public Class VirmaniTests
         Assert.Equal("DOK_VIRMAN", izpis.Imeizpisa)
         Assert.Equal(dg.Rows(0).Cells("dgcoldob1").Value, izpis.Podatki.Cast(Of DataRowView).Single()("dob1"))
         izpis.Dispose()
+        ' The review before printing shows each order (ShowDialog); Prekliči goes on to the next.
+        CType(Clan(frm, "Check2"), CheckBox).Checked = True
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               Dim v As Form = Application.OpenForms("Virman")
+                               If v IsNot Nothing AndAlso v.Visible Then CType(Clan(v, "GumbPrekliči"), Button).PerformClick()
+                           End Sub
+        t.Start()
         CType(Clan(frm, "Command1"), Button).PerformClick()
+        t.Dispose()
         Assert.Equal(2, Application.OpenForms.OfType(Of Frmotisk).Single.Podatki.Count)
+        ' Mono leaves every window disabled when a dialog is disposed inside its ShowDialog.
+        Assert.True(frm.Enabled)
     End Sub
 
     <Fact>

@@ -1,4 +1,4 @@
-Imports System.Xml.Linq
+﻿Imports System.Xml.Linq
 ''' <summary>
 ''' Contracts and other income (Vrek2) through the form's own handlers, on temp copies of the
 ''' databases: a payment of 1000 with income type 1101 (normirani stroški 10 %, contributions
@@ -124,6 +124,15 @@ Public Class Vrek2Tests
         Nov_zapis()
         Nov_zapis(bruto:=2000D)
         Assert.Equal(3000D, Vrednost(WNDATA.ocnod, "select sum(znesek) from rek2"))
+        ' A change cancelled (Mono writes it into the row at once) leaves the saved payment on screen and in the next save.
+        Dim opis As Control = Clan("opis")
+        opis.Focus()
+        opis.Text = "Preklicano"
+        opis.DataBindings(0).WriteValue()
+        Klikni("preklici")
+        Assert.Equal("", opis.Text)
+        Nov_zapis(bruto:=500D)
+        Assert.Equal(0D, Vrednost(WNDATA.ocnod, "select count(*) from rek2 where opis='Preklicano'"))
     End Sub
 
     <Fact>

@@ -1,4 +1,4 @@
-''' <summary>
+﻿''' <summary>
 ''' Employees: the list (sifzaposleni), the card (Vkadri), the split by cost centre (sifdelstrm) and
 ''' the forms opened from them, through their own handlers on temp copies of the databases.
 ''' Message boxes are answered in turn (else OK/Yes) and their texts kept; modal forms get the
@@ -266,6 +266,12 @@ Public Class ZaposleniTests
             Vpisi(k.DMdelmesto, "DM2")
             k.DMGumbShrani.PerformClick()
             Assert.Equal({"DM1", "DM2"}, WNDATA.getdt(WNDATA.ocnod, "select delmesto from deldelmesto order by delmesto").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+            ' A change cancelled leaves the saved workplace.
+            Vpisi(k.DMdelmesto, "DM9")
+            k.DMGumbPreklici.PerformClick()
+            k.DMGumbShrani.Enabled = True
+            k.DMGumbShrani.PerformClick()
+            Assert.Equal({"DM1", "DM2"}, WNDATA.getdt(WNDATA.ocnod, "select delmesto from deldelmesto order by delmesto").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
             k.FP1.Value = 60
             k.FP2.Value = 40
             Klic(k, "FP1_Validated", k.FP1, EventArgs.Empty)
@@ -354,6 +360,8 @@ Public Class ZaposleniTests
             frm.TABELABindingSource.Position = frm.TABELABindingSource.Find("oznaka", "001")
             frm.ToolStripButtonSprmeniSifro.PerformClick()
             Assert.Equal("009", frm.TABELABindingSource.Current("oznaka"))
+            ' Mono leaves every window disabled when a dialog is disposed inside its ShowDialog.
+            Assert.True(frm.Enabled)
         End Using
     End Sub
 
