@@ -380,8 +380,8 @@ Partial Public Class IzpisiOD
                     ") as s inner join sifzaposleni on s.delavec=sifzaposleni.oznaka group by delavec order by " & vrstni.Replace("priimek", "max(priimek)")))
             ElseIf RadioButtonPrijave.Checked Then
                 ' Registration periods (prijave) that reach into the chosen dates.
-                Prikazi_seznam("PRIJAVE V PROGRAM", obdobje, getdt(ocnod, "select delavec, priimek, ime, prijava, odjava, ur, opomba from prijave inner join sifzaposleni on prijave.delavec=sifzaposleni.oznaka where prijava<=" & sqlDatevalue(ocnod, do_) &
-                    " and (odjava is null or odjava>=" & sqlDatevalue(ocnod, UCDatumodZbir.Value) & ")" & Pogoj_od_do("delavec", Zap0Zbir, Zap1Zbir) & If(CheckBoxAktivni.Checked, " and aktiven<>0", "") & " order by " & vrstni & ", prijava"))
+                Prikazi_seznam("PRIJAVE V PROGRAM", obdobje, getdt(ocnod, Sqlpar("select delavec, priimek, ime, prijava, odjava, ur, opomba from prijave inner join sifzaposleni on prijave.delavec=sifzaposleni.oznaka where prijava<=@do and (odjava is null or odjava>=@od)" &
+                    Pogoj_od_do("delavec", Zap0Zbir, Zap1Zbir) & If(CheckBoxAktivni.Checked, " and aktiven<>0", "") & " order by " & vrstni & ", prijava", do_, UCDatumodZbir.Value)))
             ElseIf RadioButtonDPZ.Checked Then
                 Prikazi_seznam("SEZNAM DPZ", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, placnik, sum(znesek) as znesek from odpp inner join sifzaposleni on odpp.delavec=sifzaposleni.oznaka where " & par1.Replace("datumo", "datum") & " group by delavec, placnik order by " & vrstni.Replace("priimek", "max(priimek)") & ", placnik"))
             Else
