@@ -29,7 +29,7 @@ Partial Class Sifvp
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Sifvp))
         DataGridViewCellStyle2 = New System.Windows.Forms.DataGridViewCellStyle()
         DataGridViewCellStyle3 = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.DGtabela = New System.Windows.Forms.DataGridView()
+        Me.DGtabela = New CYTELIO.ucTabela()
         Me.dgcolsifra = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.dgcolnaziv = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.dgcolure_proc = New System.Windows.Forms.DataGridViewComboBoxColumn()
@@ -567,7 +567,7 @@ Partial Class Sifvp
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DGtabela As DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
     Friend WithEvents TABELABindingSource As BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As DataGridViewTextBoxColumn
     Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -27,7 +27,7 @@ Partial Class sifdodatki
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(sifdodatki))
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
-        Me.DGtabela = New System.Windows.Forms.DataGridView
+        Me.DGtabela = New CYTELIO.ucTabela
         Me.dgcolsifra = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.dgcolnaziv = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.dgcolna_dan = New CYTELIO.DGNumericColumn
@@ -463,7 +463,7 @@ Partial Class sifdodatki
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
     Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -26,7 +26,7 @@ Partial Class sifdohodnine
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(sifdohodnine))
         Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.DGtabela = New System.Windows.Forms.DataGridView()
+        Me.DGtabela = New CYTELIO.ucTabela()
         Me.dgcolsifra = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.dgcolnaziv = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.dgcolsifraobr = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -497,7 +497,7 @@ Partial Class sifdohodnine
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
     Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -57,7 +57,7 @@ Partial Class siflestvica
         Me.Citajgumb = New System.Windows.Forms.ToolStripButton
         Me.ToolStripButtonZgodovina = New System.Windows.Forms.ToolStripButton
         Me.Panel1 = New System.Windows.Forms.Panel
-        Me.DGtabela = New System.Windows.Forms.DataGridView
+        Me.DGtabela = New CYTELIO.ucTabela
         Me.dgcolzg_meja = New CYTELIO.DGNumericColumn
         Me.dgcolprocent = New CYTELIO.DGNumericColumn
         Me.Filtermenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
@@ -361,7 +361,7 @@ Partial Class siflestvica
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
     Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn

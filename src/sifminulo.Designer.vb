@@ -59,7 +59,7 @@ Partial Class sifminulo
         Me.ToolStripButtonPonastavi = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripButtonZgodovina = New System.Windows.Forms.ToolStripButton()
         Me.Panel1 = New System.Windows.Forms.Panel()
-        Me.DGtabela = New System.Windows.Forms.DataGridView()
+        Me.DGtabela = New CYTELIO.ucTabela()
         Me.dgcollet = New CYTELIO.DGNumericColumn()
         Me.dgcolmin_delo = New CYTELIO.DGNumericColumn()
         Me.dgcolstalnost = New CYTELIO.DGNumericColumn()
@@ -379,7 +379,7 @@ Partial Class sifminulo
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
     Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn

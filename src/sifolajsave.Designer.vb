@@ -3,7 +3,7 @@ Imports System.Data.Odbc
 Partial Public Class sifolajsave
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
 
     Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
@@ -37,7 +37,7 @@ Partial Public Class sifolajsave
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(sifolajsave))
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
-        Me.DGtabela = New System.Windows.Forms.DataGridView
+        Me.DGtabela = New CYTELIO.ucTabela
         Me.dgcolsifra = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.dgcolopis = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.dgcoltip = New System.Windows.Forms.DataGridViewComboBoxColumn

@@ -27,7 +27,7 @@ Partial Class sifprispevki
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(sifprispevki))
         Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.DGtabela = New System.Windows.Forms.DataGridView()
+        Me.DGtabela = New CYTELIO.ucTabela()
         Me.Filtermenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.filtertext = New System.Windows.Forms.ToolStripTextBox()
         Me.FilterToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -578,7 +578,7 @@ Partial Class sifprispevki
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
     Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -29,7 +29,7 @@ Partial Class sifrazredi
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(sifrazredi))
         DataGridViewCellStyle2 = New System.Windows.Forms.DataGridViewCellStyle
         DataGridViewCellStyle3 = New System.Windows.Forms.DataGridViewCellStyle
-        Me.DGtabela = New System.Windows.Forms.DataGridView
+        Me.DGtabela = New CYTELIO.ucTabela
         Me.dgcolrazred = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.dgcolopis = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.dgcolfaktor = New CYTELIO.DGNumericColumn
@@ -496,7 +496,7 @@ Partial Class sifrazredi
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
     Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn

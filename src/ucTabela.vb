@@ -140,7 +140,57 @@ Public Class ucTabela
         If spremembe OrElse Spremenjena() Then sqlupdate()
     End Sub
 
+    ''' <summary>
+    ''' The grid's own new row of a bound list: Mono's grid adds it twice (the second AddNew ends the
+    ''' first, still without its key), so the row is added here through the binding source. A new
+    ''' row without its key is used as it is, or dropped when another row is chosen.
+    ''' </summary>
+    Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+        Dim nova As Boolean = rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso Rows(rowIndex).DataBoundItem Is Nothing
+        If dodajanje AndAlso rowIndex = NewRowIndex Then Return False
+        If vir Is Nothing OrElse Not JeMono OrElse rowIndex < 0 OrElse dodajanje Then Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+        If IsCurrentCellInEditMode AndAlso Not (CommitEdit(DataGridViewDataErrorContexts.Commit) AndAlso EndEdit()) Then Return False
+        dodajanje = True
+        Try
+            Dim drv = TryCast(vir.Current, DataRowView)
+            If nova Then
+                If drv Is Nothing OrElse Not drv.IsNew OrElse Not BrezKljuca(drv) Then vir.AddNew()
+                rowIndex = NewRowIndex - 1
+            ElseIf drv IsNot Nothing AndAlso drv.IsNew AndAlso BrezKljuca(drv) AndAlso rowIndex <> vir.IndexOf(drv) Then
+                drv.CancelEdit()
+            End If
+        Finally
+            dodajanje = False
+        End Try
+        Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
+    End Function
+
+    Private Shared ReadOnly JeMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+    Private dodajanje As Boolean
+    Private vir As BindingSource
+
+    Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
+        If vir IsNot Nothing Then RemoveHandler vir.ListChanged, AddressOf vir_ListChanged
+        vir = TryCast(DataSource, BindingSource)
+        If vir IsNot Nothing Then AddHandler vir.ListChanged, AddressOf vir_ListChanged
+        MyBase.OnDataSourceChanged(e)
+    End Sub
+
+    ''' <summary>A new row that is ended is announced once more, and Mono's grid shows it twice: its rows are made again.</summary>
+    Private Sub vir_ListChanged(ByVal sender As Object, ByVal e As ListChangedEventArgs)
+        If e.ListChangedType = ListChangedType.ItemAdded AndAlso Rows.Count - If(NewRowIndex < 0, 0, 1) > vir.Count Then vir.ResetBindings(False)
+    End Sub
+
+    Private Shared Function BrezKljuca(ByVal drv As DataRowView) As Boolean
+        Return drv.Row.Table.PrimaryKey.Any(Function(c) IsDBNull(drv(c.ColumnName)))
+    End Function
+
     Protected Overrides Sub OnValidated(ByVal e As EventArgs)
+        ' A new row is ended before the form saves when the grid is left: with its key, or else dropped.
+        Dim drv = If(vir Is Nothing, Nothing, TryCast(vir.Current, DataRowView))
+        If drv IsNot Nothing AndAlso drv.IsNew Then
+            If BrezKljuca(drv) Then drv.CancelEdit() Else drv.EndEdit()
+        End If
         MyBase.OnValidated(e)
         If spremembe OrElse Spremenjena() Then sqlupdate()
     End Sub
