@@ -77,8 +77,8 @@ Public Class CodeListsTests
         ' One row there already: Mono's grid fails when the first row of an empty list is added.
         WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {If(besedilo, "T0", "1")})
         Using frm = Pokazi(forma)
-            ' ucTabela grids keep their own binding source and save themselves.
-            Dim o As Object = If(TypeOf Clan(frm, "DGtabela") Is ucTabela, Clan(frm, "DGtabela"), frm)
+            ' ucTabela grids that load their table (DA) keep their own binding source and save themselves.
+            Dim o As Object = If(TypeOf Clan(frm, "DGtabela") Is ucTabela AndAlso Clan(frm, "DGtabela").DA IsNot Nothing, Clan(frm, "DGtabela"), frm)
             Dim bs As BindingSource = If(o Is frm, Clan(frm, "TABELABindingSource"), o.BS)
             Dim grid As DataGridView = Clan(frm, "DGtabela")
             Dim stolpec = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) String.Equals(c.DataPropertyName, kljuc, StringComparison.OrdinalIgnoreCase))
