@@ -103,6 +103,38 @@ Public Class CodeListsTests
         End Using
     End Sub
 
+    ''' <summary>Types into the grid's cell of the column bound to polje (the next cell move ends it).</summary>
+    Private Shared Sub Vpisi(grid As DataGridView, polje As String, vrednost As String)
+        Dim stolpec = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) String.Equals(c.DataPropertyName, polje, StringComparison.OrdinalIgnoreCase))
+        grid.CurrentCell = grid(stolpec.Index, grid.CurrentCellAddress.Y)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = vrednost
+    End Sub
+
+    <Theory>
+    <InlineData("sifdodatki", "dodatki", "sifra", "naziv")>
+    <InlineData("sifdohodnine", "doh", "sifra", "naziv")>
+    <InlineData("sifprispevki", "prisp", "sifra", "naziv")>
+    <InlineData("sifolajsave", "olajsave", "sifra", "opis")>
+    <InlineData("siflestvica", "davek", "zg_meja", "procent")>
+    <InlineData("sifminulo", "lestvica", "let", "min_delo")>
+    <InlineData("sifrelacije", "relacije", "relacija", "opis")>
+    <InlineData("sifrazredi", "razredi", "razred", "opis")>
+    <InlineData("Sifvp", "vp", "sifra", "naziv")>
+    Public Sub Rows_typed_into_the_grid_after_Dodaj_are_saved_from_an_empty_list(forma As String, tabela As String, kljuc As String, polje As String)
+        Dim frm = Pokazi(forma)
+        Dim grid As DataGridView = Clan(frm, "DGtabela")
+        grid.Focus()
+        For Each v In {"11", "22"}
+            CType(Clan(frm, "AddNewItem"), ToolStripButton).PerformClick()
+            Vpisi(grid, kljuc, v)
+            Vpisi(grid, polje, v)
+        Next
+        ' Leaving the grid ends the row typed last; the form saves both.
+        frm.Close()
+        Assert.Equal(2, Stevilo("select count(*) from " & tabela & " where " & kljuc & " in ('11','22') and " & polje & "=" & kljuc))
+    End Sub
+
     <Theory>
     <InlineData("sifprispevki", "ToolStripButtonPonastavi", "Yes|OK", "prisp", "sifra", "select procent from prisp where sifra='02'", "15.5", "prisp")>
     <InlineData("sifolajsave", "ToolStripButtonPaste", "OK", "olajsave", "sifra", "select znesek from olajsave where sifra='D6'", "1769.3", "olajsave")>
