@@ -43,6 +43,9 @@ Public Class ucTabela
 
     ''' <summary>Loads the rows of selectSql; updateSql ("select * from table") gives the saving commands.</summary>
     Public Sub Odprids(ByVal selectSql As String, ByVal updateSql As String, ByVal SamoShema As Boolean)
+        ' Rows typed in are saved first: Mono validates a filter box left earlier (which loads the
+        ' list again) only when the grid takes the focus, while a row is being typed in.
+        sqlupdate()
         Dim kljuc As Object = Nothing
         If Sifkljuc > "" AndAlso TypeOf m_bs.Current Is DataRowView Then kljuc = m_bs.Current(Sifkljuc)
         SQL = selectSql
@@ -53,8 +56,10 @@ Public Class ucTabela
             ds = WNDATA.getds(DGiskanje.Povezava(SQLcn), selectSql, m_da, True, ds, updateSql)
         End If
         spremembe = False
+        dodajanje = True
         m_bs.DataSource = ds.Tables(0)
         DataSource = m_bs
+        dodajanje = False
         If kljuc IsNot Nothing AndAlso Not IsDBNull(kljuc) Then m_bs.Position = Math.Max(0, m_bs.Find(Sifkljuc, kljuc))
     End Sub
 
@@ -77,6 +82,7 @@ Public Class ucTabela
     ''' <summary>Saves the changes; Updating lets the form stamp the current row first.</summary>
     Public Sub sqlupdate()
         If ds Is Nothing Then Return
+        KoncajNovo()
         If Spremenjena() Then RaiseEvent Updating(Trenutna.IsNew OrElse Trenutna.Row.RowState = DataRowState.Added)
         m_bs.EndEdit()
         If ds.HasChanges Then
@@ -89,15 +95,12 @@ Public Class ucTabela
         End If
     End Sub
 
-    ''' <summary>Adds a new row and moves to it; a new row not yet saved is used as it is.</summary>
+    ''' <summary>Adds a new row and moves to it; a new row still empty is used as it is.</summary>
     Public Sub NoviZapis(ByVal Fokus As Boolean)
         ' Focus first: a filter box left with a change reloads the list before the new row is added.
         If Fokus Then Focus()
-        Dim drv = Trenutna()
-        If drv Is Nothing OrElse Not drv.IsNew Then
-            m_bs.AddNew()
-            m_bs.Position = m_bs.Count - 1 ' Mono's grid moves back to the row it was on
-        End If
+        NovaVrstica(m_bs)
+        CurrentCell = Rows(m_bs.Count - 1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible) ' Mono's grid stays on the row it was on
     End Sub
 
     Private Sub Brisi()
@@ -142,32 +145,53 @@ Public Class ucTabela
 
     ''' <summary>
     ''' The grid's own new row of a bound list: Mono's grid adds it twice (the second AddNew ends the
-    ''' first, still without its key), so the row is added here through the binding source. A new
-    ''' row without its key is used as it is, or dropped when another row is chosen.
+    ''' first, still without its key), so the row is added here through the binding source. An empty
+    ''' new row is used as it is, or dropped when another row is chosen.
     ''' </summary>
     Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
         Dim nova As Boolean = rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso Rows(rowIndex).DataBoundItem Is Nothing
         If dodajanje AndAlso rowIndex = NewRowIndex Then Return False
         If vir Is Nothing OrElse Not JeMono OrElse rowIndex < 0 OrElse dodajanje Then Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
         If IsCurrentCellInEditMode AndAlso Not (CommitEdit(DataGridViewDataErrorContexts.Commit) AndAlso EndEdit()) Then Return False
-        dodajanje = True
-        Try
-            Dim drv = TryCast(vir.Current, DataRowView)
-            If nova Then
-                If drv Is Nothing OrElse Not drv.IsNew OrElse Not BrezKljuca(drv) Then vir.AddNew()
-                rowIndex = NewRowIndex - 1
-            ElseIf drv IsNot Nothing AndAlso drv.IsNew AndAlso BrezKljuca(drv) AndAlso rowIndex <> vir.IndexOf(drv) Then
-                drv.CancelEdit()
-            End If
-        Finally
+        If rowIndex >= Rows.Count Then Return False ' the list was loaded again meanwhile
+        Dim drv = TryCast(vir.Current, DataRowView)
+        If nova Then
+            NovaVrstica(vir)
+            rowIndex = NewRowIndex - 1
+        ElseIf drv IsNot Nothing AndAlso drv.IsNew AndAlso Prazna(drv) AndAlso rowIndex <> vir.IndexOf(drv) Then
+            dodajanje = True
+            drv.CancelEdit()
             dodajanje = False
-        End Try
+        End If
         Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
     End Function
 
     Private Shared ReadOnly JeMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
     Private dodajanje As Boolean
     Private vir As BindingSource
+    Private zacetna As Object()
+
+    ''' <summary>
+    ''' Adds a row through the binding source, unless its new row is still empty, and lets the form
+    ''' give it its values (DefaultValuesNeeded, as on the grid's own new row).
+    ''' </summary>
+    Private Sub NovaVrstica(ByVal bs As BindingSource)
+        Dim drv = TryCast(bs.Current, DataRowView)
+        If drv IsNot Nothing AndAlso drv.IsNew AndAlso Prazna(drv) Then Return
+        dodajanje = True
+        Try
+            drv = bs.AddNew()
+        Finally
+            dodajanje = False
+        End Try
+        If bs.IndexOf(drv) < Rows.Count Then OnDefaultValuesNeeded(New DataGridViewRowEventArgs(Rows(bs.IndexOf(drv))))
+        zacetna = drv.Row.ItemArray
+    End Sub
+
+    ''' <summary>True when a new row still lacks its key or holds only the values it was given when added.</summary>
+    Private Function Prazna(ByVal drv As DataRowView) As Boolean
+        Return drv.Row.Table.PrimaryKey.Any(Function(c) IsDBNull(drv(c.ColumnName))) OrElse (zacetna IsNot Nothing AndAlso drv.Row.ItemArray.SequenceEqual(zacetna))
+    End Function
 
     Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
         If vir IsNot Nothing Then RemoveHandler vir.ListChanged, AddressOf vir_ListChanged
@@ -181,16 +205,16 @@ Public Class ucTabela
         If e.ListChangedType = ListChangedType.ItemAdded AndAlso Rows.Count - If(NewRowIndex < 0, 0, 1) > vir.Count Then vir.ResetBindings(False)
     End Sub
 
-    Private Shared Function BrezKljuca(ByVal drv As DataRowView) As Boolean
-        Return drv.Row.Table.PrimaryKey.Any(Function(c) IsDBNull(drv(c.ColumnName)))
-    End Function
+    ''' <summary>A new row is ended before it is saved, or dropped while still empty.</summary>
+    Private Sub KoncajNovo()
+        Dim drv = If(vir Is Nothing, Nothing, TryCast(vir.Current, DataRowView))
+        If drv Is Nothing OrElse Not drv.IsNew Then Return
+        If Prazna(drv) Then drv.CancelEdit() Else drv.EndEdit()
+    End Sub
 
     Protected Overrides Sub OnValidated(ByVal e As EventArgs)
-        ' A new row is ended before the form saves when the grid is left: with its key, or else dropped.
-        Dim drv = If(vir Is Nothing, Nothing, TryCast(vir.Current, DataRowView))
-        If drv IsNot Nothing AndAlso drv.IsNew Then
-            If BrezKljuca(drv) Then drv.CancelEdit() Else drv.EndEdit()
-        End If
+        ' The form saves when the grid is left: its new row is ended first.
+        KoncajNovo()
         MyBase.OnValidated(e)
         If spremembe OrElse Spremenjena() Then sqlupdate()
     End Sub

@@ -265,6 +265,23 @@ Public Class CodeListsTests
     End Sub
 
     <Fact>
+    Public Sub REK2_contributions_added_with_Dodaj_get_the_income_type_and_are_saved_on_closing()
+        WNDATA.INSERTDR(WNDATA.ocnod, "doh", {"sifra", "naziv"}, {"D1", "Avtorski honorar"})
+        Using frm = Prikazi(New sifdohodnine)
+            frm.Buttonprispevki.PerformClick()
+            Dim rek As sifREK2prisp = Application.OpenForms.OfType(Of sifREK2prisp).Single
+            For Each s In {"P1", "P2"}
+                rek.AddNewItem.PerformClick()
+                Vpisi(rek.DGtabela, "sifra", s)
+                Vpisi(rek.DGtabela, "naziv", s)
+            Next
+            rek.Close()
+            Assert.True(rek.IsDisposed)
+        End Using
+        Assert.Equal(2, Stevilo("select count(*) from prisprek where sd='D1' and naziv=sifra"))
+    End Sub
+
+    <Fact>
     Public Sub Dependants_relief_rows_are_kept_for_the_period_they_were_opened_for()
         Dim d As New Date(2026, 3, 31)
         WNDATA.INSERTDR(WNDATA.ocnod, "prometvdc", {"datumo", "delavec", "ime"}, {d, "001", "Ana"})
