@@ -25,7 +25,7 @@ Partial Class sifosnvsebina
         Me.components = New System.ComponentModel.Container
         Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(sifosnvsebina))
-        Me.DGtabela = New System.Windows.Forms.DataGridView
+        Me.DGtabela = New CYTELIO.ucTabela
         Me.dgcolvp = New CYTELIO.DGcomboColumn
         Me.dgcolnazivvp = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.Filtermenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
@@ -596,7 +596,7 @@ Partial Class sifosnvsebina
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
     Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn

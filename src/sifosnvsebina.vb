@@ -147,6 +147,7 @@ Public Class sifosnvsebina
     End Sub
     Sub TabelaZapisanje()
         DGtabela.ReadOnly = False
+        For Each c As DataGridViewColumn In DGtabela.Columns : c.ReadOnly = False : Next ' Mono keeps the designer's column flags that .NET drops while the grid is read-only
         ' Grid row adding stays off, so rows come only through novi, which sets sifra.
         DGtabela.AllowUserToAddRows = False
         DGtabela.AllowUserToDeleteRows = True
@@ -160,6 +161,8 @@ Public Class sifosnvsebina
         novi()
     End Sub
     Sub novi()
+        DGtabela.Focus() ' a filter box left with a change loads the list again first
+        DGtabela.EndEdit() ' the value still being typed goes into its row first
         ' A current row with a vp is saved first, so pending edits reach the database before a new
         ' row is added.
         If Not IsNothing(TABELABindingSource.Current) AndAlso _
@@ -170,12 +173,13 @@ Public Class sifosnvsebina
         If DGOsnova.Text > " " Then
             If DGtabela.ReadOnly = True Then TabelaZapisanje()
             TABELABindingSource.AddNew()
+            TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono's AddNew leaves the position where it was
             ' New rows are tied to the selected basis, and none are added while no basis is
             ' chosen.
             TABELABindingSource.Current("sifra") = DGOsnova.Text
         End If
         ' Focus goes to column 0 (vp) of the current row.
-        DGtabela.CurrentCell = DGtabela(0, DGtabela.CurrentCellAddress.Y)
+        DGtabela.CurrentCell = DGtabela(0, TABELABindingSource.Position)
     End Sub
 
     Private Sub DeleteItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteItem.Click

@@ -25,7 +25,7 @@ Partial Class sifskprisp
         Me.components = New System.ComponentModel.Container
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(sifskprisp))
-        Me.DGtabela = New System.Windows.Forms.DataGridView
+        Me.DGtabela = New CYTELIO.ucTabela
         Me.dgcolsifra_p = New CYTELIO.DGcomboColumn
         Me.dgcolnazivprisp = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.dgcolplacan = New System.Windows.Forms.DataGridViewComboBoxColumn
@@ -607,7 +607,7 @@ Partial Class sifskprisp
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
     Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn

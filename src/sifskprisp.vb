@@ -162,6 +162,7 @@ Public Class sifskprisp
     End Sub
     Public Sub TabelaZapisanje()
         DGtabela.ReadOnly = False
+        For Each c As DataGridViewColumn In DGtabela.Columns : c.ReadOnly = False : Next ' Mono keeps the designer's column flags that .NET drops while the grid is read-only
         DGtabela.AllowUserToAddRows = False
         DGtabela.AllowUserToDeleteRows = True
         Citajgumb.Visible = False
@@ -174,6 +175,8 @@ Public Class sifskprisp
         novi()
     End Sub
     Sub novi()
+        DGtabela.Focus() ' a filter box left with a change loads the list again first
+        DGtabela.EndEdit() ' the value still being typed goes into its row first
 
         'V primeru da je tabela prazna, ne potrebujemo perioda 
         If Not IsNothing(TABELABindingSource.Current) AndAlso Not vbmir.IsnullE(TABELABindingSource.Current("sifra_p")) Then
@@ -187,12 +190,13 @@ Public Class sifskprisp
             End If
 
             TABELABindingSource.AddNew()
+            TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono's AddNew leaves the position where it was
             TABELABindingSource.Current("sifra") = DGSkupina.Text
             ' "D" is one of the two values offered by the placan combo column.
             TABELABindingSource.Current("placan") = "D"
         End If
         'Klic, ki prestavi font hitrega iskanja na novo vrstico.
-        DGtabela.CurrentCell = DGtabela.Item(0, DGtabela.CurrentCellAddress.Y)
+        DGtabela.CurrentCell = DGtabela.Item(0, TABELABindingSource.Position)
     End Sub
 
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click

@@ -264,6 +264,21 @@ Public Class CodeListsTests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData("sifosnvsebina", "sk_osnov", "vp", "vp")>
+    <InlineData("sifskprisp", "sk_prisp", "sifra_p", "prisp")>
+    Public Sub Rows_added_with_Dodaj_to_an_empty_base_or_group_get_it(forma As String, tabela As String, polje As String, sifrant As String)
+        Dim frm = Prikazi(CType(Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("CYTELIO." & forma, True), "O1"), Form))
+        Dim grid As DataGridView = Clan(frm, "DGtabela")
+        For Each v In {"V1", "V2"}
+            WNDATA.INSERTDR(WNDATA.ocnod, sifrant, {"sifra"}, {v})
+            CType(Clan(frm, "AddNewItem"), ToolStripButton).PerformClick()
+            Vpisi(grid, polje, v)
+        Next
+        frm.Close()
+        Assert.Equal(2, Stevilo("select count(*) from " & tabela & " where sifra='O1' and " & polje & " in ('V1','V2')"))
+    End Sub
+
     <Fact>
     Public Sub REK2_contributions_added_with_Dodaj_get_the_income_type_and_are_saved_on_closing()
         WNDATA.INSERTDR(WNDATA.ocnod, "doh", {"sifra", "naziv"}, {"D1", "Avtorski honorar"})
