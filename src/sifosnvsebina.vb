@@ -147,7 +147,6 @@ Public Class sifosnvsebina
     End Sub
     Sub TabelaZapisanje()
         DGtabela.ReadOnly = False
-        For Each c As DataGridViewColumn In DGtabela.Columns : c.ReadOnly = False : Next ' Mono keeps the designer's column flags that .NET drops while the grid is read-only
         ' Grid row adding stays off, so rows come only through novi, which sets sifra.
         DGtabela.AllowUserToAddRows = False
         DGtabela.AllowUserToDeleteRows = True

@@ -162,7 +162,6 @@ Public Class sifskprisp
     End Sub
     Public Sub TabelaZapisanje()
         DGtabela.ReadOnly = False
-        For Each c As DataGridViewColumn In DGtabela.Columns : c.ReadOnly = False : Next ' Mono keeps the designer's column flags that .NET drops while the grid is read-only
         DGtabela.AllowUserToAddRows = False
         DGtabela.AllowUserToDeleteRows = True
         Citajgumb.Visible = False

@@ -166,6 +166,14 @@ Public Class ucTabela
         Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
     End Function
 
+    ''' <summary>A grid made editable: its columns too (Mono keeps the designer's column flags that .NET drops while the grid is read-only).</summary>
+    Protected Overrides Sub OnReadOnlyChanged(ByVal e As EventArgs)
+        If Not Me.ReadOnly Then
+            For Each c As DataGridViewColumn In Columns : c.ReadOnly = False : Next
+        End If
+        MyBase.OnReadOnlyChanged(e)
+    End Sub
+
     Private Shared ReadOnly JeMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
     Private dodajanje As Boolean
     Private vir As BindingSource
@@ -178,6 +186,9 @@ Public Class ucTabela
     Private Sub NovaVrstica(ByVal bs As BindingSource)
         Dim drv = TryCast(bs.Current, DataRowView)
         If drv IsNot Nothing AndAlso drv.IsNew AndAlso Prazna(drv) Then Return
+        ' The row left is saved first, as RowValidated would (Mono raises none), so that its key
+        ' read back after the insert is not also given to the new row.
+        If bs Is m_bs Then sqlupdate()
         dodajanje = True
         Try
             drv = bs.AddNew()
