@@ -104,7 +104,7 @@ Public Class CodeListsTests
     End Sub
 
     ''' <summary>Types into the grid's cell of the column bound to polje (the next cell move ends it).</summary>
-    Private Shared Sub Vpisi(grid As DataGridView, polje As String, vrednost As String)
+    Friend Shared Sub Vpisi(grid As DataGridView, polje As String, vrednost As String)
         Dim stolpec = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) String.Equals(c.DataPropertyName, polje, StringComparison.OrdinalIgnoreCase))
         grid.CurrentCell = grid(stolpec.Index, grid.CurrentCellAddress.Y)
         grid.BeginEdit(True)
@@ -351,6 +351,21 @@ Public Class CodeListsTests
         frm.Close()
         Assert.True(frm.IsDisposed)
         Assert.Equal(1, Stevilo("select count(*) from prijave where prijava=#04/01/2026# and odjava is null"))
+    End Sub
+
+    <Fact>
+    Public Sub Registration_periods_added_with_Dodaj_are_saved_on_closing()
+        Zaposleni("001")
+        Dim frm = Prikazi(New sifprijave("001"))
+        For Each d In {"2026-01-01", "2026-03-01"}
+            frm.AddNewItem.PerformClick()
+            Vpisi(frm.DGtabela, "prijava", d)
+            If d < "2026-02" Then Vpisi(frm.DGtabela, "odjava", "2026-01-31")
+            Vpisi(frm.DGtabela, "opomba", d)
+        Next
+        frm.Close()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal(2, Stevilo("select count(*) from prijave where delavec='001' and ur=8"))
     End Sub
 
     Private Shared Sub Zaposleni(oznaka As String, ParamArray stolpci() As Object)

@@ -90,6 +90,24 @@ Public Class PrometnTests
         WNDATA.ocnODlog = Nothing
     End Sub
 
+    <Fact>
+    Public Sub Payments_typed_after_Nov_vnos_into_an_empty_list_are_saved_on_closing()
+        vbmir.m_userlog = "tester"
+        Dim f As sifprometn = Odpri()
+        f.UCdatumiod.Value = New Date(2025, 1, 1)
+        f.UCdatumido.Value = New Date(2025, 1, 31)
+        f.odpriDS()
+        Assert.Equal(0, f.DGtabela.BS.Count)
+        For Each v In {"11", "22"}
+            f.ToolNovvnos.PerformClick()
+            CodeListsTests.Vpisi(f.DGtabela, "delavec", "A1")
+            CodeListsTests.Vpisi(f.DGtabela, "sifra", "P1")
+            CodeListsTests.Vpisi(f.DGtabela, "vrednost", v)
+        Next
+        f.Close()
+        Assert.Equal(2, Stevilo("select count(*) from prometn where vrednost in (11,22) and uporabnik='tester'"))
+    End Sub
+
 End Class
 
 ''' <summary>
