@@ -74,7 +74,7 @@ Public Class CodeListsTests
     Public Sub Code_list_rows_added_changed_and_deleted_are_saved_with_the_change_log(forma As String, tabela As String, kljuc As String, sifra As String, polje As String, log As String)
         Dim besedilo As Boolean = Not {"procent", "min_delo"}.Contains(polje)
         Dim pogoj As String = " from " & tabela & " where " & kljuc & "=" & If(besedilo, "'" & sifra & "'", sifra)
-        ' One row there already: Mono's grid fails when the first row of an empty list is added.
+        ' One row there already, shown first.
         WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {If(besedilo, "T0", "1")})
         Using frm = Pokazi(forma)
             ' ucTabela grids that load their table (DA) keep their own binding source and save themselves.
