@@ -74,11 +74,11 @@ Public Class CodeListsTests
     Public Sub Code_list_rows_added_changed_and_deleted_are_saved_with_the_change_log(forma As String, tabela As String, kljuc As String, sifra As String, polje As String, log As String)
         Dim besedilo As Boolean = Not {"procent", "min_delo"}.Contains(polje)
         Dim pogoj As String = " from " & tabela & " where " & kljuc & "=" & If(besedilo, "'" & sifra & "'", sifra)
-        ' One row there already: Mono's grid fails when the first row of an empty list is added.
+        ' One row there already, shown first.
         WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {If(besedilo, "T0", "1")})
         Using frm = Pokazi(forma)
-            ' ucTabela grids keep their own binding source and save themselves.
-            Dim o As Object = If(TypeOf Clan(frm, "DGtabela") Is ucTabela, Clan(frm, "DGtabela"), frm)
+            ' ucTabela grids that load their table (DA) keep their own binding source and save themselves.
+            Dim o As Object = If(TypeOf Clan(frm, "DGtabela") Is ucTabela AndAlso Clan(frm, "DGtabela").DA IsNot Nothing, Clan(frm, "DGtabela"), frm)
             Dim bs As BindingSource = If(o Is frm, Clan(frm, "TABELABindingSource"), o.BS)
             Dim grid As DataGridView = Clan(frm, "DGtabela")
             Dim stolpec = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) String.Equals(c.DataPropertyName, kljuc, StringComparison.OrdinalIgnoreCase))
@@ -101,6 +101,38 @@ Public Class CodeListsTests
             Assert.Equal(1, Stevilo("select count(*) from " & tabela))
             Assert.Equal(1, Dnevnik(log, "Delete"))
         End Using
+    End Sub
+
+    ''' <summary>Types into the grid's cell of the column bound to polje (the next cell move ends it).</summary>
+    Friend Shared Sub Vpisi(grid As DataGridView, polje As String, vrednost As String)
+        Dim stolpec = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) String.Equals(c.DataPropertyName, polje, StringComparison.OrdinalIgnoreCase))
+        grid.CurrentCell = grid(stolpec.Index, grid.CurrentCellAddress.Y)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = vrednost
+    End Sub
+
+    <Theory>
+    <InlineData("sifdodatki", "dodatki", "sifra", "naziv")>
+    <InlineData("sifdohodnine", "doh", "sifra", "naziv")>
+    <InlineData("sifprispevki", "prisp", "sifra", "naziv")>
+    <InlineData("sifolajsave", "olajsave", "sifra", "opis")>
+    <InlineData("siflestvica", "davek", "zg_meja", "procent")>
+    <InlineData("sifminulo", "lestvica", "let", "min_delo")>
+    <InlineData("sifrelacije", "relacije", "relacija", "opis")>
+    <InlineData("sifrazredi", "razredi", "razred", "opis")>
+    <InlineData("Sifvp", "vp", "sifra", "naziv")>
+    Public Sub Rows_typed_into_the_grid_after_Dodaj_are_saved_from_an_empty_list(forma As String, tabela As String, kljuc As String, polje As String)
+        Dim frm = Pokazi(forma)
+        Dim grid As DataGridView = Clan(frm, "DGtabela")
+        grid.Focus()
+        For Each v In {"11", "22"}
+            CType(Clan(frm, "AddNewItem"), ToolStripButton).PerformClick()
+            Vpisi(grid, kljuc, v)
+            Vpisi(grid, polje, v)
+        Next
+        ' Leaving the grid ends the row typed last; the form saves both.
+        frm.Close()
+        Assert.Equal(2, Stevilo("select count(*) from " & tabela & " where " & kljuc & " in ('11','22') and " & polje & "=" & kljuc))
     End Sub
 
     <Theory>
@@ -232,6 +264,38 @@ Public Class CodeListsTests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData("sifosnvsebina", "sk_osnov", "vp", "vp")>
+    <InlineData("sifskprisp", "sk_prisp", "sifra_p", "prisp")>
+    Public Sub Rows_added_with_Dodaj_to_an_empty_base_or_group_get_it(forma As String, tabela As String, polje As String, sifrant As String)
+        Dim frm = Prikazi(CType(Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("CYTELIO." & forma, True), "O1"), Form))
+        Dim grid As DataGridView = Clan(frm, "DGtabela")
+        For Each v In {"V1", "V2"}
+            WNDATA.INSERTDR(WNDATA.ocnod, sifrant, {"sifra"}, {v})
+            CType(Clan(frm, "AddNewItem"), ToolStripButton).PerformClick()
+            Vpisi(grid, polje, v)
+        Next
+        frm.Close()
+        Assert.Equal(2, Stevilo("select count(*) from " & tabela & " where sifra='O1' and " & polje & " in ('V1','V2')"))
+    End Sub
+
+    <Fact>
+    Public Sub REK2_contributions_added_with_Dodaj_get_the_income_type_and_are_saved_on_closing()
+        WNDATA.INSERTDR(WNDATA.ocnod, "doh", {"sifra", "naziv"}, {"D1", "Avtorski honorar"})
+        Using frm = Prikazi(New sifdohodnine)
+            frm.Buttonprispevki.PerformClick()
+            Dim rek As sifREK2prisp = Application.OpenForms.OfType(Of sifREK2prisp).Single
+            For Each s In {"P1", "P2"}
+                rek.AddNewItem.PerformClick()
+                Vpisi(rek.DGtabela, "sifra", s)
+                Vpisi(rek.DGtabela, "naziv", s)
+            Next
+            rek.Close()
+            Assert.True(rek.IsDisposed)
+        End Using
+        Assert.Equal(2, Stevilo("select count(*) from prisprek where sd='D1' and naziv=sifra"))
+    End Sub
+
     <Fact>
     Public Sub Dependants_relief_rows_are_kept_for_the_period_they_were_opened_for()
         Dim d As New Date(2026, 3, 31)
@@ -287,6 +351,21 @@ Public Class CodeListsTests
         frm.Close()
         Assert.True(frm.IsDisposed)
         Assert.Equal(1, Stevilo("select count(*) from prijave where prijava=#04/01/2026# and odjava is null"))
+    End Sub
+
+    <Fact>
+    Public Sub Registration_periods_added_with_Dodaj_are_saved_on_closing()
+        Zaposleni("001")
+        Dim frm = Prikazi(New sifprijave("001"))
+        For Each d In {"2026-01-01", "2026-03-01"}
+            frm.AddNewItem.PerformClick()
+            Vpisi(frm.DGtabela, "prijava", d)
+            If d < "2026-02" Then Vpisi(frm.DGtabela, "odjava", "2026-01-31")
+            Vpisi(frm.DGtabela, "opomba", d)
+        Next
+        frm.Close()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal(2, Stevilo("select count(*) from prijave where delavec='001' and ur=8"))
     End Sub
 
     Private Shared Sub Zaposleni(oznaka As String, ParamArray stolpci() As Object)
