@@ -16,7 +16,7 @@ Public Class FrmSpremembaOznake
                 zamenjaj_sifro(OznakaStara.Text, OznakaNova.Text)
             End If
         End If
-        If Modal Then DialogResult = DialogResult.OK Else Me.Dispose() ' Mono leaves the list disabled after a dispose inside ShowDialog
+        Zapri(Me)
     End Sub
     Public Sub zamenjaj_sifro(ByVal stara As String, ByVal nova As String)
         stara = Replace(stara, "'", "''")

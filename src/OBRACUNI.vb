@@ -316,8 +316,7 @@ Partial Public Class OBRACUNI
         ' Adding is only possible in edit mode, so a read-only grid is switched back first.
         If DGtabela.ReadOnly Then Call TabelaZapisanje()
         DGtabela.Focus()
-        TABELABindingSource.AddNew()
-        TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
+        DodajVrstico(TABELABindingSource)
         ' Puts the cursor in the first column of the new row so typing starts there.
         DGtabela.CurrentCell = DGtabela.Item(0, DGtabela.CurrentCellAddress.Y)
 

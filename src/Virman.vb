@@ -205,7 +205,7 @@ Public Class Virman
     Private Sub GumbPosodobi_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GumbPosodobi.Click
         PosodobiClick()
         ' če je sam en entry zapri
-        If Modal Then DialogResult = DialogResult.OK Else Dispose() ' Mono leaves the other windows disabled after a dispose inside ShowDialog (prikaz)
+        Zapri(Me)
     End Sub
     Sub PosodobiClick()
         POSODOBI_ZAPIS()
@@ -224,7 +224,7 @@ Public Class Virman
         ' otherwise the controls are rebound to the reverted values.
         rs.CancelEdit()
         If novi Or Not GumbPosodobi.Enabled Then
-            If Modal Then DialogResult = DialogResult.OK Else Dispose()
+            Zapri(Me)
         Else
             rs.Row.RejectChanges() ' Mono writes a typed value into the row with no edit begun
             bindKatalog()
@@ -237,7 +237,7 @@ Public Class Virman
     End Sub
     Private Sub GumbZapri_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If GumbPosodobi.Enabled Then PosodobiClick()
-        If Modal Then DialogResult = DialogResult.OK Else Dispose()
+        Zapri(Me)
     End Sub
     ''' <summary>Saves the order (when changed) and prints it alone on the payment-order report.</summary>
     Private Sub GumbNatisni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GumbNatisni.Click

@@ -31,9 +31,7 @@ Partial Class Vkadri
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DMGumbPreklici.Click
-        Dim drv As DataRowView = DMBS.Current
-        DMBS.CancelEdit()
-        If drv IsNot Nothing AndAlso drv.Row.RowState = DataRowState.Modified Then drv.Row.RejectChanges() ' Mono writes a typed value into the row with no edit begun
+        PrekliciVrstico(DMBS)
         setDMChangeEvents(True)
     End Sub
 
@@ -113,8 +111,7 @@ Partial Class Vkadri
         ' Handlers are attached before AddNew and initDM, so any field value they set marks the
         ' new row as edited.
         setDMChangeEvents(True)
-        DMBS.AddNew()
-        DMBS.Position = DMBS.Count - 1 ' Mono leaves the position on the row it was on
+        DodajVrstico(DMBS)
         initDM()
         DMdelmesto.Focus()
         VnovoDM = True

@@ -293,8 +293,7 @@ Partial Public Class Vrek2
         TABELABindingSource.RemoveFilter()
         TABELABindingSource.RemoveSort()
 
-        TABELABindingSource.AddNew()
-        TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
+        DodajVrstico(TABELABindingSource)
         Call setChangeEvents(False)
         Shrani.Enabled = True
         preklici.Enabled = True
@@ -314,9 +313,7 @@ Partial Public Class Vrek2
         preklici.Enabled = False
         Call TabelaEnabled(True)
         Call setChangeEvents(False)
-        Dim drv As DataRowView = TABELABindingSource.Current
-        TABELABindingSource.CancelEdit()
-        If drv IsNot Nothing AndAlso drv.Row.RowState = DataRowState.Modified Then drv.Row.RejectChanges() ' Mono writes a typed value into the row with no edit begun
+        PrekliciVrstico(TABELABindingSource)
         bindOD()
         preklici.Enabled = False
         Shrani.Enabled = False

@@ -102,8 +102,7 @@ Partial Public Class izpis_virmanov
         If IsnullE(pkljuc) Then
             TABELABindingSource.RemoveFilter()
             TABELABindingSource.RemoveSort()
-            TABELABindingSource.AddNew()
-            TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono's grid moves back to the row it was on
+            DodajVrstico(TABELABindingSource)
             novivir()
         End If
         frmNovi = New Virman(dsTABELA, DAtabela, TABELABindingSource)

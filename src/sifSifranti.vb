@@ -8,8 +8,7 @@ Public Class sifpartner
     ''' <summary>Goes to the partner with this code; an empty code opens a new partner.</summary>
     Public Sub Pokazipart(ByVal idepa As String)
         If idepa = "" Then
-            TABELABindingSource.AddNew()
-            TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
+            DodajVrstico(TABELABindingSource)
         Else
             TABELABindingSource.Position = TABELABindingSource.Find("idepa", idepa)
         End If

@@ -132,8 +132,7 @@ Public Class sifTabela
     End Sub
 
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
-        TABELABindingSource.AddNew()
-        TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
+        DodajVrstico(TABELABindingSource)
         DGtabela.Focus()
         If DGtabela.Rows.Count > TABELABindingSource.Position Then DGtabela.CurrentCell = DGtabela(0, TABELABindingSource.Position)
     End Sub

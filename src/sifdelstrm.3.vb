@@ -42,8 +42,7 @@ Partial Public Class sifdelstrm
             End If
         End If
         If DGtabela.ReadOnly = True Then TabelaZapisanje()
-        TABELABindingSource.AddNew()
-        TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
+        DodajVrstico(TABELABindingSource)
         ' Moves focus to the first column of the new row.
         DGtabela.CurrentCell = DGtabela(0, DGtabela.CurrentCellAddress.Y)
     End Sub

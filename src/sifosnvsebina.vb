@@ -171,8 +171,7 @@ Public Class sifosnvsebina
         End If
         If DGOsnova.Text > " " Then
             If DGtabela.ReadOnly = True Then TabelaZapisanje()
-            TABELABindingSource.AddNew()
-            TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono's AddNew leaves the position where it was
+            DodajVrstico(TABELABindingSource)
             ' New rows are tied to the selected basis, and none are added while no basis is
             ' chosen.
             TABELABindingSource.Current("sifra") = DGOsnova.Text

@@ -174,8 +174,7 @@ Public Class sifprometvdc
         End If
 
         If DGtabela.ReadOnly Then TabelaZapisanje()
-        TABELABindingSource.AddNew()
-        TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
+        DodajVrstico(TABELABindingSource)
         ' Puts the cursor on the employee column of the new row.
         DGtabela.CurrentCell = DGtabela.Item(0, DGtabela.CurrentCellAddress.Y)
     End Sub

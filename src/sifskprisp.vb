@@ -188,8 +188,7 @@ Public Class sifskprisp
                 TabelaZapisanje()
             End If
 
-            TABELABindingSource.AddNew()
-            TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono's AddNew leaves the position where it was
+            DodajVrstico(TABELABindingSource)
             TABELABindingSource.Current("sifra") = DGSkupina.Text
             ' "D" is one of the two values offered by the placan combo column.
             TABELABindingSource.Current("placan") = "D"

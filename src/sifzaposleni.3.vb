@@ -104,8 +104,7 @@ Partial Public Class sifzaposleni
             ' hidden or moved.
             TABELABindingSource.RemoveSort()
 
-            TABELABindingSource.AddNew()
-            TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
+            DodajVrstico(TABELABindingSource)
 
             frmPV.Focus()
             frmPV.initzap(True)
@@ -134,8 +133,7 @@ Partial Public Class sifzaposleni
             If pidepa = "" Then
                 TABELABindingSource.RemoveFilter()
                 TABELABindingSource.RemoveSort()
-                TABELABindingSource.AddNew()
-                TABELABindingSource.Position = TABELABindingSource.Count - 1 ' Mono leaves the position on the row it was on
+                DodajVrstico(TABELABindingSource)
                 frmVNovi = frmodprt
             End If
 

@@ -237,6 +237,30 @@ Module vbmir
         Cursor.Current = Cursors.Default
     End Sub
 
+    ''' <summary>Adds a row and makes it the current one (Mono's AddNew leaves the position on the row it was on).</summary>
+    Public Sub DodajVrstico(ByVal bs As BindingSource)
+        bs.AddNew()
+        bs.Position = bs.Count - 1
+    End Sub
+
+    ''' <summary>
+    ''' Cancels the edit of the current row and gives a changed row its saved values back: Mono
+    ''' writes a typed value into the row with no edit begun, so CancelEdit alone restores nothing.
+    ''' </summary>
+    Public Sub PrekliciVrstico(ByVal bs As BindingSource)
+        Dim drv As DataRowView = TryCast(bs.Current, DataRowView)
+        bs.CancelEdit()
+        If drv IsNot Nothing AndAlso drv.Row.RowState = DataRowState.Modified Then drv.Row.RejectChanges()
+    End Sub
+
+    ''' <summary>
+    ''' Ends a form: one shown with ShowDialog gets its result (Mono leaves the other windows
+    ''' disabled after a dispose inside ShowDialog), another is disposed.
+    ''' </summary>
+    Public Sub Zapri(ByVal frm As Form)
+        If frm.Modal Then frm.DialogResult = DialogResult.OK Else frm.Dispose()
+    End Sub
+
     ''' <summary>
     ''' Shows a form (or brings it forward when it is open) in the given window state; with owned
     ''' True it stays above the form it was opened from (previews and look-ups).
