@@ -53,6 +53,8 @@ Partial Public Class Akazalo
                 If Not IO.File.Exists(tpart) Then
                     If IO.File.Exists(blnew & "\ODMDB\PARTNER.MDB") Then
                         IO.File.Copy(blnew & "\ODMDB\PARTNER.MDB", tpart)
+                        ' Each database copied from ODMDB gets its log database from there too.
+                        If Not IO.File.Exists(Replace(tpart, ".mdb", "_log.mdb", , , vbTextCompare)) Then IO.File.Copy(blnew & "\ODMDB\PARTNER_log.mdb", Replace(tpart, ".mdb", "_log.mdb", , , vbTextCompare))
                         INIWrite(deldir & "ODmdbcreate.ini", "NOVO", "PARTNERmdb", Now.ToString)
 
                     End If
@@ -64,6 +66,7 @@ Partial Public Class Akazalo
                 If Not IO.File.Exists(twis) Then
                     If IO.File.Exists(blnew & "\ODMDB\WISSIF.MDB") Then
                         IO.File.Copy(blnew & "\ODMDB\WISSIF.MDB", twis)
+                        If Not IO.File.Exists(Replace(twis, ".mdb", "_log.mdb", , , vbTextCompare)) Then IO.File.Copy(blnew & "\ODMDB\WISSIF_log.mdb", Replace(twis, ".mdb", "_log.mdb", , , vbTextCompare))
                         INIWrite(deldir & "ODmdbcreate.ini", "NOVO", "WISSIFmdb", Now.ToString)
                     End If
                 End If
@@ -76,6 +79,7 @@ Partial Public Class Akazalo
                 If Not IO.File.Exists(tod) Then
                     If IO.File.Exists(blnew & "\ODMDB\OD.MDB") Then
                         IO.File.Copy(blnew & "\ODMDB\OD.MDB", tod)
+                        If Not IO.File.Exists(Replace(tod, ".mdb", "_log.mdb", , , vbTextCompare)) Then IO.File.Copy(blnew & "\ODMDB\OD_log.mdb", Replace(tod, ".mdb", "_log.mdb", , , vbTextCompare))
                         INIWrite(deldir & "odmdbcreate.ini", "NOVO", "odmdb", Now.ToString)
 
                         wpcsetlink(tod, ";DATABASE=" & izloci_pot(CNpart))

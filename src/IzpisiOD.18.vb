@@ -359,8 +359,8 @@ Partial Public Class IzpisiOD
         SetHourglass()
         Try
             If RadioButtonRekapitulacija.Checked Then
-                Prikazi_seznam("ZBIRNI PODATKI PODJETJA", obdobje, getdt(ocnod, "select vp, max(naziv) as naziv, sum(ur) as ure, sum(vrednost) as vrednost, sum(neto) as neto from (select vp, vp.naziv, ur, vrednost, vrednost as neto from prometvp inner join vp on prometvp.vp=vp.sifra where " & par1 &
-                    " union all select prometp.sifra, prisp.naziv, 0, 0, -vrednost from prometp left join prisp on prometp.sifra=prisp.sifra where prometp.tip in ('1','5') and " & par1 & ") as r group by vp order by vp"))
+                Prikazi_seznam("ZBIRNI PODATKI PODJETJA", obdobje, getdt(ocnod, "select vp, max(naziv) as naziv, sum(ur) as ure, sum(vrednost) as vrednost, sum(neto) as neto from (select '0' as vrsta, vp, vp.naziv, ur, vrednost, vrednost as neto from prometvp inner join vp on prometvp.vp=vp.sifra where " & par1 &
+                    " union all select prometp.tip, prometp.sifra, prisp.naziv, 0, 0, -vrednost from prometp left join prisp on prometp.sifra=prisp.sifra where prometp.tip in ('1','5') and " & par1 & ") as r group by vrsta, vp order by vrsta, vp"))
             ElseIf RadioButtonSeznam.Checked Then
                 Prikazi_seznam("SEZNAM PREJEMKOV PO OSEBAH", obdobje, getdt(ocnod, "select delavec, max(priimek) as priimek, max(ime) as ime, vp, sum(ur) as ure, sum(vrednost) as vrednost" & osebe & " group by delavec, vp order by " & vrstni.Replace("priimek", "max(priimek)") & ", vp"))
             ElseIf RadioButtonZbirni.Checked Then

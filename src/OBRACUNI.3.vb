@@ -151,6 +151,10 @@ Partial Public Class OBRACUNI
             ' This is reached whenever the dataset has changes, even with no current row, so edits
             ' to other rows are saved too. TabelaUpdate is cleared only on success, so a failed
             ' save is retried at the next validation.
+            ' A new period left without a date (in the list since Mono's grid ended its edit) is dropped, not saved.
+            For Each r As DataRow In dsTABELA.Tables(0).Select("datumo is null")
+                r.Delete()
+            Next
             Try
                 DAtabela.Update(dsTABELA)
                 TabelaUpdate = False

@@ -132,4 +132,9 @@ Partial Public Class OBRACUNI
         End If
     End Sub
 
+    Private Sub DGtabela_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DGtabela.DataError
+        ' Mono's grid parses the typed text before CellValidating: text that is no date ends here.
+        If DGtabela.Columns(e.ColumnIndex).Name.ToLower = "dgcoldatumo" Then MsgBox("Vnesi dan, mesec in leto obračuna (dd.mm.ll) !", MsgBoxStyle.Exclamation, "Opozorilo")
+    End Sub
+
 End Class

@@ -138,6 +138,8 @@ Partial Public Class OBRACUNI
         If NajdiV(ocnod, "select razred,vrednost from razredi where razred='STDEC'", stdec) Then mdec = Round(stdec, 0)
         Try
             dsTABELA = getds(ocnod, sql, DAtabela, True, dsTABELA)
+            ' Mono's grid ends the edit of the new row when its date is refused: the row goes into the list without one.
+            dsTABELA.Tables(0).Columns("datumo").AllowDBNull = True
             DGtabela.AutoGenerateColumns = False
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
             DGtabela.DataSource = Nothing ' Mono's grid binds its columns only to a source set anew

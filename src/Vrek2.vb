@@ -253,6 +253,8 @@ Partial Public Class Vrek2
   Private Sub TABELABindingSource_PositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TABELABindingSource.PositionChanged
     Dim dataRV As DataRowView
     Dim jejekoda As Boolean
+    ' Mono raises PositionChanged while the data source is set, with the position still -1.
+    If TABELABindingSource.Position < 0 Then Exit Sub
     dataRV = TABELABindingSource.Current
     jejekoda = False
 

@@ -101,6 +101,29 @@ Public Class AkazaloTests
     End Sub
 
     <Fact>
+    Public Sub A_new_company_folder_gets_its_databases_and_their_logs_from_ODMDB()
+        ' The program (a copy of its folder, ODMDB beside the exe) starts on company 1, whose folder is new.
+        Dim prog As String = Path.Combine(dir, "program"), nova As String = Path.Combine(dir, "nova")
+        Directory.CreateDirectory(Path.Combine(prog, "ODMDB"))
+        Directory.CreateDirectory(nova)
+        Dim izvor As String = AppDomain.CurrentDomain.BaseDirectory
+        For Each d As String In Directory.GetFiles(izvor).Concat(Directory.GetFiles(Path.Combine(izvor, "ODMDB")))
+            File.Copy(d, Path.Combine(prog, d.Substring(izvor.Length).TrimStart("/"c)))
+        Next
+        File.WriteAllText(Path.Combine(prog, "OD.INI"), File.ReadAllText(INIAccess.INIF).Replace(druga, nova).Replace("SORT=DA", "IZBRANO=1"))
+        Using p As Diagnostics.Process = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", Path.Combine(prog, "CYTELIO.exe")) With {.UseShellExecute = False})
+            Dim konec = Now.AddSeconds(60)
+            Do Until INIAccess.Getfromini("NOVO", "IMENIK", Path.Combine(nova, "odmdbcreate.ini")) > "" OrElse Now > konec
+                Threading.Thread.Sleep(200)
+            Loop
+            p.Kill()
+        End Using
+        For Each db As String In {"OD.MDB", "OD_log.mdb", "PARTNER.MDB", "PARTNER_log.mdb", "WISSIF.MDB", "WISSIF_log.mdb"}
+            Assert.True(File.Exists(Path.Combine(nova, db)), db)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub Archive_zips_the_databases_and_with_the_box_the_logs()
         For Each dnevniki As Boolean In {False, True}
             f.chkArhivLog.Checked = dnevniki

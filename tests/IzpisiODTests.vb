@@ -182,6 +182,15 @@ Public Class IzpisiODTests
     End Sub
 
     <Fact>
+    Public Sub Recapitulation_keeps_a_pay_type_and_a_contribution_of_the_same_code_on_their_own_rows()
+        Vstavi("vp", "sifra,naziv,tip", "01", "Nadure", "R")
+        Vstavi("prometvp", "delavec,datumo,vp,ur,vrednost,status,tipobracuna,nalog", "A1", Datumo, "01", 10, 200D, "O", "P", "S1")
+        Dim rep As Frmotisk = Potrdi(Sub() Odpri("TabPageZbir").GumbVredu.PerformClick())
+        Assert.Equal({"01;Nadure;200.00", "R01;Redno delo;2400.00", "01;PIZ delavec;-372.00", "02;ZZ delavec;-152.64", "99;Akontacija dohodnine;-193.40"},
+                     rep.Rs0.Cast(Of DataRowView).Select(Function(r) r("vp") & ";" & r("naziv") & ";" & vbmir.Fn(r("neto")).ToString("0.00", Globalization.CultureInfo.InvariantCulture)).ToArray)
+    End Sub
+
+    <Fact>
     Public Sub Registrations_list_the_periods_reaching_into_the_dates_of_the_chosen_employees()
         Vstavi("prijave", "delavec,prijava,odjava", "A1", New Date(2020, 1, 1), New Date(2025, 12, 31))
         Vstavi("prijave", "delavec,prijava", "A1", New Date(2026, 1, 1))

@@ -130,6 +130,45 @@ Public Class ObracuniTests
     End Sub
 
     <Fact>
+    Public Sub A_wrong_or_empty_date_of_a_new_period_gets_the_message_and_is_typed_again()
+        Dim nov As New Date(2026, 2, 28), celice As New List(Of String), sporocila As New List(Of String)
+        Dim ura As New Timer With {.Interval = 50, .Enabled = True}
+        AddHandler ura.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
+                                     sporocila.Add(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
+                                     f.Controls.OfType(Of Button).First.PerformClick()
+                                 Next
+                             End Sub
+        Using frm As New OBRACUNI
+            frm.Show()
+            ' Typed into the date of the new period, then Tab: a refused date keeps the cell for typing again.
+            Dim vpisi = Sub(besedilo As String)
+                            Dim celica = frm.DGtabela.Rows(frm.TABELABindingSource.Count - 1).Cells("dgcoldatumo")
+                            frm.DGtabela.CurrentCell = celica
+                            frm.DGtabela.BeginEdit(True)
+                            frm.DGtabela.EditingControl.Text = besedilo
+                            frm.DGtabela.CurrentCell = celica.OwningRow.Cells("dgcoldatumi")
+                            celice.Add(frm.DGtabela.CurrentCell.OwningColumn.Name)
+                        End Sub
+            frm.Gumbnovi.PerformClick()
+            For Each besedilo In {"abc", "", nov.ToString("d")}
+                vpisi(besedilo)
+            Next
+            Assert.Equal({"dgcoldatumo", "dgcoldatumo", "dgcoldatumi"}, celice)
+            Assert.Equal(Enumerable.Repeat("Vnesi dan, mesec in leto obračuna (dd.mm.ll) !", 2), sporocila)
+            frm.Zap0.Focus()
+            ' A second new period left without a date after the message (Escape) is not saved.
+            frm.Gumbnovi.PerformClick()
+            vpisi("abc")
+            frm.DGtabela.CancelEdit()
+            frm.Close()
+        End Using
+        ura.Dispose()
+        Assert.Equal(1D, Vrednost("select count(*) from datumobr where datumo=@datumo", nov))
+        Assert.Equal(2D, Vrednost("select count(*) from datumobr"))
+    End Sub
+
+    <Fact>
     Public Sub Storno_leaves_the_period_as_it_was_before_the_calculation()
         Dim prej As String = Stanje()
         Using frm As New OBRACUNI

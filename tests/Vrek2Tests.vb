@@ -120,6 +120,18 @@ Public Class Vrek2Tests
     End Sub
 
     <Fact>
+    Sub Shranjena_placila_ob_odprtju()
+        For Each p In {"'P1', 1000", "'P1', 2000"}
+            WNDATA.CNexecute(WNDATA.ocnod, "insert into rek2 (delavec, znesek, sd) values (" & p & ", '1101')")
+        Next
+        Dim drugo As New Vrek2
+        drugo.Show()
+        Application.DoEvents()
+        Assert.Equal(2, CType(Pomoc.Clan(drugo, "DGtabela"), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not IsNothing(r.DataBoundItem)))
+        Assert.Equal("P1", CType(Pomoc.Clan(drugo, "delavec"), DGcombo).Text)
+    End Sub
+
+    <Fact>
     Sub Drugo_placilo_ob_prvem()
         Nov_zapis()
         Nov_zapis(bruto:=2000D)
