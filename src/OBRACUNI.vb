@@ -320,7 +320,7 @@ Partial Public Class OBRACUNI
         DGtabela.Focus()
         DodajVrstico(TABELABindingSource)
         ' Puts the cursor in the first column of the new row so typing starts there.
-        DGtabela.CurrentCell = DGtabela.Item(0, DGtabela.CurrentCellAddress.Y)
+        DGtabela.CurrentCell = DGtabela.Item(0, TABELABindingSource.Position)
 
     End Sub
 End Class

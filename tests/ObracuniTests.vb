@@ -130,6 +130,20 @@ Public Class ObracuniTests
     End Sub
 
     <Fact>
+    Public Sub The_first_period_is_added_to_an_empty_list()
+        WNDATA.CNexecute(WNDATA.ocnod, "delete from datumobr")
+        Using frm As New OBRACUNI
+            frm.Show()
+            frm.Gumbnovi.PerformClick()
+            frm.DGtabela.CurrentCell = frm.DGtabela.Rows(0).Cells("dgcoldatumo")
+            frm.DGtabela.BeginEdit(True)
+            frm.DGtabela.EditingControl.Text = Datumo.ToString("d")
+            frm.Close()
+        End Using
+        Assert.Equal(1D, Vrednost("select count(*) from datumobr where datumo=@datumo", Datumo))
+    End Sub
+
+    <Fact>
     Public Sub A_wrong_or_empty_date_of_a_new_period_gets_the_message_and_is_typed_again()
         Dim nov As New Date(2026, 2, 28), celice As New List(Of String), sporocila As New List(Of String)
         Dim ura As New Timer With {.Interval = 50, .Enabled = True}
