@@ -32,6 +32,7 @@ Partial Class Vkadri
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DMGumbPreklici.Click
         PrekliciVrstico(DMBS)
+        bindDM() ' bound again, the boxes show the restored values (as the card's Prekliči does)
         setDMChangeEvents(True)
     End Sub
 
@@ -333,7 +334,8 @@ Partial Class Vkadri
 #End Region
 
     Private Sub FP1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles FP2.Validated, FP1.Validated, FP5.Validated, FP4.Validated, FP3.Validated, FP9.Validated, FP8.Validated, FP7.Validated, FP6.Validated
-        fINUPDATE()
+        ' Mono validates every box on closing, also the shares of a card whose tab 4 never loaded them.
+        If DRfin IsNot Nothing Then fINUPDATE()
     End Sub
 
 End Class

@@ -5,6 +5,7 @@ Partial Public Class sifdelstrm
 
     Dim TabelaUpdate As Boolean = False
     Dim sifkljuc As String = "kljuc"
+    Dim nalozeno As String ' the filter of the list loaded
 
 
     ''' <summary>
@@ -107,6 +108,7 @@ Partial Public Class sifdelstrm
         ' The filter is added only here, after the seeding check, so that check always sees the
         ' whole table. It goes on Stavek1 only; ST stays unfiltered.
         Stavek1 &= SW
+        nalozeno = DGzap.Text & vbTab & DGstrm.Text
 
         Try
 

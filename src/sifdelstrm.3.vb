@@ -19,6 +19,7 @@ Partial Public Class sifdelstrm
     Sub TabelaZapisanje()
         ' Users cannot add rows directly in the grid. New rows come only through novi.
         DGtabela.ReadOnly = False
+        For Each c As DataGridViewColumn In DGtabela.Columns : c.ReadOnly = False : Next ' Mono keeps the designer's column flags that .NET drops while the grid is read-only
         DGtabela.AllowUserToAddRows = False
         DGtabela.AllowUserToDeleteRows = True
         Citajgumb.Visible = False
@@ -173,6 +174,7 @@ Partial Public Class sifdelstrm
     End Sub
 
     Private Sub DGTabelaValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGtabela.Validated
+        DGtabela.EndEdit() : TABELABindingSource.EndEdit() ' a value being typed and a new row typed in stay pending (no changes to save) until ended
         If tabelaupdate Then sqlupdate()
     End Sub
 
@@ -279,7 +281,8 @@ Partial Public Class sifdelstrm
     End Sub
 
     Private Sub DGOsnova_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGzap.Validated, DGstrm.Validated
-        odpriDS()
+        DGTabelaValidated(sender, e) ' a row typed in is saved before the list is loaded again
+        If DGzap.Text & vbTab & DGstrm.Text <> nalozeno Then odpriDS() ' Mono validates these boxes on closing too, where a reload fails on the grid's cell
     End Sub
 
     ''' <summary>

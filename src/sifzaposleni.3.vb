@@ -11,10 +11,8 @@ Partial Public Class sifzaposleni
 
         If dsTABELA.HasChanges Then
             Try
-                ' Only the first changed row is written per call. Saving runs on every row
-                ' validation, so the pending changes are expected to belong to one row.
-                If dsTABELA.Tables(0).GetChanges.Rows.Count > 0 Then
-                    Dim TTRow As DataRow = dsTABELA.Tables(0).GetChanges.Rows(0)
+                ' Every changed row is written (a card shown leaves its row changed beside the one being saved).
+                For Each TTRow As DataRow In dsTABELA.Tables(0).GetChanges.Rows
 
 
                     If TTRow.RowState = DataRowState.Added Then
@@ -36,7 +34,7 @@ Partial Public Class sifzaposleni
                         CYTEREN.updateDR(ocnod, "sifzaposleni", TTRow, "WHERE OZNAKA=" & SqlStr(Fnc(TTRow("OZNAKA", DataRowVersion.Original))))
 
                     End If
-                End If
+                Next
 
                 If Not (UpdateError) Then
 

@@ -234,6 +234,33 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub A_card_shown_from_the_list_closes_and_the_list_stays()
+        Zaposleni("001")
+        Using frm = Seznam()
+            frm.ToolStripVnos.PerformClick()
+            Dim k = Odprt(Of Vkadri)()
+            k.Close()
+            Assert.True(k.IsDisposed)
+            Assert.False(frm.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Both_imported_lines_are_saved_after_a_card_was_shown()
+        Zaposleni("001")
+        Using frm = Seznam()
+            frm.ToolStripVnos.PerformClick()
+            Odprt(Of Vkadri)().Close()
+            frm.ToolUvoz.PerformClick()
+            Dim v = Odprt(Of VprenosSIF)()
+            v.Vsebina.Text = "020;Kos" & vbCrLf & "021;Zupan"
+            v.Prenesi.PerformClick()
+        End Using
+        Assert.Empty(sporocila)
+        Assert.Equal(2, Stevilo("select count(*) from sifzaposleni where oznaka in ('020','021')"))
+    End Sub
+
+    <Fact>
     Public Sub Total_leave_the_card_computes_reaches_the_record()
         Zaposleni("001", "letnidopust", 20, "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
         Using k As New Vkadri("001")
@@ -283,6 +310,23 @@ Public Class ZaposleniTests
             Application.DoEvents()
             For Each t In {GetType(sifpartner), GetType(sifobcine), GetType(sifdrzave), GetType(sifdavcne), GetType(Sifstrm), GetType(sifrazredi), GetType(sifposta), GetType(sifrelacije)}
                 Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) f.GetType Is t)
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_workplace_change_cancelled_shows_the_saved_share()
+        Zaposleni("001", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
+        WNDATA.INSERTDR(WNDATA.ocnod, "deldelmesto", {"delavec", "delmesto", "delez"}, {"001", "DM02", 40})
+        Using k As New Vkadri("001")
+            k.Show()
+            k.TabControl1.SelectedIndex = 4
+            Application.DoEvents()
+            ' The second change goes into the row with no edit begun (Mono), and the box is shown again.
+            For Each delez In {30D, 35D}
+                Vpisi(k.dmdelez, delez)
+                k.DMGumbPreklici.PerformClick()
+                Assert.Equal("40,00", k.dmdelez.Text)
             Next
         End Using
     End Sub
@@ -470,6 +514,23 @@ Public Class ZaposleniTests
             frm.AddNewItem.PerformClick()
         End Using
         Assert.Equal({"001S1", "002S2", "003S2"}, WNDATA.getdt(WNDATA.ocnod, "select delavec & strm from strmdel order by delavec").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+    End Sub
+
+    <Fact>
+    Public Sub A_cost_centre_row_typed_is_saved_on_closing()
+        WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S1", 100})
+        Dim frm As New sifdelstrm(New Date(2024, 1, 31))
+        frm.Show()
+        frm.AddNewItem.PerformClick()
+        frm.DGtabela.CurrentRow.Cells("dgcoldelavec").Value = "002"
+        frm.DGtabela.CurrentRow.Cells("dgcolstrm").Value = "S2"
+        ' The share is still being typed when the window is closed.
+        frm.DGtabela.CurrentCell = frm.DGtabela.CurrentRow.Cells("dgcolprocent")
+        frm.DGtabela.BeginEdit(True)
+        frm.DGtabela.EditingControl.Text = "40"
+        frm.Close()
+        Assert.Empty(sporocila)
+        Assert.Equal({"001S1100", "002S240"}, WNDATA.getdt(WNDATA.ocnod, "select delavec & strm & procent from strmdel order by delavec").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
     End Sub
 
     <Fact>
