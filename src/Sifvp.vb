@@ -235,8 +235,8 @@ Public Class Sifvp
         novizapis()
     End Sub
     Sub novizapis()
-        ' Moving to the placeholder row starts a new record when editing begins.
-        DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+        ' The grid adds a new record and moves to it.
+        DGtabela.NoviZapis(True)
     End Sub
 
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click

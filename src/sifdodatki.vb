@@ -172,7 +172,7 @@ Public Class sifdodatki
 
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
         ' Entry starts in the first column of the new row.
-        DGtabela.CurrentCell = DGtabela.Item(0, DGtabela.NewRowIndex)
+        DGtabela.NoviZapis(True)
 
     End Sub
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
@@ -216,7 +216,7 @@ Public Class sifdodatki
 
         ' Insert jumps to the new row only while adding is allowed.
         If e.KeyCode = Keys.Insert And AddNewItem.Enabled = True Then
-            DGtabela.CurrentCell = DGtabela.Item(0, DGtabela.NewRowIndex)
+            DGtabela.NoviZapis(True)
         ElseIf e.KeyData = Keys.Enter Then
             Dim i%, r%
             i = DGtabela.CurrentCell.ColumnIndex

@@ -140,7 +140,7 @@ Public Class sifdohodnine
         AddNewItem.Enabled = True
     End Sub
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
-        DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+        DGtabela.NoviZapis(True)
     End Sub
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
         If MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo") = _
@@ -174,7 +174,7 @@ Public Class sifdohodnine
 
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
         If e.KeyCode = Keys.Insert And AddNewItem.Enabled Then
-            DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+            DGtabela.NoviZapis(True)
         ElseIf e.KeyData = Keys.Enter Then
             Dim kolone As Integer = DGtabela.CurrentCell.ColumnIndex
             Dim vrsta As Integer = DGtabela.CurrentCell.RowIndex

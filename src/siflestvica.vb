@@ -125,7 +125,7 @@ Public Class siflestvica
     End Sub
 
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
-        DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+        DGtabela.NoviZapis(True)
     End Sub
 
 
@@ -173,7 +173,7 @@ Public Class siflestvica
     ''' </summary>
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
         If e.KeyCode = Keys.Insert And AddNewItem.Enabled Then
-            DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+            DGtabela.NoviZapis(True)
         Else
             If e.KeyData = Keys.Enter Then
                 Dim colindex As Integer = DGtabela.CurrentCell.ColumnIndex

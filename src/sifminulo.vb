@@ -119,7 +119,7 @@ Public Class sifminulo
     End Sub
 
     Private Sub AddNewItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
-        DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+        DGtabela.NoviZapis(True)
     End Sub
 
 
@@ -159,7 +159,7 @@ Public Class sifminulo
     ''' </summary>
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
         If e.KeyCode = Keys.Insert And AddNewItem.Enabled Then
-            DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+            DGtabela.NoviZapis(True)
         ElseIf e.KeyData = Keys.Return Then
             Dim i As Integer = DGtabela.CurrentCell.ColumnIndex
             Dim j As Integer = DGtabela.CurrentCell.RowIndex

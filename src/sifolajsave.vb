@@ -154,7 +154,7 @@ Partial Public Class sifolajsave
     End Sub
 
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
-        DGTabela.CurrentCell = DGTabela.Item(0, DGTabela.NewRowIndex)
+        DGTabela.NoviZapis(True)
     End Sub
 
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
@@ -193,7 +193,7 @@ Partial Public Class sifolajsave
     End Function
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGTabela.KeyDown
         If e.KeyCode = Keys.Insert And AddNewItem.Enabled = True Then
-            DGTabela.CurrentCell = DGTabela.Item(0, DGTabela.NewRowIndex)
+            DGTabela.NoviZapis(True)
             ' ki vnaset skrijes vidnt v gridu
         ElseIf e.KeyData = Keys.Enter Then
             Dim cindex As Integer = DGTabela.CurrentCell.ColumnIndex

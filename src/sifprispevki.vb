@@ -153,10 +153,10 @@ Public Class sifprispevki
 
     ''' <summary>
     ''' The navigator's AddNewItem and DeleteItem are set to Nothing in the designer. These handlers
-    ''' replace them, and adding only moves to the grid's new row.
+    ''' replace them, and adding adds a new row through the grid.
     ''' </summary>
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
-        DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+        DGtabela.NoviZapis(True)
     End Sub
 
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
@@ -209,7 +209,7 @@ Public Class sifprispevki
     ''' </summary>
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
         If e.KeyCode = Keys.Insert And AddNewItem.Enabled Then
-            DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+            DGtabela.NoviZapis(True)
         Else
             ' Outside a text editor, Enter moves right past hidden cells and wraps from the last
             ' column to the first column of the same row. On the new row it does nothing and is

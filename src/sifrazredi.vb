@@ -120,9 +120,8 @@ Public Class sifrazredi
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
 
         Me.DGtabela.Focus()
-        ' This runs only while AddNewItem is enabled, which means the grid allows adding. With
-        ' adding off, NewRowIndex is -1 and has no cell.
-        DGtabela.CurrentCell = DGtabela.Item(0, Me.DGtabela.NewRowIndex)
+        ' This runs only while AddNewItem is enabled, which means the grid allows adding.
+        DGtabela.NoviZapis(True)
 
     End Sub
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
@@ -184,7 +183,7 @@ Public Class sifrazredi
 
         ' The Enabled check keeps Insert from jumping to the new row while the grid is read-only.
         If e.KeyCode = Keys.Insert And AddNewItem.Enabled Then
-            DGtabela.CurrentCell = DGtabela.Item(0, Me.DGtabela.NewRowIndex)
+            DGtabela.NoviZapis(True)
         ElseIf e.KeyData = Keys.Enter Then
             Dim col, row As Integer
             col = DGtabela.CurrentCell.ColumnIndex

@@ -106,9 +106,8 @@ Public Class sifrelacije
         AddNewItem.Enabled = True
     End Sub
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
-        ' AddNewItem is disabled whenever AllowUserToAddRows is off, so NewRowIndex points to a
-        ' real row here.
-        DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+        ' A new row is added through the grid (Mono's grid has no new row of its own).
+        DGtabela.NoviZapis(True)
     End Sub
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
         ' Only Yes deletes; No and Cancel both leave the row.
@@ -144,7 +143,7 @@ Public Class sifrelacije
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
         ' Insert jumps to the new row only while adding is enabled.
         If e.KeyCode = Keys.Insert And AddNewItem.Enabled Then
-            DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+            DGtabela.NoviZapis(True)
         ElseIf e.KeyData = Keys.Enter Then
             Dim col As Integer = DGtabela.CurrentCell.ColumnIndex
             Dim row As Integer = DGtabela.CurrentCell.RowIndex

@@ -25,6 +25,7 @@ Public Class ucTabela
 
     Public Sub New()
         AutoGenerateColumns = False
+        If JeMono Then AllowUserToAddRows = False
     End Sub
 
     <Browsable(False)>
@@ -56,10 +57,8 @@ Public Class ucTabela
             ds = WNDATA.getds(DGiskanje.Povezava(SQLcn), selectSql, m_da, True, ds, updateSql)
         End If
         spremembe = False
-        dodajanje = True
         m_bs.DataSource = ds.Tables(0)
         DataSource = m_bs
-        dodajanje = False
         If kljuc IsNot Nothing AndAlso Not IsDBNull(kljuc) Then m_bs.Position = Math.Max(0, m_bs.Find(Sifkljuc, kljuc))
     End Sub
 
@@ -99,8 +98,9 @@ Public Class ucTabela
     Public Sub NoviZapis(ByVal Fokus As Boolean)
         ' Focus first: a filter box left with a change reloads the list before the new row is added.
         If Fokus Then Focus()
-        NovaVrstica(m_bs)
-        CurrentCell = Rows(m_bs.Count - 1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible) ' Mono's grid stays on the row it was on
+        If JeMono AndAlso Not Zapusti(True) Then Return ' the row left is checked and saved first
+        NovaVrstica(vir)
+        CurrentCell = Rows(vir.Count - 1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible) ' Mono's grid stays on the row it was on
     End Sub
 
     Private Sub Brisi()
@@ -144,27 +144,56 @@ Public Class ucTabela
     End Sub
 
     ''' <summary>
-    ''' The grid's own new row of a bound list: Mono's grid adds it twice (the second AddNew ends the
-    ''' first, still without its key), so the row is added here through the binding source. An empty
-    ''' new row is used as it is, or dropped when another row is chosen.
+    ''' Under Mono the cell's edit is ended before the grid moves (Mono's grid takes the focus as it
+    ''' ends it, and a filter box validated then may load the list again), and a row left is checked
+    ''' and saved, as RowValidating and RowValidated do on .NET (Mono's grid raises neither).
     ''' </summary>
     Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
-        Dim nova As Boolean = rowIndex >= 0 AndAlso rowIndex = NewRowIndex AndAlso Rows(rowIndex).DataBoundItem Is Nothing
-        If dodajanje AndAlso rowIndex = NewRowIndex Then Return False
-        If vir Is Nothing OrElse Not JeMono OrElse rowIndex < 0 OrElse dodajanje Then Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
-        If IsCurrentCellInEditMode AndAlso Not (CommitEdit(DataGridViewDataErrorContexts.Commit) AndAlso EndEdit()) Then Return False
-        If rowIndex >= Rows.Count Then Return False ' the list was loaded again meanwhile
-        Dim drv = TryCast(vir.Current, DataRowView)
-        If nova Then
-            NovaVrstica(vir)
-            rowIndex = NewRowIndex - 1
-        ElseIf drv IsNot Nothing AndAlso drv.IsNew AndAlso Prazna(drv) AndAlso rowIndex <> vir.IndexOf(drv) Then
-            dodajanje = True
-            drv.CancelEdit()
-            dodajanje = False
-        End If
+        If JeMono AndAlso rowIndex >= 0 AndAlso Not Zapusti(rowIndex <> CurrentCellAddress.Y) Then Return False
+        If rowIndex >= Rows.Count Then Return False ' the row was dropped or the list loaded again meanwhile
         Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)
     End Function
+
+    ''' <summary>
+    ''' Ends the cell's edit and, when the row is left (Vrstica), runs the form's row checks
+    ''' (RowValidating; False when they keep the row), ends the new row (dropped while still empty)
+    ''' and saves it (RowValidated).
+    ''' </summary>
+    Private Function Zapusti(ByVal Vrstica As Boolean) As Boolean
+        If dodajanje Then Return True
+        dodajanje = True
+        Try
+            If IsCurrentCellInEditMode AndAlso Not (CommitEdit(DataGridViewDataErrorContexts.Commit) AndAlso EndEdit()) Then Return False
+            Dim y As Integer = CurrentCellAddress.Y
+            Dim drv = If(vir Is Nothing, Nothing, TryCast(vir.Current, DataRowView))
+            ' A row deleted or loaded anew, or a move made through the binding source, leaves no row here.
+            If Not Vrstica OrElse y < 0 OrElse y >= Rows.Count OrElse drv Is Nothing OrElse drv.Row IsNot vstopna Then Return True
+            If drv.IsNew AndAlso Prazna(drv) Then KoncajNovo() : Return True
+            Dim e As New DataGridViewCellCancelEventArgs(CurrentCellAddress.X, y)
+            OnRowValidating(e)
+            If e.Cancel Then Return False
+            KoncajNovo()
+            If y < Rows.Count Then OnRowValidated(New DataGridViewCellEventArgs(CurrentCellAddress.X, y))
+            Return True
+        Finally
+            dodajanje = False
+        End Try
+    End Function
+
+    Protected Overrides Sub OnRowEnter(ByVal e As DataGridViewCellEventArgs)
+        MyBase.OnRowEnter(e)
+        vstopna = If(vir Is Nothing OrElse Not TypeOf vir.Current Is DataRowView, Nothing, vir.Current.Row)
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        dodajanje = True ' the rows cleared while the grid is disposed are not left
+        MyBase.Dispose(disposing)
+    End Sub
+
+    ''' <summary>Under Mono the grid's own new row ends the program (Mono's grid adds it twice and enters a row rebuilt meanwhile): rows are added with Dodaj (NoviZapis) alone.</summary>
+    Protected Overrides Sub OnAllowUserToAddRowsChanged(ByVal e As EventArgs)
+        If JeMono AndAlso AllowUserToAddRows Then AllowUserToAddRows = False Else MyBase.OnAllowUserToAddRowsChanged(e)
+    End Sub
 
     ''' <summary>A grid made editable: its columns too (Mono keeps the designer's column flags that .NET drops while the grid is read-only).</summary>
     Protected Overrides Sub OnReadOnlyChanged(ByVal e As EventArgs)
@@ -177,6 +206,7 @@ Public Class ucTabela
     Private Shared ReadOnly JeMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
     Private dodajanje As Boolean
     Private vir As BindingSource
+    Private vstopna As DataRow ' the row of the binding source the grid entered last
     Private zacetna As Object()
 
     ''' <summary>

@@ -136,6 +136,57 @@ Public Class CodeListsTests
     End Sub
 
     <Theory>
+    <InlineData("sifdodatki", "dodatki", "sifra", "naziv")>
+    <InlineData("sifdohodnine", "doh", "sifra", "naziv")>
+    <InlineData("sifprispevki", "prisp", "sifra", "naziv")>
+    <InlineData("sifolajsave", "olajsave", "sifra", "opis")>
+    <InlineData("siflestvica", "davek", "zg_meja", "procent")>
+    <InlineData("sifminulo", "lestvica", "let", "min_delo")>
+    <InlineData("sifrelacije", "relacije", "relacija", "opis")>
+    <InlineData("sifrazredi", "razredi", "razred", "opis")>
+    <InlineData("Sifvp", "vp", "sifra", "naziv")>
+    Public Sub Rows_added_with_Dodaj_are_saved_when_the_first_row_is_clicked(forma As String, tabela As String, kljuc As String, polje As String)
+        Dim frm = Pokazi(forma)
+        Dim grid As DataGridView = Clan(frm, "DGtabela")
+        grid.Focus()
+        For Each v In {"11", "22"}
+            CType(Clan(frm, "AddNewItem"), ToolStripButton).PerformClick()
+            Vpisi(grid, kljuc, v)
+            Vpisi(grid, polje, v)
+        Next
+        grid.CurrentCell = grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Assert.Equal(2, Stevilo("select count(*) from " & tabela & " where " & kljuc & " in ('11','22') and " & polje & "=" & kljuc))
+        Assert.Equal(2, grid.Rows.Count)
+        frm.Close()
+    End Sub
+
+    <Theory>
+    <InlineData("sifdodatki", "dodatki", "sifra")>
+    <InlineData("sifdohodnine", "doh", "sifra")>
+    <InlineData("sifprispevki", "prisp", "sifra")>
+    <InlineData("sifolajsave", "olajsave", "sifra")>
+    <InlineData("siflestvica", "davek", "zg_meja")>
+    <InlineData("sifminulo", "lestvica", "let")>
+    <InlineData("sifrelacije", "relacije", "relacija")>
+    <InlineData("sifrazredi", "razredi", "razred")>
+    <InlineData("Sifvp", "vp", "sifra")>
+    <InlineData("sifREK2prisp", "prisprek", "sifra")>
+    Public Sub Deleting_the_last_row_then_clicking_the_first_adds_nothing(forma As String, tabela As String, kljuc As String)
+        For Each v In {"11", "22"}
+            WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {v})
+        Next
+        Dim frm = Pokazi(forma)
+        Dim grid As DataGridView = Clan(frm, "DGtabela")
+        grid.CurrentCell = grid.Rows(1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        Odgovori("Yes")
+        CType(Clan(frm, "DeleteItem"), ToolStripButton).PerformClick()
+        grid.CurrentCell = grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        frm.Close()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal(1, Stevilo("select count(*) from " & tabela))
+    End Sub
+
+    <Theory>
     <InlineData("sifprispevki", "ToolStripButtonPonastavi", "Yes|OK", "prisp", "sifra", "select procent from prisp where sifra='02'", "15.5", "prisp")>
     <InlineData("sifolajsave", "ToolStripButtonPaste", "OK", "olajsave", "sifra", "select znesek from olajsave where sifra='D6'", "1769.3", "olajsave")>
     <InlineData("siflestvica", "ToolStripButtonPaste", "", "davek", "zg_meja", "select zg_meja from davek where procent=50", "99999999", "davek")>
@@ -289,6 +340,7 @@ Public Class CodeListsTests
                 rek.AddNewItem.PerformClick()
                 Vpisi(rek.DGtabela, "sifra", s)
                 Vpisi(rek.DGtabela, "naziv", s)
+                rek.DGtabela.CurrentRow.Cells("dgcoltip").Value = "1" ' the form's row check asks for the type
             Next
             rek.Close()
             Assert.True(rek.IsDisposed)

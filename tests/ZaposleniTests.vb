@@ -334,6 +334,25 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub Registration_periods_left_by_a_click_on_another_row_get_the_employee_and_the_overlap_check()
+        Zaposleni("001")
+        WNDATA.INSERTDR(WNDATA.ocnod, "prijave", {"delavec", "prijava", "odjava"}, {"001", New Date(2026, 1, 1), New Date(2026, 3, 31)})
+        Using p As New sifprijave("001")
+            p.Show()
+            Application.DoEvents()
+            For Each d In {New Date(2026, 5, 1), New Date(2026, 2, 15)}
+                p.AddNewItem.PerformClick()
+                p.DGtabela.CurrentRow.Cells("dgcolprijava").Value = d
+                p.DGtabela.CurrentRow.Cells("dgcolodjava").Value = d
+                p.DGtabela.CurrentCell = p.DGtabela(p.DGtabela.Columns("dgcolprijava").Index, 0)
+            Next
+            Assert.Equal(1, Stevilo("select count(*) from prijave where delavec='001' and prijava=#05/01/2026#"))
+            Assert.Contains("Obdobje je že zajeto!", sporocila)
+            Assert.Equal(2, Stevilo("select count(*) from prijave"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Letters_are_made_for_the_listed_employees()
         Zaposleni("001", "ulica", "Glavna 1")
         Zaposleni("002", "razmerje", "N", "aktiven", False)
