@@ -30,6 +30,7 @@ Public Class siflestvica
             ' DAtabela is declared without a type. The daaddhanlerdavek overload is picked at run
             ' time from the adapter that getds returns, either OleDb or SqlClient.
             dsTABELA = WNDATA.getds(ocnod, qSTRING, DAtabela, True, dsTABELA)
+            WNDATA.daaddhanlerwod(DAtabela) ' a row added gets its key back (a later change or delete finds it)
             DGtabela.AutoGenerateColumns = False
             'Bindingsource
             TABELABindingSource.DataSource = dsTABELA.Tables(0)

@@ -45,7 +45,9 @@ Public Class ucTabela
     ''' <summary>Loads the rows of selectSql; updateSql ("select * from table") gives the saving commands.</summary>
     Public Sub Odprids(ByVal selectSql As String, ByVal updateSql As String, ByVal SamoShema As Boolean)
         ' Rows typed in are saved first: Mono validates a filter box left earlier (which loads the
-        ' list again) only when the grid takes the focus, while a row is being typed in.
+        ' list again) only when the grid takes the focus, while a row is being typed in. The same
+        ' list is not loaded again then: the row is checked and saved when it is left.
+        If ds IsNot Nothing AndAlso selectSql = SQL AndAlso (IsCurrentCellInEditMode OrElse Spremenjena()) Then Return
         sqlupdate()
         Dim kljuc As Object = Nothing
         If Sifkljuc > "" AndAlso TypeOf m_bs.Current Is DataRowView Then kljuc = m_bs.Current(Sifkljuc)
@@ -56,6 +58,7 @@ Public Class ucTabela
         Else
             ds = WNDATA.getds(DGiskanje.Povezava(SQLcn), selectSql, m_da, True, ds, updateSql)
         End If
+        WNDATA.daaddhanlerwod(m_da) ' a row added gets its key back (a later change or delete finds it)
         spremembe = False
         m_bs.DataSource = ds.Tables(0)
         DataSource = m_bs

@@ -340,10 +340,11 @@ Public Class ZaposleniTests
         Using p As New sifprijave("001")
             p.Show()
             Application.DoEvents()
-            For Each d In {New Date(2026, 5, 1), New Date(2026, 2, 15)}
+            p.DGtabela.Focus()
+            For Each d In {"2026-05-01", "2026-02-15"}
                 p.AddNewItem.PerformClick()
-                p.DGtabela.CurrentRow.Cells("dgcolprijava").Value = d
-                p.DGtabela.CurrentRow.Cells("dgcolodjava").Value = d
+                CodeListsTests.Vpisi(p.DGtabela, "prijava", d)
+                CodeListsTests.Vpisi(p.DGtabela, "odjava", d)
                 p.DGtabela.CurrentCell = p.DGtabela(p.DGtabela.Columns("dgcolprijava").Index, 0)
             Next
             Assert.Equal(1, Stevilo("select count(*) from prijave where delavec='001' and prijava=#05/01/2026#"))
