@@ -30,6 +30,7 @@ Public Class siflestvica
             ' DAtabela is declared without a type. The daaddhanlerdavek overload is picked at run
             ' time from the adapter that getds returns, either OleDb or SqlClient.
             dsTABELA = WNDATA.getds(ocnod, qSTRING, DAtabela, True, dsTABELA)
+            WNDATA.daaddhanlerwod(DAtabela) ' a row added gets its key back (a later change or delete finds it)
             DGtabela.AutoGenerateColumns = False
             'Bindingsource
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
@@ -125,7 +126,7 @@ Public Class siflestvica
     End Sub
 
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
-        DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+        DGtabela.NoviZapis(True)
     End Sub
 
 
@@ -173,7 +174,7 @@ Public Class siflestvica
     ''' </summary>
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
         If e.KeyCode = Keys.Insert And AddNewItem.Enabled Then
-            DGtabela.CurrentCell = DGtabela(0, DGtabela.NewRowIndex)
+            DGtabela.NoviZapis(True)
         Else
             If e.KeyData = Keys.Enter Then
                 Dim colindex As Integer = DGtabela.CurrentCell.ColumnIndex
