@@ -198,6 +198,19 @@ Public Class ucTabela
         If JeMono AndAlso AllowUserToAddRows Then AllowUserToAddRows = False Else MyBase.OnAllowUserToAddRowsChanged(e)
     End Sub
 
+    ''' <summary>A list cell takes the value of the item chosen (Mono's grid gives it the text shown, e.g. "1-Iz prejemka" for "1").</summary>
+    Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
+        Dim stolpec = If(e.ColumnIndex < 0, Nothing, TryCast(Columns(e.ColumnIndex), DataGridViewComboBoxColumn))
+        If JeMono AndAlso e.RowIndex >= 0 AndAlso stolpec IsNot Nothing AndAlso stolpec.DataSource IsNot Nothing AndAlso stolpec.ValueMember > "" Then
+            Dim celica = Rows(e.RowIndex).Cells(e.ColumnIndex)
+            For Each postavka As Object In CType(BindingContext(stolpec.DataSource), CurrencyManager).List
+                Dim lastnosti = TypeDescriptor.GetProperties(postavka)
+                If Fnc(lastnosti(stolpec.DisplayMember).GetValue(postavka)) = Fnc(celica.Value) AndAlso Fnc(lastnosti(stolpec.ValueMember).GetValue(postavka)) <> Fnc(celica.Value) Then celica.Value = lastnosti(stolpec.ValueMember).GetValue(postavka) : Return
+            Next
+        End If
+        MyBase.OnCellValueChanged(e)
+    End Sub
+
     ''' <summary>A grid made editable: its columns too (Mono keeps the designer's column flags that .NET drops while the grid is read-only).</summary>
     Protected Overrides Sub OnReadOnlyChanged(ByVal e As EventArgs)
         If Not Me.ReadOnly Then
@@ -257,7 +270,8 @@ Public Class ucTabela
     End Sub
 
     Protected Overrides Sub OnValidated(ByVal e As EventArgs)
-        ' The form saves when the grid is left: its new row is ended first.
+        ' The form saves when the grid is left: the value being chosen and its new row are ended first.
+        If IsCurrentCellInEditMode Then EndEdit()
         KoncajNovo()
         MyBase.OnValidated(e)
         If spremembe OrElse Spremenjena() Then sqlupdate()

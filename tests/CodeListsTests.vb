@@ -340,12 +340,15 @@ Public Class CodeListsTests
                 rek.AddNewItem.PerformClick()
                 Vpisi(rek.DGtabela, "sifra", s)
                 Vpisi(rek.DGtabela, "naziv", s)
-                rek.DGtabela.CurrentRow.Cells("dgcoltip").Value = "1" ' the form's row check asks for the type
+                ' The type is picked in its list, as the user picks it (the form's row check asks for it).
+                rek.DGtabela.CurrentCell = rek.DGtabela.CurrentRow.Cells("dgcoltip")
+                rek.DGtabela.BeginEdit(True)
+                CType(rek.DGtabela.EditingControl, ComboBox).SelectedIndex = 0
             Next
             rek.Close()
             Assert.True(rek.IsDisposed)
         End Using
-        Assert.Equal(2, Stevilo("select count(*) from prisprek where sd='D1' and naziv=sifra"))
+        Assert.Equal(2, Stevilo("select count(*) from prisprek where sd='D1' and naziv=sifra and tip='1'"))
     End Sub
 
     <Fact>
