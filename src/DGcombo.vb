@@ -193,6 +193,19 @@ Public Class DGcombo
         If Not e.Cancel Then MyBase.OnValidating(e)
     End Sub
 
+    ''' <summary>
+    ''' Mono leaves a box outside as this control's active one when that box refused the Tab into it (its
+    ''' Validating cancelled); focused again, Mono activated it here and threw "Cannot activate invisible or
+    ''' disabled control", ending the program. The own text box is activated then (WM_SETFOCUS).
+    ''' </summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        If m.Msg = 7 AndAlso Not Contains(ActiveControl) Then ' WM_SETFOCUS
+            ActiveControl = txt
+            If Not Contains(ActiveControl) Then Return ' the box outside refused again and has the focus
+        End If
+        MyBase.WndProc(m)
+    End Sub
+
     Protected Overrides Sub OnEnter(e As EventArgs)
         If TypeOf Tag Is String AndAlso Tag = "U" Then txt.CharacterCasing = Windows.Forms.CharacterCasing.Upper
         MyBase.OnEnter(e)

@@ -98,6 +98,15 @@ Public Class UCdate
         Return True
     End Function
 
+    ''' <summary>A box outside left as active control by Mono is not activated here (as in DGcombo).</summary>
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        If m.Msg = 7 AndAlso Not Contains(ActiveControl) Then ' WM_SETFOCUS
+            ActiveControl = txt
+            If Not Contains(ActiveControl) Then Return ' the box outside refused again and has the focus
+        End If
+        MyBase.WndProc(m)
+    End Sub
+
     Protected Overrides Sub OnValidating(e As CancelEventArgs)
         If Not Preberi() Then
             Beep()

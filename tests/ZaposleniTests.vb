@@ -332,6 +332,36 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub Workplace_values_typed_after_refused_mistakes_and_Preklici_are_saved()
+        Zaposleni("001", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
+        WNDATA.INSERTDR(WNDATA.ocnod, "deldelmesto", {"delavec", "delmesto", "delez"}, {"001", "DM02", 40})
+        Using k As New Vkadri("001")
+            k.Show()
+            k.TabControl1.SelectedIndex = 4
+            Application.DoEvents()
+            Dim tab = Sub(c As Control, t As String)
+                          c.Focus()
+                          c.Text = t
+                          k.SelectNextControl(k.ActiveControl, True, True, True, True)
+                          Application.DoEvents()
+                      End Sub
+            ' A mistake refused on Tab into the next box (a lookup box, a date box) left Mono's focus there pointing
+            ' back; after Prekliči the next Tab into that box ended the program.
+            tab(k.dmdelez, "3x")
+            k.dmdelez.Text = "30"
+            tab(k.dmdatzac, "45.13.2020")
+            k.dmdatzac.Text = "1.2.2020"
+            k.DMGumbPreklici.Focus()
+            k.DMGumbPreklici.PerformClick()
+            tab(k.dmdelez, "35")
+            tab(k.dmdatzac, "1.3.2020")
+            Assert.True(k.Visible)
+            k.DMGumbShrani.PerformClick()
+            Assert.Equal("35|2020-03-01", CStr(Vrednost(WNDATA.ocnod, "select delez & '|' & left(datzac, 10) from deldelmesto")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Allowances_deductions_and_dependants_are_those_of_the_chosen_employee()
         Zaposleni("001")
         Zaposleni("002")
