@@ -188,6 +188,20 @@ Public Class ucTabela
         vstopna = If(vir Is Nothing OrElse Not TypeOf vir.Current Is DataRowView, Nothing, vir.Current.Row)
     End Sub
 
+    ''' <summary>Another window chosen: the row typed in is checked and saved, as when it is left.</summary>
+    Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+        MyBase.OnHandleCreated(e)
+        Dim okno = FindForm()
+        If JeMono AndAlso okno IsNot Nothing Then
+            RemoveHandler okno.Deactivate, AddressOf Okno_Deactivate
+            AddHandler okno.Deactivate, AddressOf Okno_Deactivate
+        End If
+    End Sub
+
+    Private Sub Okno_Deactivate(ByVal sender As Object, ByVal e As EventArgs)
+        If Not IsDisposed AndAlso Zapusti(True) AndAlso (spremembe OrElse Spremenjena()) Then sqlupdate()
+    End Sub
+
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         dodajanje = True ' the rows cleared while the grid is disposed are not left
         MyBase.Dispose(disposing)

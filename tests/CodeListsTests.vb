@@ -160,6 +160,18 @@ Public Class CodeListsTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub A_row_added_with_Dodaj_is_saved_when_another_window_is_chosen()
+        Dim frm = Prikazi(New sifdodatki)
+        frm.DGtabela.Focus()
+        frm.AddNewItem.PerformClick()
+        Vpisi(frm.DGtabela, "sifra", "11")
+        Vpisi(frm.DGtabela, "naziv", "Malica")
+        frm.GetType.GetMethod("OnDeactivate", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(frm, {EventArgs.Empty})
+        Assert.Equal(1, Stevilo("select count(*) from dodatki where sifra='11' and naziv='Malica'"))
+        frm.Close()
+    End Sub
+
     <Theory>
     <InlineData("sifdodatki", "dodatki", "sifra")>
     <InlineData("sifdohodnine", "doh", "sifra")>
