@@ -37,6 +37,7 @@ Public Class DGcombo
         txt.Location = New Point(0, 0)
         lbl.AutoSize = False
         lbl.TextAlign = ContentAlignment.MiddleLeft
+        lbl.Margin = Padding.Empty ' the label ends at the box's edge; its margin beyond made a box with AutoSize grow at each layout (Mono)
         Controls.Add(txt)
         Controls.Add(lbl)
         Size = New Size(300, 21)

@@ -44,6 +44,7 @@ Partial Public Class sifdelstrm
         End If
         If DGtabela.ReadOnly = True Then TabelaZapisanje()
         DodajVrstico(TABELABindingSource)
+        DGtabela_DefaultValuesNeeded(DGtabela, Nothing) ' the grid raises no DefaultValuesNeeded for a row added through the binding source (Mono)
         ' Moves focus to the first column of the new row.
         DGtabela.CurrentCell = DGtabela(0, DGtabela.CurrentCellAddress.Y)
     End Sub

@@ -362,6 +362,27 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub An_unknown_workplace_code_is_refused_and_the_box_keeps_its_size()
+        Zaposleni("001", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
+        WNDATA.INSERTDR(WNDATA.ocnwis, "prodm", {"dm", "opis"}, {"DM1", "Računovodja"})
+        WNDATA.INSERTDR(WNDATA.ocnod, "deldelmesto", {"delavec", "delmesto", "delez"}, {"001", "DM1", 100})
+        Using k As New Vkadri("001")
+            k.Show()
+            k.TabControl1.SelectedIndex = 4
+            Application.DoEvents()
+            Dim sirina = k.DMdelmesto.Width
+            For Each sifra In {"XX9", "YY8"}
+                k.DMdelmesto.Focus()
+                k.DMdelmesto.Text = sifra
+                k.SelectNextControl(k.ActiveControl, True, True, True, True)
+                Application.DoEvents()
+                Assert.Equal("Šifra ne obstaja!", k.DMdelmesto.lbltext)
+            Next
+            Assert.Equal(sirina, k.DMdelmesto.Width)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Allowances_deductions_and_dependants_are_those_of_the_chosen_employee()
         Zaposleni("001")
         Zaposleni("002")
@@ -567,10 +588,26 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub Cost_centre_rows_added_with_Dodaj_get_100_percent()
+        WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S1", 60})
+        Using frm As New sifdelstrm(New Date(2024, 1, 31))
+            frm.Show()
+            For Each z In {"002", "003"}
+                frm.AddNewItem.PerformClick()
+                frm.DGtabela.CurrentRow.Cells("dgcoldelavec").Value = z
+                frm.DGtabela.CurrentRow.Cells("dgcolstrm").Value = "S2"
+            Next
+            frm.AddNewItem.PerformClick()
+        End Using
+        Assert.Equal({"001S160", "002S2100", "003S2100"}, WNDATA.getdt(WNDATA.ocnod, "select delavec & strm & procent from strmdel order by delavec").Rows.Cast(Of DataRow).Select(Function(r) vbmir.Fnc(r(0))))
+    End Sub
+
+    <Fact>
     Public Sub A_cost_centre_row_typed_is_saved_on_closing()
         WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S1", 100})
         Dim frm As New sifdelstrm(New Date(2024, 1, 31))
         frm.Show()
+        frm.DGtabela.Focus() ' clicked into the grid, as the typing needs
         frm.AddNewItem.PerformClick()
         frm.DGtabela.CurrentRow.Cells("dgcoldelavec").Value = "002"
         frm.DGtabela.CurrentRow.Cells("dgcolstrm").Value = "S2"
