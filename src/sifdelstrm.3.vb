@@ -46,7 +46,7 @@ Partial Public Class sifdelstrm
         DodajVrstico(TABELABindingSource)
         DGtabela_DefaultValuesNeeded(DGtabela, Nothing) ' the grid raises no DefaultValuesNeeded for a row added through the binding source (Mono)
         ' Moves focus to the first column of the new row.
-        DGtabela.CurrentCell = DGtabela(0, DGtabela.CurrentCellAddress.Y)
+        DGtabela.CurrentCell = DGtabela(0, TABELABindingSource.Position)
     End Sub
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
         'Izbrisat zapis
@@ -175,7 +175,14 @@ Partial Public Class sifdelstrm
     End Sub
 
     Private Sub DGTabelaValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGtabela.Validated
-        DGtabela.EndEdit() : TABELABindingSource.EndEdit() ' a value being typed and a new row typed in stay pending (no changes to save) until ended
+        DGtabela.EndEdit() ' a value being typed and a new row typed in stay pending (no changes to save) until ended
+        If TypeOf TABELABindingSource.Current Is DataRowView AndAlso TABELABindingSource.Current.IsNew Then
+            ' Mono's grid raises no RowValidating: the new row is checked here before it is ended.
+            Dim preveri As New DataGridViewCellCancelEventArgs(0, TABELABindingSource.Position)
+            DGtabela_RowValidating(DGtabela, preveri)
+            If preveri.Cancel Then Exit Sub
+        End If
+        TABELABindingSource.EndEdit()
         If tabelaupdate Then sqlupdate()
     End Sub
 

@@ -176,7 +176,7 @@ Public Class sifprometvdc
         If DGtabela.ReadOnly Then TabelaZapisanje()
         DodajVrstico(TABELABindingSource)
         ' Puts the cursor on the employee column of the new row.
-        DGtabela.CurrentCell = DGtabela.Item(0, DGtabela.CurrentCellAddress.Y)
+        DGtabela.CurrentCell = DGtabela.Item(0, TABELABindingSource.Position)
     End Sub
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
         If MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo") = MsgBoxResult.Yes Then

@@ -364,6 +364,14 @@ Public Class CodeListsTests
     End Sub
 
     <Fact>
+    Public Sub The_first_dependant_is_added_to_an_empty_list()
+        Using frm = Prikazi(New sifprometvdc(New Date(2026, 3, 31), "P"))
+            frm.AddNewItem.PerformClick()
+            Assert.Equal(0, frm.DGtabela.CurrentCell.RowIndex)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Dependants_relief_rows_are_kept_for_the_period_they_were_opened_for()
         Dim d As New Date(2026, 3, 31)
         WNDATA.INSERTDR(WNDATA.ocnod, "prometvdc", {"datumo", "delavec", "ime"}, {d, "001", "Ana"})

@@ -621,6 +621,20 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub A_cost_centre_row_without_its_employee_is_refused_and_not_saved()
+        Using frm As New sifdelstrm(New Date(2024, 1, 31))
+            frm.Show()
+            frm.DGtabela.Focus()
+            frm.AddNewItem.PerformClick()
+            frm.DGtabela.CurrentRow.Cells("dgcolstrm").Value = "S2"
+            frm.DGzap.Focus() ' the grid is left
+            Application.DoEvents()
+            Assert.Contains("Šifra zaposlenega ne sme biti prazna!", sporocila)
+        End Using
+        Assert.Equal(0, Stevilo("select count(*) from strmdel"))
+    End Sub
+
+    <Fact>
     Public Sub The_periods_entries_are_split_by_the_cost_centre_shares()
         Zaposleni("001")
         Zaposleni("002")
