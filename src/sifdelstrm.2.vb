@@ -113,6 +113,7 @@ Partial Public Class sifdelstrm
         Try
 
             dsTABELA = wndata.getds(wndata.ocnod, Stavek1, DAtabela, True, dsTABELA, ST)
+            WNDATA.daaddhanlerwod(DAtabela) ' a row added gets its key back (a later change or delete finds it)
             ' This is set before binding, so the extra query columns do not create grid columns;
             ' only the designer columns show.
             DGtabela.AutoGenerateColumns = False

@@ -43,6 +43,7 @@ Partial Public Class sifdelstrm
             End If
         End If
         If DGtabela.ReadOnly = True Then TabelaZapisanje()
+        DGtabela.Focus() ' a filter box left is validated (and the list loaded) before the row is added
         DodajVrstico(TABELABindingSource)
         DGtabela_DefaultValuesNeeded(DGtabela, Nothing) ' the grid raises no DefaultValuesNeeded for a row added through the binding source (Mono)
         ' Moves focus to the first column of the new row.
@@ -176,8 +177,8 @@ Partial Public Class sifdelstrm
 
     Private Sub DGTabelaValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGtabela.Validated
         DGtabela.EndEdit() ' a value being typed and a new row typed in stay pending (no changes to save) until ended
-        If TypeOf TABELABindingSource.Current Is DataRowView AndAlso TABELABindingSource.Current.IsNew Then
-            ' Mono's grid raises no RowValidating: the new row is checked here before it is ended.
+        If sender Is DGtabela AndAlso TypeOf TABELABindingSource.Current Is DataRowView AndAlso TABELABindingSource.Current.IsNew Then
+            ' Mono's grid raises no RowValidating: the new row is checked here when the grid is left.
             Dim preveri As New DataGridViewCellCancelEventArgs(0, TABELABindingSource.Position)
             DGtabela_RowValidating(DGtabela, preveri)
             If preveri.Cancel Then Exit Sub

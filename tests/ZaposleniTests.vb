@@ -635,6 +635,23 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub A_cost_centre_row_saved_and_changed_again_is_updated()
+        Using frm As New sifdelstrm(New Date(2024, 1, 31))
+            frm.Show()
+            frm.DGtabela.Focus()
+            frm.AddNewItem.PerformClick()
+            frm.DGtabela.CurrentRow.Cells("dgcoldelavec").Value = "002"
+            frm.DGtabela.CurrentRow.Cells("dgcolstrm").Value = "S2"
+            frm.DGzap.Focus()
+            frm.DGtabela.Focus()
+            frm.DGtabela.CurrentRow.Cells("dgcolprocent").Value = 40
+            frm.DGzap.Focus()
+        End Using
+        Assert.Empty(sporocila)
+        Assert.Equal(40, Stevilo("select procent from strmdel where delavec='002'"))
+    End Sub
+
+    <Fact>
     Public Sub The_periods_entries_are_split_by_the_cost_centre_shares()
         Zaposleni("001")
         Zaposleni("002")
