@@ -53,8 +53,7 @@ Partial Public Class Akazalo
                 If Not IO.File.Exists(tpart) Then
                     If IO.File.Exists(blnew & "\ODMDB\PARTNER.MDB") Then
                         IO.File.Copy(blnew & "\ODMDB\PARTNER.MDB", tpart)
-                        ' Each database copied from ODMDB gets its log database from there too.
-                        If Not IO.File.Exists(Replace(tpart, ".mdb", "_log.mdb", , , vbTextCompare)) Then IO.File.Copy(blnew & "\ODMDB\PARTNER_log.mdb", Replace(tpart, ".mdb", "_log.mdb", , , vbTextCompare))
+                        KopirajDnevnik(blnew, "PARTNER", tpart)
                         INIWrite(deldir & "ODmdbcreate.ini", "NOVO", "PARTNERmdb", Now.ToString)
 
                     End If
@@ -66,7 +65,7 @@ Partial Public Class Akazalo
                 If Not IO.File.Exists(twis) Then
                     If IO.File.Exists(blnew & "\ODMDB\WISSIF.MDB") Then
                         IO.File.Copy(blnew & "\ODMDB\WISSIF.MDB", twis)
-                        If Not IO.File.Exists(Replace(twis, ".mdb", "_log.mdb", , , vbTextCompare)) Then IO.File.Copy(blnew & "\ODMDB\WISSIF_log.mdb", Replace(twis, ".mdb", "_log.mdb", , , vbTextCompare))
+                        KopirajDnevnik(blnew, "WISSIF", twis)
                         INIWrite(deldir & "ODmdbcreate.ini", "NOVO", "WISSIFmdb", Now.ToString)
                     End If
                 End If
@@ -79,7 +78,7 @@ Partial Public Class Akazalo
                 If Not IO.File.Exists(tod) Then
                     If IO.File.Exists(blnew & "\ODMDB\OD.MDB") Then
                         IO.File.Copy(blnew & "\ODMDB\OD.MDB", tod)
-                        If Not IO.File.Exists(Replace(tod, ".mdb", "_log.mdb", , , vbTextCompare)) Then IO.File.Copy(blnew & "\ODMDB\OD_log.mdb", Replace(tod, ".mdb", "_log.mdb", , , vbTextCompare))
+                        KopirajDnevnik(blnew, "OD", tod)
                         INIWrite(deldir & "odmdbcreate.ini", "NOVO", "odmdb", Now.ToString)
 
                         wpcsetlink(tod, ";DATABASE=" & izloci_pot(CNpart))
@@ -288,4 +287,9 @@ Partial Public Class Akazalo
     End Sub
 
 
+    ''' <summary>A database copied from ODMDB (ime: OD, PARTNER, WISSIF) gets its log database from there too, unless it has one.</summary>
+    Private Sub KopirajDnevnik(ByVal blnew As String, ByVal ime As String, ByVal baza As String)
+        Dim dnevnik As String = Replace(baza, ".mdb", "_log.mdb", , , vbTextCompare)
+        If Not IO.File.Exists(dnevnik) Then IO.File.Copy(blnew & "\ODMDB\" & ime & "_log.mdb", dnevnik)
+    End Sub
 End Class

@@ -194,16 +194,9 @@ Public Class DGcombo
         If Not e.Cancel Then MyBase.OnValidating(e)
     End Sub
 
-    ''' <summary>
-    ''' Mono leaves a box outside as this control's active one when that box refused the Tab into it (its
-    ''' Validating cancelled); focused again, Mono activated it here and threw "Cannot activate invisible or
-    ''' disabled control", ending the program. The own text box is activated then (WM_SETFOCUS).
-    ''' </summary>
+    ''' <summary>Focused, the own text box is activated, not a box outside that Mono left as active (vbmir.AktivirajLastno).</summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
-        If m.Msg = 7 AndAlso Not Contains(ActiveControl) Then ' WM_SETFOCUS
-            ActiveControl = txt
-            If Not Contains(ActiveControl) Then Return ' the box outside refused again and has the focus
-        End If
+        If m.Msg = 7 AndAlso Not AktivirajLastno(Me, txt) Then Return ' WM_SETFOCUS
         MyBase.WndProc(m)
     End Sub
 

@@ -98,12 +98,9 @@ Public Class UCdate
         Return True
     End Function
 
-    ''' <summary>A box outside left as active control by Mono is not activated here (as in DGcombo).</summary>
+    ''' <summary>Focused, the own text box is activated, not a box outside that Mono left as active (vbmir.AktivirajLastno).</summary>
     Protected Overrides Sub WndProc(ByRef m As Message)
-        If m.Msg = 7 AndAlso Not Contains(ActiveControl) Then ' WM_SETFOCUS
-            ActiveControl = txt
-            If Not Contains(ActiveControl) Then Return ' the box outside refused again and has the focus
-        End If
+        If m.Msg = 7 AndAlso Not AktivirajLastno(Me, txt) Then Return ' WM_SETFOCUS
         MyBase.WndProc(m)
     End Sub
 

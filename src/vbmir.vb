@@ -262,6 +262,18 @@ Module vbmir
     End Sub
 
     ''' <summary>
+    ''' A composite box (DGcombo, UCdate) focused (WM_SETFOCUS): Mono leaves a box outside as its active
+    ''' control when that box refused the Tab into it (its Validating cancelled), and activating it threw
+    ''' "Cannot activate invisible or disabled control", ending the program. The box's own text box is
+    ''' activated instead; False when the box outside refused again and keeps the focus.
+    ''' </summary>
+    Public Function AktivirajLastno(ByVal ctl As ContainerControl, ByVal txt As Control) As Boolean
+        If ctl.Contains(ctl.ActiveControl) Then Return True
+        ctl.ActiveControl = txt
+        Return ctl.Contains(ctl.ActiveControl)
+    End Function
+
+    ''' <summary>
     ''' Shows a form (or brings it forward when it is open) in the given window state; with owned
     ''' True it stays above the form it was opened from (previews and look-ups).
     ''' </summary>

@@ -79,6 +79,18 @@ Public Module Pomoc
         Return f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text.Replace("&", "") = besedilo)
     End Function
 
+    ''' <summary>A started timer that answers each message box with its first button and adds its text to sporocila.</summary>
+    Public Function Odgovarjaj(ByVal sporocila As List(Of String)) As Timer
+        Dim ura As New Timer With {.Interval = 50, .Enabled = True}
+        AddHandler ura.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
+                                     sporocila.Add(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
+                                     f.Controls.OfType(Of Button).First.PerformClick()
+                                 Next
+                             End Sub
+        Return ura
+    End Function
+
     ''' <summary>The last opened window of a type (the report or the XML export a button opened).</summary>
     Public Function Okno(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Last()

@@ -111,6 +111,19 @@ Public Class CodeListsTests
         grid.EditingControl.Text = vrednost
     End Sub
 
+    ''' <summary>Shows the form and types two rows (11, then 22, into both kljuc and polje) after Dodaj.</summary>
+    Private Shared Function DvaZapisa(forma As String, kljuc As String, polje As String) As Form
+        Dim frm = Pokazi(forma)
+        Dim grid As DataGridView = Clan(frm, "DGtabela")
+        grid.Focus()
+        For Each v In {"11", "22"}
+            CType(Clan(frm, "AddNewItem"), ToolStripButton).PerformClick()
+            Vpisi(grid, kljuc, v)
+            Vpisi(grid, polje, v)
+        Next
+        Return frm
+    End Function
+
     <Theory>
     <InlineData("sifdodatki", "dodatki", "sifra", "naziv")>
     <InlineData("sifdohodnine", "doh", "sifra", "naziv")>
@@ -122,14 +135,7 @@ Public Class CodeListsTests
     <InlineData("sifrazredi", "razredi", "razred", "opis")>
     <InlineData("Sifvp", "vp", "sifra", "naziv")>
     Public Sub Rows_typed_into_the_grid_after_Dodaj_are_saved_from_an_empty_list(forma As String, tabela As String, kljuc As String, polje As String)
-        Dim frm = Pokazi(forma)
-        Dim grid As DataGridView = Clan(frm, "DGtabela")
-        grid.Focus()
-        For Each v In {"11", "22"}
-            CType(Clan(frm, "AddNewItem"), ToolStripButton).PerformClick()
-            Vpisi(grid, kljuc, v)
-            Vpisi(grid, polje, v)
-        Next
+        Dim frm = DvaZapisa(forma, kljuc, polje)
         ' Leaving the grid ends the row typed last; the form saves both.
         frm.Close()
         Assert.Equal(2, Stevilo("select count(*) from " & tabela & " where " & kljuc & " in ('11','22') and " & polje & "=" & kljuc))
@@ -146,14 +152,8 @@ Public Class CodeListsTests
     <InlineData("sifrazredi", "razredi", "razred", "opis")>
     <InlineData("Sifvp", "vp", "sifra", "naziv")>
     Public Sub Rows_added_with_Dodaj_are_saved_when_the_first_row_is_clicked(forma As String, tabela As String, kljuc As String, polje As String)
-        Dim frm = Pokazi(forma)
+        Dim frm = DvaZapisa(forma, kljuc, polje)
         Dim grid As DataGridView = Clan(frm, "DGtabela")
-        grid.Focus()
-        For Each v In {"11", "22"}
-            CType(Clan(frm, "AddNewItem"), ToolStripButton).PerformClick()
-            Vpisi(grid, kljuc, v)
-            Vpisi(grid, polje, v)
-        Next
         grid.CurrentCell = grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
         Assert.Equal(2, Stevilo("select count(*) from " & tabela & " where " & kljuc & " in ('11','22') and " & polje & "=" & kljuc))
         Assert.Equal(2, grid.Rows.Count)

@@ -146,13 +146,7 @@ Public Class ObracuniTests
     <Fact>
     Public Sub A_wrong_or_empty_date_of_a_new_period_gets_the_message_and_is_typed_again()
         Dim nov As New Date(2026, 2, 28), celice As New List(Of String), sporocila As New List(Of String)
-        Dim ura As New Timer With {.Interval = 50, .Enabled = True}
-        AddHandler ura.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
-                                     sporocila.Add(f.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
-                                     f.Controls.OfType(Of Button).First.PerformClick()
-                                 Next
-                             End Sub
+        Dim ura = Odgovarjaj(sporocila)
         Using frm As New OBRACUNI
             frm.Show()
             ' Typed into the date of the new period, then Tab: a refused date keeps the cell for typing again.

@@ -70,14 +70,7 @@ Public Class SharedFormsTests
     Public Sub A_duplicate_key_on_sifTabela_gets_the_message_and_the_window_stays_open()
         WNDATA.INSERTDR(WNDATA.ocnod, "drzave", New String() {"sifra", "ime_drzave"}, New Object() {"si", "Slovenija"})
         Dim sporocila As New List(Of String)
-        Dim ura As New Timer With {.Interval = 50}
-        AddHandler ura.Tick, Sub()
-                                 For Each m As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
-                                     sporocila.Add(m.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(m))
-                                     m.Controls.OfType(Of Button).First.PerformClick()
-                                 Next
-                             End Sub
-        ura.Start()
+        Dim ura = Odgovarjaj(sporocila)
         Using f As New sifdrzave
             f.Show()
             ' Typed into the grid's new row: the values go into the row with no edit ended (Mono).

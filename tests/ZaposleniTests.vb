@@ -572,23 +572,7 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
-    Public Sub Cost_centre_rows_added_one_after_the_other_go_beside_the_first()
-        WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S1", 100})
-        Using frm As New sifdelstrm(New Date(2024, 1, 31))
-            frm.Show()
-            For Each z In {"002", "003"}
-                frm.AddNewItem.PerformClick()
-                frm.DGtabela.CurrentRow.Cells("dgcoldelavec").Value = z
-                frm.DGtabela.CurrentRow.Cells("dgcolstrm").Value = "S2"
-            Next
-            ' Dodaj saves the row before it.
-            frm.AddNewItem.PerformClick()
-        End Using
-        Assert.Equal({"001S1", "002S2", "003S2"}, WNDATA.getdt(WNDATA.ocnod, "select delavec & strm from strmdel order by delavec").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
-    End Sub
-
-    <Fact>
-    Public Sub Cost_centre_rows_added_with_Dodaj_get_100_percent()
+    Public Sub Cost_centre_rows_added_one_after_the_other_go_beside_the_first_with_100_percent()
         WNDATA.INSERTDR(WNDATA.ocnod, "strmdel", {"delavec", "strm", "procent"}, {"001", "S1", 60})
         Using frm As New sifdelstrm(New Date(2024, 1, 31))
             frm.Show()
@@ -597,6 +581,7 @@ Public Class ZaposleniTests
                 frm.DGtabela.CurrentRow.Cells("dgcoldelavec").Value = z
                 frm.DGtabela.CurrentRow.Cells("dgcolstrm").Value = "S2"
             Next
+            ' Dodaj saves the row before it.
             frm.AddNewItem.PerformClick()
         End Using
         Assert.Equal({"001S160", "002S2100", "003S2100"}, WNDATA.getdt(WNDATA.ocnod, "select delavec & strm & procent from strmdel order by delavec").Rows.Cast(Of DataRow).Select(Function(r) vbmir.Fnc(r(0))))
