@@ -86,6 +86,18 @@ Partial Public Class Akazalo
                     End If
                 End If
             End If
+            ' The ledger's database (its stand-in in ODMDB), which payment orders and GL posting use.
+            If Not jeCNgksql Then
+                Dim tgk As String
+                tgk = izloci_pot(cngk)
+                If Not IO.File.Exists(tgk) Then
+                    If IO.File.Exists(blnew & "\ODMDB\gk.MDB") Then
+                        IO.File.Copy(blnew & "\ODMDB\gk.MDB", tgk)
+                        KopirajDnevnik(blnew, "gk", tgk)
+                        INIWrite(deldir & "ODmdbcreate.ini", "NOVO", "gkmdb", Now.ToString)
+                    End If
+                End If
+            End If
 
             INIWrite(deldir & "odmdbcreate.ini", "NOVO", "IMENIK", Now.ToString)
         End If
@@ -287,7 +299,7 @@ Partial Public Class Akazalo
     End Sub
 
 
-    ''' <summary>A database copied from ODMDB (ime: OD, PARTNER, WISSIF) gets its log database from there too, unless it has one.</summary>
+    ''' <summary>A database copied from ODMDB (ime: OD, PARTNER, WISSIF, gk) gets its log database from there too, unless it has one.</summary>
     Private Sub KopirajDnevnik(ByVal blnew As String, ByVal ime As String, ByVal baza As String)
         Dim dnevnik As String = Replace(baza, ".mdb", "_log.mdb", , , vbTextCompare)
         If Not IO.File.Exists(dnevnik) Then IO.File.Copy(blnew & "\ODMDB\" & ime & "_log.mdb", dnevnik)

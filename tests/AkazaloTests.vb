@@ -118,7 +118,7 @@ Public Class AkazaloTests
             Loop
             p.Kill()
         End Using
-        For Each db As String In {"OD.MDB", "OD_log.mdb", "PARTNER.MDB", "PARTNER_log.mdb", "WISSIF.MDB", "WISSIF_log.mdb"}
+        For Each db As String In {"OD.MDB", "OD_log.mdb", "PARTNER.MDB", "PARTNER_log.mdb", "WISSIF.MDB", "WISSIF_log.mdb", "gk.MDB", "gk_log.mdb"}
             Assert.True(File.Exists(Path.Combine(nova, db)), db)
         Next
     End Sub
