@@ -36,6 +36,10 @@ Partial Public Class Vkadri
         ' Bound directly instead of through WNDATA.Bind. The Clear comes first because Windows
         ' Forms DataBindings.Add throws when the Text property already has a binding. Without it,
         ' a second call to bindzap would fail on this control.
+        ' The binding cleared is first kept from writing, as in WNDATA.Bind (Mono leaves it on Validating).
+        For Each b As Binding In letoosnove.DataBindings
+            b.DataSourceUpdateMode = DataSourceUpdateMode.Never
+        Next
         letoosnove.DataBindings.Clear()
         letoosnove.DataBindings.Add("text", rs, "letoosnove")
         WNDATA.Bind(strm, rs, "strm")

@@ -537,7 +537,9 @@ Public Module WNDATA
             lastnost = "Value"
         End If
         Dim b As Binding = ctl.DataBindings(lastnost)
-        If b IsNot Nothing Then ctl.DataBindings.Remove(b)
+        ' Mono's Remove leaves the binding on the control's Validating, where it would still write
+        ' the value shown into the row bound before (a card re-pointed at another row).
+        If b IsNot Nothing Then b.DataSourceUpdateMode = DataSourceUpdateMode.Never : ctl.DataBindings.Remove(b)
         b = New Binding(lastnost, source, field, True)
         If lastnost = "Checked" Then b.NullValue = False
         If lastnost = "Value" AndAlso TypeOf ctl Is NumericTextbox Then b.NullValue = 0D

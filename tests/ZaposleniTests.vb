@@ -246,6 +246,26 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub The_card_below_the_list_writes_only_into_the_employee_shown()
+        Zaposleni("1", "ulica", "Glavna 1", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2020, 1, 1), "letoosnove", 2020)
+        Zaposleni("2", "priimek", "Kranjc", "ime", "Bor", "ulica", "Cesta 2", "letoosnove", 2019)
+        Using frm = Seznam()
+            frm.Chkpostavke.Checked = True
+            For Each vrstica In {1, 0}
+                frm.DGtabela.CurrentCell = frm.DGtabela.Rows(vrstica).Cells(0)
+                Application.DoEvents()
+            Next
+            Dim k = frm.PanelPostavke.Controls.OfType(Of Vkadri).Single
+            Vpisi(k.Ulica, "Trg 3")
+            k.Gumb_posodobi.PerformClick()
+            frm.Chkpostavke.Checked = False
+            frm.Close()
+        End Using
+        Assert.Equal("Novak Ana Trg 3", Vrednost(WNDATA.ocnod, "select priimek & ' ' & ime & ' ' & ulica from sifzaposleni where oznaka='1'"))
+        Assert.Equal("Kranjc Bor Cesta 2 2019", Vrednost(WNDATA.ocnod, "select priimek & ' ' & ime & ' ' & ulica & ' ' & letoosnove from sifzaposleni where oznaka='2'"))
+    End Sub
+
+    <Fact>
     Public Sub Both_imported_lines_are_saved_after_a_card_was_shown()
         Zaposleni("001")
         Using frm = Seznam()
