@@ -4,7 +4,7 @@ Imports System.ComponentModel
 ''' Code box with a label for the name found by SQLvalid and a drop-down list (F4, Alt+Down or
 ''' double click) of the rows of SQLdropdown. An unknown code is refused on leaving unless
 ''' DovoliBrezValidacije; an empty one when DovoliPrazno is False (and ValidirajPrazno True,
-''' the default: with ValidirajPrazno False an empty code is neither checked nor cleared from Lnaziv).
+''' the default: with ValidirajPrazno False an empty code is not checked and its label stays).
 ''' </summary>
 Public Class DGcombo
     Inherits UserControl
@@ -171,14 +171,14 @@ Public Class DGcombo
         Return If(ocn, DGiskanje.Povezava(SQLcn))
     End Function
 
-    ''' <summary>Looks the code up and shows the name (also in Lnaziv when the user validates); False when not found.</summary>
+    ''' <summary>Looks the code up and shows the name (a name found also in Lnaziv when the user validates); False when not found.</summary>
     Private Function Prikazi(Optional vLnaziv As Boolean = False) As Boolean
         najdeno = Nothing
         If txt.Text.Trim <> "" AndAlso SQLvalid > "" Then najdeno = DGiskanje.Najdi(Povezava, SQLcn, SQLdropdown, SQLvalid, txt.Text.Trim)
         If txt.Text.Trim = "" AndAlso Not ValidirajPrazno Then Return True
         Dim naziv As String = If(najdeno Is Nothing, "", vbmir.Fnc(najdeno(1)))
         lbl.Text = naziv
-        If vLnaziv AndAlso Lnaziv IsNot Nothing Then Lnaziv.Text = naziv
+        If vLnaziv AndAlso Lnaziv IsNot Nothing AndAlso najdeno IsNot Nothing Then Lnaziv.Text = naziv ' an empty or unknown code leaves the text typed there (Mono validates every box on closing)
         Return najdeno IsNot Nothing
     End Function
 

@@ -246,6 +246,20 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub A_town_without_a_post_code_is_saved_and_the_card_closes()
+        Zaposleni("001", "tek_racun", "SI56 0201 0001 2345 678", "prihod", New Date(2010, 1, 1))
+        Using frm = Seznam()
+            frm.ToolStripVnos.PerformClick()
+            Dim k = Odprt(Of Vkadri)()
+            Vpisi(k.kraj, "Ljubljana")
+            k.Gumb_posodobi.PerformClick()
+            k.Close()
+            Assert.True(k.IsDisposed)
+        End Using
+        Assert.Equal("Ljubljana", Vrednost(WNDATA.ocnod, "select kraj from sifzaposleni where oznaka='001'"))
+    End Sub
+
+    <Fact>
     Public Sub Both_imported_lines_are_saved_after_a_card_was_shown()
         Zaposleni("001")
         Using frm = Seznam()
