@@ -153,6 +153,7 @@ Public Class sifprometvdc
     ''' </summary>
     Sub TabelaZapisanje()
         DGtabela.ReadOnly = False
+        For Each c As DataGridViewColumn In DGtabela.Columns : c.ReadOnly = False : Next ' Mono keeps the designer's column flags that .NET drops while the grid is read-only
         DGtabela.AllowUserToAddRows = False
         DGtabela.AllowUserToDeleteRows = True
         Citajgumb.Visible = False
@@ -321,6 +322,14 @@ Public Class sifprometvdc
         End If
     End Sub
     Private Sub DGTabelaValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGtabela.Validated
+        DGtabela.EndEdit() ' a value being typed and a new row typed in stay pending (no changes to save) until ended
+        If TypeOf TABELABindingSource.Current Is DataRowView AndAlso TABELABindingSource.Current.IsNew Then
+            ' Mono's grid raises no RowValidating: the new row is checked here when the grid is left.
+            Dim preveri As New DataGridViewCellCancelEventArgs(0, TABELABindingSource.Position)
+            DGtabela_RowValidating(DGtabela, preveri)
+            If preveri.Cancel Then Exit Sub
+        End If
+        TABELABindingSource.EndEdit()
         If TabelaUpdate Then
             sqlupdate()
         End If

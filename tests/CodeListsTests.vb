@@ -395,6 +395,28 @@ Public Class CodeListsTests
     End Sub
 
     <Fact>
+    Public Sub Dependants_typed_into_the_grid_are_checked_and_saved_on_closing()
+        Zaposleni("001")
+        Zaposleni("002")
+        Dim sporocila As New List(Of String), ura = Odgovarjaj(sporocila)
+        Dim frm = Prikazi(New sifprometvdc(New Date(2026, 3, 31), "P"))
+        frm.DGtabela.Focus()
+        For Each z In {"001", "002"}
+            frm.AddNewItem.PerformClick()
+            ' A code not in the list first: the form's message, and the code is typed again.
+            Vpisi(frm.DGtabela, "delavec", "9" & z)
+            frm.DGtabela.CurrentCell = frm.DGtabela.CurrentRow.Cells("dgcolime")
+            frm.DGtabela.EditingControl.Text = z
+            Vpisi(frm.DGtabela, "ime", "Jan")
+            Vpisi(frm.DGtabela, "letor", "2015")
+        Next
+        frm.Close()
+        ura.Dispose()
+        Assert.Equal(Enumerable.Repeat("Zaposleni ne obstaja v šifrantu!", 2), sporocila)
+        Assert.Equal(2, Stevilo("select count(*) from prometvdc where datumo=#03/31/2026# and ime='Jan' and letor=2015"))
+    End Sub
+
+    <Fact>
     Public Sub Payment_order_settings_start_from_defaults_and_are_saved()
         Using frm = Prikazi(New sifvnosnastavitev)
             Assert.Equal("SALA", Vrednost(WNDATA.ocnod, "select KodaNeto from defvir"))
