@@ -133,8 +133,17 @@ Partial Public Class OBRACUNI
     End Sub
 
     Private Sub DGtabela_DataError(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DGtabela.DataError
-        ' Mono's grid parses the typed text before CellValidating: text that is no date ends here.
-        If DGtabela.Columns(e.ColumnIndex).Name.ToLower = "dgcoldatumo" Then MsgBox("Vnesi dan, mesec in leto obračuna (dd.mm.ll) !", MsgBoxStyle.Exclamation, "Opozorilo")
+        ' Mono's grid parses the typed text before CellValidating: text that is no date ends here. The
+        ' period's date goes through vDATUM first, as in CellValidating, and is ended again (the grid
+        ' then runs CellValidating on it); other text gets the message its column has in CellValidating.
+        Dim cur As Control = DGtabela.EditingControl
+        Select Case DGtabela.Columns(e.ColumnIndex).Name.ToLower
+            Case "dgcoldatumo"
+                If cur IsNot Nothing AndAlso IsDate(vDATUM(cur.Text)) Then cur.Text = vDATUM(cur.Text) : DGtabela.EndEdit() Else MsgBox("Vnesi dan, mesec in leto obračuna (dd.mm.ll) !", MsgBoxStyle.Exclamation, "Opozorilo")
+            Case "dgcoldatumi" : MsgBox("Vnesi dan, mesec in leto izplačila plače (dd.mm.ll) !", MsgBoxStyle.Exclamation, "Opozorilo")
+            Case "dgcoldatump" : MsgBox("Vnesi dan, mesec in leto plačila prispevkov (dd.mm.ll) !", MsgBoxStyle.Exclamation, "Opozorilo")
+            Case "dgcolpredobracun" : MsgBox("Vnesi dan, mesec in leto predhodnega obračuna (dd.mm.ll) !", MsgBoxStyle.Exclamation, "Opozorilo")
+        End Select
     End Sub
 
 End Class

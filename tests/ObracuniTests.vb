@@ -177,6 +177,46 @@ Public Class ObracuniTests
     End Sub
 
     <Fact>
+    Public Sub A_new_periods_date_typed_short_is_converted_as_a_Slovenian_user_types_it()
+        Dim kultura = Threading.Thread.CurrentThread.CurrentCulture, sporocila As New List(Of String), ura = Odgovarjaj(sporocila)
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("sl-SI")
+        Try
+            Using frm As New OBRACUNI
+                frm.Show()
+                frm.Gumbnovi.PerformClick()
+                Dim celica = frm.DGtabela.Rows(frm.TABELABindingSource.Count - 1).Cells("dgcoldatumo")
+                frm.DGtabela.CurrentCell = celica
+                frm.DGtabela.BeginEdit(True)
+                frm.DGtabela.EditingControl.Text = "280226"
+                frm.DGtabela.CurrentCell = celica.OwningRow.Cells("dgcoldatumi")
+                frm.Close()
+            End Using
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = kultura
+            ura.Dispose()
+        End Try
+        Assert.Empty(sporocila)
+        Assert.Equal(1D, Vrednost("select count(*) from datumobr where datumo=@datumo", New Date(2026, 2, 28)))
+    End Sub
+
+    <Fact>
+    Public Sub Text_that_is_no_date_in_the_other_date_columns_gets_the_columns_message()
+        Dim sporocila As New List(Of String), ura = Odgovarjaj(sporocila)
+        Using frm As New OBRACUNI
+            frm.Show()
+            For Each stolpec In {"dgcoldatumi", "dgcoldatump", "dgcolpredobracun"}
+                frm.DGtabela.CurrentCell = frm.DGtabela.Rows(0).Cells(stolpec)
+                frm.DGtabela.BeginEdit(True)
+                frm.DGtabela.EditingControl.Text = "abc"
+                frm.DGtabela.CurrentCell = frm.DGtabela.Rows(0).Cells("dgcoltocka")
+                frm.DGtabela.CancelEdit()
+            Next
+        End Using
+        ura.Dispose()
+        Assert.Equal({"Vnesi dan, mesec in leto izplačila plače (dd.mm.ll) !", "Vnesi dan, mesec in leto plačila prispevkov (dd.mm.ll) !", "Vnesi dan, mesec in leto predhodnega obračuna (dd.mm.ll) !"}, sporocila)
+    End Sub
+
+    <Fact>
     Public Sub Storno_leaves_the_period_as_it_was_before_the_calculation()
         Dim prej As String = Stanje()
         Using frm As New OBRACUNI
