@@ -96,6 +96,7 @@ Partial Class sifdodatki
         Me.DGtabela.AutoGenerateColumns = False
         resources.ApplyResources(Me.DGtabela, "DGtabela")
         Me.DGtabela.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcolsifra, Me.dgcolnaziv, Me.dgcolna_dan, Me.dgcolizracun, Me.dgcolboznaka, Me.dgcoloznaka, Me.dgcolTip, Me.dgcoldodatninaziv})
+        Me.DGtabela.ContextMenuStrip = Me.Filtermenu
         Me.DGtabela.DataSource = Me.TABELABindingSource
         Me.DGtabela.Name = "DGtabela"
         Me.DGtabela.RowTemplate.Height = 25

@@ -96,6 +96,7 @@ Partial Class sifdohodnine
         Me.DGtabela.AutoGenerateColumns = False
         resources.ApplyResources(Me.DGtabela, "DGtabela")
         Me.DGtabela.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcolsifra, Me.dgcolnaziv, Me.dgcolsifraobr, Me.dgcolrek, Me.dgcolnormirani, Me.dgcolkodanamena, Me.dgcolvrstaobrazca, Me.dgcolkontostr, Me.dgcolkontoneto, Me.dgcolkontodavka, Me.dgcolkontoprispiz, Me.dgcolkontoprispna, Me.dgcolkonto1})
+        Me.DGtabela.ContextMenuStrip = Me.Filtermenu
         Me.DGtabela.DataSource = Me.TABELABindingSource
         Me.DGtabela.Name = "DGtabela"
         Me.DGtabela.RowTemplate.Height = 25

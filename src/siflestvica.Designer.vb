@@ -268,6 +268,7 @@ Partial Class siflestvica
         Me.DGtabela.AutoGenerateColumns = False
         resources.ApplyResources(Me.DGtabela, "DGtabela")
         Me.DGtabela.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcolzg_meja, Me.dgcolprocent})
+        Me.DGtabela.ContextMenuStrip = Me.Filtermenu
         Me.DGtabela.DataSource = Me.TABELABindingSource
         Me.DGtabela.Name = "DGtabela"
         Me.DGtabela.RowTemplate.Height = 25

@@ -277,6 +277,7 @@ Partial Class sifminulo
         Me.DGtabela.AutoGenerateColumns = False
         resources.ApplyResources(Me.DGtabela, "DGtabela")
         Me.DGtabela.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcollet, Me.dgcolmin_delo, Me.dgcolstalnost})
+        Me.DGtabela.ContextMenuStrip = Me.Filtermenu
         Me.DGtabela.DataSource = Me.TABELABindingSource
         Me.DGtabela.Name = "DGtabela"
         Me.DGtabela.RowTemplate.Height = 25

@@ -285,7 +285,9 @@ Partial Public Class sifzaposleni
     
     Private Sub TABELABindingSource_PositionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TABELABindingSource.PositionChanged
         If Chkpostavke.Checked Then
-            If Not IsNothing(TABELABindingSource.Current) Then
+            ' Mono raises PositionChanged with the position still -1 when the rows come back (a filter
+            ' removed); Current throws then, and the list would stay empty with no current row.
+            If TABELABindingSource.Position >= 0 AndAlso Not IsNothing(TABELABindingSource.Current) Then
                 Pokazipostavko()
             End If
         End If

@@ -345,7 +345,9 @@ Module vbmir
     ''' </summary>
     Public Sub DGsetfilter(ByVal grid As DataGridView, ByVal bs As BindingSource, ByVal filterText As String, ByVal exclude As Boolean, ByVal combo As ToolStripComboBox, ByRef caption As String)
         Dim dv As DataView = TryCast(bs.List, DataView)
-        If grid.CurrentCell Is Nothing OrElse dv Is Nothing Then Exit Sub
+        ' The cell's edit is ended first: Mono's grid keeps a cell being edited as current when the
+        ' filter hides its row, and the list shown again later stops on it (no rows, no current row).
+        If grid.CurrentCell Is Nothing OrElse dv Is Nothing OrElse Not grid.EndEdit() Then Exit Sub
         Dim ime As String = grid.Columns(grid.CurrentCell.ColumnIndex).DataPropertyName
         If Not dv.Table.Columns.Contains(ime) Then Exit Sub
         Dim tip As Type = dv.Table.Columns(ime).DataType
@@ -359,6 +361,9 @@ Module vbmir
             pogoj = If(exclude, "(" & st & " NOT LIKE '*" & v & "*' OR " & st & " IS NULL)", st & " LIKE '*" & v & "*'")
         ElseIf tip Is GetType(Date) AndAlso IsDate(filterText) Then
             pogoj = st & If(exclude, "<>", "=") & "#" & CDate(filterText).ToString("MM\/dd\/yyyy", Globalization.CultureInfo.InvariantCulture) & "#"
+        ElseIf tip IsNot GetType(Boolean) AndAlso IsNumeric(filterText) Then
+            ' A number as a number: the cell shows it formatted (100.00), the stored one reads 100.
+            pogoj = st & If(exclude, "<>", "=") & CDec(filterText).ToString(Globalization.CultureInfo.InvariantCulture)
         Else
             pogoj = "CONVERT(" & st & ", 'System.String')" & If(exclude, "<>", "=") & "'" & v & "'"
         End If

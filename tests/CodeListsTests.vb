@@ -299,6 +299,62 @@ Public Class CodeListsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A right click on the grid's cell, as the window system sends it (button down, then up). The
+    ''' menu it opens is disposed by the test: Mono does not put a ContextMenuStrip in the form's components.
+    ''' </summary>
+    Private Shared Sub DesniKlik(grid As DataGridView, stolpec As Integer, vrstica As Integer)
+        Dim r = grid.GetCellDisplayRectangle(stolpec, vrstica, False)
+        For Each sporocilo In {&H204, &H205}
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {Message.Create(grid.Handle, sporocilo, New IntPtr(2), New IntPtr((r.Y + 5) << 16 Or (r.X + 5)))})
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub A_filter_that_leaves_no_row_then_Odstrani_filter_shows_the_rows_again()
+        For Each v In {"11", "22"}
+            WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "naziv", "ure_proc", "tip"}, {v, "Plača", "U", "1"})
+        Next
+        Using frm = Prikazi(New Sifvp)
+            ' A right click on the cell clicked before: Mono's grid edits it.
+            frm.DGtabela.CurrentCell = frm.DGtabela(frm.dgcolnaziv.Index, 0)
+            DesniKlik(frm.DGtabela, frm.dgcolnaziv.Index, 0)
+            frm.filtertext.Text = "xyz"
+            frm.FilterToolStripMenuItem.PerformClick()
+            frm.OdstraniFilterToolStripMenuItem.PerformClick()
+            Assert.Equal(2, frm.DGtabela.Rows.Count)
+            Assert.Equal("11", frm.TABELABindingSource.Current("sifra"))
+            frm.Filtermenu.Dispose()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_filter_on_a_number_cell_finds_the_rows_holding_the_number()
+        WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "procent"}, {"11", 100})
+        WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "procent"}, {"22", 0.5})
+        Using frm = Prikazi(New Sifvp)
+            ' The menu takes the cell's text, 100.00.
+            DesniKlik(frm.DGtabela, frm.dgcolprocent.Index, 0)
+            frm.FilterToolStripMenuItem.PerformClick()
+            frm.Filtermenu.Dispose()
+            Assert.Equal({"11"}, frm.TABELABindingSource.Cast(Of DataRowView).Select(Function(v) CStr(v("sifra"))))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub A_right_click_opens_the_filter_menu_on_every_list()
+        For Each l In {({"sifdodatki", "dodatki", "sifra"}), ({"sifdohodnine", "doh", "sifra"}), ({"sifminulo", "lestvica", "let"}), ({"siflestvica", "davek", "zg_meja"}), ({"sifrelacije", "relacije", "relacija"}), ({"sifrazredi", "razredi", "razred"})}
+            WNDATA.INSERTDR(WNDATA.ocnod, l(1), {l(2)}, {"11"})
+            Using frm = Pokazi(l(0))
+                Dim grid As DataGridView = Clan(frm, "DGtabela")
+                DesniKlik(grid, grid.CurrentCell.ColumnIndex, 0)
+                ' The menu's opening puts the cell's text in its filter box.
+                Assert.Equal(grid.CurrentCell.FormattedValue, CType(Clan(frm, "filtertext"), ToolStripTextBox).Text)
+                grid.ContextMenuStrip.Dispose()
+            End Using
+        Next
+    End Sub
+
     <Fact>
     Public Sub Rows_pasted_into_a_code_list_change_its_codes_and_add_new_ones()
         WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, {"A1", "Alfa"})

@@ -521,6 +521,21 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub With_the_card_on_a_filter_that_leaves_no_row_then_Odstrani_filter_shows_both_employees()
+        Zaposleni("001")
+        Zaposleni("002", "priimek", "Kranjc")
+        Using frm = Seznam()
+            frm.Chkpostavke.Checked = True
+            frm.DGtabela.CurrentCell = frm.DGtabela.Rows(0).Cells("dgcolpriimek")
+            frm.filtertext.Text = "xyz"
+            frm.FilterToolStripMenuItem.PerformClick()
+            frm.OdstraniFilterToolStripMenuItem.PerformClick()
+            Assert.Equal(2, frm.DGtabela.Rows.Count)
+            Assert.Equal("001", frm.PanelPostavke.Controls.OfType(Of Vkadri).Single.oznaka.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub The_list_and_the_evidence_list_are_printed_with_the_lists_filter()
         Zaposleni("001")
         Zaposleni("002", "priimek", "Zupan")
