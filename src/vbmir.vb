@@ -408,23 +408,39 @@ Module vbmir
         Dim st As List(Of DataGridViewColumn) = VidniStolpci(grid)
         Dim t As List(Of String()) = TabelaBesedil(grid)
         Dim naslednja As Integer = 1
+        Dim sirine() As Single = Nothing, velikost As Single
+        ' Each column as wide as its widest text in bold at the font's size, with a gap.
+        Dim izmeri = Function(g As Graphics, pt As Single) As Single()
+                         Using fm As New Font(grid.Font.FontFamily, pt, FontStyle.Bold)
+                             Return st.Select(Function(c, i) t.Max(Function(v) g.MeasureString(v(i), fm).Width) + 4).ToArray
+                         End Using
+                     End Function
         Dim doc As New PrintDocument
         doc.DocumentName = title
         AddHandler doc.BeginPrint, Sub(s, e) naslednja = 1
         Dim risi As PrintPageEventHandler =
             Sub(s As Object, e As PrintPageEventArgs)
                 Dim r As Rectangle = e.MarginBounds
-                Dim k As Single = Math.Min(1.0!, r.Width / Math.Max(1, st.Sum(Function(c) c.Width)))
+                ' The columns as wide as their texts and the font made smaller when they do not fit the
+                ' page (measured once): a value is printed whole, not cut to the grid's column width.
+                If sirine Is Nothing Then
+                    velikost = 9
+                    sirine = izmeri(e.Graphics, velikost)
+                    Do While sirine.Sum > r.Width AndAlso velikost > 1
+                        velikost *= Math.Min(0.95!, r.Width / sirine.Sum)
+                        sirine = izmeri(e.Graphics, velikost)
+                    Loop
+                End If
                 Dim y As Single = r.Top
-                Using f As New Font(grid.Font.FontFamily, 9), fb As New Font(grid.Font.FontFamily, 9, FontStyle.Bold), fv As New Font(grid.Font.FontFamily, 12, FontStyle.Bold)
+                Using f As New Font(grid.Font.FontFamily, velikost), fb As New Font(grid.Font.FontFamily, velikost, FontStyle.Bold), fv As New Font(grid.Font.FontFamily, 12, FontStyle.Bold)
                     e.Graphics.DrawString(title, fv, Brushes.Black, r.Left, y)
                     y += fv.GetHeight(e.Graphics) * 1.5!
                     Dim h As Single = f.GetHeight(e.Graphics) + 2
                     Dim vrstica = Sub(besedila() As String, pisava As Font)
                                       Dim x As Single = r.Left
                                       For i As Integer = 0 To st.Count - 1
-                                          e.Graphics.DrawString(besedila(i), pisava, Brushes.Black, New RectangleF(x, y, st(i).Width * k, h))
-                                          x += st(i).Width * k
+                                          e.Graphics.DrawString(besedila(i), pisava, Brushes.Black, x, y)
+                                          x += sirine(i)
                                       Next
                                       y += h
                                   End Sub

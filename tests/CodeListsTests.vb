@@ -356,6 +356,30 @@ Public Class CodeListsTests
     End Sub
 
     <Fact>
+    Public Sub Tiskaj_prints_a_value_wider_than_its_column_whole()
+        WNDATA.INSERTDR(WNDATA.ocnod, "relacije", {"relacija"}, {"WWWWWWWWWW"})
+        Dim stran As Drawing.Bitmap = Nothing, sirina As Integer
+        Dim desno = Function(b As Drawing.Bitmap, y0 As Integer) Enumerable.Range(0, b.Width).Last(Function(x) Enumerable.Range(y0, 18).Any(Function(y) b.GetPixel(x, y).R < 128))
+        Using frm = Prikazi(New sifrelacije), slika As New Drawing.Bitmap(300, 18), g = Drawing.Graphics.FromImage(slika), f As New Drawing.Font(frm.DGtabela.Font.FontFamily, 9)
+            ' The page shown (no printer here) is kept and its window closed.
+            Dim ura2 As New Timer With {.Interval = 50, .Enabled = True}
+            AddHandler ura2.Tick, Sub()
+                                      Dim p = Application.OpenForms.Cast(Of Form).SelectMany(Function(o) o.Controls.OfType(Of FlowLayoutPanel)).FirstOrDefault
+                                      If p IsNot Nothing Then stran = CType(p.Controls(0), PictureBox).Image.Clone : p.FindForm.Close()
+                                  End Sub
+            frm.ToolStripButtonTiskaj.PerformClick()
+            ura2.Dispose()
+            ' The value drawn whole at 9 pt ...
+            g.Clear(Drawing.Color.White)
+            g.DrawString("WWWWWWWWWW", f, Drawing.Brushes.Black, 0, 0)
+            sirina = desno(slika, 0)
+        End Using
+        ' ... reaches as far on the page's first row (left margin 80), below the line under the headers.
+        Dim crta = Enumerable.Range(0, stran.Height).First(Function(y) stran.GetPixel(600, y).R < 128)
+        Assert.InRange(desno(stran, crta + 1), 80 + sirina - 1, 80 + sirina + 1)
+    End Sub
+
+    <Fact>
     Public Sub Rows_pasted_into_a_code_list_change_its_codes_and_add_new_ones()
         WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "opis"}, {"A1", "Alfa"})
         Using frm = Prikazi(New sifrazredi)
