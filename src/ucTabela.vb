@@ -166,12 +166,12 @@ Public Class ucTabela
         If dodajanje Then Return True
         dodajanje = True
         Try
-            If IsCurrentCellInEditMode AndAlso Not (CommitEdit(DataGridViewDataErrorContexts.Commit) AndAlso EndEdit()) Then Return False
+            If IsCurrentCellInEditMode AndAlso Not (CommitEdit(DataGridViewDataErrorContexts.Commit) AndAlso EndEdit()) Then EditingControl.Focus() : Return False ' the value refused is corrected there
             Dim y As Integer = CurrentCellAddress.Y
             Dim drv = If(vir Is Nothing, Nothing, TryCast(vir.Current, DataRowView))
             ' A row deleted or loaded anew, or a move made through the binding source, leaves no row here.
             If Not Vrstica OrElse y < 0 OrElse y >= Rows.Count OrElse drv Is Nothing OrElse drv.Row IsNot vstopna Then Return True
-            If drv.IsNew AndAlso Prazna(drv) Then KoncajNovo() : Return True
+            If drv.IsNew AndAlso Prazna(drv, False) Then KoncajNovo() : Return True ' a row typed in without its key gets the form's check
             Dim e As New DataGridViewCellCancelEventArgs(CurrentCellAddress.X, y)
             OnRowValidating(e)
             If e.Cancel Then Return False
@@ -181,6 +181,35 @@ Public Class ucTabela
         Finally
             dodajanje = False
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Mono's grid ends the cell's edit on a click before it moves, and when the form refuses the
+    ''' value it ends the row's edit too (a new row went in unchecked, or ended the program): the cell
+    ''' is ended here first, and a value refused keeps the click from the grid.
+    ''' </summary>
+    Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+        If JeMono AndAlso Not Zapusti(False) Then Return
+        MyBase.OnMouseDown(e)
+    End Sub
+
+    ''' <summary>The grid left with a value the form refuses: the value is dropped (Mono's grid would end the row with it).</summary>
+    Protected Overrides Sub OnLeave(ByVal e As EventArgs)
+        If JeMono AndAlso IsCurrentCellInEditMode AndAlso Not CommitEdit(DataGridViewDataErrorContexts.LeaveControl) Then CancelEdit()
+        MyBase.OnLeave(e)
+        zapuscena = True
+    End Sub
+
+    ''' <summary>
+    ''' Esc on a new row ends the cell's edit, and a second Esc drops the row, as .NET's grid does
+    ''' (Mono's grid leaves the row, and the focus on the editor it hid).
+    ''' </summary>
+    Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
+        Dim drv = If(vir Is Nothing, Nothing, TryCast(vir.Current, DataRowView))
+        If Not (JeMono AndAlso keyData = Keys.Escape AndAlso drv IsNot Nothing AndAlso drv.IsNew) Then Return MyBase.ProcessDialogKey(keyData)
+        If IsCurrentCellInEditMode Then CancelEdit() Else drv.CancelEdit()
+        Focus()
+        Return True
     End Function
 
     Protected Overrides Sub OnRowEnter(ByVal e As DataGridViewCellEventArgs)
@@ -195,11 +224,18 @@ Public Class ucTabela
         If JeMono AndAlso okno IsNot Nothing Then
             RemoveHandler okno.Deactivate, AddressOf Okno_Deactivate
             AddHandler okno.Deactivate, AddressOf Okno_Deactivate
+            RemoveHandler okno.FormClosing, AddressOf Okno_FormClosing
+            AddHandler okno.FormClosing, AddressOf Okno_FormClosing
         End If
     End Sub
 
     Private Sub Okno_Deactivate(ByVal sender As Object, ByVal e As EventArgs)
         If Not IsDisposed AndAlso Zapusti(True) AndAlso (spremembe OrElse Spremenjena()) Then sqlupdate()
+    End Sub
+
+    ''' <summary>The window closed and not kept by the form: the row is checked and saved after the form's own closing checks.</summary>
+    Private Sub Okno_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+        If Not e.Cancel Then Okno_Deactivate(sender, e)
     End Sub
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -235,6 +271,7 @@ Public Class ucTabela
 
     Private Shared ReadOnly JeMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
     Private dodajanje As Boolean
+    Private zapuscena As Boolean ' the focus left the grid (OnLeave) and OnValidated follows
     Private vir As BindingSource
     Private vstopna As DataRow ' the row of the binding source the grid entered last
     Private zacetna As Object()
@@ -259,9 +296,9 @@ Public Class ucTabela
         zacetna = drv.Row.ItemArray
     End Sub
 
-    ''' <summary>True when a new row still lacks its key or holds only the values it was given when added.</summary>
-    Private Function Prazna(ByVal drv As DataRowView) As Boolean
-        Return drv.Row.Table.PrimaryKey.Any(Function(c) IsDBNull(drv(c.ColumnName))) OrElse (zacetna IsNot Nothing AndAlso drv.Row.ItemArray.SequenceEqual(zacetna))
+    ''' <summary>True when a new row still lacks its key (Kljuc) or holds only the values it was given when added.</summary>
+    Private Function Prazna(ByVal drv As DataRowView, Optional ByVal Kljuc As Boolean = True) As Boolean
+        Return (Kljuc AndAlso drv.Row.Table.PrimaryKey.Any(Function(c) IsDBNull(drv(c.ColumnName)))) OrElse (zacetna IsNot Nothing AndAlso drv.Row.ItemArray.SequenceEqual(zacetna))
     End Function
 
     Protected Overrides Sub OnDataSourceChanged(ByVal e As EventArgs)
@@ -284,7 +321,13 @@ Public Class ucTabela
     End Sub
 
     Protected Overrides Sub OnValidated(ByVal e As EventArgs)
-        ' The form saves when the grid is left: the value being chosen and its new row are ended first.
+        ' The form saves when the grid is left: the row is checked as when it is left (a row refused
+        ' stays unsaved), the value being chosen and its new row are ended first. Mono validates the
+        ' grid of a window closing without its being left: its row waits for Okno_FormClosing.
+        Dim levo As Boolean = zapuscena
+        zapuscena = False
+        If JeMono AndAlso Not levo Then MyBase.OnValidated(e) : Return
+        If JeMono AndAlso Not Zapusti(True) Then Return
         If IsCurrentCellInEditMode Then EndEdit()
         KoncajNovo()
         MyBase.OnValidated(e)

@@ -172,6 +172,44 @@ Public Class CodeListsTests
         frm.Close()
     End Sub
 
+    <Fact>
+    Public Sub A_duplicate_key_in_a_new_row_is_refused_on_a_click_and_can_be_corrected()
+        WNDATA.INSERTDR(WNDATA.ocnod, "dodatki", {"sifra", "naziv"}, {"D1", "Prvi"})
+        Dim frm = Prikazi(New sifdodatki)
+        Dim grid = frm.DGtabela
+        grid.Focus()
+        frm.AddNewItem.PerformClick()
+        Vpisi(grid, "sifra", "D1")
+        ' A mouse click on the first row: the window hands it to the grid's OnMouseDown.
+        Dim celica = grid.GetCellDisplayRectangle(1, 0, False)
+        Dim klik = Sub() grid.GetType.GetMethod("OnMouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New MouseEventArgs(MouseButtons.Left, 1, celica.X + 5, celica.Y + 5, 0)})
+        Dim sporocila As New List(Of String)
+        Using ura = Odgovarjaj(sporocila)
+            klik()
+            grid.EditingControl.Text = "D2"
+            klik()
+            frm.Close()
+        End Using
+        Assert.Equal({"Takšna šifra že obstaja!"}, sporocila)
+        Assert.Equal(2, Stevilo("select count(*) from dodatki where sifra in ('D1','D2')"))
+    End Sub
+
+    <Fact>
+    Public Sub A_new_row_with_a_name_and_no_key_gets_the_forms_message()
+        WNDATA.INSERTDR(WNDATA.ocnod, "dodatki", {"sifra"}, {"D1"})
+        Dim frm = Prikazi(New sifdodatki)
+        frm.DGtabela.Focus()
+        frm.AddNewItem.PerformClick()
+        Vpisi(frm.DGtabela, "naziv", "Brez")
+        Dim sporocila As New List(Of String)
+        Using ura = Odgovarjaj(sporocila)
+            frm.DGtabela.CurrentCell = frm.DGtabela(1, 0)
+            Assert.Equal({"Šifra ne sme biti prazna!"}, sporocila)
+            Assert.Equal(2, frm.TABELABindingSource.Count)
+            frm.Dispose()
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("sifdodatki", "dodatki", "sifra")>
     <InlineData("sifdohodnine", "doh", "sifra")>
@@ -426,6 +464,23 @@ Public Class CodeListsTests
         frm.Close()
         Assert.True(frm.IsDisposed)
         Assert.Equal(1, Stevilo("select count(*) from prijave where prijava=#04/01/2026# and odjava is null"))
+    End Sub
+
+    <Fact>
+    Public Sub A_refused_overlapping_period_is_not_saved_when_the_window_is_closed()
+        Zaposleni("001")
+        WNDATA.INSERTDR(WNDATA.ocnod, "prijave", {"delavec", "prijava", "odjava"}, {"001", New Date(2026, 1, 1), New Date(2026, 3, 31)})
+        WNDATA.INSERTDR(WNDATA.ocnod, "prijave", {"delavec", "prijava", "odjava"}, {"001", New Date(2026, 4, 1), New Date(2026, 5, 31)})
+        Dim frm = Prikazi(New sifprijave("001"))
+        frm.AddNewItem.PerformClick()
+        Vpisi(frm.DGtabela, "prijava", "2026-04-15")
+        Vpisi(frm.DGtabela, "odjava", "2026-04-30")
+        Using ura = Odgovarjaj(New List(Of String))
+            frm.DGtabela.CurrentCell = frm.DGtabela(frm.DGtabela.Columns("dgcolprijava").Index, 0)
+            frm.Close()
+            Assert.Equal(0, Stevilo("select count(*) from prijave where prijava=#04/15/2026#"))
+            frm.Dispose()
+        End Using
     End Sub
 
     <Fact>
