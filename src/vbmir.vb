@@ -239,9 +239,35 @@ Module vbmir
 
     ''' <summary>Adds a row and makes it the current one (Mono's AddNew leaves the position on the row it was on).</summary>
     Public Sub DodajVrstico(ByVal bs As BindingSource)
+        RemoveHandler bs.ListChanged, AddressOf KoncanaVrstica
+        AddHandler bs.ListChanged, AddressOf KoncanaVrstica
         bs.AddNew()
         bs.Position = bs.Count - 1
     End Sub
+
+    ''' <summary>
+    ''' A new row that is ended is announced once more (Mono's DataView), and Mono's grid adds a row for
+    ''' it again after the list's rows: a blank row with no record behind it. The grids that show the
+    ''' list drop that row (their rows are not made again: the row may be ended while the grid moves).
+    ''' </summary>
+    Private Sub KoncanaVrstica(ByVal sender As Object, ByVal e As ComponentModel.ListChangedEventArgs)
+        If e.ListChangedType <> ComponentModel.ListChangedType.ItemAdded OrElse sender(e.NewIndex).IsNew Then Return
+        For Each okno As Form In Application.OpenForms
+            For Each m In Mreze(okno, sender)
+                If m.Rows.Count - If(m.NewRowIndex < 0, 0, 1) > sender.Count Then m.Rows.RemoveAt(sender.Count)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>The grids among the control's own that show the list.</summary>
+    Private Iterator Function Mreze(ByVal parent As Control, ByVal bs As Object) As IEnumerable(Of DataGridView)
+        For Each c As Control In parent.Controls
+            If TypeOf c Is DataGridView AndAlso CType(c, DataGridView).DataSource Is bs Then Yield c
+            For Each m In Mreze(c, bs)
+                Yield m
+            Next
+        Next
+    End Function
 
     ''' <summary>
     ''' Cancels the edit of the current row and gives a changed row its saved values back: Mono

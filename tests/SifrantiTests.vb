@@ -81,6 +81,21 @@ Public Class SifrantiTests
     End Sub
 
     <Fact>
+    Public Sub Rows_added_with_Dodaj_show_one_grid_row_each_after_a_click()
+        Using f As New sifdrzave
+            f.Show()
+            f.DGtabela.Focus()
+            For Each s In {"705", "191"}
+                f.AddNewItem.PerformClick()
+                CodeListsTests.Vpisi(f.DGtabela, "sifra", s)
+                CodeListsTests.Vpisi(f.DGtabela, "ime_drzave", s)
+            Next
+            f.DGtabela.CurrentCell = f.DGtabela(0, 0)
+            Assert.Equal(2, f.DGtabela.Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub sifskupineprisp_opens_the_contributions_of_the_chosen_group()
         Dim f As New sifskupineprisp
         f.Show()

@@ -180,6 +180,30 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub After_a_new_card_and_an_empty_one_Vnos_opens_the_employee_chosen()
+        Zaposleni("001")
+        Using frm = Seznam()
+            frm.ToolNovvnos.PerformClick()
+            Dim k = Odprt(Of Vkadri)()
+            Vpisi(k.oznaka, "010")
+            Vpisi(k.priimek, "Kos")
+            Vpisi(k.ime, "Janez")
+            Vpisi(k.razmerje, "D")
+            Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
+            Vpisi(k.prihod, New Date(2020, 1, 1))
+            k.Gumb_posodobi.Enabled = True
+            k.Gumb_posodobi.PerformClick()
+            k.Close()
+            frm.ToolNovvnos.PerformClick()
+            ' The list is left on the employee just entered: Vnos opens its card.
+            Odprt(Of Vkadri)().Close()
+            frm.ToolStripVnos.PerformClick()
+            Assert.Equal("010", Odprt(Of Vkadri)().oznaka.Text)
+            Assert.Equal(2, frm.DGtabela.Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub The_card_refuses_a_bad_EMSO()
         Zaposleni("001")
         Using k As New Vkadri("001")
