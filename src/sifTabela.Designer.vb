@@ -25,7 +25,7 @@ Partial Class sifTabela
         Me.ToolStripButtonExcel = New System.Windows.Forms.ToolStripButton
         Me.ToolStripButtonWord = New System.Windows.Forms.ToolStripButton
         Me.ToolStripButtonZgodovina = New System.Windows.Forms.ToolStripButton
-        Me.DGtabela = New System.Windows.Forms.DataGridView
+        Me.DGtabela = New CYTELIO.ucTabela
         CType(Me.TABELABindingSource, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.TabelabindingNavigator, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.DGtabela, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -79,5 +79,5 @@ Partial Class sifTabela
     Friend WithEvents ToolStripButtonExcel As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButtonWord As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripButtonZgodovina As System.Windows.Forms.ToolStripButton
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
 End Class

@@ -131,12 +131,27 @@ Public Class sifTabela
         If TabelaUpdate Then sqlupdate()
     End Sub
 
+    ''' <summary>
+    ''' A key that another row has is refused as it is typed, with the message given on closing (the
+    ''' table's key refuses it only as the row is ended, which Mono's grid does outside any check).
+    ''' </summary>
+    Private Sub DGtabela_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DGtabela.CellValidating
+        Dim kljuc() As DataColumn = dsTABELA.Tables(0).PrimaryKey
+        If kljuc.Length <> 1 OrElse DGtabela.Columns(e.ColumnIndex).DataPropertyName <> kljuc(0).ColumnName OrElse IsnullE(e.FormattedValue) Then Exit Sub
+        Dim trenutna As DataRowView = TryCast(TABELABindingSource.Current, DataRowView)
+        If dsTABELA.Tables(0).Rows.Cast(Of DataRow).Any(Function(r) r.RowState <> DataRowState.Deleted AndAlso (trenutna Is Nothing OrElse r IsNot trenutna.Row) AndAlso String.Equals(Fnc(r(kljuc(0))), Trim(e.FormattedValue), StringComparison.CurrentCultureIgnoreCase)) Then
+            MsgBox("Takšna šifra že obstaja!", MsgBoxStyle.Exclamation, "Opozorilo")
+            e.Cancel = True
+        End If
+    End Sub
+
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
         DodajVrstico(TABELABindingSource)
         DGtabela.Focus()
         If DGtabela.Rows.Count > TABELABindingSource.Position Then DGtabela.CurrentCell = DGtabela(0, TABELABindingSource.Position)
     End Sub
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
+        If Not DGtabela.EndEdit() Then Exit Sub ' Mono's grid keeps the editor of a row deleted from its list: the window then takes no click and does not close
         If TABELABindingSource.Current Is Nothing Then Exit Sub
         If MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo") = MsgBoxResult.Yes Then
             TABELABindingSource.Current.row.delete()

@@ -135,6 +135,7 @@ Public Class siflestvica
     ''' not on row leave.
     ''' </summary>
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
+        If Not DGtabela.EndEdit() Then Exit Sub ' Mono's grid keeps the editor of a row deleted from its list: the window then takes no click and does not close
         Dim answer As Integer
         answer = MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo")
         If answer = MsgBoxResult.Yes Then

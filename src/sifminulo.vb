@@ -124,6 +124,7 @@ Public Class sifminulo
 
 
     Private Sub DeleteItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
+        If Not DGtabela.EndEdit() Then Exit Sub ' Mono's grid keeps the editor of a row deleted from its list: the window then takes no click and does not close
         If MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo") = MsgBoxResult.Yes Then
             Try
                 ' The row is deleted and saved at once, so the delete does not wait for row

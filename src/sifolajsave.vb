@@ -158,6 +158,7 @@ Partial Public Class sifolajsave
     End Sub
 
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
+        If Not DGtabela.EndEdit() Then Exit Sub ' Mono's grid keeps the editor of a row deleted from its list: the window then takes no click and does not close
 
         ' Position is -1 on an empty list; only Yes deletes, while No and Cancel keep the row.
         If TABELABindingSource.Position >= 0 AndAlso MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo") = MsgBoxResult.Yes Then

@@ -110,6 +110,7 @@ Public Class sifrelacije
         DGtabela.NoviZapis(True)
     End Sub
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
+        If Not DGtabela.EndEdit() Then Exit Sub ' Mono's grid keeps the editor of a row deleted from its list: the window then takes no click and does not close
         ' Only Yes deletes; No and Cancel both leave the row.
         Dim answer As MsgBoxResult = MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo")
         If answer = MsgBoxResult.Yes Then

@@ -107,7 +107,7 @@ Public Class ucTabela
     End Sub
 
     Private Sub Brisi()
-        If Trenutna() Is Nothing OrElse Me.ReadOnly Then Return
+        If Trenutna() Is Nothing OrElse Me.ReadOnly OrElse Not EndEdit() Then Return ' Mono's grid keeps the editor of a row deleted from its list
         If MsgBox("Ste prepričani, da želite izbrisati zapis?", vbYesNoCancel, "Opozorilo") = vbYes Then
             m_bs.RemoveCurrent()
             spremembe = True

@@ -211,6 +211,27 @@ Public Class CodeListsTests
     End Sub
 
     <Theory>
+    <InlineData("sifdrzave", "drzave")>
+    <InlineData("sifdodatki", "dodatki")>
+    Public Sub A_row_deleted_while_its_cell_is_edited_leaves_no_editor_and_the_window_closes(forma As String, tabela As String)
+        For Each v In {"11", "22"}
+            WNDATA.INSERTDR(WNDATA.ocnod, tabela, {"sifra"}, {v})
+        Next
+        Dim frm = Pokazi(forma)
+        Dim grid As DataGridView = Clan(frm, "DGtabela")
+        grid.Focus()
+        grid.CurrentCell = grid(1, 1)
+        grid.BeginEdit(True)
+        Odgovori("Yes")
+        CType(Clan(frm, "DeleteItem"), ToolStripButton).PerformClick()
+        Assert.Null(grid.EditingControl)
+        grid.CurrentCell = grid(1, 0)
+        frm.Close()
+        Assert.True(frm.IsDisposed)
+        Assert.Equal(1, Stevilo("select count(*) from " & tabela))
+    End Sub
+
+    <Theory>
     <InlineData("sifdodatki", "dodatki", "sifra")>
     <InlineData("sifdohodnine", "doh", "sifra")>
     <InlineData("sifprispevki", "prisp", "sifra")>

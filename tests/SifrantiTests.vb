@@ -81,6 +81,24 @@ Public Class SifrantiTests
     End Sub
 
     <Fact>
+    Public Sub A_key_another_row_has_gets_the_message_and_the_row_is_corrected()
+        WNDATA.INSERTDR(WNDATA.ocnod, "drzave", {"sifra"}, {"705"})
+        Dim sporocila As New List(Of String)
+        Using f As New sifdrzave, ura = Odgovarjaj(sporocila)
+            f.Show()
+            f.DGtabela.Focus()
+            f.AddNewItem.PerformClick()
+            CodeListsTests.Vpisi(f.DGtabela, "sifra", "705")
+            f.DGtabela.CurrentCell = f.DGtabela(0, 0)
+            Assert.Equal({"Takšna šifra že obstaja!"}, sporocila)
+            f.DGtabela.EditingControl.Text = "191"
+            f.DGtabela.CurrentCell = f.DGtabela(0, 0)
+            f.Close()
+        End Using
+        Assert.Equal(2, Stevilo("select count(*) from drzave"))
+    End Sub
+
+    <Fact>
     Public Sub Rows_added_with_Dodaj_show_one_grid_row_each_after_a_click()
         Using f As New sifdrzave
             f.Show()
