@@ -176,14 +176,7 @@ Partial Public Class sifdelstrm
     End Sub
 
     Private Sub DGTabelaValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGtabela.Validated
-        DGtabela.EndEdit() ' a value being typed and a new row typed in stay pending (no changes to save) until ended
-        If sender Is DGtabela AndAlso TypeOf TABELABindingSource.Current Is DataRowView AndAlso TABELABindingSource.Current.IsNew Then
-            ' Mono's grid raises no RowValidating: the new row is checked here when the grid is left.
-            Dim preveri As New DataGridViewCellCancelEventArgs(0, TABELABindingSource.Position)
-            DGtabela_RowValidating(DGtabela, preveri)
-            If preveri.Cancel Then Exit Sub
-        End If
-        TABELABindingSource.EndEdit()
+        If Not KoncajVrstico(DGtabela, TABELABindingSource, AddressOf DGtabela_RowValidating, sender Is DGtabela) Then Exit Sub
         If tabelaupdate Then sqlupdate()
     End Sub
 

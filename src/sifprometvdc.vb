@@ -322,14 +322,7 @@ Public Class sifprometvdc
         End If
     End Sub
     Private Sub DGTabelaValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGtabela.Validated
-        DGtabela.EndEdit() ' a value being typed and a new row typed in stay pending (no changes to save) until ended
-        If TypeOf TABELABindingSource.Current Is DataRowView AndAlso TABELABindingSource.Current.IsNew Then
-            ' Mono's grid raises no RowValidating: the new row is checked here when the grid is left.
-            Dim preveri As New DataGridViewCellCancelEventArgs(0, TABELABindingSource.Position)
-            DGtabela_RowValidating(DGtabela, preveri)
-            If preveri.Cancel Then Exit Sub
-        End If
-        TABELABindingSource.EndEdit()
+        If Not KoncajVrstico(DGtabela, TABELABindingSource, AddressOf DGtabela_RowValidating, True) Then Exit Sub
         If TabelaUpdate Then
             sqlupdate()
         End If

@@ -270,6 +270,22 @@ Module vbmir
     End Function
 
     ''' <summary>
+    ''' The grid left (its Validated): the value being typed is ended, and a new row, checked first with
+    ''' the form's RowValidating when preveri (Mono's grid raises none when the row is left), is ended
+    ''' (a typed row stays pending, with no changes to save, until ended). False when the check keeps the row.
+    ''' </summary>
+    Public Function KoncajVrstico(ByVal grid As DataGridView, ByVal bs As BindingSource, ByVal RowValidating As DataGridViewCellCancelEventHandler, ByVal preveri As Boolean) As Boolean
+        grid.EndEdit()
+        If preveri AndAlso TypeOf bs.Current Is DataRowView AndAlso bs.Current.IsNew Then
+            Dim e As New DataGridViewCellCancelEventArgs(0, bs.Position)
+            RowValidating(grid, e)
+            If e.Cancel Then Return False
+        End If
+        bs.EndEdit()
+        Return True
+    End Function
+
+    ''' <summary>
     ''' Cancels the edit of the current row and gives a changed row its saved values back: Mono
     ''' writes a typed value into the row with no edit begun, so CancelEdit alone restores nothing.
     ''' </summary>
