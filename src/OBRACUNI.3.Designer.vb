@@ -50,7 +50,7 @@ Partial Class OBRACUNI
     Friend WithEvents dgcolopis As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents dgcolnacindoh As System.Windows.Forms.DataGridViewComboBoxColumn
     Friend WithEvents dgcolodtegljaji As System.Windows.Forms.DataGridViewComboBoxColumn
-    Friend WithEvents dgcolpredobracun As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcolpredobracun As CYTELIO.DGDateColumn
     Friend WithEvents dgcolpppm As CYTELIO.DGNumericColumn
     Friend WithEvents dgcolmp As CYTELIO.DGNumericColumn
     Friend WithEvents dgcolminpokosn As CYTELIO.DGNumericColumn

@@ -51,7 +51,7 @@ Partial Class OBRACUNI
         Me.dgcolopis = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.dgcolnacindoh = New System.Windows.Forms.DataGridViewComboBoxColumn()
         Me.dgcolodtegljaji = New System.Windows.Forms.DataGridViewComboBoxColumn()
-        Me.dgcolpredobracun = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.dgcolpredobracun = New CYTELIO.DGDateColumn()
         Me.dgcolpppm = New CYTELIO.DGNumericColumn()
         Me.dgcolmp = New CYTELIO.DGNumericColumn()
         Me.dgcolminpokosn = New CYTELIO.DGNumericColumn()

@@ -401,6 +401,28 @@ Public Class CodeListsTests
     End Sub
 
     <Fact>
+    Public Sub A_number_shown_with_thousands_grouped_is_read_back_when_its_cell_is_left()
+        WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "vrednost"}, {"11", 1000})
+        WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "vrednost"}, {"22", 5})
+        Dim sporocila As New List(Of String)
+        Using ura = Odgovarjaj(sporocila), frm = Prikazi(New sifrazredi)
+            Dim grid = frm.DGtabela, stolpec = frm.dgcolVrednost.Index
+            ' A click into the current cell (1.000,00) edits it under Mono; a click into the other row leaves it.
+            grid.CurrentCell = grid(stolpec, 0)
+            grid.BeginEdit(True)
+            grid.CurrentCell = grid(stolpec, 1)
+            Assert.Equal(1, grid.CurrentCellAddress.Y)
+            ' Back in the cell, the filter menu on it (a right click edits it too) finds its row.
+            grid.CurrentCell = grid(stolpec, 0)
+            DesniKlik(grid, stolpec, 0)
+            frm.FilterToolStripMenuItem.PerformClick()
+            frm.Filtermenu.Dispose()
+            Assert.Equal({"11"}, frm.TABELABindingSource.Cast(Of DataRowView).Select(Function(v) CStr(v("razred"))))
+        End Using
+        Assert.Empty(sporocila)
+    End Sub
+
+    <Fact>
     Public Sub A_right_click_opens_the_filter_menu_on_every_list()
         For Each l In {({"sifdodatki", "dodatki", "sifra"}), ({"sifdohodnine", "doh", "sifra"}), ({"sifminulo", "lestvica", "let"}), ({"siflestvica", "davek", "zg_meja"}), ({"sifrelacije", "relacije", "relacija"}), ({"sifrazredi", "razredi", "razred"})}
             WNDATA.INSERTDR(WNDATA.ocnod, l(1), {l(2)}, {"11"})

@@ -217,6 +217,22 @@ Public Class ObracuniTests
     End Sub
 
     <Fact>
+    Public Sub An_optional_date_emptied_is_saved_empty()
+        WNDATA.CNexecute(WNDATA.ocnod, WNDATA.Sqlpar("update datumobr set datumi=@d, datump=@d, predobracun=@d", Datumo))
+        Using frm As New OBRACUNI
+            frm.Show()
+            For Each stolpec In {"dgcoldatumi", "dgcoldatump", "dgcolpredobracun"}
+                frm.DGtabela.CurrentCell = frm.DGtabela.Rows(0).Cells(stolpec)
+                frm.DGtabela.BeginEdit(True)
+                frm.DGtabela.EditingControl.Text = ""
+                frm.DGtabela.CurrentCell = frm.DGtabela.Rows(0).Cells("dgcoltocka")
+            Next
+            frm.Close()
+        End Using
+        Assert.Equal(1D, Vrednost("select count(*) from datumobr where datumi is null and datump is null and predobracun is null"))
+    End Sub
+
+    <Fact>
     Public Sub Storno_leaves_the_period_as_it_was_before_the_calculation()
         Dim prej As String = Stanje()
         Using frm As New OBRACUNI
