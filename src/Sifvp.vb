@@ -249,7 +249,7 @@ Public Class Sifvp
 
                     DGtabela.CancelEdit()
                     If TABELABindingSource.Position = trenutna Then
-                        TABELABindingSource.Current.row.delete()
+                        TABELABindingSource.RemoveCurrent() ' a new row not yet in the table too (Row.Delete leaves it)
                         ' The deletion is saved at once rather than waiting for row validation.
                         sqlupdate()
                     End If

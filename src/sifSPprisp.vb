@@ -102,7 +102,7 @@ Public Class sifSPprisp
         DGtabela.CurrentCell = DGtabela.Item(0, DGtabela.NewRowIndex)
     End Sub
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
-        If Not DGtabela.EndEdit() Then Exit Sub ' Mono's grid keeps the editor of a row deleted from its list: the window then takes no click and does not close
+        If Not KoncajCelico(DGtabela) Then Exit Sub ' Mono's grid keeps the editor of a row deleted from its list: the window then takes no click and does not close
         ' Only Yes deletes, and the deletion is saved at once.
         If MsgBox("Ste prepričani, da želite izbrisati zapis?", vbYesNoCancel, "Opozorilo") = vbYes Then
             Try

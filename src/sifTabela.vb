@@ -132,10 +132,17 @@ Public Class sifTabela
     End Sub
 
     ''' <summary>
-    ''' A key that another row has is refused as it is typed, with the message given on closing (the
-    ''' table's key refuses it only as the row is ended, which Mono's grid does outside any check).
+    ''' A value longer than its column, and a key that another row has (with the message given on
+    ''' closing), are refused as they are typed: the table refuses them only as the row is ended, which
+    ''' Mono's grid does outside any check (a key too long ended the program).
     ''' </summary>
     Private Sub DGtabela_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DGtabela.CellValidating
+        Dim dolzina As Integer = WNDATA.DTFieldssize(dsTABELA.Tables(0), DGtabela.Columns(e.ColumnIndex).DataPropertyName)
+        If Fnc(e.FormattedValue).Length > dolzina Then
+            MsgBox("Vnos je predolg (največja dolžina je " & dolzina & ")!", MsgBoxStyle.Exclamation, "Opozorilo")
+            e.Cancel = True
+            Exit Sub
+        End If
         Dim kljuc() As DataColumn = dsTABELA.Tables(0).PrimaryKey
         If kljuc.Length <> 1 OrElse DGtabela.Columns(e.ColumnIndex).DataPropertyName <> kljuc(0).ColumnName OrElse IsnullE(e.FormattedValue) Then Exit Sub
         Dim trenutna As DataRowView = TryCast(TABELABindingSource.Current, DataRowView)
@@ -154,7 +161,7 @@ Public Class sifTabela
         If Not DGtabela.EndEdit() Then Exit Sub ' Mono's grid keeps the editor of a row deleted from its list: the window then takes no click and does not close
         If TABELABindingSource.Current Is Nothing Then Exit Sub
         If MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo") = MsgBoxResult.Yes Then
-            TABELABindingSource.Current.row.delete()
+            TABELABindingSource.RemoveCurrent() ' a new row not yet in the table too (Row.Delete leaves it)
             sqlupdate()
         End If
     End Sub

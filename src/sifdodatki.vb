@@ -183,7 +183,7 @@ Public Class sifdodatki
             Try
                 ' The delete is saved straight away instead of waiting for row validation. With no
                 ' current row, the resulting error is shown by the catch below.
-                TABELABindingSource.Current.row.delete()
+                TABELABindingSource.RemoveCurrent() ' a new row not yet in the table too (Row.Delete leaves it)
                 sqlupdate()
 
             Catch ex As Exception

@@ -129,7 +129,7 @@ Public Class sifminulo
             Try
                 ' The row is deleted and saved at once, so the delete does not wait for row
                 ' validation.
-                TABELABindingSource.Current.row.delete()
+                TABELABindingSource.RemoveCurrent() ' a new row not yet in the table too (Row.Delete leaves it)
                 sqlupdate()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)

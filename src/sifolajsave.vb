@@ -164,7 +164,7 @@ Partial Public Class sifolajsave
         If TABELABindingSource.Position >= 0 AndAlso MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo") = MsgBoxResult.Yes Then
             Try
                 ' Deleting saves at once rather than waiting for row validation.
-                TABELABindingSource.Current.row.delete()
+                TABELABindingSource.RemoveCurrent() ' a new row not yet in the table too (Row.Delete leaves it)
                 sqlupdate()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)

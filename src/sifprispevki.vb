@@ -165,7 +165,7 @@ Public Class sifprispevki
         ' validation.
         If MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo") = MsgBoxResult.Yes Then
             Try
-                TABELABindingSource.Current.row.delete()
+                TABELABindingSource.RemoveCurrent() ' a new row not yet in the table too (Row.Delete leaves it)
                 sqlupdate()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)

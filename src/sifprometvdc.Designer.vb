@@ -27,7 +27,7 @@ Partial Class sifprometvdc
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(sifprometvdc))
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.DGtabela = New System.Windows.Forms.DataGridView()
+        Me.DGtabela = New CYTELIO.ucTabela()
         Me.dgcoldelavec = New CYTELIO.DGcomboColumn()
         Me.dgcolnazivdelavca = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.dgcoldavcna = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -614,7 +614,7 @@ Partial Class sifprometvdc
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
     Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn

@@ -130,7 +130,7 @@ Public Class sifrazredi
             Try
                 ' Deleting marks the row, and sqlupdate sends the delete to the database. Any
                 ' answer other than Yes leaves the row untouched.
-                TABELABindingSource.Current.row.delete()
+                TABELABindingSource.RemoveCurrent() ' a new row not yet in the table too (Row.Delete leaves it)
                 sqlupdate()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation)

@@ -115,7 +115,7 @@ Public Class sifrelacije
         Dim answer As MsgBoxResult = MsgBox("Ste prepričani, da želite izbrisati zapis?", MsgBoxStyle.YesNoCancel, "Opozorilo")
         If answer = MsgBoxResult.Yes Then
             Try
-                TABELABindingSource.Current.row.delete()
+                TABELABindingSource.RemoveCurrent() ' a new row not yet in the table too (Row.Delete leaves it)
                 ' The delete is written to the database at once, so it cannot be undone with a
                 ' cancelled edit.
                 sqlupdate()

@@ -106,6 +106,11 @@ Public Class ucTabela
         CurrentCell = Rows(vir.Count - 1).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible) ' Mono's grid stays on the row it was on
     End Sub
 
+    ''' <summary>Ends the cell's edit; a value the form refuses stays in the cell and the row is not ended (vbmir.KoncajCelico).</summary>
+    Public Overloads Function EndEdit() As Boolean
+        Return KoncajCelico(Me)
+    End Function
+
     Private Sub Brisi()
         If Trenutna() Is Nothing OrElse Me.ReadOnly OrElse Not EndEdit() Then Return ' Mono's grid keeps the editor of a row deleted from its list
         If MsgBox("Ste prepričani, da želite izbrisati zapis?", vbYesNoCancel, "Opozorilo") = vbYes Then
@@ -166,7 +171,7 @@ Public Class ucTabela
         If dodajanje Then Return True
         dodajanje = True
         Try
-            If IsCurrentCellInEditMode AndAlso Not (CommitEdit(DataGridViewDataErrorContexts.Commit) AndAlso EndEdit()) Then EditingControl.Focus() : Return False ' the value refused is corrected there
+            If Not EndEdit() Then Return False ' the value refused is corrected there
             Dim y As Integer = CurrentCellAddress.Y
             Dim drv = If(vir Is Nothing, Nothing, TryCast(vir.Current, DataRowView))
             ' A row deleted or loaded anew, or a move made through the binding source, leaves no row here.

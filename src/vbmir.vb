@@ -272,10 +272,10 @@ Module vbmir
     ''' <summary>
     ''' The grid left (its Validated): the value being typed is ended, and a new row, checked first with
     ''' the form's RowValidating when preveri (Mono's grid raises none when the row is left), is ended
-    ''' (a typed row stays pending, with no changes to save, until ended). False when the check keeps the row.
+    ''' (a typed row stays pending, with no changes to save, until ended). False when a value refused or the check keeps the row.
     ''' </summary>
     Public Function KoncajVrstico(ByVal grid As DataGridView, ByVal bs As BindingSource, ByVal RowValidating As DataGridViewCellCancelEventHandler, ByVal preveri As Boolean) As Boolean
-        grid.EndEdit()
+        If Not KoncajCelico(grid) Then Return False
         If preveri AndAlso TypeOf bs.Current Is DataRowView AndAlso bs.Current.IsNew Then
             Dim e As New DataGridViewCellCancelEventArgs(0, bs.Position)
             RowValidating(grid, e)
@@ -283,6 +283,17 @@ Module vbmir
         End If
         bs.EndEdit()
         Return True
+    End Function
+
+    ''' <summary>
+    ''' Ends the cell's edit; False when the form refuses the value, which stays in the cell to be
+    ''' corrected. Mono's EndEdit shows the refusal and then ends the row anyway (a new row without its
+    ''' key ended the program, one without its employee was saved): the value is committed first.
+    ''' </summary>
+    Public Function KoncajCelico(ByVal grid As DataGridView) As Boolean
+        If Not grid.IsCurrentCellInEditMode OrElse grid.CommitEdit(DataGridViewDataErrorContexts.Commit) Then Return grid.EndEdit()
+        grid.EditingControl.Focus()
+        Return False
     End Function
 
     ''' <summary>

@@ -231,6 +231,49 @@ Public Class CodeListsTests
         Assert.Equal(1, Stevilo("select count(*) from " & tabela))
     End Sub
 
+    <Fact>
+    Public Sub Brisi_after_a_refused_key_gives_the_message_and_the_key_can_be_corrected()
+        WNDATA.INSERTDR(WNDATA.ocnod, "dodatki", {"sifra"}, {"D1"})
+        Dim frm = Prikazi(New sifdodatki)
+        frm.DGtabela.Focus()
+        frm.AddNewItem.PerformClick()
+        Vpisi(frm.DGtabela, "sifra", "D1")
+        Dim sporocila As New List(Of String)
+        Using ura = Odgovarjaj(sporocila)
+            frm.DeleteItem.PerformClick()
+            Assert.Equal({"Takšna šifra že obstaja!"}, sporocila)
+            frm.DGtabela.EditingControl.Text = "D2"
+            frm.Close()
+        End Using
+        Assert.Equal(2, Stevilo("select count(*) from dodatki where sifra in ('D1','D2')"))
+    End Sub
+
+    <Theory>
+    <InlineData("sifdodatki", "dodatki", "sifra", "naziv")>
+    <InlineData("sifdohodnine", "doh", "sifra", "naziv")>
+    <InlineData("sifprispevki", "prisp", "sifra", "naziv")>
+    <InlineData("sifolajsave", "olajsave", "sifra", "opis")>
+    <InlineData("siflestvica", "davek", "zg_meja", "procent")>
+    <InlineData("sifminulo", "lestvica", "let", "min_delo")>
+    <InlineData("sifrelacije", "relacije", "relacija", "opis")>
+    <InlineData("sifrazredi", "razredi", "razred", "opis")>
+    <InlineData("Sifvp", "vp", "sifra", "naziv")>
+    <InlineData("sifdrzave", "drzave", "sifra", "ime_drzave")>
+    Public Sub A_new_row_deleted_with_Brisi_is_not_saved(forma As String, tabela As String, kljuc As String, polje As String)
+        WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {"11"})
+        Dim frm = Pokazi(forma)
+        Dim grid As DataGridView = Clan(frm, "DGtabela")
+        grid.Focus()
+        CType(Clan(frm, "AddNewItem"), ToolStripButton).PerformClick()
+        Vpisi(grid, kljuc, "22")
+        Vpisi(grid, polje, "22")
+        Odgovori("Yes")
+        CType(Clan(frm, "DeleteItem"), ToolStripButton).PerformClick()
+        grid.CurrentCell = grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)
+        frm.Close()
+        Assert.Equal(1, Stevilo("select count(*) from " & tabela))
+    End Sub
+
     <Theory>
     <InlineData("sifdodatki", "dodatki", "sifra")>
     <InlineData("sifdohodnine", "doh", "sifra")>
@@ -553,6 +596,25 @@ Public Class CodeListsTests
         ura.Dispose()
         Assert.Equal(Enumerable.Repeat("Zaposleni ne obstaja v šifrantu!", 2), sporocila)
         Assert.Equal(2, Stevilo("select count(*) from prometvdc where datumo=#03/31/2026# and ime='Jan' and letor=2015"))
+    End Sub
+
+    <Fact>
+    Public Sub Dependants_rows_without_an_employee_are_not_saved()
+        Zaposleni("001")
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvdc", {"datumo", "delavec", "ime"}, {New Date(2026, 3, 31), "001", "Ana"})
+        Dim sporocila As New List(Of String), ura = Odgovarjaj(sporocila)
+        Dim frm = Prikazi(New sifprometvdc(New Date(2026, 3, 31), "P"))
+        frm.DGtabela.Focus()
+        ' A new row left untouched for another row, then a new row with a code not in the list.
+        frm.AddNewItem.PerformClick()
+        frm.DGtabela.CurrentCell = frm.DGtabela(0, 0)
+        frm.AddNewItem.PerformClick()
+        Vpisi(frm.DGtabela, "delavec", "X9")
+        frm.DGtabela.CurrentCell = frm.DGtabela.CurrentRow.Cells("dgcolime")
+        frm.Close()
+        ura.Dispose()
+        Assert.Equal("Zaposleni ne obstaja v šifrantu!", sporocila.First)
+        Assert.Equal(1, Stevilo("select count(*) from prometvdc"))
     End Sub
 
     <Fact>

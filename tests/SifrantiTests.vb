@@ -99,6 +99,24 @@ Public Class SifrantiTests
     End Sub
 
     <Fact>
+    Public Sub A_key_longer_than_its_column_gets_a_message_and_is_corrected()
+        WNDATA.INSERTDR(WNDATA.ocnod, "deftem", {"sifra"}, {"T1"})
+        Dim sporocila As New List(Of String)
+        Using f As New sifdeftem, ura = Odgovarjaj(sporocila)
+            f.Show()
+            f.DGtabela.Focus()
+            f.AddNewItem.PerformClick()
+            CodeListsTests.Vpisi(f.DGtabela, "sifra", "999")
+            f.DGtabela.CurrentCell = f.DGtabela(0, 0)
+            Assert.Single(sporocila)
+            f.DGtabela.EditingControl.Text = "T2"
+            f.DGtabela.CurrentCell = f.DGtabela(0, 0)
+            f.Close()
+        End Using
+        Assert.Equal(2, Stevilo("select count(*) from deftem where sifra in ('T1','T2')"))
+    End Sub
+
+    <Fact>
     Public Sub Rows_added_with_Dodaj_show_one_grid_row_each_after_a_click()
         Using f As New sifdrzave
             f.Show()
