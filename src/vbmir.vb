@@ -400,7 +400,7 @@ Module vbmir
         Dim dv As DataView = TryCast(bs.List, DataView)
         ' The cell's edit is ended first: Mono's grid keeps a cell being edited as current when the
         ' filter hides its row, and the list shown again later stops on it (no rows, no current row).
-        If grid.CurrentCell Is Nothing OrElse dv Is Nothing OrElse Not grid.EndEdit() Then Exit Sub
+        If grid.CurrentCell Is Nothing OrElse dv Is Nothing OrElse Not KoncajCelico(grid) Then Exit Sub
         Dim ime As String = grid.Columns(grid.CurrentCell.ColumnIndex).DataPropertyName
         If Not dv.Table.Columns.Contains(ime) Then Exit Sub
         Dim tip As Type = dv.Table.Columns(ime).DataType
