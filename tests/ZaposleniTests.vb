@@ -180,6 +180,19 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub Nov_while_the_new_card_number_is_typed_keeps_that_card()
+        Using frm = Seznam()
+            frm.ToolNovvnos.PerformClick()
+            Dim k = Odprt(Of Vkadri)()
+            ' Typed, the box not left: the number is not in the row yet.
+            k.oznaka.Text = "4"
+            frm.ToolNovvnos.PerformClick()
+            Assert.Same(k, Application.OpenForms.OfType(Of Vkadri).Single)
+            Assert.Equal("4", k.oznaka.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub After_a_new_card_and_an_empty_one_Vnos_opens_the_employee_chosen()
         Zaposleni("001")
         Using frm = Seznam()
