@@ -89,6 +89,8 @@ Partial Public Class izpis_virmanov
     Private Sub TiskajSeznam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TiskajSeznam.Click
         Dim Fr As Frmotisk
         Dim banka As String
+        ' As Natisni naloge: with no rows there is no current order to read, and no list is printed.
+        If TABELABindingSource.Count = 0 Then Exit Sub
         Fr = New Frmotisk
         With Fr
             Fr.Imeizpisa = "POR_ZVIRMAN"

@@ -142,6 +142,14 @@ Public Class VirmaniTests
     End Sub
 
     <Fact>
+    Sub Seznam_na_praznem_seznamu_ne_odpre_izpisa()
+        WNDATA.CNexecute(WNDATA.ocngk, "delete from virmani")
+        Seznam("RBtkdis", "TKDIS.TXT")
+        CType(Clan(frm, "TiskajSeznam"), ToolStripButton).PerformClick()
+        Assert.Empty(Application.OpenForms.OfType(Of Frmotisk))
+    End Sub
+
+    <Fact>
     Sub Preklic_spremembe_naloga_ohrani_shranjene_podatke()
         Seznam("RBtkdis", "TKDIS.TXT")
         Dim bs As BindingSource = Clan(frm, "TABELABindingSource")
