@@ -245,6 +245,9 @@ Partial Public Class izpis_virmanov
 
             DGTabela.AutoGenerateColumns = False
 
+            ' A cell being edited is ended first: Mono's grid ends it only as the new list clears its rows,
+            ' at the old list's position, so an empty list threw "list position" then and at each later reload.
+            DGTabela.EndEdit()
             TABELABindingSource.Position = -1 ' Mono keeps the old position in a shorter new list
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
             DGTabela.DataSource = TABELABindingSource

@@ -150,6 +150,24 @@ Public Class VirmaniTests
     End Sub
 
     <Fact>
+    Sub Samo_izbrani_brez_izbranih_pokaze_prazen_seznam_brez_napake()
+        ura.Stop()
+        Dim sporocila As New List(Of String)
+        Using Odgovarjaj(sporocila)
+            Seznam("RBtkdis", "TKDIS.TXT")
+            ' The first order's cell is being edited (a click into the current cell begins its edit).
+            Dim dg As DataGridView = Clan(frm, "DGTabela")
+            dg.CurrentCell = dg.Rows(0).Cells(0)
+            dg.BeginEdit(False)
+            CType(Clan(frm, "Chkizbrani"), CheckBox).Checked = True
+            CType(Clan(frm, "Command3"), Button).PerformClick()
+            Assert.Equal(0, CType(Clan(frm, "TABELABindingSource"), BindingSource).Count)
+            frm.Close()
+        End Using
+        Assert.Empty(sporocila)
+    End Sub
+
+    <Fact>
     Sub Preklic_spremembe_naloga_ohrani_shranjene_podatke()
         Seznam("RBtkdis", "TKDIS.TXT")
         Dim bs As BindingSource = Clan(frm, "TABELABindingSource")
