@@ -158,7 +158,7 @@ Public Class Frmotisk
         For i As Integer = 0 To stolpci.Count - 1
             Dim w As Single = r.Width * CSng(Val(If(stolpci(i).@sirina, "10"))) / skupaj
             Dim v As Object = celice(i)
-            Dim fmt As New StringFormat With {.Trimming = StringTrimming.Character, .FormatFlags = StringFormatFlags.NoWrap}
+            Dim fmt As New StringFormat With {.Trimming = StringTrimming.Character, .FormatFlags = StringFormatFlags.NoWrap Or StringFormatFlags.NoClip}
             Dim s As String
             If IsNothing(v) OrElse IsDBNull(v) Then
                 s = ""
@@ -169,7 +169,12 @@ Public Class Frmotisk
             Else
                 s = v.ToString()
             End If
+            ' The cell is clipped with room above its line (libgdiplus clipping to the text's rectangle cut
+            ' off the caron of Č, Š, Ž, which rises above the line's top).
+            Dim stanje As Drawing2D.GraphicsState = g.Save()
+            g.IntersectClip(New RectangleF(x, y - f.GetHeight(g), w - 2, 2 * f.GetHeight(g)))
             g.DrawString(s, f, Brushes.Black, New RectangleF(x, y, w - 2, f.GetHeight(g)), fmt)
+            g.Restore(stanje)
             x += w
         Next
         y += f.GetHeight(g) + 1
@@ -192,11 +197,11 @@ Public Class Frmotisk
         Dim imaVsote As Boolean = stolpci.Any(Function(s) s.@vsota = "1")
         stran += 1
         Dim naslov As String = Vstavi(def.@naslov, Par, sqlpar)
-        g.DrawString(naslov, pisavaNaslov, Brushes.Black, New RectangleF(r.Left, y, r.Width, r.Height))
+        g.DrawString(naslov, pisavaNaslov, Brushes.Black, New RectangleF(r.Left, y, r.Width, r.Height), New StringFormat(StringFormatFlags.NoClip))
         y += g.MeasureString(naslov, pisavaNaslov, r.Width).Height + 4
         Dim pod As String = Vstavi(def.@podnaslov, Par, sqlpar)
         If pod.Trim > "" Then
-            g.DrawString(pod, pisava, Brushes.Black, New RectangleF(r.Left, y, r.Width, r.Height))
+            g.DrawString(pod, pisava, Brushes.Black, New RectangleF(r.Left, y, r.Width, r.Height), New StringFormat(StringFormatFlags.NoClip))
             y += g.MeasureString(pod, pisava, r.Width).Height + 4
         End If
         Vrstica(g, r, y, stolpci.Select(Function(s) CObj(If(s.@naslov, s.@polje))).ToArray(), pisavaKrepka)
