@@ -260,13 +260,8 @@ Public Class CodeListsTests
     <InlineData("Sifvp", "vp", "sifra", "naziv")>
     <InlineData("sifdrzave", "drzave", "sifra", "ime_drzave")>
     Public Sub A_new_row_deleted_with_Brisi_is_not_saved(forma As String, tabela As String, kljuc As String, polje As String)
-        WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {"11"})
-        Dim frm = Pokazi(forma)
+        Dim frm = DvaZapisa(forma, kljuc, polje)
         Dim grid As DataGridView = Clan(frm, "DGtabela")
-        grid.Focus()
-        CType(Clan(frm, "AddNewItem"), ToolStripButton).PerformClick()
-        Vpisi(grid, kljuc, "22")
-        Vpisi(grid, polje, "22")
         Odgovori("Yes")
         CType(Clan(frm, "DeleteItem"), ToolStripButton).PerformClick()
         grid.CurrentCell = grid.Rows(0).Cells.Cast(Of DataGridViewCell).First(Function(c) c.Visible)

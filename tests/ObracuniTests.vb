@@ -178,23 +178,17 @@ Public Class ObracuniTests
 
     <Fact>
     Public Sub A_new_periods_date_typed_short_is_converted_as_a_Slovenian_user_types_it()
-        Dim kultura = Threading.Thread.CurrentThread.CurrentCulture, sporocila As New List(Of String), ura = Odgovarjaj(sporocila)
-        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("sl-SI")
-        Try
-            Using frm As New OBRACUNI
-                frm.Show()
-                frm.Gumbnovi.PerformClick()
-                Dim celica = frm.DGtabela.Rows(frm.TABELABindingSource.Count - 1).Cells("dgcoldatumo")
-                frm.DGtabela.CurrentCell = celica
-                frm.DGtabela.BeginEdit(True)
-                frm.DGtabela.EditingControl.Text = "280226"
-                frm.DGtabela.CurrentCell = celica.OwningRow.Cells("dgcoldatumi")
-                frm.Close()
-            End Using
-        Finally
-            Threading.Thread.CurrentThread.CurrentCulture = kultura
-            ura.Dispose()
-        End Try
+        Dim sporocila As New List(Of String)
+        Using ura = Odgovarjaj(sporocila), frm As New OBRACUNI
+            frm.Show()
+            frm.Gumbnovi.PerformClick()
+            Dim celica = frm.DGtabela.Rows(frm.TABELABindingSource.Count - 1).Cells("dgcoldatumo")
+            frm.DGtabela.CurrentCell = celica
+            frm.DGtabela.BeginEdit(True)
+            frm.DGtabela.EditingControl.Text = "280226"
+            frm.DGtabela.CurrentCell = celica.OwningRow.Cells("dgcoldatumi")
+            frm.Close()
+        End Using
         Assert.Empty(sporocila)
         Assert.Equal(1D, Vrednost("select count(*) from datumobr where datumo=@datumo", New Date(2026, 2, 28)))
     End Sub
