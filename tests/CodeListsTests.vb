@@ -430,7 +430,7 @@ Public Class CodeListsTests
         WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "procent"}, {"11", 100})
         WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "procent"}, {"22", 0.5})
         Using frm = Prikazi(New Sifvp)
-            ' The menu takes the cell's text, 100.00.
+            ' The menu takes the cell's text, 100,00 under sl-SI.
             DesniKlik(frm.DGtabela, frm.dgcolprocent.Index, 0)
             frm.FilterToolStripMenuItem.PerformClick()
             frm.Filtermenu.Dispose()
