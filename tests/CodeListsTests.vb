@@ -112,6 +112,14 @@ Public Class CodeListsTests
     End Sub
 
     ''' <summary>Shows the form and types two rows (11, then 22, into both kljuc and polje) after Dodaj.</summary>
+    ''' <summary>The nine first-commit lists: form, table, key and a second column.</summary>
+    Public Shared ReadOnly Property Seznami As Object()() = {
+        New Object() {"sifdodatki", "dodatki", "sifra", "naziv"}, New Object() {"sifdohodnine", "doh", "sifra", "naziv"},
+        New Object() {"sifprispevki", "prisp", "sifra", "naziv"}, New Object() {"sifolajsave", "olajsave", "sifra", "opis"},
+        New Object() {"siflestvica", "davek", "zg_meja", "procent"}, New Object() {"sifminulo", "lestvica", "let", "min_delo"},
+        New Object() {"sifrelacije", "relacije", "relacija", "opis"}, New Object() {"sifrazredi", "razredi", "razred", "opis"},
+        New Object() {"Sifvp", "vp", "sifra", "naziv"}}
+
     Private Shared Function DvaZapisa(forma As String, kljuc As String, polje As String) As Form
         Dim frm = Pokazi(forma)
         Dim grid As DataGridView = Clan(frm, "DGtabela")
@@ -125,15 +133,7 @@ Public Class CodeListsTests
     End Function
 
     <Theory>
-    <InlineData("sifdodatki", "dodatki", "sifra", "naziv")>
-    <InlineData("sifdohodnine", "doh", "sifra", "naziv")>
-    <InlineData("sifprispevki", "prisp", "sifra", "naziv")>
-    <InlineData("sifolajsave", "olajsave", "sifra", "opis")>
-    <InlineData("siflestvica", "davek", "zg_meja", "procent")>
-    <InlineData("sifminulo", "lestvica", "let", "min_delo")>
-    <InlineData("sifrelacije", "relacije", "relacija", "opis")>
-    <InlineData("sifrazredi", "razredi", "razred", "opis")>
-    <InlineData("Sifvp", "vp", "sifra", "naziv")>
+    <MemberData(NameOf(Seznami))>
     Public Sub Rows_typed_into_the_grid_after_Dodaj_are_saved_from_an_empty_list(forma As String, tabela As String, kljuc As String, polje As String)
         Dim frm = DvaZapisa(forma, kljuc, polje)
         ' Leaving the grid ends the row typed last; the form saves both.
@@ -142,15 +142,7 @@ Public Class CodeListsTests
     End Sub
 
     <Theory>
-    <InlineData("sifdodatki", "dodatki", "sifra", "naziv")>
-    <InlineData("sifdohodnine", "doh", "sifra", "naziv")>
-    <InlineData("sifprispevki", "prisp", "sifra", "naziv")>
-    <InlineData("sifolajsave", "olajsave", "sifra", "opis")>
-    <InlineData("siflestvica", "davek", "zg_meja", "procent")>
-    <InlineData("sifminulo", "lestvica", "let", "min_delo")>
-    <InlineData("sifrelacije", "relacije", "relacija", "opis")>
-    <InlineData("sifrazredi", "razredi", "razred", "opis")>
-    <InlineData("Sifvp", "vp", "sifra", "naziv")>
+    <MemberData(NameOf(Seznami))>
     Public Sub Rows_added_with_Dodaj_are_saved_when_the_first_row_is_clicked(forma As String, tabela As String, kljuc As String, polje As String)
         Dim frm = DvaZapisa(forma, kljuc, polje)
         Dim grid As DataGridView = Clan(frm, "DGtabela")
@@ -249,15 +241,7 @@ Public Class CodeListsTests
     End Sub
 
     <Theory>
-    <InlineData("sifdodatki", "dodatki", "sifra", "naziv")>
-    <InlineData("sifdohodnine", "doh", "sifra", "naziv")>
-    <InlineData("sifprispevki", "prisp", "sifra", "naziv")>
-    <InlineData("sifolajsave", "olajsave", "sifra", "opis")>
-    <InlineData("siflestvica", "davek", "zg_meja", "procent")>
-    <InlineData("sifminulo", "lestvica", "let", "min_delo")>
-    <InlineData("sifrelacije", "relacije", "relacija", "opis")>
-    <InlineData("sifrazredi", "razredi", "razred", "opis")>
-    <InlineData("Sifvp", "vp", "sifra", "naziv")>
+    <MemberData(NameOf(Seznami))>
     <InlineData("sifdrzave", "drzave", "sifra", "ime_drzave")>
     Public Sub A_new_row_deleted_with_Brisi_is_not_saved(forma As String, tabela As String, kljuc As String, polje As String)
         Dim frm = DvaZapisa(forma, kljuc, polje)
