@@ -206,7 +206,7 @@ Public Class Frmotisk
         End If
         Vrstica(g, r, y, stolpci.Select(Function(s) CObj(If(s.@naslov, s.@polje))).ToArray(), pisavaKrepka)
         g.DrawLine(Pens.Black, r.Left, y, r.Right, y)
-        y += 2
+        y += h / 3 ' the first row's carons of capitals (Č, Š, Ž) rise above its text, clear of the line
         Dim vrh As Single = y
         While pos < Rs0.Count
             Dim sk As String = Skupina(pos)

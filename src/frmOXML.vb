@@ -14,8 +14,10 @@ Public Class frmOXML
     Public Sub Zapisi(ByVal pot As String)
         Dim t As XElement = Frmotisk.Definicija(Imeizpisa)
         Dim koren As New XElement(CStr(t.@koren))
+        ' The header's numbers are written as the rows' are (decimal point), not in the user's regional settings.
+        Dim parGlave() As Object = If(IsNothing(Par), Nothing, Par.Select(Function(x) If(TypeOf x Is Decimal OrElse TypeOf x Is Double OrElse TypeOf x Is Single, CDec(x).ToString("0.00", Globalization.CultureInfo.InvariantCulture), x)).ToArray())
         For Each gl As XElement In t.Elements("glava")
-            koren.Add(New XElement(CStr(gl.@element), Frmotisk.Vstavi(gl.Value, Par, Nothing).Trim))
+            koren.Add(New XElement(CStr(gl.@element), Frmotisk.Vstavi(gl.Value, parGlave, Nothing).Trim))
         Next
         Dim stolpci As List(Of String) = t.Elements("stolpec").Select(Function(s) CStr(s.@polje)).ToList()
         If stolpci.Count = 0 Then stolpci = Rs0.Table.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToList()

@@ -204,7 +204,7 @@ Partial Public Class izpis_virmanov
         End If
 
         Try
-            EPpl = New StreamWriter(Tkdis.Text, False, System.Text.Encoding.Default)
+            EPpl = New StreamWriter(Tkdis.Text, False, System.Text.Encoding.GetEncoding(1250)) ' one byte a letter (180-byte records), as the users' Windows writes it
         Catch ex As Exception
             MsgBox(ex.Message)
             Exit Sub

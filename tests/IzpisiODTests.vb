@@ -280,11 +280,13 @@ Public Class IzpisiODTests
         f.TabIzpisi.SelectedTab = f.TabPageM4
         f.UCdatumOdM4.Value = Datumo
         f.RegstevM4.Text = "5012345678"
+        f.LetniskladM4.Value = 2088.5D
+        f.UrnatedenM4.Value = 37.5D
         f.GumbPripravipodatkeM4.PerformClick()
         pot = Path.Combine(dir, "m4.xml")
         Okno(Of frmOXML)().Zapisi(pot)
         x = XElement.Load(pot)
-        Assert.Equal("5012345678", x.Element("RegistrskaStevilka").Value)
+        Assert.Equal({"5012345678", "2026", "2088.50", "37.50"}, {"RegistrskaStevilka", "Leto", "LetniSkladUr", "UrTedensko"}.Select(Function(e) x.Element(e).Value).ToArray)
         Assert.Equal({"A1;160.00;1600.00", "B2;160.00;800.00"}, x.Elements("Zavarovanec").Select(Function(e) e.Element("delavec").Value & ";" & e.Element("ure").Value & ";" & e.Element("osnova").Value).ToArray)
 
         f.TabIzpisi.SelectedTab = f.TabPageizplacilne

@@ -79,12 +79,14 @@ Public Class VirmaniTests
 
     <Fact>
     Sub TKDIS_vrstice_stalne_dolzine_in_stevec_medija()
+        WNDATA.CNexecute(WNDATA.ocngk, "update virmani set dob1='Čebelarstvo Šušteršič' where dob1='Dobavitelj A'")
         Seznam("RBtkdis", "TKDIS.TXT")
         CType(Clan(frm, "EP"), Button).PerformClick()
-        Dim vrstice = File.ReadAllLines(Path.Combine(dir, "TKDIS.TXT"), Text.Encoding.Default)
+        ' A bank reads the fields by position: 180 bytes a record, Č, Š, Ž one byte each (code page 1250), no BOM.
+        Dim vrstice = Text.Encoding.GetEncoding(1250).GetString(File.ReadAllBytes(Path.Combine(dir, "TKDIS.TXT"))).Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal(4, vrstice.Length)
         Assert.All(vrstice, Sub(v) Assert.Equal(180, v.Length))
-        Assert.StartsWith("051008012345667   Dobavitelj A", vrstice(2))
+        Assert.StartsWith("051008012345667   Čebelarstvo Šušteršič", vrstice(2))
         Assert.Contains("0000000001050", vrstice(2))
         Assert.Equal("42", Clan(frm, "medij").Text)
         ' Packed orders are hidden: the next file finds none and counts nothing.
