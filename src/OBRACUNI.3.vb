@@ -78,6 +78,7 @@ Partial Public Class OBRACUNI
         vbmir.DGsetfilter(Me.DGtabela, TABELABindingSource, filtertext.Text, False, ToolStripComboBox1, Me.Text)
     End Sub
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
+        If Not vbmir.KoncajCelico(DGtabela) Then Exit Sub ' the cell being edited is ended first: Mono's grid moved it onto another row
         TABELABindingSource.Filter = ""
         Me.Text = vbmir.FilterCaption(Me.Text, "")
     End Sub

@@ -328,6 +328,7 @@ Public Class Sifvp
     End Sub
 
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
+        If Not KoncajCelico(DGtabela) Then Exit Sub ' the cell being edited is ended first: Mono's grid moved it onto another row
         ' An empty filter shows all rows and removes the filter from the caption.
         TABELABindingSource.Filter = ""
         Me.Text = FilterCaption(Me.Text, "")

@@ -245,10 +245,11 @@ Partial Public Class izpis_virmanov
 
             DGTabela.AutoGenerateColumns = False
 
-            ' A cell being edited is ended first: Mono's grid ends it only as the new list clears its rows,
-            ' at the old list's position, so an empty list threw "list position" then and at each later reload.
+            ' A cell being edited is ended first, and the grid lets go of the list while it is replaced:
+            ' Mono's grid moved onto the new list's first row (after Čitaj its new-row line, past the end of
+            ' an empty list) at the old position, so an empty list threw "list position" then and at each later reload.
             DGTabela.EndEdit()
-            TABELABindingSource.Position = -1 ' Mono keeps the old position in a shorter new list
+            DGTabela.DataSource = Nothing
             TABELABindingSource.DataSource = dsTABELA.Tables(0)
             DGTabela.DataSource = TABELABindingSource
             TabelabindingNavigator.BindingSource = TABELABindingSource

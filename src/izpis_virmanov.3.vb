@@ -36,6 +36,7 @@ Partial Public Class izpis_virmanov
     End Sub
 
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
+        If Not KoncajCelico(DGtabela) Then Exit Sub ' the cell being edited is ended first: Mono's grid moved it onto another row
         TABELABindingSource.Filter = ""
     End Sub
 

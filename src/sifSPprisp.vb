@@ -168,6 +168,7 @@ Public Class sifSPprisp
     End Sub
 
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
+        If Not vbmir.KoncajCelico(DGtabela) Then Exit Sub ' the cell being edited is ended first: Mono's grid moved it onto another row
         TABELABindingSource.Filter = ""
         Text = vbmir.FilterCaption(Text, "")
     End Sub

@@ -250,6 +250,7 @@ Public Class sifdodatki
         DGsetfilter(DGtabela, TABELABindingSource, filtertext.Text, False, Me.ToolStripComboBox1, Me.Text)
     End Sub
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
+        If Not KoncajCelico(DGtabela) Then Exit Sub ' the cell being edited is ended first: Mono's grid moved it onto another row
         ' An empty filter shows all rows again, and the caption drops the filter part.
         TABELABindingSource.Filter = ""
         Me.Text = FilterCaption(Me.Text, "")

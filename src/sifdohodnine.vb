@@ -200,6 +200,7 @@ Public Class sifdohodnine
         DGsetfilter(DGtabela, TABELABindingSource, filtertext.Text, False, ToolStripComboBox1, Me.Text)
     End Sub
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
+        If Not KoncajCelico(DGtabela) Then Exit Sub ' the cell being edited is ended first: Mono's grid moved it onto another row
         TABELABindingSource.Filter = ""
         Me.Text = FilterCaption(Me.Text, "")
     End Sub

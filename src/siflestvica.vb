@@ -223,6 +223,7 @@ Public Class siflestvica
     End Sub
 
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
+        If Not KoncajCelico(DGtabela) Then Exit Sub ' the cell being edited is ended first: Mono's grid moved it onto another row
         ' The caption is reset along with the filter so the title does not show a stale filter.
         TABELABindingSource.Filter = ""
         Me.Text = FilterCaption(Me.Text, "")

@@ -196,6 +196,7 @@ Public Class sifminulo
     End Sub
 
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
+        If Not KoncajCelico(DGtabela) Then Exit Sub ' the cell being edited is ended first: Mono's grid moved it onto another row
         TABELABindingSource.Filter = ""
         Me.Text = FilterCaption(Me.Text, "")
     End Sub

@@ -227,6 +227,7 @@ Partial Public Class sifolajsave
         DGsetfilter(DGTabela, TABELABindingSource, filtertext.Text, False, ToolStripComboBox1, Text)
     End Sub
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
+        If Not KoncajCelico(DGtabela) Then Exit Sub ' the cell being edited is ended first: Mono's grid moved it onto another row
         TABELABindingSource.Filter = ""
         Text = FilterCaption(Text, "")
     End Sub

@@ -250,6 +250,7 @@ Public Class sifprispevki
     End Sub
 
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
+        If Not KoncajCelico(DGtabela) Then Exit Sub ' the cell being edited is ended first: Mono's grid moved it onto another row
         ' The caption is reset together with the filter, so it no longer shows the removed filter.
         TABELABindingSource.Filter = ""
         Me.Text = FilterCaption(Me.Text, "")

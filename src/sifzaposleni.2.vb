@@ -284,7 +284,7 @@ Partial Public Class sifzaposleni
     Private Sub ToolStripVnos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripVnos.Click
         If TABELABindingSource.Position < 0 Then Exit Sub
         ' The first grid column of the current row is passed as the employee to open.
-        Pokazizap(DGtabela.Item(0, DGtabela.CurrentCellAddress.Y).Value)
+        Pokazizap(Fnc(DGtabela.Item(0, DGtabela.CurrentCellAddress.Y).Value)) ' a new row's empty number brings its card forward
     End Sub
 
     Private Sub ToolNovvnos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolNovvnos.Click, AddNewItem.Click
@@ -294,7 +294,7 @@ Partial Public Class sifzaposleni
         If e.KeyCode = Keys.Insert Then
             Pokazizap("")
         ElseIf e.KeyCode = Keys.F5 Then
-            Pokazizap(DGtabela.Item(0, DGtabela.CurrentCellAddress.Y).Value)
+            Pokazizap(Fnc(DGtabela.Item(0, DGtabela.CurrentCellAddress.Y).Value)) ' a new row's empty number brings its card forward
         ElseIf e.KeyData = Keys.Return Then
             Dim kolone As Integer = Me.DGtabela.CurrentCell.ColumnIndex
             Dim vrstica As Integer = Me.DGtabela.CurrentCell.RowIndex
@@ -329,6 +329,7 @@ Partial Public Class sifzaposleni
     End Sub
 
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
+        If Not vbmir.KoncajCelico(DGtabela) Then Exit Sub ' the cell being edited is ended first: Mono's grid moved it onto another row
         TABELABindingSource.Filter = ""
         Me.Text = vbmir.FilterCaption(Me.Text, "")
         If Chkpostavke.Checked = True AndAlso Not IsNothing(TABELABindingSource.Current) Then Pokazipostavko()

@@ -159,6 +159,10 @@ Partial Public Class sifzaposleni
                     frmVNovi.Close()
                     frmVNovi.Dispose()
 
+                ElseIf frmVNovi.Visible AndAlso IsDBNull(frmVNovi.rs("oznaka")) Then
+                    ' A number typed and its box not left goes into the row: the list moving on ends the
+                    ' row, which the table does not allow without its number.
+                    WNDATA.SetText(frmVNovi.oznaka, frmVNovi.oznaka.Text)
                 End If
 
             End If

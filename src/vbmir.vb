@@ -421,6 +421,8 @@ Module vbmir
             pogoj = "CONVERT(" & st & ", 'System.String')" & If(exclude, "<>", "=") & "'" & v & "'"
         End If
         Try
+            ' From the first row: Mono keeps a position past the end of the shorter list, and its grid then shows the rows no longer in it.
+            If bs.Count > 0 Then bs.Position = 0
             bs.Filter = If(Fnc(bs.Filter) = "", pogoj, "(" & bs.Filter & ") AND " & pogoj)
         Catch ex As Exception
             MsgBox(ex.Message)

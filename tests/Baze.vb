@@ -91,6 +91,17 @@ Public Module Pomoc
         Return ura
     End Function
 
+    ''' <summary>
+    ''' A click (desni: right) on the grid's cell, as the window system sends it (button down, then up).
+    ''' The menu a right click opens is disposed by the test: Mono does not put a ContextMenuStrip in the form's components.
+    ''' </summary>
+    Public Sub Klik(ByVal grid As DataGridView, ByVal stolpec As Integer, ByVal vrstica As Integer, Optional ByVal desni As Boolean = False)
+        Dim r = grid.GetCellDisplayRectangle(stolpec, vrstica, False)
+        For Each sporocilo In If(desni, {&H204, &H205}, {&H201, &H202})
+            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {Message.Create(grid.Handle, sporocilo, New IntPtr(If(desni, 2, 1)), New IntPtr((r.Y + 5) << 16 Or (r.X + 5)))})
+        Next
+    End Sub
+
     ''' <summary>The last opened window of a type (the report or the XML export a button opened).</summary>
     Public Function Okno(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Last()

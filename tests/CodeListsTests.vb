@@ -380,17 +380,6 @@ Public Class CodeListsTests
         End Using
     End Sub
 
-    ''' <summary>
-    ''' A right click on the grid's cell, as the window system sends it (button down, then up). The
-    ''' menu it opens is disposed by the test: Mono does not put a ContextMenuStrip in the form's components.
-    ''' </summary>
-    Private Shared Sub DesniKlik(grid As DataGridView, stolpec As Integer, vrstica As Integer)
-        Dim r = grid.GetCellDisplayRectangle(stolpec, vrstica, False)
-        For Each sporocilo In {&H204, &H205}
-            GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {Message.Create(grid.Handle, sporocilo, New IntPtr(2), New IntPtr((r.Y + 5) << 16 Or (r.X + 5)))})
-        Next
-    End Sub
-
     <Fact>
     Public Sub A_filter_that_leaves_no_row_then_Odstrani_filter_shows_the_rows_again()
         For Each v In {"11", "22"}
@@ -399,7 +388,7 @@ Public Class CodeListsTests
         Using frm = Prikazi(New Sifvp)
             ' A right click on the cell clicked before: Mono's grid edits it.
             frm.DGtabela.CurrentCell = frm.DGtabela(frm.dgcolnaziv.Index, 0)
-            DesniKlik(frm.DGtabela, frm.dgcolnaziv.Index, 0)
+            Klik(frm.DGtabela, frm.dgcolnaziv.Index, 0, True)
             frm.filtertext.Text = "xyz"
             frm.FilterToolStripMenuItem.PerformClick()
             frm.OdstraniFilterToolStripMenuItem.PerformClick()
@@ -409,13 +398,38 @@ Public Class CodeListsTests
         End Using
     End Sub
 
+    <Theory>
+    <InlineData("dgcollet")>
+    <InlineData("dgcolmin_delo")>
+    Public Sub Odstrani_filter_with_a_cell_in_edit_brings_every_row_back_with_its_own_values(stolpec As String)
+        For Each v In {"1, 1", "2, 0.5", "3, 1"}
+            WNDATA.CNexecute(WNDATA.ocnod, "insert into lestvica (let, min_delo) values (" & v & ")")
+        Next
+        Dim sporocila As New List(Of String)
+        Using ura = Odgovarjaj(sporocila), frm = Prikazi(New sifminulo)
+            Dim grid = frm.DGtabela, st = grid.Columns(stolpec).Index
+            grid.CurrentCell = grid(frm.dgcolmin_delo.Index, 1)
+            Klik(grid, frm.dgcolmin_delo.Index, 1, True)
+            frm.FilterZIzločitvijoVsebineToolStripMenuItem.PerformClick()
+            ' The 3 years' row left second: a right click on its cell edits it under Mono, then Odstrani filter.
+            grid.CurrentCell = grid(st, 1)
+            Klik(grid, st, 1, True)
+            frm.OdstraniFilterToolStripMenuItem.PerformClick()
+            frm.Filtermenu.Dispose()
+            Assert.Equal(3, grid.Rows.Count)
+            Klik(grid, st, 0)
+        End Using
+        Assert.Empty(sporocila)
+        Assert.Equal("1|1 2|0,5 3|1", String.Join(" ", WNDATA.getdt(WNDATA.ocnod, "select let, min_delo from lestvica order by let").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1))))
+    End Sub
+
     <Fact>
     Public Sub A_filter_on_a_number_cell_finds_the_rows_holding_the_number()
         WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "procent"}, {"11", 100})
         WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "procent"}, {"22", 0.5})
         Using frm = Prikazi(New Sifvp)
             ' The menu takes the cell's text, 100,00 under sl-SI.
-            DesniKlik(frm.DGtabela, frm.dgcolprocent.Index, 0)
+            Klik(frm.DGtabela, frm.dgcolprocent.Index, 0, True)
             frm.FilterToolStripMenuItem.PerformClick()
             frm.Filtermenu.Dispose()
             Assert.Equal({"11"}, frm.TABELABindingSource.Cast(Of DataRowView).Select(Function(v) CStr(v("sifra"))))
@@ -436,7 +450,7 @@ Public Class CodeListsTests
             Assert.Equal(1, grid.CurrentCellAddress.Y)
             ' Back in the cell, the filter menu on it (a right click edits it too) finds its row.
             grid.CurrentCell = grid(stolpec, 0)
-            DesniKlik(grid, stolpec, 0)
+            Klik(grid, stolpec, 0, True)
             frm.FilterToolStripMenuItem.PerformClick()
             frm.Filtermenu.Dispose()
             Assert.Equal({"11"}, frm.TABELABindingSource.Cast(Of DataRowView).Select(Function(v) CStr(v("razred"))))
@@ -450,7 +464,7 @@ Public Class CodeListsTests
             WNDATA.INSERTDR(WNDATA.ocnod, l(1), {l(2)}, {"11"})
             Using frm = Pokazi(l(0))
                 Dim grid As DataGridView = Clan(frm, "DGtabela")
-                DesniKlik(grid, grid.CurrentCell.ColumnIndex, 0)
+                Klik(grid, grid.CurrentCell.ColumnIndex, 0, True)
                 ' The menu's opening puts the cell's text in its filter box.
                 Assert.Equal(grid.CurrentCell.FormattedValue, CType(Clan(frm, "filtertext"), ToolStripTextBox).Text)
                 grid.ContextMenuStrip.Dispose()

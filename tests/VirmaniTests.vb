@@ -157,6 +157,9 @@ Public Class VirmaniTests
         Dim sporocila As New List(Of String)
         Using Odgovarjaj(sporocila)
             Seznam("RBtkdis", "TKDIS.TXT")
+            ' Piši, then Čitaj: the grid shows its new-row line again.
+            CType(Clan(frm, "Pisigumb"), ToolStripButton).PerformClick()
+            CType(Clan(frm, "Citajgumb"), ToolStripButton).PerformClick()
             ' The first order's cell is being edited (a click into the current cell begins its edit).
             Dim dg As DataGridView = Clan(frm, "DGTabela")
             dg.CurrentCell = dg.Rows(0).Cells(0)

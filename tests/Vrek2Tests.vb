@@ -132,6 +132,25 @@ Public Class Vrek2Tests
     End Sub
 
     <Fact>
+    Sub Filter_na_drugem_placilu_pokaze_samo_njega()
+        For Each p In {"'P1', 1000", "'P1', 2000"}
+            WNDATA.CNexecute(WNDATA.ocnod, "insert into rek2 (delavec, znesek, sd) values (" & p & ", '1101')")
+        Next
+        Dim drugo As New Vrek2
+        drugo.Show()
+        Application.DoEvents()
+        Dim g As DataGridView = Pomoc.Clan(drugo, "DGtabela"), st = g.Columns("dgcolznesek").Index
+        ' The filter menu on the second payment's Bruto.
+        g.CurrentCell = g(st, 1)
+        Klik(g, st, 1, True)
+        CType(Pomoc.Clan(drugo, "FilterToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+        CType(Pomoc.Clan(drugo, "Filtermenu"), ContextMenuStrip).Dispose()
+        Assert.Equal({2000D}, g.Rows.Cast(Of DataGridViewRow).Select(Function(r) vbmir.Fn(r.Cells(st).Value)))
+        CType(Pomoc.Clan(drugo, "OdstraniFilterToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+        Assert.Equal(2, CType(Pomoc.Clan(drugo, "TABELABindingSource"), BindingSource).Count)
+    End Sub
+
+    <Fact>
     Sub Drugo_placilo_ob_prvem()
         Nov_zapis()
         Nov_zapis(bruto:=2000D)

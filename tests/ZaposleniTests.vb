@@ -193,6 +193,35 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub A_new_card_whose_number_is_typed_survives_Vnos_F5_and_a_click_on_another_employee_and_is_saved_once()
+        Zaposleni("001")
+        Using frm = Seznam()
+            frm.ToolNovvnos.PerformClick()
+            Dim k = Odprt(Of Vkadri)()
+            ' Typed, the box not left: the number is not in the row yet.
+            k.oznaka.Text = "6"
+            frm.ToolStripVnos.PerformClick()
+            Klic(frm, "DGTabelaKeyDown", frm.DGtabela, New KeyEventArgs(Keys.F5))
+            ' The list's window chosen (its grid takes the focus), then a click on the other employee.
+            frm.DGtabela.Focus()
+            Klik(frm.DGtabela, 1, 0)
+            Assert.Equal("001", frm.TABELABindingSource.Current("oznaka"))
+            Assert.Same(k, Application.OpenForms.OfType(Of Vkadri).Single)
+            Assert.Equal("6", k.oznaka.Text)
+            Vpisi(k.priimek, "Kos")
+            Vpisi(k.ime, "Janez")
+            Vpisi(k.razmerje, "D")
+            Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
+            Vpisi(k.prihod, New Date(2020, 1, 1))
+            k.Gumb_posodobi.Enabled = True
+            k.Gumb_posodobi.PerformClick()
+            frm.Close()
+        End Using
+        Assert.Equal("Kos", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='6'"))
+        Assert.Equal(2, Stevilo("select count(*) from sifzaposleni"))
+    End Sub
+
+    <Fact>
     Public Sub After_a_new_card_and_an_empty_one_Vnos_opens_the_employee_chosen()
         Zaposleni("001")
         Using frm = Seznam()
