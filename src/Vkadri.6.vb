@@ -102,7 +102,9 @@ Partial Public Class Vkadri
     Private Sub Gumb_preklici_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gumb_preklici.Click
         rs.CancelEdit()
         If novi Then
-            ' Cancelling a record that was never saved closes the form instead of rebinding.
+            ' Cancelling a record that was never saved closes the form instead of rebinding; its row,
+            ' when the list has ended it already (another employee chosen), is taken out again.
+            If rs.Row.RowState = DataRowState.Added Then rs.Row.RejectChanges()
             Me.Dispose() : Exit Sub
         End If
         rs.Row.RejectChanges() ' Mono writes a typed value into the row with no edit begun

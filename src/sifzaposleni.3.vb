@@ -147,7 +147,7 @@ Partial Public Class sifzaposleni
         End If
     End Sub
 
-    Private Sub DGtabela_gotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DGtabela.GotFocus
+    Private Sub DGtabela_gotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DGtabela.GotFocus, DGtabela.MouseDown
 
 
             If Not (IsNothing(frmVNovi)) Then
@@ -161,7 +161,8 @@ Partial Public Class sifzaposleni
 
                 ElseIf frmVNovi.Visible AndAlso IsDBNull(frmVNovi.rs("oznaka")) Then
                     ' A number typed and its box not left goes into the row: the list moving on ends the
-                    ' row, which the table does not allow without its number.
+                    ' row, which the table does not allow without its number. A click counts as the focus:
+                    ' Mono gives the grid no GotFocus when its window is chosen again by a click on a row.
                     WNDATA.SetText(frmVNovi.oznaka, frmVNovi.oznaka.Text)
                 End If
 

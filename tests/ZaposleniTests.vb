@@ -193,7 +193,7 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
-    Public Sub A_new_card_whose_number_is_typed_survives_Vnos_F5_and_a_click_on_another_employee_and_is_saved_once()
+    Public Sub A_new_card_whose_number_is_typed_survives_Vnos_F5_and_a_click_on_another_employee_and_is_saved_once_or_cancelled()
         Zaposleni("001")
         Using frm = Seznam()
             frm.ToolNovvnos.PerformClick()
@@ -202,8 +202,7 @@ Public Class ZaposleniTests
             k.oznaka.Text = "6"
             frm.ToolStripVnos.PerformClick()
             Klic(frm, "DGTabelaKeyDown", frm.DGtabela, New KeyEventArgs(Keys.F5))
-            ' The list's window chosen (its grid takes the focus), then a click on the other employee.
-            frm.DGtabela.Focus()
+            ' A click on the other employee (Mono gives the grid no GotFocus first).
             Klik(frm.DGtabela, 1, 0)
             Assert.Equal("001", frm.TABELABindingSource.Current("oznaka"))
             Assert.Same(k, Application.OpenForms.OfType(Of Vkadri).Single)
@@ -215,6 +214,13 @@ Public Class ZaposleniTests
             Vpisi(k.prihod, New Date(2020, 1, 1))
             k.Gumb_posodobi.Enabled = True
             k.Gumb_posodobi.PerformClick()
+            ' Another new card left the same way, then Prekliči: its row goes, nothing is saved of it.
+            frm.ToolNovvnos.PerformClick()
+            k = Odprt(Of Vkadri)()
+            k.oznaka.Text = "7"
+            Klik(frm.DGtabela, 1, 0)
+            k.Gumb_preklici.Enabled = True
+            k.Gumb_preklici.PerformClick()
             frm.Close()
         End Using
         Assert.Equal("Kos", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='6'"))
