@@ -15,7 +15,7 @@ Public Class frmOXML
         Dim t As XElement = Frmotisk.Definicija(Imeizpisa)
         Dim koren As New XElement(CStr(t.@koren))
         ' The header's numbers are written as the rows' are (decimal point), not in the user's regional settings.
-        Dim parGlave() As Object = If(IsNothing(Par), Nothing, Par.Select(Function(x) If(TypeOf x Is Decimal OrElse TypeOf x Is Double OrElse TypeOf x Is Single, CDec(x).ToString("0.00", Globalization.CultureInfo.InvariantCulture), x)).ToArray())
+        Dim parGlave() As Object = If(IsNothing(Par), Nothing, Par.Select(Function(x) If(Stevilo(x), x)).ToArray())
         For Each gl As XElement In t.Elements("glava")
             koren.Add(New XElement(CStr(gl.@element), Frmotisk.Vstavi(gl.Value, parGlave, Nothing).Trim))
         Next
@@ -28,9 +28,9 @@ Public Class frmOXML
         For i As Integer = 0 To n - 1
             Dim v As New XElement(CStr(t.@vrstica))
             For Each polje As String In stolpci
-                Dim x As Object = dv(i)(polje)
-                If TypeOf x Is Decimal OrElse TypeOf x Is Double OrElse TypeOf x Is Single Then
-                    v.Add(New XElement(polje, CDec(x).ToString("0.00", Globalization.CultureInfo.InvariantCulture)))
+                Dim x As Object = dv(i)(polje), st As String = Stevilo(x)
+                If st IsNot Nothing Then
+                    v.Add(New XElement(polje, st))
                 ElseIf TypeOf x Is Date Then
                     v.Add(New XElement(polje, CDate(x).ToString("yyyy-MM-dd")))
                 ElseIf Not IsDBNull(x) Then
@@ -41,6 +41,12 @@ Public Class frmOXML
         Next
         Call New XDocument(New XDeclaration("1.0", "UTF-8", Nothing), koren).Save(pot)
     End Sub
+
+    ''' <summary>A number as the XML holds it ("0.00" with a decimal point); Nothing for any other value.</summary>
+    Private Shared Function Stevilo(ByVal x As Object) As String
+        If TypeOf x Is Decimal OrElse TypeOf x Is Double OrElse TypeOf x Is Single Then Return CDec(x).ToString("0.00", Globalization.CultureInfo.InvariantCulture)
+        Return Nothing
+    End Function
 
     Private Sub frmOXML_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Me.Text = "Izvoz XML: " & Imeizpisa

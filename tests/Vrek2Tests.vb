@@ -119,26 +119,27 @@ Public Class Vrek2Tests
         Assert.Equal("170.35", dohodek.Element("akontacija").Value)
     End Sub
 
-    <Fact>
-    Sub Shranjena_placila_ob_odprtju()
+    ''' <summary>Two payments saved (1000 and 2000), then a new window of the list opened on them.</summary>
+    Private Shared Function Dve_placili() As Vrek2
         For Each p In {"'P1', 1000", "'P1', 2000"}
             WNDATA.CNexecute(WNDATA.ocnod, "insert into rek2 (delavec, znesek, sd) values (" & p & ", '1101')")
         Next
         Dim drugo As New Vrek2
         drugo.Show()
         Application.DoEvents()
+        Return drugo
+    End Function
+
+    <Fact>
+    Sub Shranjena_placila_ob_odprtju()
+        Dim drugo As Vrek2 = Dve_placili()
         Assert.Equal(2, CType(Pomoc.Clan(drugo, "DGtabela"), DataGridView).Rows.Cast(Of DataGridViewRow).Count(Function(r) Not IsNothing(r.DataBoundItem)))
         Assert.Equal("P1", CType(Pomoc.Clan(drugo, "delavec"), DGcombo).Text)
     End Sub
 
     <Fact>
     Sub Filter_na_drugem_placilu_pokaze_samo_njega()
-        For Each p In {"'P1', 1000", "'P1', 2000"}
-            WNDATA.CNexecute(WNDATA.ocnod, "insert into rek2 (delavec, znesek, sd) values (" & p & ", '1101')")
-        Next
-        Dim drugo As New Vrek2
-        drugo.Show()
-        Application.DoEvents()
+        Dim drugo As Vrek2 = Dve_placili()
         Dim g As DataGridView = Pomoc.Clan(drugo, "DGtabela"), st = g.Columns("dgcolznesek").Index
         ' The filter menu on the second payment's Bruto.
         g.CurrentCell = g(st, 1)

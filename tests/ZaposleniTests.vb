@@ -62,6 +62,17 @@ Public Class ZaposleniTests
         Next
     End Sub
 
+    ''' <summary>Fills a new card with what its checks ask for (surname, name Janez, status D, an account, arrival) and saves it.</summary>
+    Private Shared Sub Izpolni_in_shrani(k As Vkadri, priimek As String)
+        Vpisi(k.priimek, priimek)
+        Vpisi(k.ime, "Janez")
+        Vpisi(k.razmerje, "D")
+        Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
+        Vpisi(k.prihod, New Date(2020, 1, 1))
+        k.Gumb_posodobi.Enabled = True
+        k.Gumb_posodobi.PerformClick()
+    End Sub
+
     Private Shared Function Odprt(Of T As Form)() As T
         Application.DoEvents()
         Return Application.OpenForms.OfType(Of T).LastOrDefault
@@ -164,13 +175,7 @@ Public Class ZaposleniTests
                 frm.ToolNovvnos.PerformClick()
                 Dim k = Odprt(Of Vkadri)()
                 Vpisi(k.oznaka, z)
-                Vpisi(k.priimek, "Kos" & z)
-                Vpisi(k.ime, "Janez")
-                Vpisi(k.razmerje, "D")
-                Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
-                Vpisi(k.prihod, New Date(2020, 1, 1))
-                k.Gumb_posodobi.Enabled = True
-                k.Gumb_posodobi.PerformClick()
+                Izpolni_in_shrani(k, "Kos" & z)
                 k.Close()
             Next
         End Using
@@ -207,13 +212,7 @@ Public Class ZaposleniTests
             Assert.Equal("001", frm.TABELABindingSource.Current("oznaka"))
             Assert.Same(k, Application.OpenForms.OfType(Of Vkadri).Single)
             Assert.Equal("6", k.oznaka.Text)
-            Vpisi(k.priimek, "Kos")
-            Vpisi(k.ime, "Janez")
-            Vpisi(k.razmerje, "D")
-            Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
-            Vpisi(k.prihod, New Date(2020, 1, 1))
-            k.Gumb_posodobi.Enabled = True
-            k.Gumb_posodobi.PerformClick()
+            Izpolni_in_shrani(k, "Kos")
             ' Another new card left the same way, then Prekliči: its row goes, nothing is saved of it.
             frm.ToolNovvnos.PerformClick()
             k = Odprt(Of Vkadri)()
@@ -234,13 +233,7 @@ Public Class ZaposleniTests
             frm.ToolNovvnos.PerformClick()
             Dim k = Odprt(Of Vkadri)()
             Vpisi(k.oznaka, "010")
-            Vpisi(k.priimek, "Kos")
-            Vpisi(k.ime, "Janez")
-            Vpisi(k.razmerje, "D")
-            Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
-            Vpisi(k.prihod, New Date(2020, 1, 1))
-            k.Gumb_posodobi.Enabled = True
-            k.Gumb_posodobi.PerformClick()
+            Izpolni_in_shrani(k, "Kos")
             k.Close()
             frm.ToolNovvnos.PerformClick()
             ' The list is left on the employee just entered: Vnos opens its card.
