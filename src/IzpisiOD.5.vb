@@ -237,7 +237,7 @@ Partial Public Class IzpisiOD
             ' The export gets a fresh array, so only slots 4, 8 and 9 are set. The filter text
             ' built above is not passed to it.
             FrmOXML1.Par = New Object(9) {}
-            FrmOXML1.Par(4) = Izplacilo.Value
+            FrmOXML1.Par(4) = CInt(Izplacilo.Value) ' the payout's sequence number, a whole number (the box gives a Decimal)
             If RegresPoIzplacilu.Checked Then
                 FrmOXML1.Par(8) = Month(UCdateAjpesI.Value)
                 FrmOXML1.Par(9) = Year(UCdateAjpesI.Value)

@@ -287,6 +287,14 @@ Public Class IzpisiODTests
         Okno(Of frmOXML)().Zapisi(pot)
         x = XElement.Load(pot)
         Assert.Equal({"5012345678", "2026", "2088.50", "37.50"}, {"RegistrskaStevilka", "Leto", "LetniSkladUr", "UrTedensko"}.Select(Function(e) x.Element(e).Value).ToArray)
+        ' The AJPES regres form's header: the payout's sequence number is a whole number.
+        f.TabIzpisi.SelectedTab = f.TabPageAjpes
+        f.RadioButtonRegres.Checked = True
+        f.Izplacilo.Value = 2
+        f.ButtonAjpesXML.PerformClick()
+        pot = Path.Combine(dir, "regres.xml")
+        Okno(Of frmOXML)().Zapisi(pot)
+        Assert.Equal("2", XElement.Load(pot).Element("Izplacilo").Value)
         Assert.Equal({"A1;160.00;1600.00", "B2;160.00;800.00"}, x.Elements("Zavarovanec").Select(Function(e) e.Element("delavec").Value & ";" & e.Element("ure").Value & ";" & e.Element("osnova").Value).ToArray)
 
         f.TabIzpisi.SelectedTab = f.TabPageizplacilne
