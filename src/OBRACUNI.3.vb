@@ -91,7 +91,7 @@ Partial Public Class OBRACUNI
         ' Empty or single-space text leaves the filter unchanged; any other text is used as the
         ' filter expression.
         If sender.text > " " Then
-            TABELABindingSource.Filter = sender.text
+            If Not NastaviFilter(DGtabela, TABELABindingSource, sender.text) Then Exit Sub
             Me.Text = vbmir.FilterCaption(Me.Text, TABELABindingSource.Filter)
             Filtermenu.Hide()
             DGtabela.Focus()

@@ -342,7 +342,7 @@ Public Class Sifvp
         ' A chosen entry is applied as the filter expression as it stands; blank entries are
         ' ignored.
         If sender.text > " " Then
-            TABELABindingSource.Filter = sender.text
+            If Not NastaviFilter(DGtabela, TABELABindingSource, sender.text) Then Exit Sub
             Me.Text = FilterCaption(Me.Text, TABELABindingSource.Filter)
             Filtermenu.Hide()
             DGtabela.Focus()

@@ -202,7 +202,7 @@ Partial Public Class Vrek2
     Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripComboBox1.SelectedIndexChanged
         If sender.text > " " Then
             ' The combo text is applied directly as the filter expression.
-            TABELABindingSource.Filter = sender.text
+            If Not NastaviFilter(DGtabela, TABELABindingSource, sender.text) Then Exit Sub
             Me.Text = FilterCaption(Me.Text, TABELABindingSource.Filter)
             Filtermenu.Hide()
             DGtabela.Focus()

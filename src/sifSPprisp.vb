@@ -181,7 +181,7 @@ Public Class sifSPprisp
         ' The string comparison skips empty or blank entries. The combo text is used directly as
         ' the filter expression.
         If sender.text > " " Then
-            TABELABindingSource.Filter = sender.text
+            If Not NastaviFilter(DGtabela, TABELABindingSource, sender.text) Then Exit Sub
             Text = vbmir.FilterCaption(Text, TABELABindingSource.Filter)
             Filtermenu.Hide()
             DGtabela.Focus()

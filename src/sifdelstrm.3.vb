@@ -136,7 +136,7 @@ Partial Public Class sifdelstrm
     Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripComboBox1.SelectedIndexChanged
         ' Applies the combo text as a filter expression only when it is not blank.
         If sender.text > " " Then
-            tabelabindingsource.Filter = sender.text
+            If Not NastaviFilter(DGtabela, tabelabindingsource, sender.text) Then Exit Sub
             Me.Text = vbmir.FilterCaption(Me.Text, tabelabindingsource.Filter)
             Filtermenu.Hide()
             DGtabela.Focus()

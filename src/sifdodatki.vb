@@ -262,7 +262,7 @@ Public Class sifdodatki
         ' Blank or space-only selections are ignored. The selected text is applied directly as the
         ' filter expression.
         If sender.text > " " Then
-            TABELABindingSource.Filter = CStr(sender.text)
+            If Not NastaviFilter(DGtabela, TABELABindingSource, sender.text) Then Exit Sub
             Me.Text = FilterCaption(Me.Text, TABELABindingSource.Filter)
             Me.Filtermenu.Hide()
             Me.DGtabela.Focus()

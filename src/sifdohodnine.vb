@@ -209,7 +209,7 @@ Public Class sifdohodnine
     End Sub
     Private Sub ToolStripComboBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripComboBox1.SelectedIndexChanged
         If sender.text > " " Then
-            TABELABindingSource.Filter = sender.text
+            If Not NastaviFilter(DGtabela, TABELABindingSource, sender.text) Then Exit Sub
             Me.Text = FilterCaption(Me.Text, TABELABindingSource.Filter)
             Filtermenu.Hide()
             DGtabela.Focus()

@@ -238,7 +238,7 @@ Public Class siflestvica
         ' A string comparison: empty text, or text starting with a space or control character, is
         ' ignored. The text is applied as a DataView RowFilter expression as it stands.
         If sender.text > " " Then
-            TABELABindingSource.Filter = sender.text
+            If Not NastaviFilter(DGtabela, TABELABindingSource, sender.text) Then Exit Sub
             Me.Text = FilterCaption(Me.Text, TABELABindingSource.Filter)
             Filtermenu.Hide()
             DGtabela.Focus()

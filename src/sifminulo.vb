@@ -208,7 +208,7 @@ Public Class sifminulo
         ' Only text that sorts above a space is applied, and it is used directly as the filter
         ' expression.
         If sender.text > " " Then
-            TABELABindingSource.Filter = sender.text
+            If Not NastaviFilter(DGtabela, TABELABindingSource, sender.text) Then Exit Sub
             Me.Text = FilterCaption(Me.Text, TABELABindingSource.Filter)
             Filtermenu.Hide()
             DGtabela.Focus()

@@ -239,7 +239,7 @@ Partial Public Class sifolajsave
         ' Empty text or text that sorts below a space is ignored; other text is applied verbatim
         ' as the filter expression.
         If sender.text > " " Then
-            TABELABindingSource.Filter = sender.text
+            If Not NastaviFilter(DGTabela, TABELABindingSource, sender.text) Then Exit Sub
             Text = FilterCaption(Text, TABELABindingSource.Filter)
             Filtermenu.Hide()
             DGTabela.Focus()

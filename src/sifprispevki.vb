@@ -264,7 +264,7 @@ Public Class sifprispevki
         ' The combo text is used directly as the filter expression, and only text above a blank is
         ' applied.
         If sender.text > " " Then
-            TABELABindingSource.Filter = sender.text
+            If Not NastaviFilter(DGtabela, TABELABindingSource, sender.text) Then Exit Sub
             Me.Text = FilterCaption(Me.Text, TABELABindingSource.Filter)
             Filtermenu.Hide()
             DGtabela.Focus()

@@ -344,7 +344,7 @@ Partial Public Class sifzaposleni
         ' Blank selections are ignored. Any other text is applied directly as the BindingSource
         ' filter expression.
         If sender.text > " " Then
-            TABELABindingSource.Filter = sender.text
+            If Not NastaviFilter(DGtabela, TABELABindingSource, sender.text) Then Exit Sub
             Me.Text = vbmir.FilterCaption(Me.Text, TABELABindingSource.Filter)
             Filtermenu.Hide()
             If Chkpostavke.Checked = True AndAlso Not IsNothing(TABELABindingSource.Current) Then Pokazipostavko()

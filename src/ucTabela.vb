@@ -157,6 +157,13 @@ Public Class ucTabela
     ''' and saved, as RowValidating and RowValidated do on .NET (Mono's grid raises neither).
     ''' </summary>
     Protected Overrides Function SetCurrentCellAddressCore(ByVal columnIndex As Integer, ByVal rowIndex As Integer, ByVal setAnchorCellAddress As Boolean, ByVal validateCurrentCell As Boolean, ByVal throughMouseClick As Boolean) As Boolean
+        ' A value committed that takes its row out of the list (a filter holds it no more): the row is
+        ' left with the value in it and saved, the cell's edit ended as it stands (Mono's grid, moving
+        ' off the row, committed the value once more, into the row taking its place, or none).
+        If JeMono AndAlso IsCurrentCellInEditMode AndAlso vstopna IsNot Nothing AndAlso Not vir.List.Cast(Of DataRowView).Any(Function(v) v.Row Is vstopna) Then
+            CancelEdit()
+            OnRowValidated(New DataGridViewCellEventArgs(CurrentCellAddress.X, CurrentCellAddress.Y))
+        End If
         If JeMono AndAlso rowIndex >= 0 AndAlso Not Zapusti(rowIndex <> CurrentCellAddress.Y) Then Return False
         If rowIndex >= Rows.Count Then Return False ' the row was dropped or the list loaded again meanwhile
         Return MyBase.SetCurrentCellAddressCore(columnIndex, rowIndex, setAnchorCellAddress, validateCurrentCell, throughMouseClick)

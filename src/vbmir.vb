@@ -421,9 +421,7 @@ Module vbmir
             pogoj = "CONVERT(" & st & ", 'System.String')" & If(exclude, "<>", "=") & "'" & v & "'"
         End If
         Try
-            ' From the first row: Mono keeps a position past the end of the shorter list, and its grid then shows the rows no longer in it.
-            If bs.Count > 0 Then bs.Position = 0
-            bs.Filter = If(Fnc(bs.Filter) = "", pogoj, "(" & bs.Filter & ") AND " & pogoj)
+            NastaviFilter(grid, bs, If(Fnc(bs.Filter) = "", pogoj, "(" & bs.Filter & ") AND " & pogoj))
         Catch ex As Exception
             MsgBox(ex.Message)
             Exit Sub
@@ -431,6 +429,19 @@ Module vbmir
         If Not combo.Items.Contains(bs.Filter) Then combo.Items.Add(bs.Filter)
         caption = FilterCaption(caption, bs.Filter)
     End Sub
+
+    ''' <summary>
+    ''' Sets the list's filter (a new one, or an earlier one chosen from the filter menu's list): the
+    ''' cell's edit is ended first (False when its value is refused; Mono's grid kept the editor where
+    ''' a hidden row was), then the list starts from its first row (Mono keeps a position past the end
+    ''' of the shorter list, and its grid then shows the rows no longer in it).
+    ''' </summary>
+    Public Function NastaviFilter(ByVal grid As DataGridView, ByVal bs As BindingSource, ByVal filter As String) As Boolean
+        If Not KoncajCelico(grid) Then Return False
+        If bs.Count > 0 Then bs.Position = 0
+        bs.Filter = filter
+        Return True
+    End Function
 
     Private Const FilterOznaka As String = "   Filter: "
 

@@ -424,6 +424,61 @@ Public Class CodeListsTests
     End Sub
 
     <Fact>
+    Public Sub An_earlier_filter_picked_from_the_menus_list_with_a_cell_in_edit_shows_just_its_rows()
+        For Each v In {"1, 1", "2, 0.5", "3, 1"}
+            WNDATA.CNexecute(WNDATA.ocnod, "insert into lestvica (let, min_delo) values (" & v & ")")
+        Next
+        Dim sporocila As New List(Of String)
+        Using ura = Odgovarjaj(sporocila), frm = Prikazi(New sifminulo)
+            Dim grid = frm.DGtabela, st = frm.dgcollet.Index
+            ' The filter [min_delo]<>0.5 made on the second row and taken away: it stays in the menu's list.
+            grid.CurrentCell = grid(frm.dgcolmin_delo.Index, 1)
+            Klik(grid, frm.dgcolmin_delo.Index, 1, True)
+            frm.FilterZIzločitvijoVsebineToolStripMenuItem.PerformClick()
+            frm.OdstraniFilterToolStripMenuItem.PerformClick()
+            ' The 3 years' row, its Let cell edited (a right click on it) to 4, then the filter picked from the list.
+            grid.CurrentCell = grid(st, 2)
+            Klik(grid, st, 2, True)
+            grid.EditingControl.Text = "4"
+            frm.ToolStripComboBox1.SelectedIndex = 0
+            frm.Filtermenu.Dispose()
+            Assert.Equal(2, grid.Rows.Count)
+            Assert.Equal({"1", "4"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(st).Value)))
+            Klik(grid, st, 0)
+            Klik(grid, st, 1)
+        End Using
+        Assert.Empty(sporocila)
+        Assert.Equal("1|1 2|0,5 4|1", String.Join(" ", WNDATA.getdt(WNDATA.ocnod, "select let, min_delo from lestvica order by let").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1))))
+    End Sub
+
+    <Fact>
+    Public Sub A_value_typed_that_takes_its_row_out_of_the_filter_is_saved_and_Odstrani_filter_shows_every_row()
+        For Each r In {({"D1", "Malica"}), ({"D2", "Prevoz"})}
+            WNDATA.INSERTDR(WNDATA.ocnod, "dodatki", {"sifra", "naziv"}, r)
+        Next
+        Dim sporocila As New List(Of String)
+        Using ura = Odgovarjaj(sporocila), frm = Prikazi(New sifdodatki)
+            Dim grid = frm.DGtabela, st = frm.dgcolnaziv.Index
+            ' The filter on Prevoz, then its Naziv changed to Spremenjen and a right click on its Na dan.
+            grid.CurrentCell = grid(st, 1)
+            Klik(grid, st, 1, True)
+            frm.FilterToolStripMenuItem.PerformClick()
+            grid.CurrentCell = grid(st, 0)
+            grid.BeginEdit(True)
+            grid.EditingControl.Text = "Spremenjen"
+            Klik(grid, frm.dgcolna_dan.Index, 0, True)
+            Assert.Equal("Spremenjen", Vrednost(WNDATA.ocnod, "select naziv from dodatki where sifra='D2'"))
+            frm.OdstraniFilterToolStripMenuItem.PerformClick()
+            frm.Filtermenu.Dispose()
+            Assert.Equal({"Malica", "Spremenjen"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(st).Value)))
+            Klik(grid, st, 1)
+            Klik(grid, st, 0)
+        End Using
+        Assert.Empty(sporocila)
+        Assert.Equal("D1|Malica D2|Spremenjen", String.Join(" ", WNDATA.getdt(WNDATA.ocnod, "select sifra, naziv from dodatki order by sifra").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1))))
+    End Sub
+
+    <Fact>
     Public Sub A_filter_on_a_number_cell_finds_the_rows_holding_the_number()
         WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "procent"}, {"11", 100})
         WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "procent"}, {"22", 0.5})
