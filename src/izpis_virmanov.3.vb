@@ -16,23 +16,9 @@ Partial Public Class izpis_virmanov
 
     '---------  OBRABA DOGODKOV NA DGVIEW---------------------------------------------------------------------------------------------------
     Private Sub FilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterToolStripMenuItem.Click
-        Dim xdgview As DataGridView
-        xdgview = DGTabela
-        Dim ctext As String
-        ctext = xdgview.Columns(xdgview.CurrentCell.ColumnIndex).DataPropertyName
-        If xdgview.CurrentCell.ValueType.Name = "DateTime" Then
-            ctext = ctext & " = '" & "#" & filtertext.Text & "#" & "'"
-        ElseIf xdgview.CurrentCell.ValueType.Name = "String" Then
-            ctext = ctext & " like "
-            ' Single quotes are doubled for the filter expression, and the value is matched
-            ' anywhere in the text.
-            ctext = ctext & "'" & "%" & filtertext.Text.Replace("'", "''") & "%" & "'"
-        Else
-            ' The comma is turned into a point because filter expressions read numbers with a
-            ' decimal point.
-            ctext = ctext & " = " & filtertext.Text.ToString.Replace(",", ".")
-        End If
-        TABELABindingSource.Filter = ctext
+        ' The form of the filter follows the column's type in the table (Mono's cells are all of ValueType Object).
+        ' This list has no box of earlier filters, and its caption shows none.
+        DGsetfilter(DGTabela, TABELABindingSource, filtertext.Text, False, New ToolStripComboBox, "")
     End Sub
 
     Private Sub OdstraniFilterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OdstraniFilterToolStripMenuItem.Click
@@ -41,13 +27,7 @@ Partial Public Class izpis_virmanov
     End Sub
 
     Private Sub FilterZIzločitvijoVsebineToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FilterZIzločitvijoVsebineToolStripMenuItem.Click
-        Dim xdgview As DataGridView
-        xdgview = DGTabela
-        Dim ctext As String
-        ctext = xdgview.Columns(xdgview.CurrentCell.ColumnIndex).DataPropertyName
-        ctext = ctext & " <> "
-        ctext = ctext & "'" & xdgview.CurrentCell.FormattedValue & "'"
-        TABELABindingSource.Filter = ctext
+        DGsetfilter(DGTabela, TABELABindingSource, filtertext.Text, True, New ToolStripComboBox, "")
     End Sub
 
     Sub sqlupdate()

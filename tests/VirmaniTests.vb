@@ -209,4 +209,22 @@ Public Class VirmaniTests
         ' A new order: the company as payer (from maticni), the partner as payee.
         Assert.Equal("Podjetje d.o.o.|020100012345641|Partner d.o.o.|290000012345629|BACXSI22", Vrednost(WNDATA.ocngk, "select ime1 & '|' & zr & '|' & dob1 & '|' & zrdob & '|' & kraj from virmani where kljuc=3"))
     End Sub
+
+    <Fact>
+    Sub Filter_na_prejemniku_datumu_in_znesku()
+        WNDATA.CNexecute(WNDATA.ocngk, "update virmani set dob1='Žaga Žužek d.o.o.', saldo=1234.56 where dob1='Dobavitelj A'")
+        WNDATA.CNexecute(WNDATA.ocngk, "update virmani set datum=#01/10/2020# where dob1='Dobavitelj B'")
+        Seznam("RBtkdis", "TKDIS.TXT")
+        Dim dg As DataGridView = Clan(frm, "DGTabela"), bs As BindingSource = Clan(frm, "TABELABindingSource")
+        ' The menu on Žaga Žužek's payee, date and amount (1234,56): Filter shows that order, Filter z izločitvijo the other.
+        For Each st In {"dgcoldob1", "DGCOLDATUM", "dgcolsaldo"}
+            For Each m In {({"FilterToolStripMenuItem", "Žaga Žužek d.o.o."}), ({"FilterZIzločitvijoVsebineToolStripMenuItem", "Dobavitelj B"})}
+                Klik(dg, dg.Columns(st).Index, bs.Find("dob1", "Žaga Žužek d.o.o."), True)
+                CType(Clan(frm, m(0)), ToolStripMenuItem).PerformClick()
+                Assert.Equal({m(1)}, dg.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("dgcoldob1").Value))
+                CType(Clan(frm, "OdstraniFilterToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+            Next
+        Next
+        CType(Clan(frm, "Filtermenu"), ContextMenuStrip).Dispose()
+    End Sub
 End Class
