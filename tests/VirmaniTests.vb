@@ -227,4 +227,24 @@ Public Class VirmaniTests
         Next
         CType(Clan(frm, "Filtermenu"), ContextMenuStrip).Dispose()
     End Sub
+
+    <Fact>
+    Sub Nov_nalog_po_Pisi_Citaj_na_praznem_seznamu_in_preklic()
+        WNDATA.CNexecute(WNDATA.ocngk, "delete from virmani")
+        Seznam("RBtkdis", "TKDIS.TXT")
+        CType(Clan(frm, "Pisigumb"), ToolStripButton).PerformClick()
+        CType(Clan(frm, "Citajgumb"), ToolStripButton).PerformClick()
+        ' Nov nalog on the empty list, saved; then another one cancelled, and a click on the saved order.
+        For Each konec In {"GumbPosodobi", "GumbPrekliči"}
+            CType(Clan(frm, "ToolNovvnos"), ToolStripButton).PerformClick()
+            Dim v As Form = Application.OpenForms("Virman")
+            Clan(v, "Dob1").Text = "Žaga Žužek d.o.o."
+            Clan(v, "Dob1").DataBindings(0).WriteValue()
+            CType(Clan(v, konec), Button).PerformClick()
+        Next
+        Dim dg As DataGridView = Clan(frm, "DGTabela")
+        Klik(dg, dg.Columns("dgcoldob1").Index, 0)
+        Assert.Equal(1, CType(Clan(frm, "TABELABindingSource"), BindingSource).Count)
+        Assert.Equal(1, CInt(Vrednost(WNDATA.ocngk, "select count(*) from virmani where dob1='Žaga Žužek d.o.o.'")))
+    End Sub
 End Class
