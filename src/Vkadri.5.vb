@@ -308,7 +308,7 @@ Partial Public Class Vkadri
     ''' fixed order and stop at the first failure. That failure shows one message and moves focus to
     ''' the control at fault, so the user fixes one problem per save attempt.
     ''' </summary>
-    Public Function kontrola()
+    Public Function kontrola(Optional ByVal samoSifra As Boolean = False)
         ' The number is looked up only for a new record (novi True). An edited record skips this,
         ' so changing its number is not checked here. The lookup runs before the blank-number
         ' check below.
@@ -320,6 +320,7 @@ Partial Public Class Vkadri
             ' other check.
             If WNDATA.Najdiv(WNDATA.ocnod, "select oznaka,priimek+' '+ime as naziv from sifzaposleni where oznaka='" & Replace(Me.oznaka.Text, "'", "''") & "' ", test) Then MsgBox("Na vnešeni šifri že obstaja zaposleneni: (" & test & ") ", MsgBoxStyle.OkOnly, "NAPAKA PRI DODAJANJU ZAPISA!") : kontrola = False : Me.oznaka.Focus() : Exit Function
         End If
+        If samoSifra Then Return True ' the list asks only whether the number is free
         ' A field counts as blank by string comparison with a single space. Under binary
         ' comparison an empty box and " " are blank. Two spaces ("  ") sort above " " and pass as
         ' entered, as does any text starting with a letter or digit.

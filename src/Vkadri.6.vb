@@ -88,6 +88,8 @@ Partial Public Class Vkadri
     Public Sub POSODOBI_ZAPIS()
         ' EndEdit commits the pending row edit before sqlupdate writes it.
         rs.EndEdit()
+        ' A new row the list let go (its number was in use) goes back into the table.
+        If rs.Row.RowState = DataRowState.Detached Then rs.Row.Table.Rows.Add(rs.Row)
         sqlupdate()
         If novi Then
             novi = False

@@ -159,6 +159,13 @@ Partial Public Class sifzaposleni
                     frmVNovi.Close()
                     frmVNovi.Dispose()
 
+                ElseIf frmVNovi.Visible AndAlso frmVNovi.rs.IsNew AndAlso Not frmVNovi.kontrola(True) Then
+                    ' A number another employee has (the card's own message): the list cannot end the row
+                    ' with it, so the row leaves the list with what is typed; the card adds it when saved.
+                    Dim vrednosti() As Object = frmVNovi.rs.Row.ItemArray
+                    frmVNovi.rs.CancelEdit()
+                    frmVNovi.rs.Row.ItemArray = vrednosti
+
                 ElseIf frmVNovi.Visible AndAlso IsDBNull(frmVNovi.rs("oznaka")) Then
                     ' A number typed and its box not left goes into the row: the list moving on ends the
                     ' row, which the table does not allow without its number. A click counts as the focus:

@@ -227,6 +227,29 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
+    Public Sub A_new_card_with_a_number_in_use_gets_the_cards_message_on_a_click_on_the_list_and_is_saved_once_corrected()
+        Zaposleni("1")
+        Zaposleni("2", "priimek", "Kovač")
+        Using frm = Seznam()
+            frm.ToolNovvnos.PerformClick()
+            Dim k = Odprt(Of Vkadri)()
+            ' Kovač's number typed, the box not left, then a click on Kovač's row.
+            k.oznaka.Text = "2"
+            Klik(frm.DGtabela, 1, 1)
+            Assert.Equal("Kovač", frm.TABELABindingSource.Current("priimek"))
+            Assert.Contains(sporocila, Function(s) s.StartsWith("Na vnešeni šifri že obstaja"))
+            Assert.Same(k, Application.OpenForms.OfType(Of Vkadri).Single)
+            Assert.Equal("2", k.oznaka.Text)
+            Vpisi(k.oznaka, "7")
+            Izpolni_in_shrani(k, "Kos")
+            frm.Close()
+        End Using
+        Assert.Equal("Kovač", Vrednost(WNDATA.ocnod, "select priimek from sifzaposleni where oznaka='2'"))
+        Assert.Equal(1, Stevilo("select count(*) from sifzaposleni where oznaka='7'"))
+        Assert.Equal(3, Stevilo("select count(*) from sifzaposleni"))
+    End Sub
+
+    <Fact>
     Public Sub After_a_new_card_and_an_empty_one_Vnos_opens_the_employee_chosen()
         Zaposleni("001")
         Using frm = Seznam()
