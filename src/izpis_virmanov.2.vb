@@ -355,7 +355,7 @@ Partial Public Class izpis_virmanov
     Private Sub Citajgumb_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Citajgumb.Click
 
         DGTabela.ReadOnly = False
-        DGTabela.AllowUserToAddRows = False ' orders are added in the order window (Nov nalog): Mono's grid ended the program when its own new-row line met the row added for it
+        DGTabela.AllowUserToAddRows = Not ucTabela.JeMono ' under Mono orders are added in the order window (Nov nalog) alone: its grid ended the program when its own new-row line met the row added for it
         DGTabela.AllowUserToDeleteRows = True
         Citajgumb.Visible = False
         Pisigumb.Visible = True

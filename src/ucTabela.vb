@@ -281,7 +281,7 @@ Public Class ucTabela
         MyBase.OnReadOnlyChanged(e)
     End Sub
 
-    Private Shared ReadOnly JeMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+    Friend Shared ReadOnly JeMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
     Private dodajanje As Boolean
     Private zapuscena As Boolean ' the focus left the grid (OnLeave) and OnValidated follows
     Private vir As BindingSource
