@@ -161,10 +161,12 @@ Partial Public Class sifzaposleni
 
                 ElseIf frmVNovi.Visible AndAlso frmVNovi.rs.IsNew AndAlso Not frmVNovi.kontrola(True) Then
                     ' A number another employee has (the card's own message): the list cannot end the row
-                    ' with it, so the row leaves the list with what is typed; the card adds it when saved.
+                    ' with it, so the row leaves the list with what is typed; the card adds it when saved,
+                    ' and comes forward again once the click is done, its number to be corrected.
                     Dim vrednosti() As Object = frmVNovi.rs.Row.ItemArray
                     frmVNovi.rs.CancelEdit()
                     frmVNovi.rs.Row.ItemArray = vrednosti
+                    frmVNovi.BeginInvoke(New MethodInvoker(AddressOf frmVNovi.Activate))
 
                 ElseIf frmVNovi.Visible AndAlso IsDBNull(frmVNovi.rs("oznaka")) Then
                     ' A number typed and its box not left goes into the row: the list moving on ends the
