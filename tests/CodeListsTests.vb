@@ -53,6 +53,11 @@ Public Class CodeListsTests
         Return frm
     End Function
 
+    ''' <summary>The two columns of each row the query gives on OD.MDB, as "a|b c|d".</summary>
+    Private Shared Function Pari(sql As String) As String
+        Return String.Join(" ", WNDATA.getdt(WNDATA.ocnod, sql).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)))
+    End Function
+
     Private Shared Function Pokazi(ime As String) As Form
         Return Prikazi(CType(Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("CYTELIO." & ime, True)), Form))
     End Function
@@ -420,7 +425,7 @@ Public Class CodeListsTests
             Klik(grid, st, 0)
         End Using
         Assert.Empty(sporocila)
-        Assert.Equal("1|1 2|0,5 3|1", String.Join(" ", WNDATA.getdt(WNDATA.ocnod, "select let, min_delo from lestvica order by let").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1))))
+        Assert.Equal("1|1 2|0,5 3|1", Pari("select let, min_delo from lestvica order by let"))
     End Sub
 
     <Fact>
@@ -448,7 +453,7 @@ Public Class CodeListsTests
             Klik(grid, st, 1)
         End Using
         Assert.Empty(sporocila)
-        Assert.Equal("1|1 2|0,5 4|1", String.Join(" ", WNDATA.getdt(WNDATA.ocnod, "select let, min_delo from lestvica order by let").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1))))
+        Assert.Equal("1|1 2|0,5 4|1", Pari("select let, min_delo from lestvica order by let"))
     End Sub
 
     <Fact>
@@ -475,7 +480,7 @@ Public Class CodeListsTests
             Klik(grid, st, 0)
         End Using
         Assert.Empty(sporocila)
-        Assert.Equal("D1|Malica D2|Spremenjen", String.Join(" ", WNDATA.getdt(WNDATA.ocnod, "select sifra, naziv from dodatki order by sifra").Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1))))
+        Assert.Equal("D1|Malica D2|Spremenjen", Pari("select sifra, naziv from dodatki order by sifra"))
     End Sub
 
     <Fact>
