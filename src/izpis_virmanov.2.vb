@@ -387,6 +387,11 @@ Partial Public Class izpis_virmanov
         Pokazivirman(DBNull.Value)
 
     End Sub
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        ' Enter in the orders grid is taken before the grid's own: Mono's grid moves down after its KeyDown, handled or not.
+        If keyData = Keys.Enter AndAlso DGTabela.Focused Then DgtabelaEnter_kedown(DGTabela) : Return True
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGTabela.KeyDown
 
         ' Insert opens a new order, F5 the current one.

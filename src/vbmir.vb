@@ -357,11 +357,13 @@ Module vbmir
     Public Sub DgtabelaEnter_kedown(ByVal grid As DataGridView)
         If grid.CurrentCell Is Nothing Then Exit Sub
         Dim vrstica As Integer = grid.CurrentCell.RowIndex
-        Dim stolpec As DataGridViewColumn = grid.Columns.GetNextColumn(grid.Columns(grid.CurrentCell.ColumnIndex), DataGridViewElementStates.Visible, DataGridViewElementStates.None)
+        ' The visible columns in their shown order (Mono's Columns.GetNextColumn finds none).
+        Dim vidni = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList()
+        Dim stolpec As DataGridViewColumn = vidni.FirstOrDefault(Function(c) c.DisplayIndex > grid.Columns(grid.CurrentCell.ColumnIndex).DisplayIndex)
         If stolpec Is Nothing Then
             If vrstica + 1 >= grid.Rows.Count Then Exit Sub
             vrstica += 1
-            stolpec = grid.Columns.GetFirstColumn(DataGridViewElementStates.Visible)
+            stolpec = vidni(0)
         End If
         grid.CurrentCell = grid(stolpec.Index, vrstica)
     End Sub

@@ -247,4 +247,22 @@ Public Class VirmaniTests
         Assert.Equal(1, CType(Clan(frm, "TABELABindingSource"), BindingSource).Count)
         Assert.Equal(1, CInt(Vrednost(WNDATA.ocngk, "select count(*) from virmani where dob1='Žaga Žužek d.o.o.'")))
     End Sub
+    <Fact>
+    Sub Enter_gre_na_naslednjo_vidno_celico_vrstice_in_z_zadnje_v_naslednjo_vrstico()
+        Seznam("RBtkdis", "TKDIS.TXT")
+        Dim dg As DataGridView = Clan(frm, "DGTabela")
+        Dim vidni = dg.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList
+        ' Enter as the window system sends it: the form's keys first, then the grid's.
+        Dim enter = Sub(stolpec As DataGridViewColumn, vrstica As Integer)
+                        Klik(dg, stolpec.Index, vrstica)
+                        Dim m = Message.Create(dg.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
+                        If Not dg.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dg, {m})
+                    End Sub
+        enter(dg.Columns("dgcoldob1"), 0)
+        Assert.Equal(New Drawing.Point(vidni(vidni.IndexOf(dg.Columns("dgcoldob1")) + 1).Index, 0), dg.CurrentCellAddress)
+        enter(vidni.Last, 0)
+        Assert.Equal(New Drawing.Point(vidni(0).Index, 1), dg.CurrentCellAddress)
+        enter(vidni.Last, 1)
+        Assert.Equal(New Drawing.Point(vidni.Last.Index, 1), dg.CurrentCellAddress)
+    End Sub
 End Class
