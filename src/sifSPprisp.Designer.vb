@@ -97,6 +97,7 @@ Partial Class sifSPprisp
         Me.DGtabela.AutoGenerateColumns = False
         resources.ApplyResources(Me.DGtabela, "DGtabela")
         Me.DGtabela.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.dgcolsifra, Me.dgcolnaziv, Me.dgcolprocent, Me.dgcolprocentiz, Me.dgcolprocentna, Me.dgcolZiro, Me.dgcolmodel, Me.dgcolsklic, Me.dgcolbesedilo1, Me.dgcolbesedilo2, Me.dgcolsif1, Me.dgcolsif2, Me.dgcolsif3})
+        Me.DGtabela.ContextMenuStrip = Me.Filtermenu
         Me.DGtabela.DataSource = Me.TABELABindingSource
         Me.DGtabela.Name = "DGtabela"
         Me.DGtabela.RowTemplate.Height = 25

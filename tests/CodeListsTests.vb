@@ -805,4 +805,17 @@ Public Class CodeListsTests
         frm.Button1.PerformClick()
         Assert.Equal(1, Stevilo("select count(*) from sifzaposleni where oznaka='002'"))
     End Sub
+
+    <Fact>
+    Public Sub Prispevki_zasebnikov_right_click_opens_the_filter_menu()
+        For Each r In {({"PIZ", 15.5}), ({"ZZ", 6.36})}
+            WNDATA.INSERTDR(WNDATA.ocnod, "zasprisp", {"sifra", "procent"}, r)
+        Next
+        Using frm = Prikazi(New sifSPprisp)
+            Klik(frm.DGtabela, frm.dgcolprocent.Index, 1, True)
+            frm.FilterToolStripMenuItem.PerformClick()
+            frm.Filtermenu.Dispose()
+            Assert.Equal({"ZZ"}, frm.TABELABindingSource.Cast(Of DataRowView).Select(Function(v) CStr(v("sifra"))))
+        End Using
+    End Sub
 End Class
