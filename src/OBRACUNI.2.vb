@@ -134,7 +134,7 @@ Partial Public Class OBRACUNI
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
-    Private Sub DGtabela_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGtabela.CellContentDoubleClick
+    Private Sub DGtabela_CellContentDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGtabela.CellDoubleClick
         ' The lock toggle works only from the first column. Status S cannot be toggled and beeps.
         If e.ColumnIndex = 0 Then
 
