@@ -92,9 +92,9 @@ Partial Public Class sifzaposleni
     Sub Pokazizap(ByVal pidepa As String)
         Dim f As Vkadri
         Dim frmodprt As Vkadri
-        ' A new card whose number is still being typed (not yet in its row) is kept and shown: another
-        ' AddNew would end its row without the number, which the table does not allow.
-        If pidepa = "" AndAlso TABELABindingSource.Position >= 0 AndAlso TABELABindingSource.Current.IsNew AndAlso IsDBNull(TABELABindingSource.Current("oznaka")) Then
+        ' A new card not yet saved (its number being typed, left, or in use) is kept and shown: another
+        ' AddNew would end its row half filled, or without the number, which the table does not allow.
+        If pidepa = "" AndAlso ((frmVNovi IsNot Nothing AndAlso frmVNovi.Visible AndAlso frmVNovi.novi) OrElse (TABELABindingSource.Position >= 0 AndAlso TABELABindingSource.Current.IsNew AndAlso IsDBNull(TABELABindingSource.Current("oznaka")))) Then
             If frmVNovi IsNot Nothing AndAlso frmVNovi.Visible Then frmVNovi.WindowState = FormWindowState.Normal : frmVNovi.BringToFront()
             Exit Sub
         End If

@@ -185,16 +185,24 @@ Public Class ZaposleniTests
     End Sub
 
     <Fact>
-    Public Sub Nov_while_the_new_card_number_is_typed_keeps_that_card()
+    Public Sub Nov_while_the_new_card_is_open_keeps_that_card_its_number_left_or_not_and_saves_nothing_half()
+        Zaposleni("2")
         Using frm = Seznam()
             frm.ToolNovvnos.PerformClick()
             Dim k = Odprt(Of Vkadri)()
-            ' Typed, the box not left: the number is not in the row yet.
+            ' Typed, the box not left: the number is not in the row yet; then left, a free one and one in use.
             k.oznaka.Text = "4"
             frm.ToolNovvnos.PerformClick()
             Assert.Same(k, Application.OpenForms.OfType(Of Vkadri).Single)
             Assert.Equal("4", k.oznaka.Text)
+            For Each v In {"14", "2"}
+                Vpisi(k.oznaka, v)
+                frm.ToolNovvnos.PerformClick()
+                Assert.Same(k, Application.OpenForms.OfType(Of Vkadri).Single)
+            Next
+            frm.Close()
         End Using
+        Assert.Equal(1, Stevilo("select count(*) from sifzaposleni"))
     End Sub
 
     <Fact>
