@@ -39,6 +39,7 @@ Partial Public Class Vrek2
         Dim vrstice As DataTable = Obracun(r)
         r("neto") = Fn(r("znesek")) - Fn(vrstice.Compute("sum(vrednost)", "tip<>'2'"))
         TABELABindingSourceEndEdit()
+        neto.DataBindings(0).ReadValue() ' the net just computed shown at once: Mono does not read the bound field again
         sqlupdate()
         If dsTABELA.HasChanges Then Return False
         CNexecute(ocnod, Sqlpar("delete from rek2promet where idrek2=@id", r.Row("id")))

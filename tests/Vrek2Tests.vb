@@ -119,6 +119,18 @@ Public Class Vrek2Tests
         Assert.Equal("170.35", dohodek.Element("akontacija").Value)
     End Sub
 
+    <Fact>
+    Sub Neto_takoj_po_shrani()
+        Nov_zapis(bruto:=1500D)
+        ' The saved payment of 1500 (net 916,57) clicked, its Bruto changed to 1200 and saved.
+        Klik(Clan("DGtabela"), 0, 0)
+        CType(Clan("znesek"), NumericTextbox).Focus()
+        CType(Clan("znesek"), NumericTextbox).SetValue = 1200D
+        Klikni("Shrani")
+        Assert.Equal(733.26D, Vrednost(WNDATA.ocnod, "select neto from rek2"))
+        Assert.Equal(733.26D, CType(Clan("neto"), NumericTextbox).Value)
+    End Sub
+
     ''' <summary>Two payments saved (1000 and 2000), then a new window of the list opened on them.</summary>
     Private Shared Function Dve_placili() As Vrek2
         For Each p In {"'P1', 1000", "'P1', 2000"}
