@@ -398,10 +398,12 @@ Module vbmir
     ''' </summary>
     Public Sub DGsetfilter(ByVal grid As DataGridView, ByVal bs As BindingSource, ByVal filterText As String, ByVal exclude As Boolean, ByVal combo As ToolStripComboBox, ByRef caption As String)
         Dim dv As DataView = TryCast(bs.List, DataView)
-        ' The cell's edit is ended first: Mono's grid keeps a cell being edited as current when the
-        ' filter hides its row, and the list shown again later stops on it (no rows, no current row).
-        If grid.CurrentCell Is Nothing OrElse dv Is Nothing OrElse Not KoncajCelico(grid) Then Exit Sub
+        ' The column is taken first, then the cell's edit is ended: Mono's grid keeps a cell being edited
+        ' as current when the filter hides its row, and the list shown again later stops on it (no rows,
+        ' no current row); ending it can move the current cell to another column (a list reloaded).
+        If grid.CurrentCell Is Nothing OrElse dv Is Nothing Then Exit Sub
         Dim ime As String = grid.Columns(grid.CurrentCell.ColumnIndex).DataPropertyName
+        If Not KoncajCelico(grid) Then Exit Sub
         If Not dv.Table.Columns.Contains(ime) Then Exit Sub
         Dim tip As Type = dv.Table.Columns(ime).DataType
         Dim st As String = "[" & ime & "]"

@@ -497,6 +497,23 @@ Public Class CodeListsTests
     End Sub
 
     <Fact>
+    Public Sub A_filter_on_a_name_cell_in_edit_filters_its_column()
+        WNDATA.INSERTDR(WNDATA.ocnod, "osnove", {"sifra"}, {"O1"})
+        For Each r In {({"100", "Redno delo"}), ({"101", "Nadure"}), ({"103", "Bolniska"})}
+            WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "naziv"}, r)
+            WNDATA.INSERTDR(WNDATA.ocnod, "sk_osnov", {"sifra", "vp"}, {"O1", r(0)})
+        Next
+        Using frm = Prikazi(New sifosnvsebina("O1"))
+            ' Nadure clicked, then a right click on it (Mono's grid edits it; ending the edit reloads the list).
+            Klik(frm.DGtabela, frm.dgcolnazivvp.Index, 1)
+            Klik(frm.DGtabela, frm.dgcolnazivvp.Index, 1, True)
+            frm.FilterToolStripMenuItem.PerformClick()
+            frm.Filtermenu.Dispose()
+            Assert.Equal({"101"}, frm.TABELABindingSource.Cast(Of DataRowView).Select(Function(v) CStr(v("vp"))))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub A_number_shown_with_thousands_grouped_is_read_back_when_its_cell_is_left()
         WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "vrednost"}, {"11", 1000})
         WNDATA.INSERTDR(WNDATA.ocnod, "razredi", {"razred", "vrednost"}, {"22", 5})
