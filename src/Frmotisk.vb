@@ -151,9 +151,10 @@ Public Class Frmotisk
         Return Nothing
     End Function
 
-    ' Draws one line of cells; numbers are right-aligned.
+    ' Draws one row of cells, as high as its cell of the most lines; numbers are right-aligned.
     Private Sub Vrstica(ByVal g As Graphics, ByVal r As Rectangle, ByRef y As Single, ByVal celice() As Object, ByVal f As Font)
         Dim skupaj As Single = stolpci.Sum(Function(s) CSng(Val(If(s.@sirina, "10"))))
+        Dim visina As Single = f.GetHeight(g) * celice.Max(Function(c) If(TypeOf c Is String, CStr(c).Split(CChar(vbLf)).Length, 1))
         Dim x As Single = r.Left
         For i As Integer = 0 To stolpci.Count - 1
             Dim w As Single = r.Width * CSng(Val(If(stolpci(i).@sirina, "10"))) / skupaj
@@ -172,12 +173,12 @@ Public Class Frmotisk
             ' The cell is clipped with room above its line (libgdiplus clipping to the text's rectangle cut
             ' off the caron of Č, Š, Ž, which rises above the line's top).
             Dim stanje As Drawing2D.GraphicsState = g.Save()
-            g.IntersectClip(New RectangleF(x, y - f.GetHeight(g), w - 2, 2 * f.GetHeight(g)))
-            g.DrawString(s, f, Brushes.Black, New RectangleF(x, y, w - 2, f.GetHeight(g)), fmt)
+            g.IntersectClip(New RectangleF(x, y - f.GetHeight(g), w - 2, f.GetHeight(g) + visina))
+            g.DrawString(s, f, Brushes.Black, New RectangleF(x, y, w - 2, visina), fmt)
             g.Restore(stanje)
             x += w
         Next
-        y += f.GetHeight(g) + 1
+        y += visina + 1
     End Sub
 
     Private Function VrsticaVsot(ByVal v() As Decimal) As Object()
