@@ -144,7 +144,7 @@ Partial Public Class IzpisiOD
 
     ''' <summary>
     ''' Yearly holiday-allowance report. It is limited to runs of type 'R' in the computation year,
-    ''' and Izplacilo is passed in slot 4.
+    ''' and the REGRES group's own sequence number (zapizplacila) is passed in slot 4.
     ''' </summary>
     Public Sub Izpis_AJPES_REGRES(ByVal izpis As Boolean)
 
@@ -172,7 +172,7 @@ Partial Public Class IzpisiOD
         FM.Par(0) = " "
         FM.Par(1) = "& status='O' and tipobracuna='R' "
         FM.Par(3) = UCdateAjpesI.Value
-        FM.Par(4) = Izplacilo.Value
+        FM.Par(4) = CInt(zapizplacila.Value)
         FM.Par(5) = "& "
         ' When ticked, the report period comes from the pay-out date instead of the computation
         ' date.
@@ -237,7 +237,7 @@ Partial Public Class IzpisiOD
             ' The export gets a fresh array, so only slots 4, 8 and 9 are set. The filter text
             ' built above is not passed to it.
             FrmOXML1.Par = New Object(9) {}
-            FrmOXML1.Par(4) = CInt(Izplacilo.Value) ' the payout's sequence number, a whole number (the box gives a Decimal)
+            FrmOXML1.Par(4) = CInt(zapizplacila.Value) ' the payout's sequence number, a whole number (the box gives a Decimal)
             If RegresPoIzplacilu.Checked Then
                 FrmOXML1.Par(8) = Month(UCdateAjpesI.Value)
                 FrmOXML1.Par(9) = Year(UCdateAjpesI.Value)

@@ -287,10 +287,10 @@ Public Class IzpisiODTests
         Okno(Of frmOXML)().Zapisi(pot)
         x = XElement.Load(pot)
         Assert.Equal({"5012345678", "2026", "2088.50", "37.50"}, {"RegistrskaStevilka", "Leto", "LetniSkladUr", "UrTedensko"}.Select(Function(e) x.Element(e).Value).ToArray)
-        ' The AJPES regres form's header: the payout's sequence number is a whole number.
+        ' The AJPES regres form's header: the REGRES group's own sequence number, a whole number.
         f.TabIzpisi.SelectedTab = f.TabPageAjpes
         f.RadioButtonRegres.Checked = True
-        f.Izplacilo.Value = 2
+        f.zapizplacila.Value = 2
         f.ButtonAjpesXML.PerformClick()
         pot = Path.Combine(dir, "regres.xml")
         Okno(Of frmOXML)().Zapisi(pot)
