@@ -58,6 +58,14 @@ Public Class CodeListsTests
         Return String.Join(" ", WNDATA.getdt(WNDATA.ocnod, sql).Rows.Cast(Of DataRow).Select(Function(r) r(0) & "|" & r(1)))
     End Function
 
+    ''' <summary>A right click on the list's cell, then Filter from its menu: the key column of the rows left.</summary>
+    Private Shared Function Filter(frm As Form, stolpec As Integer, vrstica As Integer, kljuc As String) As String()
+        Klik(Clan(frm, "DGtabela"), stolpec, vrstica, True)
+        CType(Clan(frm, "FilterToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+        CType(Clan(frm, "Filtermenu"), ContextMenuStrip).Dispose()
+        Return CType(Clan(frm, "TABELABindingSource"), BindingSource).Cast(Of DataRowView).Select(Function(v) CStr(v(kljuc))).ToArray
+    End Function
+
     Private Shared Function Pokazi(ime As String) As Form
         Return Prikazi(CType(Activator.CreateInstance(GetType(INIAccess).Assembly.GetType("CYTELIO." & ime, True)), Form))
     End Function
@@ -489,10 +497,7 @@ Public Class CodeListsTests
         WNDATA.INSERTDR(WNDATA.ocnod, "vp", {"sifra", "procent"}, {"22", 0.5})
         Using frm = Prikazi(New Sifvp)
             ' The menu takes the cell's text, 100,00 under sl-SI.
-            Klik(frm.DGtabela, frm.dgcolprocent.Index, 0, True)
-            frm.FilterToolStripMenuItem.PerformClick()
-            frm.Filtermenu.Dispose()
-            Assert.Equal({"11"}, frm.TABELABindingSource.Cast(Of DataRowView).Select(Function(v) CStr(v("sifra"))))
+            Assert.Equal({"11"}, Filter(frm, frm.dgcolprocent.Index, 0, "sifra"))
         End Using
     End Sub
 
@@ -506,10 +511,7 @@ Public Class CodeListsTests
         Using frm = Prikazi(New sifosnvsebina("O1"))
             ' Nadure clicked, then a right click on it (Mono's grid edits it; ending the edit reloads the list).
             Klik(frm.DGtabela, frm.dgcolnazivvp.Index, 1)
-            Klik(frm.DGtabela, frm.dgcolnazivvp.Index, 1, True)
-            frm.FilterToolStripMenuItem.PerformClick()
-            frm.Filtermenu.Dispose()
-            Assert.Equal({"101"}, frm.TABELABindingSource.Cast(Of DataRowView).Select(Function(v) CStr(v("vp"))))
+            Assert.Equal({"101"}, Filter(frm, frm.dgcolnazivvp.Index, 1, "vp"))
         End Using
     End Sub
 
@@ -527,10 +529,7 @@ Public Class CodeListsTests
             Assert.Equal(1, grid.CurrentCellAddress.Y)
             ' Back in the cell, the filter menu on it (a right click edits it too) finds its row.
             grid.CurrentCell = grid(stolpec, 0)
-            Klik(grid, stolpec, 0, True)
-            frm.FilterToolStripMenuItem.PerformClick()
-            frm.Filtermenu.Dispose()
-            Assert.Equal({"11"}, frm.TABELABindingSource.Cast(Of DataRowView).Select(Function(v) CStr(v("razred"))))
+            Assert.Equal({"11"}, Filter(frm, stolpec, 0, "razred"))
         End Using
         Assert.Empty(sporocila)
     End Sub
@@ -829,10 +828,7 @@ Public Class CodeListsTests
             WNDATA.INSERTDR(WNDATA.ocnod, "zasprisp", {"sifra", "procent"}, r)
         Next
         Using frm = Prikazi(New sifSPprisp)
-            Klik(frm.DGtabela, frm.dgcolprocent.Index, 1, True)
-            frm.FilterToolStripMenuItem.PerformClick()
-            frm.Filtermenu.Dispose()
-            Assert.Equal({"ZZ"}, frm.TABELABindingSource.Cast(Of DataRowView).Select(Function(v) CStr(v("sifra"))))
+            Assert.Equal({"ZZ"}, Filter(frm, frm.dgcolprocent.Index, 1, "sifra"))
         End Using
     End Sub
 End Class
