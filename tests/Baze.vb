@@ -94,10 +94,12 @@ Public Module Pomoc
     ''' <summary>
     ''' A click (desni: right) on the grid's cell, as the window system sends it (button down, then up).
     ''' The menu a right click opens is disposed by the test: Mono does not put a ContextMenuStrip in the form's components.
+    ''' A double click (dvojni) is down, up, double click, up, the pointer on the cell: Mono's grid finds its cell there.
     ''' </summary>
-    Public Sub Klik(ByVal grid As DataGridView, ByVal stolpec As Integer, ByVal vrstica As Integer, Optional ByVal desni As Boolean = False)
+    Public Sub Klik(ByVal grid As DataGridView, ByVal stolpec As Integer, ByVal vrstica As Integer, Optional ByVal desni As Boolean = False, Optional ByVal dvojni As Boolean = False)
         Dim r = grid.GetCellDisplayRectangle(stolpec, vrstica, False)
-        For Each sporocilo In If(desni, {&H204, &H205}, {&H201, &H202})
+        If dvojni Then Cursor.Position = grid.PointToScreen(New Drawing.Point(r.X + 5, r.Y + 5))
+        For Each sporocilo In If(desni, {&H204, &H205}, If(dvojni, {&H201, &H202, &H203, &H202}, {&H201, &H202}))
             GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {Message.Create(grid.Handle, sporocilo, New IntPtr(If(desni, 2, 1)), New IntPtr((r.Y + 5) << 16 Or (r.X + 5)))})
         Next
     End Sub

@@ -351,15 +351,8 @@ Public Class ObracuniTests
     Public Sub Double_click_on_the_first_column_locks_and_after_a_yes_unlocks_the_period()
         Using frm As New OBRACUNI
             Potrdi(Sub() frm.Show())
-            ' A double click on the Zaklep cell as the window system sends it: down, up, double click, up,
-            ' the pointer on the cell (Mono's grid finds the double click's cell where the pointer is).
-            Dim r = frm.DGtabela.GetCellDisplayRectangle(0, 0, False)
-            Dim dvoklik = Sub()
-                              Cursor.Position = frm.DGtabela.PointToScreen(New Drawing.Point(r.X + 5, r.Y + 5))
-                              For Each m In {&H201, &H202, &H203, &H202}
-                                  GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm.DGtabela, {Message.Create(frm.DGtabela.Handle, m, New IntPtr(1), New IntPtr((r.Y + 5) << 16 Or (r.X + 5)))})
-                              Next
-                          End Sub
+            ' A double click on the Zaklep cell as the window system sends it.
+            Dim dvoklik = Sub() Klik(frm.DGtabela, 0, 0, dvojni:=True)
             dvoklik()
             Assert.Equal("Z", frm.TABELABindingSource.Current("status"))
             Potrdi(dvoklik)
