@@ -28,7 +28,7 @@ Partial Class sifSPprisp
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
-        Me.DGtabela = New System.Windows.Forms.DataGridView
+        Me.DGtabela = New CYTELIO.ucTabela
         Me.dgcolsifra = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.dgcolnaziv = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.dgcolprocent = New CYTELIO.DGNumericColumn
@@ -442,7 +442,7 @@ Partial Class sifSPprisp
         Me.ResumeLayout(False)
 
     End Sub
-    Friend WithEvents DGtabela As System.Windows.Forms.DataGridView
+    Friend WithEvents DGtabela As CYTELIO.ucTabela
     Friend WithEvents TABELABindingSource As System.Windows.Forms.BindingSource
     Friend WithEvents SifraDataGridViewTextBoxColumn As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Posta As System.Windows.Forms.DataGridViewTextBoxColumn

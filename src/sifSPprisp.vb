@@ -10,9 +10,9 @@ Public Class sifSPprisp
     Private Sub Sif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         vbmir.Shrani_TABformo(Me, DGtabela)
         ' EndEdit commits the cell still being edited; otherwise that last change would not be in
-        ' the DataSet when it is saved.
+        ' the DataSet when it is saved. A new row is checked first (RowValidating drops it while blank).
         If Not IsNothing(TABELABindingSource.Current) Then
-            TABELABindingSource.EndEdit()
+            If Not KoncajVrstico(DGtabela, TABELABindingSource, AddressOf DGtabela_RowValidating, True) Then Exit Sub
             sqlupdate()
         End If
         e.Cancel = False
@@ -99,7 +99,7 @@ Public Class sifSPprisp
         AddNewItem.Enabled = True
     End Sub
     Private Sub AddNewItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddNewItem.Click
-        DGtabela.CurrentCell = DGtabela.Item(0, DGtabela.NewRowIndex)
+        DGtabela.NoviZapis(True)
     End Sub
     Private Sub DeleteItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteItem.Click
         If Not KoncajCelico(DGtabela) Then Exit Sub ' Mono's grid keeps the editor of a row deleted from its list: the window then takes no click and does not close
@@ -131,9 +131,9 @@ Public Class sifSPprisp
 
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
         With DGtabela
-            ' Insert jumps to the new row only in edit mode, which is when AddNewItem is enabled.
+            ' Insert adds a new row only in edit mode, which is when AddNewItem is enabled.
             If e.KeyCode = Keys.Insert And AddNewItem.Enabled = True Then
-                .CurrentCell = DGtabela.Item(0, DGtabela.NewRowIndex)
+                .NoviZapis(True)
             ElseIf e.KeyData = Keys.Enter Or e.KeyData = Keys.Return Then
                 Dim col As Integer
                 Dim row As Integer

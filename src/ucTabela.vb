@@ -260,6 +260,11 @@ Public Class ucTabela
         If JeMono AndAlso AllowUserToAddRows Then AllowUserToAddRows = False Else MyBase.OnAllowUserToAddRowsChanged(e)
     End Sub
 
+    ''' <summary>A key the form's KeyDown handled (Enter moving right) is not taken again (Mono's grid then moved down too).</summary>
+    Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+        Return e.Handled OrElse MyBase.ProcessDataGridViewKey(e)
+    End Function
+
     ''' <summary>A list cell takes the value of the item chosen (Mono's grid gives it the text shown, e.g. "1-Iz prejemka" for "1").</summary>
     Protected Overrides Sub OnCellValueChanged(ByVal e As DataGridViewCellEventArgs)
         Dim stolpec = If(e.ColumnIndex < 0, Nothing, TryCast(Columns(e.ColumnIndex), DataGridViewComboBoxColumn))

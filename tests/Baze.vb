@@ -104,6 +104,12 @@ Public Module Pomoc
         Next
     End Sub
 
+    ''' <summary>A key pressed on the grid as the window system sends it: the form's keys first, then the grid's.</summary>
+    Public Sub Tipka(ByVal grid As DataGridView, ByVal tipke As Keys)
+        Dim m = Message.Create(grid.Handle, &H100, New IntPtr(tipke), IntPtr.Zero)
+        If Not grid.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {m})
+    End Sub
+
     ''' <summary>The last opened window of a type (the report or the XML export a button opened).</summary>
     Public Function Okno(Of T As Form)() As T
         Return Application.OpenForms.OfType(Of T)().Last()

@@ -464,31 +464,34 @@ Public Class CodeListsTests
         Assert.Equal("1|1 2|0,5 4|1", Pari("select let, min_delo from lestvica order by let"))
     End Sub
 
-    <Fact>
-    Public Sub A_value_typed_that_takes_its_row_out_of_the_filter_is_saved_and_Odstrani_filter_shows_every_row()
-        For Each r In {({"D1", "Malica"}), ({"D2", "Prevoz"})}
-            WNDATA.INSERTDR(WNDATA.ocnod, "dodatki", {"sifra", "naziv"}, r)
+    <Theory>
+    <InlineData("sifdodatki", "dodatki", "naziv", "Malica", "Prevoz", "Spremenjen", "dgcolna_dan", True)>
+    <InlineData("sifSPprisp", "zasprisp", "procentiz", 15.5, 6.36, "7", "dgcolsklic", False)>
+    Public Sub A_value_typed_that_takes_its_row_out_of_the_filter_is_saved_and_Odstrani_filter_shows_every_row(forma As String, tabela As String, polje As String, prva As Object, druga As Object, nova As String, stolpec As String, desni As Boolean)
+        For Each r In {({"D1", prva}), ({"D2", druga})}
+            WNDATA.INSERTDR(WNDATA.ocnod, tabela, {"sifra", polje}, r)
         Next
         Dim sporocila As New List(Of String)
-        Using ura = Odgovarjaj(sporocila), frm = Prikazi(New sifdodatki)
-            Dim grid = frm.DGtabela, st = frm.dgcolnaziv.Index
-            ' The filter on Prevoz, then its Naziv changed to Spremenjen and a right click on its Na dan.
+        Using ura = Odgovarjaj(sporocila), frm = Pokazi(forma)
+            Dim grid As DataGridView = Clan(frm, "DGtabela")
+            Dim st = grid.Columns.Cast(Of DataGridViewColumn).First(Function(c) String.Equals(c.DataPropertyName, polje, StringComparison.OrdinalIgnoreCase)).Index
+            ' The filter on D2's value, then the value changed and a click (right on Dodatki) on another cell of its row.
             grid.CurrentCell = grid(st, 1)
             Klik(grid, st, 1, True)
-            frm.FilterToolStripMenuItem.PerformClick()
+            CType(Clan(frm, "FilterToolStripMenuItem"), ToolStripMenuItem).PerformClick()
             grid.CurrentCell = grid(st, 0)
             grid.BeginEdit(True)
-            grid.EditingControl.Text = "Spremenjen"
-            Klik(grid, frm.dgcolna_dan.Index, 0, True)
-            Assert.Equal("Spremenjen", Vrednost(WNDATA.ocnod, "select naziv from dodatki where sifra='D2'"))
-            frm.OdstraniFilterToolStripMenuItem.PerformClick()
-            frm.Filtermenu.Dispose()
-            Assert.Equal({"Malica", "Spremenjen"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(st).Value)))
+            grid.EditingControl.Text = nova
+            Klik(grid, grid.Columns(stolpec).Index, 0, desni)
+            Assert.Equal(nova, Fnc(Vrednost(WNDATA.ocnod, "select " & polje & " from " & tabela & " where sifra='D2'")))
+            CType(Clan(frm, "OdstraniFilterToolStripMenuItem"), ToolStripMenuItem).PerformClick()
+            CType(Clan(frm, "Filtermenu"), ContextMenuStrip).Dispose()
+            Assert.Equal({Fnc(prva), nova}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) Fnc(r.Cells(st).Value)))
             Klik(grid, st, 1)
             Klik(grid, st, 0)
         End Using
         Assert.Empty(sporocila)
-        Assert.Equal("D1|Malica D2|Spremenjen", Pari("select sifra, naziv from dodatki order by sifra"))
+        Assert.Equal("D1|" & Fnc(prva) & " D2|" & nova, Pari("select sifra, " & polje & " from " & tabela & " order by sifra"))
     End Sub
 
     <Fact>
@@ -829,6 +832,39 @@ Public Class CodeListsTests
         Next
         Using frm = Prikazi(New sifSPprisp)
             Assert.Equal({"ZZ"}, Filter(frm, frm.dgcolprocent.Index, 1, "sifra"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Prispevki_zasebnikov_Dodaj_adds_a_row_saved_once_and_a_new_row_left_blank_is_dropped()
+        WNDATA.INSERTDR(WNDATA.ocnod, "zasprisp", {"sifra", "naziv"}, {"01", "PIZ"})
+        Dim sporocila As New List(Of String)
+        Using ura = Odgovarjaj(sporocila), frm = Prikazi(New sifSPprisp)
+            Dim grid = frm.DGtabela
+            grid.Focus()
+            frm.AddNewItem.PerformClick()
+            Assert.Equal(New Drawing.Point(frm.dgcolsifra.Index, 1), grid.CurrentCellAddress)
+            Vpisi(grid, "sifra", "07")
+            Vpisi(grid, "naziv", "ZZ")
+            Klik(grid, frm.dgcolnaziv.Index, 0)
+            frm.AddNewItem.PerformClick()
+            frm.Close()
+        End Using
+        Assert.Empty(sporocila)
+        Assert.Equal("01|PIZ 07|ZZ", Pari("select sifra, naziv from zasprisp order by sifra"))
+    End Sub
+
+    <Fact>
+    Public Sub Prispevki_zasebnikov_Enter_on_a_cell_moves_to_the_next_cell_of_its_row()
+        For Each r In {"01", "02"}
+            WNDATA.INSERTDR(WNDATA.ocnod, "zasprisp", {"sifra"}, {r})
+        Next
+        Using frm = Prikazi(New sifSPprisp)
+            Dim grid = frm.DGtabela
+            grid.Focus()
+            Klik(grid, frm.dgcolmodel.Index, 0)
+            Tipka(grid, Keys.Enter)
+            Assert.Equal(New Drawing.Point(frm.dgcolsklic.Index, 0), grid.CurrentCellAddress)
         End Using
     End Sub
 End Class

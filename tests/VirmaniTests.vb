@@ -252,11 +252,9 @@ Public Class VirmaniTests
         Seznam("RBtkdis", "TKDIS.TXT")
         Dim dg As DataGridView = Clan(frm, "DGTabela")
         Dim vidni = dg.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).OrderBy(Function(c) c.DisplayIndex).ToList
-        ' Enter as the window system sends it: the form's keys first, then the grid's.
         Dim enter = Sub(stolpec As DataGridViewColumn, vrstica As Integer)
                         Klik(dg, stolpec.Index, vrstica)
-                        Dim m = Message.Create(dg.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
-                        If Not dg.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dg, {m})
+                        Tipka(dg, Keys.Enter)
                     End Sub
         enter(dg.Columns("dgcoldob1"), 0)
         Assert.Equal(New Drawing.Point(vidni(vidni.IndexOf(dg.Columns("dgcoldob1")) + 1).Index, 0), dg.CurrentCellAddress)
