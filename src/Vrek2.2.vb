@@ -86,7 +86,7 @@ Partial Public Class Vrek2
 
     Private Sub Citajgumb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Citajgumb.Click
         DGtabela.ReadOnly = False
-        DGtabela.AllowUserToAddRows = True
+        DGtabela.AllowUserToAddRows = Not ucTabela.JeMono ' under Mono payments are added with Nov alone: its grid's own new-row line ended the program
         DGtabela.AllowUserToDeleteRows = True
         Citajgumb.Visible = False
         Pisigumb.Visible = True

@@ -242,7 +242,7 @@ Partial Public Class sifzaposleni
 
     Private Sub Citajgumb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Citajgumb.Click
         DGtabela.ReadOnly = False                 'tabela omogoča spremembe
-        DGtabela.AllowUserToAddRows = True       'dovolim forsiran vnos
+        DGtabela.AllowUserToAddRows = Not ucTabela.JeMono 'dovolim forsiran vnos (under Mono employees are added with Nov alone: its grid's own new-row line ended the program)
         DGtabela.AllowUserToDeleteRows = True    'dovolim izbris
         Citajgumb.Visible = False                   'vrnem gumb v prezenteracijo
         Pisigumb.Visible = True

@@ -232,4 +232,13 @@ Public Class Vrek2Tests
         CType(Clan("ToolStripButtonTiskaj"), ToolStripButton).PerformClick()
         Assert.Same(Clan("DGtabela"), Application.OpenForms.OfType(Of Frmtisk).Single.PRINTGRID)
     End Sub
+
+    <Fact>
+    Sub Nov_ob_vklopljenem_urejanju_na_prazni_tabeli_in_ob_placilu()
+        CType(Clan("Citajgumb"), ToolStripButton).PerformClick()
+        Nov_zapis()
+        Nov_zapis(bruto:=2000D)
+        Assert.Equal("1000 2000", String.Join(" ", CType(Clan("DGtabela"), DataGridView).Rows.Cast(Of DataGridViewRow).Select(Function(r) vbmir.Fn(r.Cells("dgcolznesek").Value))))
+        Assert.Equal(2D, Vrednost(WNDATA.ocnod, "select count(*) from rek2"))
+    End Sub
 End Class

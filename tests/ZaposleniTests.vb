@@ -806,4 +806,18 @@ Public Class ZaposleniTests
         Assert.Equal(40D, CDec(Vrednost(WNDATA.ocnod, "select vrednost from strmprometp where nalog='S2'")))
         Assert.Equal(3, Stevilo("select count(*) from strmprometvp"))
     End Sub
+
+    <Fact>
+    Public Sub With_editing_on_a_click_and_Down_on_the_last_employee_keep_one_row_per_employee()
+        Zaposleni("001")
+        Using frm = Seznam()
+            frm.Pisigumb.PerformClick()
+            frm.Citajgumb.PerformClick()
+            Klik(frm.DGtabela, 1, 0)
+            Tipka(frm.DGtabela, Keys.Down)
+            Klik(frm.DGtabela, 1, 0)
+            Assert.Equal(1, frm.DGtabela.Rows.Count)
+        End Using
+        Assert.Equal(1, Stevilo("select count(*) from sifzaposleni"))
+    End Sub
 End Class
