@@ -10,9 +10,10 @@ Public Class sifSPprisp
     Private Sub Sif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         vbmir.Shrani_TABformo(Me, DGtabela)
         ' EndEdit commits the cell still being edited; otherwise that last change would not be in
-        ' the DataSet when it is saved. A new row is checked first (RowValidating drops it while blank).
-        If Not IsNothing(TABELABindingSource.Current) Then
-            If Not KoncajVrstico(DGtabela, TABELABindingSource, AddressOf DGtabela_RowValidating, True) Then Exit Sub
+        ' the DataSet when it is saved. A new row is left to the grid, which checks it and saves it or
+        ' drops it while blank after this (ucTabela).
+        If Not IsNothing(TABELABindingSource.Current) AndAlso Not TABELABindingSource.Current.IsNew Then
+            TABELABindingSource.EndEdit()
             sqlupdate()
         End If
         e.Cancel = False
