@@ -121,6 +121,7 @@ Partial Public Class OBRACUNI
         ' matches.
         Dim m_KeyCode As Keys = CType(msg.WParam.ToInt32, Keys)
         ProcessCmdKey = False
+        If keyData = Keys.Enter AndAlso DGtabela.Focused Then DGTabelaKeyDown(DGtabela, New KeyEventArgs(keyData)) : Return True ' Mono's grid also moves down after a KeyDown that handled Enter
         ' While a text cell is being edited, Enter is turned into Tab, so the edit commits and
         ' focus moves right instead of down. Returning True consumes the Enter.
         If (m_KeyCode = Keys.Enter Or m_KeyCode = Keys.Return) AndAlso _

@@ -81,6 +81,7 @@ Partial Public Class sifdelstrm
     Protected Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         Dim wParam As Keys = msg.WParam.ToInt32
         processcmdkey = False
+        If keyData = Keys.Enter AndAlso DGtabela.Focused Then DGTabelaKeyDown(DGtabela, New KeyEventArgs(keyData)) : Return True ' Mono's grid also moves down after a KeyDown that handled Enter
         ' Enter inside a text editing cell is sent on as Tab, so the editor commits and moves to
         ' the next cell.
         If (wParam = Keys.Enter Or wParam = Keys.Return) AndAlso Me.ActiveControl.GetType().Name = "DataGridViewTextBoxEditingControl" Then

@@ -290,6 +290,11 @@ Partial Public Class sifzaposleni
     Private Sub ToolNovvnos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolNovvnos.Click, AddNewItem.Click
         Pokazizap("")
     End Sub
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+        ' Enter in the list is taken before the grid's own: Mono's grid also moves down after a KeyDown that handled it.
+        If keyData = Keys.Enter AndAlso DGtabela.Focused Then DGTabelaKeyDown(DGtabela, New KeyEventArgs(keyData)) : Return True
+        Return MyBase.ProcessCmdKey(msg, keyData)
+    End Function
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
         If e.KeyCode = Keys.Insert Then
             Pokazizap("")

@@ -399,4 +399,16 @@ Public Class ObracuniTests
             Next
         End Using
     End Sub
+
+    <Fact>
+    Public Sub Enter_on_a_cell_moves_to_the_next_cell_of_its_row()
+        Vstavi("datumobr", "datumo,tip,opis,status", New Date(2025, 12, 31), "P", "PLAČA", "Z")
+        Using frm As New OBRACUNI
+            Potrdi(Sub() frm.Show())
+            frm.DGtabela.Focus()
+            Klik(frm.DGtabela, frm.dgcoltip.Index, 0)
+            Tipka(frm.DGtabela, Keys.Enter)
+            Assert.Equal(New Drawing.Point(frm.dgcolopis.Index, 0), frm.DGtabela.CurrentCellAddress)
+        End Using
+    End Sub
 End Class
