@@ -82,10 +82,10 @@ Partial Public Class Akazalo
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        SetHourglass()
         Vbzip.reindex(ocnod)
         Vbzip.reindex(ocnPART)
         Vbzip.reindex(ocnwis)
-        SetHourglass()
         Setnormal()
 
     End Sub
