@@ -67,10 +67,10 @@ Partial Public Class Akazalo
                     ' day does not check again.
                     INIAccess.INIWrite(INIAccess.inifw, "WN2000", "DatumUpgTest", Today.ToShortDateString)
                     Timer1.Enabled = True
-                ElseIf IsDate(WNFP) Then
+                Else
                     ' Only the month number is compared, e.g. a check on 15 March followed by a
                     ' launch on 2 April runs again.
-                    If Month(DateValue(WNFP)) <> Month(Today) Then
+                    If Not IsDate(WNFP) OrElse Month(DateValue(WNFP)) <> Month(Today) Then
                         INIAccess.INIWrite(INIAccess.inifw, "WN2000", "DatumUpgTest", Today.ToShortDateString)
                         Timer1.Enabled = True
                     End If
