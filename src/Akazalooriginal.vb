@@ -105,7 +105,7 @@ Partial Public Class Akazalo
         If jeCNgksql Then
             ocngk = New SqlClient.SqlConnection(cngk)
             Dim teco As String = izloci_sqlime(cngk)
-            ocngklog = New SqlClient.SqlConnection(Replace(cngk, teco, teco & "_log", , -1, vbTextCompare))
+            ocngklog = New SqlClient.SqlConnection(New SqlClient.SqlConnectionStringBuilder(cngk) With {.InitialCatalog = teco & "_log"}.ConnectionString)
         Else
             ocngk = New OleDbConnection(cngk)
             Dim teco As String = izloci_DB(cngk)
@@ -125,8 +125,8 @@ Partial Public Class Akazalo
             Dim teco As String
             teco = izloci_sqlime(cnod)
             ' The log database name is the database name plus "_log", e.g. PLACE becomes
-            ' PLACE_log. Every occurrence of the name in the string is replaced.
-            cnODlog = Replace(cnod, teco, teco & "_log", , -1, vbTextCompare)
+            ' PLACE_log. Only the database name changes; server and login stay as they are.
+            cnODlog = New SqlClient.SqlConnectionStringBuilder(cnod) With {.InitialCatalog = teco & "_log"}.ConnectionString
             ocnODlog = New SqlClient.SqlConnection(cnODlog)
         Else
             ocnod = New OleDbConnection(cnod)
@@ -148,7 +148,7 @@ Partial Public Class Akazalo
             ocnPART = New SqlClient.SqlConnection(CNpart)
             Dim teco As String
             teco = izloci_sqlime(CNpart)
-            cnPARTlog = Replace(CNpart, teco, teco & "_log", , -1, vbTextCompare)
+            cnPARTlog = New SqlClient.SqlConnectionStringBuilder(CNpart) With {.InitialCatalog = teco & "_log"}.ConnectionString
             ocnPARTlog = New SqlClient.SqlConnection(cnPARTlog)
         Else
             ocnPART = New OleDbConnection(CNpart)
@@ -164,7 +164,7 @@ Partial Public Class Akazalo
             ocnwis = New SqlClient.SqlConnection(CNwis)
             Dim teco As String
             teco = izloci_sqlime(CNwis)
-            cnWISlog = Replace(CNwis, teco, teco & "_log", , -1, vbTextCompare)
+            cnWISlog = New SqlClient.SqlConnectionStringBuilder(CNwis) With {.InitialCatalog = teco & "_log"}.ConnectionString
 
             ocnWISlog = New SqlClient.SqlConnection(cnWISlog)
         Else
@@ -228,16 +228,19 @@ Partial Public Class Akazalo
         If IO.File.Exists(deldir & "partner.upg") Then
             Dim UG As New Frmupg(ocnPART, deldir & "partner.upg", True)
             UG.ShowDialog()
+            UG.Dispose()
         End If
         If IO.File.Exists(deldir & "wissif.upg") Then
             Dim UG As New Frmupg(ocnwis, deldir & "wissif.upg", True)
             UG.ShowDialog()
+            UG.Dispose()
         End If
         If IO.File.Exists(deldir & "od.upg") Then
             Dim UG As New Frmupg(ocnod, deldir & "od.upg", False)
 
 
             UG.ShowDialog()
+            UG.Dispose()
             ' Seeding runs only when od.upg was present and skupineprisp exists but is empty, so
             ' all the updates below run at most once.
             If jetable(ocnod, "skupineprisp") Then
@@ -277,6 +280,7 @@ Partial Public Class Akazalo
         If IO.File.Exists(deldir & "gk.upg") Then
             Dim UG As New Frmupg(ocngk, deldir & "gk.upg", True)
             UG.ShowDialog()
+            UG.Dispose()
         End If
         ' This must come after the upgrades, because the od upgrade can change sp.
         Najdiv(ocnwis, "select idepa,javnauprava,sp from maticni", JEjavnauprava, Jesp)
