@@ -714,7 +714,7 @@ Partial Class IzpisiOD
         Me.DGcombo53.SQLvalid = "Select temeljnica, opis from temeljnice where temeljnica='#Text#'"
         Me.DGcombo53.SQLwherenum = "temeljnica>='#Text#'"
         Me.DGcombo53.sqlwherestring = "temeljnica>='#Text#'"
-        Me.DGcombo53.sqlwherestringdo2 = "25% normiranih stroškov kulturni"
+        Me.DGcombo53.sqlwherestringdo2 = "opis >= '#Text#' ORDER BY opis"
         Me.DGcombo53.TabIndex = 62
         Me.DGcombo53.Tag = "TemeljnicaOd"
         Me.DGcombo53.textsize = 80.0!
