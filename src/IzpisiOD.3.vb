@@ -10,6 +10,7 @@ Partial Public Class IzpisiOD
         Dim ZZZsoseop As Boolean = Jesp
         Dim vred, fururemin, UURA, prisp, ppppm As Decimal
         Dim rsRtr As DataRow = Nothing
+        Dim opozoriloPrikazano As Boolean = False
         sestaviRSZZZS = New DataTable("TABELA0")
         novaVrstica = Nothing
         SetHourglass()
@@ -73,7 +74,10 @@ Partial Public Class IzpisiOD
                                 ppppm = Round(Fn(rsobracun("mp")) / Fn(rsobracun("pppm")), 2)
                             Else
                                 ppppm = 0
-                                MsgBox("Pri obračunu ni vnešen fond ur ali višina razlike do minimalne plače - prispevki do min.plače od refundacij ne bodo prikazani!", MsgBoxStyle.Information, "Opozorilo")
+                                If Not opozoriloPrikazano Then
+                                    MsgBox("Pri obračunu ni vnešen fond ur ali višina razlike do minimalne plače - prispevki do min.plače od refundacij ne bodo prikazani!", MsgBoxStyle.Information, "Opozorilo")
+                                    opozoriloPrikazano = True
+                                End If
                             End If
 
                             prisp = 0
