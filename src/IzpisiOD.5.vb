@@ -189,7 +189,7 @@ Partial Public Class IzpisiOD
         End If
         FM.Par(6) = " "
         If Not IsNothing(dat) Then
-            FM.Par(1) = FM.Par(1) & " and year(datumo)=" & Year(dat) & " and tipobracuna='" & vbmir.Fnc(rsobracun.Item("tip")) & "'"
+            FM.Par(1) = FM.Par(1) & " and year(datumo)=" & Year(dat)
         End If
 
         If Zap0Ajpes.Text > " " Then
