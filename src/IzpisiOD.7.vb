@@ -550,6 +550,7 @@ Partial Public Class IzpisiOD
                                 RE = RSP.Rows(i)
 
                             End If
+                            Continue Do
 
                         End If
                         ure_bruto = 0
