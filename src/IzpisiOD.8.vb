@@ -277,7 +277,7 @@ Partial Public Class IzpisiOD
                 ' total from the nalog rows stays.
                 If Podelavcih.Checked Then
                     skupbreme = 0
-                    testsk_priztekaPP = "select * from prometo inner join sifzaposleni on prometo.delavec=sifzaposleni.oznaka  where 1=1 " & par1 & " order by delavec"
+                    testsk_priztekaPP = "select * from prometo inner join sifzaposleni on prometo.delavec=sifzaposleni.oznaka  where status='O' " & par1 & " order by delavec"
                     mdbknjDT = Getdt(ocnod, testsk_priztekaPP)
                     For Each rr10 In mdbknjDT.Rows
 
@@ -568,7 +568,7 @@ Partial Public Class IzpisiOD
                 mdbknjDT = Getdt(ocnod, testsk_priztekaPP)
 
                 For Each rr3 In mdbknjDT.Rows
-                    Call pisi_strm("81", rr3, Nothing, Nothing)
+                    Call pisi_strm("11", rr3, Nothing, Nothing)
                     znesu = znesu + Fn(rr3.Item("svrednost"))
 
                 Next
