@@ -258,7 +258,7 @@ Partial Class IzpisiOD
         Me.DGcombo11.SQLvalid = "Select temeljnica, opis from temeljnice where temeljnica='#Text#'"
         Me.DGcombo11.SQLwherenum = "temeljnica>='#Text#'"
         Me.DGcombo11.sqlwherestring = "temeljnica>='#Text#'"
-        Me.DGcombo11.sqlwherestringdo2 = "25% normiranih stroškov kulturni"
+        Me.DGcombo11.sqlwherestringdo2 = "opis >= '#Text#' ORDER BY opis"
         Me.DGcombo11.TabIndex = 62
         Me.DGcombo11.Tag = "TemeljnicaOd"
         Me.DGcombo11.textsize = 80.0!
@@ -802,7 +802,7 @@ Partial Class IzpisiOD
         Me.DGcombo26.SQLvalid = "Select temeljnica, opis from temeljnice where temeljnica='#Text#'"
         Me.DGcombo26.SQLwherenum = "temeljnica>='#Text#'"
         Me.DGcombo26.sqlwherestring = "temeljnica>='#Text#'"
-        Me.DGcombo26.sqlwherestringdo2 = "25% normiranih stroškov kulturni"
+        Me.DGcombo26.sqlwherestringdo2 = "opis >= '#Text#' ORDER BY opis"
         Me.DGcombo26.TabIndex = 62
         Me.DGcombo26.Tag = "TemeljnicaOd"
         Me.DGcombo26.textsize = 80.0!
