@@ -39,6 +39,7 @@ Partial Public Class OBRACUNI
         pretmesd = 0
         pretmesp = 0
         pretmespn = 0
+        PretmesPF = 0
 
         If JEjavnauprava Then
             strsql = "select * from deldelmesto where delavec=@delavec and aktivno<>0 "
