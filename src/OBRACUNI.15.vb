@@ -92,7 +92,7 @@ Partial Public Class OBRACUNI
 
     Private Function pristejdodatke(ByVal rsodtegdel As DataRow) As Decimal
         Dim conn As String
-        Dim stev As Integer
+        Dim stev As Decimal
 
 
         stev = 0
