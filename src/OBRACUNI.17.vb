@@ -28,10 +28,10 @@ Partial Public Class OBRACUNI
             Exit Sub
         End If
 
-        ' When the selected run is not the last row, the answer to this second question replaces
-        ' the first one, so it alone decides whether the reversal goes ahead.
+        ' When the selected run is not the last row and the first question was confirmed, the answer
+        ' to this second question also has to be confirmed before the reversal goes ahead.
         zahtevano = MsgBox("Res želiš stornirati obračun?", MsgBoxStyle.OkCancel, "Pozor!") = MsgBoxResult.Ok
-        If TABELABindingSource.Position < TABELABindingSource.Count - 1 Then
+        If zahtevano AndAlso TABELABindingSource.Position < TABELABindingSource.Count - 1 Then
             zahtevano = MsgBox("Res želiš stornirati pretekli obračun?", MsgBoxStyle.YesNo, "Pozor!") = MsgBoxResult.Yes
         End If
         If zahtevano Then
@@ -68,12 +68,14 @@ Partial Public Class OBRACUNI
                     frmstat.Dispose()
                 End If
             End If
-            ' The run is marked reversed even if the loop was cancelled early or no employee table
-            ' was loaded.
-            TABELABindingSource.Current("Status") = "S"
-            TABELABindingSource.Current("uporabnik") = vbmir.m_userlog
-            TABELABindingSource.Current("datum_spremembe") = Now
-            TABELABindingSource.EndEdit()
+            ' The run is marked reversed only when the employee table was loaded and the loop was
+            ' not cancelled.
+            If Not IsNothing(delavstvo) AndAlso vbmir.STAcancel = False Then
+                TABELABindingSource.Current("Status") = "S"
+                TABELABindingSource.Current("uporabnik") = vbmir.m_userlog
+                TABELABindingSource.Current("datum_spremembe") = Now
+                TABELABindingSource.EndEdit()
+            End If
             msg = MsgBox("Število storniranih:" & Str(ststornirano), , "Opravilo je končano")
         End If
     End Sub

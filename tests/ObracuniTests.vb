@@ -228,11 +228,25 @@ Public Class ObracuniTests
 
     <Fact>
     Public Sub Storno_leaves_the_period_as_it_was_before_the_calculation()
+        ' A later period makes this one a past one, which storno asks about a second time.
+        Vstavi("datumobr", "datumo,tip,opis,status", New Date(2026, 2, 28), "P", "PLAČA", " ")
         Dim prej As String = Stanje()
         Using frm As New OBRACUNI
             Potrdi(Sub() frm.Show())
+            frm.TABELABindingSource.Position = frm.TABELABindingSource.Find("datumo", Datumo)
             Obracunaj(frm)
-            Assert.NotEqual(prej, Stanje())
+            Dim obracunano As String = Stanje()
+            Assert.NotEqual(prej, obracunano)
+            ' Cancel on the first question stops the storno; a Yes to the second would not start it again.
+            Using ura As New Timer With {.Interval = 50, .Enabled = True}
+                AddHandler ura.Tick, Sub()
+                                         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
+                                             Call If(Gumb(f, "Cancel"), f.Controls.OfType(Of Button).OrderBy(Function(g) g.Left).First).PerformClick()
+                                         Next
+                                     End Sub
+                frm.DeleteItem.PerformClick()
+            End Using
+            Assert.Equal(obracunano, Stanje())
             Potrdi(Sub() frm.DeleteItem.PerformClick())
         End Using
         Assert.Equal(prej, Stanje())
