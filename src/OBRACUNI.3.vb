@@ -57,6 +57,7 @@ Partial Public Class OBRACUNI
                 ' column.
                 Do Until DGtabela.Item(ci + 1, ri).Visible = True Or ci >= DGtabela.Columns.Count
                     ci += 1
+                    If ci = DGtabela.Columns.Count - 1 Then ci = -1
                 Loop
                 DGtabela.CurrentCell = DGtabela.Item(ci + 1, ri)
             End If
