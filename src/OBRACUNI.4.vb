@@ -59,20 +59,26 @@ Partial Public Class OBRACUNI
                                         ' All nine updates share one transaction, so the run's
                                         ' tables are meant to move to the new date together. The
                                         ' commit comes only after the last update.
-                                        drt = WNDATA.BeginTrans(WNDATA.ocnod)
-                                        Call WNDATA.updateDR(WNDATA.ocnod, "prometvp", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt) ' prenasam datume iz vp
-                                        Call WNDATA.updateDR(WNDATA.ocnod, "prometP", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
-                                        Call WNDATA.updateDR(WNDATA.ocnod, "promeTD", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
-                                        Call WNDATA.updateDR(WNDATA.ocnod, "prometO", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
-                                        Call WNDATA.updateDR(WNDATA.ocnod, "STRMprometvp", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
-                                        Call WNDATA.updateDR(WNDATA.ocnod, "STRMprometp", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
-                                        Call WNDATA.updateDR(WNDATA.ocnod, "STRMprometD", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
-                                        Call WNDATA.updateDR(WNDATA.ocnod, "STRMprometo", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
-                                        ' ODPP keys its rows on DATUM, not DATUMO.
-                                        Call WNDATA.updateDR(WNDATA.ocnod, "ODPP", New String() {"DATUM"}, New Object() {dat2}, "where  DATUM=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
+                                        Try
+                                            drt = WNDATA.BeginTrans(WNDATA.ocnod)
+                                            Call WNDATA.updateDR(WNDATA.ocnod, "prometvp", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt) ' prenasam datume iz vp
+                                            Call WNDATA.updateDR(WNDATA.ocnod, "prometP", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
+                                            Call WNDATA.updateDR(WNDATA.ocnod, "promeTD", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
+                                            Call WNDATA.updateDR(WNDATA.ocnod, "prometO", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
+                                            Call WNDATA.updateDR(WNDATA.ocnod, "STRMprometvp", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
+                                            Call WNDATA.updateDR(WNDATA.ocnod, "STRMprometp", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
+                                            Call WNDATA.updateDR(WNDATA.ocnod, "STRMprometD", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
+                                            Call WNDATA.updateDR(WNDATA.ocnod, "STRMprometo", New String() {"DATUMO"}, New Object() {dat2}, "where  DATUMO=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
+                                            ' ODPP keys its rows on DATUM, not DATUMO.
+                                            Call WNDATA.updateDR(WNDATA.ocnod, "ODPP", New String() {"DATUM"}, New Object() {dat2}, "where  DATUM=" & WNDATA.sqlDatevalue(WNDATA.ocnod, dat1), drt)
 
-                                        Call WNDATA.CommitTrans(drt)
-                                        Call vbmir.Setnormal()
+                                            Call WNDATA.CommitTrans(drt)
+                                        Catch
+                                            If drt IsNot Nothing Then drt.Rollback()
+                                            Throw
+                                        Finally
+                                            Call vbmir.Setnormal()
+                                        End Try
                                     End If
                                 End If
                             End If
