@@ -55,7 +55,7 @@ Partial Public Class OBRACUNI
         TDATUM = TDATUM.Trim
         ' Pads a single day digit, with or without a trailing dot, so "7" becomes "07".
         If Len(TDATUM) = 1 Or (Len(TDATUM) = 2 And Microsoft.VisualBasic.Right(TDATUM, 1) = ".") Then
-            TDATUM = "0" + TDATUM
+            TDATUM = "0" + TDATUM.TrimEnd("."c)
         End If
 
         ' A bare day gets the current month and year, so "07" becomes "07.MM.yyyy".
