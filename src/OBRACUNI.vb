@@ -279,7 +279,7 @@ Partial Public Class OBRACUNI
         DGtabela.AllowUserToAddRows = False
         DGtabela.AllowUserToDeleteRows = True
         Citajgumb.Visible = False
-        Pisigumb.Visible = False
+        Pisigumb.Visible = True
         DeleteItem.Enabled = True
         AddNewItem.Enabled = True
     End Sub
