@@ -55,7 +55,7 @@ Partial Public Class OBRACUNI
             End If
             mosnova = vbmir.Round(mpolo * mureproc, 2)
             ' Full monthly hours get the exact minimum, avoiding rounding drift.
-            If mureproc = TABELABindingSource.Current("pppm") Then
+            If vbmir.Fn(TABELABindingSource.Current("pppm")) > 0 AndAlso mureproc = TABELABindingSource.Current("pppm") Then
                 mosnova = vbmir.Fn(TABELABindingSource.Current("minpokosn"))
             End If
 
