@@ -306,6 +306,7 @@ Public Class Sifvp
 
                 Do While Not DGtabela(currleft + 1, currtop).Visible And currleft < DGtabela.Columns.Count
                     currleft = currleft + 1
+                    If currleft = (DGtabela.Columns.Count - 1) Then currleft = -1
                 Loop
 
                 DGtabela.CurrentCell = DGtabela(currleft + 1, currtop)
