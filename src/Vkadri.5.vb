@@ -340,7 +340,7 @@ Partial Public Class Vkadri
             MsgBox("Vnesi 'D' - delavec / 'P' - pogodbeni / 'N' - neaktiven ", MsgBoxStyle.OkOnly, "NAPAKA PRI DODAJANJU ZAPISA")
             kontrola = False
             Me.razmerje.Focus()
-        ElseIf Me.drugidelodajalec.Checked And Me.stopnjadohodnine.Text < " " Then
+        ElseIf Me.drugidelodajalec.Checked And Me.stopnjadohodnine.Text <= " " Then
             MsgBox("Vnesi fiksno stopnjo za obračun dohodnine!", MsgBoxStyle.OkOnly, "NAPAKA PRI DODAJANJU ZAPISA")
             kontrola = False
             Me.stopnjadohodnine.Focus()
