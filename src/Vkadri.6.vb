@@ -172,7 +172,7 @@ Partial Public Class Vkadri
         Else
             ' After an earlier branch saves, POSODOBI_ZAPIS has disabled Gumb_preklici, so the
             ' record is not saved twice.
-            If Gumb_preklici.Enabled Then
+            If Gumb_preklici.Enabled AndAlso Not e.Cancel Then
                 POSODOBI_ZAPIS()
             End If
         End If

@@ -135,6 +135,10 @@ Public Class ZaposleniTests
             k.Gumb_posodobi.PerformClick()
             Assert.Contains(sporocila, Function(s) s.Contains("TRK"))
             Assert.Equal(0, Stevilo("select count(*) from sifzaposleni where oznaka='010'"))
+            ' Nor does leaving the first tab save it: the card stays on that tab.
+            k.TabControl1.SelectedIndex = 2
+            Assert.Equal(0, k.TabControl1.SelectedIndex)
+            Assert.Equal(0, Stevilo("select count(*) from sifzaposleni where oznaka='010'"))
             Vpisi(k.tek_racun, "SI56 0201 0001 2345 678")
             Vpisi(k.prihod, New Date(2020, 1, 1))
             k.Gumb_posodobi.Enabled = True
