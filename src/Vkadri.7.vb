@@ -144,11 +144,12 @@ Partial Class Vkadri
     End Sub
 
     Private Sub DMPlacaPRazred_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DMPlacaPRazred.Validated
-        DMPlacaprevedena.SetValue = (dmdelez.Value / 100) * DMPlacaPRazred.Value
+        DMPlacaprevedena.SetValue = Math.Round((dmdelez.Value / 100) * DMPlacaPRazred.Value, 3)
     End Sub
 
     Private Sub dmdelez_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles dmdelez.Validated
         DMPlacaosnovna.SetValue = Math.Round((dmdelez.Value / 100) * DMplacaRazred.Value, 3)
+        DMPlacaosnovnaFDMN.SetValue = Math.Round((dmdelez.Value / 100) * DMPlacarazredFDMN.Value, 3)
         DMPlacaprevedena.SetValue = Math.Round((dmdelez.Value / 100) * DMPlacaPRazred.Value, 3)
     End Sub
 
@@ -221,11 +222,11 @@ Partial Class Vkadri
                     DMBS.Current.row.delete()
                 End If
             End If
-            ' Sends the deletion to the database; any error here is discarded without a message.
+            ' Sends the deletion to the database; any error here is shown in a message.
             DMsqlupdate()
             setDMChangeEvents(True)
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
