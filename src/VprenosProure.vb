@@ -73,7 +73,7 @@ Public Class VprenosProure
                 sql = "Select SUM(NORMAUR) AS SUR, MAX(OP) AS VP, MAX(NALOG) AS DN, MAX(DELAVEC) from DNPROOPERACIJE "
                 ' Grouping by operation, order and day gives one row per combination, so MAX only
                 ' returns the grouped value. Rows with no NORMAUR are left out.
-                sql &= " where NOT ISNULL(NORMAUR) AND  delavec='" & Replace(rowd("oznaka") & "", "'", "''") & "' and MONTH(datum)=" & datumobr.Month & " AND YEAR(DATUM)=" & datumobr.Year & " GROUP  BY OP,NALOG,DATUM "
+                sql &= " where NORMAUR IS NOT NULL AND  delavec='" & Replace(rowd("oznaka") & "", "'", "''") & "' and MONTH(datum)=" & datumobr.Month & " AND YEAR(DATUM)=" & datumobr.Year & " GROUP  BY OP,NALOG,DATUM "
                 tmi = getdt(cnod, sql)
 
 
