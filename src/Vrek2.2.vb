@@ -113,10 +113,13 @@ Partial Public Class Vrek2
                         If TABELABindingSource.Position = tposition Then
                             TABELABindingSource.Current.row.delete
                             sqlupdate()
+                        Else
+                            Exit Sub
                         End If
                     End If
 
                     sqlupdate()
+                    If dsTABELA.HasChanges Then Exit Sub
 
                     ' A row that never got a positive ID has no detail rows, so the ID-keyed
                     ' deletes are skipped.
@@ -154,6 +157,7 @@ Partial Public Class Vrek2
                         Do While Not DGtabela(column + 1, row).Visible And _
                         column < DGtabela.Columns.Count
                             column += 1
+                            If column = DGtabela.Columns.Count - 1 Then column = -1
                         Loop
                         DGtabela.CurrentCell = DGtabela(column + 1, row)
                     Else
@@ -287,6 +291,7 @@ Partial Public Class Vrek2
         Else
             Timer1.Enabled = False
             iscitext.Text = ""
+            Zadnji_iscitext = ""
         End If
     End Sub
     Private Sub ToolNovvnos_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolNovvnos.Click
