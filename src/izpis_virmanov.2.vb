@@ -130,8 +130,8 @@ Partial Public Class izpis_virmanov
             Dim ZiroRacuni As String = Trim(Fnc(RSM("ziro")))
 
             Dim i As Integer = 0
-            ' The loop ends only when BESEDA has consumed ZiroRacuni to blank.
-            While ZiroRacuni > " "
+            ' The loop ends when BESEDA has consumed ZiroRacuni to blank or APOTI is full.
+            While ZiroRacuni > " " AndAlso i <= UBound(APOTI)
                 Podatki = BESEDA(ZiroRacuni)
                 combozr.Items.Add(Podatki)
                 ' APOTI holds one payment-file path per account, indices 0 to 12, so at most 13
@@ -397,7 +397,7 @@ Partial Public Class izpis_virmanov
         ' Insert opens a new order, F5 the current one.
         If e.KeyCode = Keys.Insert Then
             Pokazivirman(DBNull.Value)
-        ElseIf e.KeyCode = Keys.F5 Then
+        ElseIf e.KeyCode = Keys.F5 AndAlso TABELABindingSource.Position >= 0 Then
             Pokazivirman(TABELABindingSource.Current.Item("KLJUC"))
         ElseIf e.KeyData = Keys.Enter Then
 
