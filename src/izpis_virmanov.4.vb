@@ -43,6 +43,7 @@ Partial Public Class izpis_virmanov
 
             Dim frv As New Virman(dsTABELA, DAtabela, TABELABindingSource)
             frv.ShowDialog()
+            frv.Dispose()
             ' This is checked before MoveNext. At the last row MoveNext leaves the position
             ' unchanged, so the loop would never end.
             If TABELABindingSource.Position = TABELABindingSource.Count - 1 Then Exit While
@@ -100,7 +101,7 @@ Partial Public Class izpis_virmanov
             Fr.Par(4) = banka & "   "
             Fr.Par(2) = Datpla1.Value
             If Datpla0.Value = Datpla1.Value Then
-                Fr.Par(0) = " za dan: " & Datpla2.Text
+                Fr.Par(0) = " za dan: " & Datpla0.Text
             Else
                 Fr.Par(0) = " za obdobje od: " & Datpla0.Text & " do: " & Datpla1.Text
             End If
