@@ -106,6 +106,7 @@ Partial Public Class sifdelstrm
                 If y1 = DGtabela.Columns.Count - 1 Then y1 = -1
                 Do While DGtabela(y1 + 1, x1).Visible = False And y1 < DGtabela.Columns.Count
                     y1 += 1
+                    If y1 = DGtabela.Columns.Count - 1 Then y1 = -1
                 Loop
                 DGtabela.CurrentCell = DGtabela(y1 + 1, x1)
             End If
