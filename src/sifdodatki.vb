@@ -96,7 +96,7 @@ Public Class sifdodatki
 
         ' DAtabela is an untyped Object, so the overload is picked at run time from the adapter's
         ' actual type, OleDb or SqlClient.
-        CType(Me, sifdodatki).daaddhanlerDODATKI(DAtabela)
+        If Not DAtabela Is Nothing Then CType(Me, sifdodatki).daaddhanlerDODATKI(DAtabela)
 
     End Sub
 
@@ -231,6 +231,7 @@ Public Class sifdodatki
                 End If
                 While Not DGtabela.Item(i + 1, r).Visible And i < DGtabela.Columns.Count
                     i = i + 1
+                    If i = DGtabela.Columns.Count - 1 Then i = -1
                 End While
                 DGtabela.CurrentCell = DGtabela.Item(i + 1, r)
             End If
