@@ -183,6 +183,7 @@ Public Class sifdohodnine
                 If kolone = DGtabela.Columns.Count - 1 Then kolone = -1
                 While Not DGtabela(kolone + 1, vrsta).Visible And kolone < DGtabela.Columns.Count
                     kolone += 1
+                    If kolone = DGtabela.Columns.Count - 1 Then kolone = -1
                 End While
                 DGtabela.CurrentCell = DGtabela(kolone + 1, vrsta)
             End If
