@@ -126,7 +126,7 @@ Public Class sifdopust
     End Sub
     Public Sub novi()
 
-        If Not IsnullE(TABELABindingSource.Current("vp")) Then
+        If TABELABindingSource.Current IsNot Nothing AndAlso Not IsnullE(TABELABindingSource.Current(sifkljuc)) Then
             TABELABindingSource.EndEdit()
             sqlupdate()
         End If
@@ -173,7 +173,7 @@ Public Class sifdopust
         Dim key As Keys
         key = CType((msg.WParam.ToInt32), System.Windows.Forms.Keys)
         Dim bar As Boolean = False
-        If key = Keys.Enter Or key = Keys.Return AndAlso _
+        If (key = Keys.Enter Or key = Keys.Return) AndAlso Me.ActiveControl IsNot Nothing AndAlso _
             Me.ActiveControl.GetType.Name = "DataGridViewTextBoxEditingControl" Then
 
             If DGtabela.CurrentCellAddress.X < DGtabela.ColumnCount Then
@@ -182,6 +182,8 @@ Public Class sifdopust
                 Return True
             End If
         End If
+        ' Enter in the list is taken before the grid's own: Mono's grid also moves down after a KeyDown that handled it.
+        If keyData = Keys.Enter AndAlso DGtabela.Focused Then DGTabelaKeyDown(DGtabela, New KeyEventArgs(keyData)) : Return True
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
 
