@@ -38,9 +38,9 @@ Public Class sifminulo
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        ' This runs outside the Try, so it is reached even when loading fails. DAtabela is
+        ' This runs outside the Try and is skipped when loading left no adapter. DAtabela is
         ' untyped, so the overload is chosen at run time from the adapter's actual type.
-        daaddhanlerlestvica(DAtabela)
+        If DAtabela IsNot Nothing Then daaddhanlerlestvica(DAtabela)
     End Sub
 
 
@@ -170,6 +170,7 @@ Public Class sifminulo
                 End If
                 Do While Not DGtabela.Item(i + 1, j).Visible And i < DGtabela.Columns.Count
                     i = i + 1
+                    If i = DGtabela.Columns.Count - 1 Then i = -1
                 Loop
                 DGtabela.CurrentCell = DGtabela(i + 1, j)
             End If
