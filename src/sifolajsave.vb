@@ -39,9 +39,9 @@ Partial Public Class sifolajsave
         VirDt.Columns.Add("opis")
         VirDt.Rows.Add("S", "Splošna olajšava")
         VirDt.Rows.Add("P", "Posebna (otroci)")
-        ' This code carries a trailing space; the grid shows only the first character of a type
+        ' Codes are single characters, as the grid shows only the first character of a type
         ' value.
-        VirDt.Rows.Add("O ", "Osebna ")
+        VirDt.Rows.Add("O", "Osebna ")
 
         ' The type list must be attached before the grid is bound, so stored values can be matched
         ' to ValueMember.
@@ -74,7 +74,7 @@ Partial Public Class sifolajsave
 
         ' DAtabela is untyped, so the OleDb or SqlClient overload is picked at run time from the
         ' adapter's actual type.
-        daaddhanlerolajsave(DAtabela)
+        If DAtabela IsNot Nothing Then daaddhanlerolajsave(DAtabela)
 
     End Sub
 
@@ -207,6 +207,7 @@ Partial Public Class sifolajsave
                 ' column 0 lands in column 2.
                 Do Until DGTabela.Item(cindex + 1, rindex).Visible = True Or cindex >= DGTabela.Columns.Count
                     cindex = cindex + 1
+                    If cindex = DGTabela.Columns.Count - 1 Then cindex = -1
                 Loop
 
                 DGTabela.CurrentCell = DGTabela.Item(cindex + 1, rindex)
