@@ -90,6 +90,7 @@ Public Class sifosnvsebina
             ' After an insert, the new identity is read on the same connection and written into
             ' "kljuc" so the row holds the database key. Inserts are not written to the change
             ' log; every other statement type is logged to ocnODlog.
+            If args.Row.Table.Columns("kljuc").ReadOnly Then args.Row.Table.Columns("kljuc").ReadOnly = False
             args.Row.Item("kljuc") = LastID
         Else
             Pisi_DBlog(ocnODlog, "sk_osnov", args.StatementType, args.Row, True)
