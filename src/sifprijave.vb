@@ -205,7 +205,7 @@ Public Class sifprijave
                     ' An empty or non-date odjava passes here; an open period is checked at row
                     ' level.
                     If IsDate(Kontrolna.Text) Then
-                        If DateValue(Kontrolna.Text) < DGtabela.BS.Current("prijava") Then
+                        If Not IsDBNull(DGtabela.BS.Current("prijava")) AndAlso DateValue(Kontrolna.Text) < DGtabela.BS.Current("prijava") Then
                             e.Cancel = True
                             MsgBox("Odjava ne more biti kasnejša od prijave!", MsgBoxStyle.Exclamation, "Napaka!")
                         End If
@@ -249,7 +249,7 @@ Public Class sifprijave
     Private Sub DGtabela_DGROWValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DGtabela.DGROWValidating
         If Not IsNothing(DGtabela.BS.Current) Then
             Dim sql As String
-            ' Set delavec first, because the checks below filter stored rows by the selected
+            ' Set delavec first, because the checks below filter stored rows by the row's
             ' employee.
             If IsDBNull(DGtabela.BS.Current("delavec")) Then DGtabela.BS.Current("delavec") = DGzap.Text
             If IsDBNull(DGtabela.Rows(e.RowIndex).Cells("dgcolprijava").Value) Then
@@ -261,7 +261,7 @@ Public Class sifprijave
             If IsDBNull(DGtabela.Rows(e.RowIndex).Cells("dgcolodjava").Value) Then
                 sql = "select prijava from prijave where "
                 sql = sql & sqlISNULL(ocnod, "odjava")
-                sql = sql & " and delavec=" & SqlStr(DGzap.Text, True)
+                sql = sql & " and delavec=" & SqlStr(DGtabela.BS.Current("delavec").ToString, True)
                 ' A row not yet saved has no id, so nothing is excluded. A saved row leaves itself
                 ' out and does not clash with its own stored copy.
                 If Not IsDBNull(DGtabela.BS.Current("id")) Then sql = sql & " and id<>" & DGtabela.BS.Current("id")
@@ -277,7 +277,7 @@ Public Class sifprijave
             sql = "select prijava from prijave where  ("
             sql = sql & sqlDatevalue(ocnod, DGtabela.Rows(e.RowIndex).Cells("dgcolprijava").Value) & " >= prijava " & " and "
             sql = sql & sqlDatevalue(ocnod, DGtabela.Rows(e.RowIndex).Cells("dgcolprijava").Value) & " <= odjava ) "
-            sql = sql & " and delavec=" & SqlStr(DGzap.Text, True)
+            sql = sql & " and delavec=" & SqlStr(DGtabela.BS.Current("delavec").ToString, True)
 
             If Not IsDBNull(DGtabela.BS.Current("id")) Then sql = sql & " and id<>" & DGtabela.BS.Current("id")
             If Najdiv(ocnod, sql) = True Then
