@@ -225,6 +225,7 @@ Public Class sifprispevki
                     End If
                     Do While DGtabela.Item(ecol + 1, rowfocus).Visible = False And ecol < DGtabela.Columns.Count
                         ecol = ecol + 1
+                        If ecol = DGtabela.Columns.Count - 1 Then ecol = -1
                     Loop
                     DGtabela.CurrentCell = DGtabela(ecol + 1, rowfocus)
                 End If
