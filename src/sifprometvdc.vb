@@ -240,6 +240,7 @@ Public Class sifprometvdc
                 ' Hidden columns are skipped.
                 Do While Not DGtabela.Item(nextcellcol + 1, nextcellrow).Visible And nextcellcol < DGtabela.Columns.Count
                     nextcellcol = nextcellcol + 1
+                    If nextcellcol = DGtabela.Columns.Count - 1 Then nextcellcol = -1
                 Loop
                 DGtabela.CurrentCell = DGtabela.Item(nextcellcol + 1, nextcellrow)
             End If
