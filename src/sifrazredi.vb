@@ -45,8 +45,8 @@ Public Class sifrazredi
             MsgBox(ex.Message)
         End Try
         ' DAtabela is declared as Object, so the overload is chosen at run time from the adapter's
-        ' actual type, OleDb or SqlClient. This call runs even if loading failed.
-        daaddhanlerRazredi(DAtabela)
+        ' actual type, OleDb or SqlClient. The call is skipped if loading left no adapter.
+        If Not IsNothing(DAtabela) Then daaddhanlerRazredi(DAtabela)
     End Sub
     Public Sub daaddhanlerRazredi(ByVal da As OleDbDataAdapter)
 
@@ -196,6 +196,7 @@ Public Class sifrazredi
                 If col = Me.DGtabela.Columns.Count - 1 Then col = -1
                 Do Until DGtabela.Item(col + 1, row).Visible Or col >= DGtabela.Columns.Count
                     col = col + 1
+                    If col = Me.DGtabela.Columns.Count - 1 Then col = -1
                 Loop
                 DGtabela.CurrentCell = DGtabela.Item(col + 1, row)
             End If
@@ -428,13 +429,13 @@ Public Class sifrazredi
                             row("brutoura") = vbmir.Round(rz("vrednost") / stv, kol0)
                             ' If rounding down makes rate × hours fall short of the grade amount,
                             ' bump the rate one step. Example: 5.95 × 168 = 999.60 < 1000, so the
-                            ' rate becomes 5.96. Only kol0 = 2 steps by 0.01; every other decimal
-                            ' count steps by 0.0001.
+                            ' rate becomes 5.96. The step is one unit in the last of the kol0
+                            ' decimals.
                             If vbmir.Round(Fn(row("brutoura")) * stv, 2) < Fn(rz("vrednost")) Then
                                 If kol0 = 2 Then
                                     row("brutoura") = row("brutoura") + 0.01
                                 Else
-                                    row("brutoura") = row("brutoura") + 0.0001
+                                    row("brutoura") = row("brutoura") + CDec(10 ^ -kol0)
                                 End If
                             End If
                             ' Each employee is logged and then written on its own, in this order,
