@@ -155,6 +155,7 @@ Public Class sifrelacije
                 End If
                 While Not DGtabela(col + 1, row).Visible And col < DGtabela.Columns.Count
                     col += 1
+                    If col = DGtabela.Columns.Count - 1 Then col = -1
                 End While
                 DGtabela.CurrentCell = DGtabela(col + 1, row)
             End If
