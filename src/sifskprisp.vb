@@ -74,7 +74,7 @@ Public Class sifskprisp
         End Try
         ' DAtabela is untyped, so the overload is chosen at run time from the adapter's actual
         ' type (OleDb or SqlClient).
-        daaddhanlersk_prisp(DAtabela)
+        If Not IsNothing(DAtabela) Then daaddhanlersk_prisp(DAtabela)
     End Sub
     Sub daaddhanlersk_prisp(ByVal da As OleDbDataAdapter)
         ' Removing before adding keeps exactly one handler attached. odpriDS runs again each time
