@@ -170,6 +170,8 @@ Partial Public Class sifzapSP
                 DD.ShowDialog()
             End If
             ocngk = ocnodg
+            ocnvir.Close()
+            ocnvir.Dispose()
         Else
             ' Without the linked-ledger flag the current ocngk is used as is, so no swap is needed
             ' and the dialog can be modeless.
