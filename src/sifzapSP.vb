@@ -166,6 +166,7 @@ Partial Public Class sifzapSP
         ' string. Any other value is taken as a folder, and GK.MDB is appended directly, so it
         ' must end with a separator.
         If Fnc(TABELABindingSource.Current("potzagk")) > " " Then
+            If ocngkprenos IsNot Nothing AndAlso ocngkprenos IsNot ocngk Then ocngkprenos.Close()
             Try
                 If InStr(TABELABindingSource.Current("potzagk"), "Initial catalog", CompareMethod.Text) > 0 Then
                     sdob1 = "Initial Catalog=" & izloci_sqlime(ocngk.ConnectionString)
@@ -221,6 +222,7 @@ Partial Public Class sifzapSP
         TABELABindingSource.Current("temeljnica") = Trim(Temelj.Text)
         TABELABindingSource.EndEdit()
         sqlupdate()
+        If ocngkprenos IsNot ocngk Then ocngkprenos.Close()
         MsgBox("PRENOS JE KONČAN, ZAPISANIH JE " & stevec & " KNJIŽB", MsgBoxStyle.Information, "PRENOS V GLAVNO KNJIGO")
     End Sub
 End Class
