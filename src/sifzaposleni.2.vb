@@ -309,6 +309,7 @@ Partial Public Class sifzaposleni
                 If kolone = Me.DGtabela.Columns.Count - 1 Then kolone = -1
                 Do While Not DGtabela.Item(kolone + 1, vrstica).Visible And kolone < DGtabela.Columns.Count
                     kolone = kolone + 1
+                    If kolone = Me.DGtabela.Columns.Count - 1 Then kolone = -1
                 Loop
                 Me.DGtabela.CurrentCell = DGtabela.Item(kolone + 1, vrstica)
             End If
