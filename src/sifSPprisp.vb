@@ -147,6 +147,7 @@ Public Class sifSPprisp
                     End If
                     Do While .Item(col + 1, row).Visible = False And col < .Columns.Count
                         col = col + 1
+                        If col = .Columns.Count - 1 Then col = -1
                     Loop
                     .CurrentCell = .Item(col + 1, row)
                 End If

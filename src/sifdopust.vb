@@ -198,6 +198,7 @@ Public Class sifdopust
                 If xcol = DGtabela.Columns.Count - 1 Then xcol = -1
                 Do While Not DGtabela.Item(xcol + 1, yrow).Visible And xcol < DGtabela.Columns.Count
                     xcol = xcol + 1
+                    If xcol = DGtabela.Columns.Count - 1 Then xcol = -1
                 Loop
                 DGtabela.CurrentCell = DGtabela.Item(xcol + 1, yrow)
             End If

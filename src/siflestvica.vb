@@ -190,6 +190,7 @@ Public Class siflestvica
                     End If
                     Do While Not (DGtabela(colindex + 1, rowindex).Visible) And colindex < DGtabela.Columns.Count
                         colindex += 1
+                        If colindex = DGtabela.Columns.Count - 1 Then colindex = -1
                     Loop
                     DGtabela.CurrentCell = DGtabela(colindex + 1, rowindex)
                 End If

@@ -236,6 +236,7 @@ Public Class sifosnvsebina
                 If col = DGtabela.Columns.Count - 1 Then col = -1
                 While Not DGtabela.Item(col + 1, row).Visible And col < DGtabela.Columns.Count
                     col += 1
+                    If col = DGtabela.Columns.Count - 1 Then col = -1
 
                 End While
                 DGtabela.CurrentCell = DGtabela.Item(col + 1, row)

@@ -258,6 +258,7 @@ Public Class sifskprisp
                     If c = DGtabela.Columns.Count - 1 Then c = -1
 P1:                 If Not DGtabela.Item(c + 1, r).Visible And c < DGtabela.Columns.Count Then
                         c = c + 1
+                        If c = DGtabela.Columns.Count - 1 Then c = -1
                         GoTo P1
                     End If
                     DGtabela.CurrentCell = DGtabela.Item(c + 1, r)
