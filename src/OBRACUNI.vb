@@ -148,7 +148,7 @@ Partial Public Class OBRACUNI
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        daaddhanlerDATUMOBR(DAtabela)
+        If DAtabela IsNot Nothing Then daaddhanlerDATUMOBR(DAtabela)
 
     End Sub
 

@@ -34,7 +34,7 @@ Public Class sifSPprisp
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        daaddhanlerzasprisp(DAtabela)
+        If DAtabela IsNot Nothing Then daaddhanlerzasprisp(DAtabela)
     End Sub
     '##################################################
     '# log zapis

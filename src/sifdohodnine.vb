@@ -83,7 +83,7 @@ Public Class sifdohodnine
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        daaddhanlerdoh(DAtabela)
+        If DAtabela IsNot Nothing Then daaddhanlerdoh(DAtabela)
 
     End Sub
     Sub daaddhanlerdoh(ByVal da As System.Data.OleDb.OleDbDataAdapter)

@@ -73,7 +73,7 @@ Public Class sifdopust
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
-        WNDATA.daaddhanlerwod(DAtabela)
+        If DAtabela IsNot Nothing Then WNDATA.daaddhanlerwod(DAtabela)
 
     End Sub
 

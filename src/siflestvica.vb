@@ -41,7 +41,7 @@ Public Class siflestvica
             MsgBox(ex.Message)
         End Try
 
-        daaddhanlerdavek(DAtabela)
+        If DAtabela IsNot Nothing Then daaddhanlerdavek(DAtabela)
 
     End Sub
    

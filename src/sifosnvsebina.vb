@@ -67,7 +67,7 @@ Public Class sifosnvsebina
         End Try
         ' DAtabela is declared without a type, so the overload is chosen at run time from the
         ' adapter's actual type.
-        daaddhanlersk_osnov(DAtabela)
+        If DAtabela IsNot Nothing Then daaddhanlersk_osnov(DAtabela)
     End Sub
     Sub daaddhanlersk_osnov(ByVal da As OleDbDataAdapter)
         ' odpriDS runs again on every basis change. Removing the handler before adding it keeps a

@@ -68,7 +68,7 @@ Public Class sifprispevki
             MsgBox(ex.Message)
         End Try
 
-        daaddhanlerPRISP(DAtabela)
+        If DAtabela IsNot Nothing Then daaddhanlerPRISP(DAtabela)
     End Sub
 
     ''' <summary>

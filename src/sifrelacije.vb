@@ -34,7 +34,7 @@ Public Class sifrelacije
         End Try
 
         'PRIPRAVA DBLOGGER
-        daaddhanlerRelacije(DAtabela)
+        If DAtabela IsNot Nothing Then daaddhanlerRelacije(DAtabela)
     End Sub
     ''' <summary>
     ''' DAtabela is untyped, so the overload is chosen at run time from the real adapter type (OleDb
