@@ -140,6 +140,7 @@ Partial Public Class izpis_virmanov
         Else
             Timer1.Enabled = False
             iscitext.Text = ""
+            Zadnji_iscitext = ""
         End If
     End Sub
     Private Sub EP_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles EP.Click

@@ -218,6 +218,7 @@ Partial Public Class sifzaposleni
         Else
             Me.Timer1.Enabled = False
             iscitext.Text = ""
+            Zadnji_iscitext = ""
         End If
     End Sub
 
