@@ -215,7 +215,7 @@ Partial Public Class Akazalo
         If Ulogkljuc >= 0 Then
             ' Errors are swallowed so that writing the log never stops the user from leaving.
             Try
-                WNDATA.updateDR(ocnod, "ulog", New String() {"datum_izstopa"}, New Object() {Now()}, "where kljuc=" & CType(Ulogkljuc, String))
+                WNDATA.updateDR(ocnod, "ulog", New String() {"datum_izstopa"}, New Object() {Now()}, "where kljuc=" & Ulogkljuc)
             Catch ex As Exception
             End Try
         End If

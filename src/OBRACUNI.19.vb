@@ -33,7 +33,7 @@ Partial Public Class OBRACUNI
         ' The employer amount comes from the employee record first, then the form-level amount,
         ' and only then from a percentage of the base.
         If vbmir.Fn(rsdel!pokznesekp) > 0 Then
-            sk_prisporn = CDec(vbmir.Fn(rsdel!pokznesekp))
+            sk_prisporn = vbmir.Fn(rsdel!pokznesekp)
         Else
             sk_prisporn = mznesekpodjetja
         End If

@@ -25,7 +25,7 @@ Partial Public Class OBRACUNI
             Dim drkop As DataRow
             Dim drt As Object
             Dim pm As Decimal
-            cur = CType(DGtabela.EditingControl, Control)
+            cur = DGtabela.EditingControl
             Select Case DGtabela.Columns(e.ColumnIndex).Name.ToLower
                 Case "dgcoldatumo"
                     ' Text that is not a date is passed through vDATUM and checked again.

@@ -25,7 +25,7 @@ Partial Public Class OBRACUNI
         resp = False
         ' This table is loaded only so that the column check further down can see whether the
         ' chk_do30 field exists.
-        rst1 = CType(WNDATA.getdt(WNDATA.ocnod, "select * from sifzaposleni", True), DataTable)
+        rst1 = WNDATA.getdt(WNDATA.ocnod, "select * from sifzaposleni", True)
 
         If Fnc(TABELABindingSource.Current("status")) = "Z" Then
             nap = MsgBox("Obračun je zaklenjen!", , "Napaka")
@@ -161,7 +161,7 @@ Partial Public Class OBRACUNI
                 strsql = strsql & " and oznaka<='" & Replace(Zap1.Text, "'", "''") & "'"
             End If
             strsql = strsql & " and aktiven<>0 order by oznaka"
-            rst = CType(WNDATA.getdt(WNDATA.ocnod, strsql), DataTable)
+            rst = WNDATA.getdt(WNDATA.ocnod, strsql)
             If Not IsNothing(rst) Then
                 SetHourglass()
                 m_Frmstatus = New Frmstatus(rst)

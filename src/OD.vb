@@ -18,9 +18,9 @@ Module OD
     ''' outcome as Boolean.
     ''' </summary>
     Public Function NajdivVP(ByRef rst As DataRow, ByVal pvp As String) As Object
-        Return CBool(NajdivDR(ocnod, Sqlpar("select * from vp where sifra=@sifra", pvp), rst))
+        Return NajdivDR(ocnod, Sqlpar("select * from vp where sifra=@sifra", pvp), rst)
     End Function
     Public Function NajdivPRISP(ByRef rst As DataRow, ByVal pvp As String) As Object
-        Return CBool(NajdivDR(ocnod, Sqlpar("SELECT *  FROM PRISP where  sifra=@sifra", pvp), rst))
+        Return NajdivDR(ocnod, Sqlpar("SELECT *  FROM PRISP where  sifra=@sifra", pvp), rst)
     End Function
 End Module

@@ -96,7 +96,7 @@ Public Class sifdodatki
 
         ' DAtabela is an untyped Object, so the overload is picked at run time from the adapter's
         ' actual type, OleDb or SqlClient.
-        If Not DAtabela Is Nothing Then CType(Me, sifdodatki).daaddhanlerDODATKI(DAtabela)
+        If Not DAtabela Is Nothing Then daaddhanlerDODATKI(DAtabela)
 
     End Sub
 

@@ -252,7 +252,7 @@ Partial Public Class sifprometn
         End If
 
         If IsDate(ucDatumnod.Value) Then
-            imafilter = SqlWHEREand(imafilter, " prometn.datumn>=" & sqlDatevalue(ocnod, CType(ucDatumnod, UCdate).Value))
+            imafilter = SqlWHEREand(imafilter, " prometn.datumn>=" & sqlDatevalue(ocnod, ucDatumnod.Value))
         End If
         If IsDate(UCDatumndo.Value) Then
             ' The upper bound is the next day with "<", so the whole end day counts: an end date
@@ -261,7 +261,7 @@ Partial Public Class sifprometn
             imafilter = SqlWHEREand(imafilter, " prometn.datumn<" & sqlDatevalue(ocnod, DateAdd(DateInterval.Day, 1, CDate(UCDatumndo.Value))))
         End If
         If IsDate(UCdatumiod.Value) Then
-            imafilter = SqlWHEREand(imafilter, " prometn.datumi>=" & sqlDatevalue(ocnod, CType(UCdatumiod, UCdate).Value))
+            imafilter = SqlWHEREand(imafilter, " prometn.datumi>=" & sqlDatevalue(ocnod, UCdatumiod.Value))
         End If
         If IsDate(UCdatumido.Value) Then
             imafilter = SqlWHEREand(imafilter, " prometn.datumi<" & sqlDatevalue(ocnod, DateAdd(DateInterval.Day, 1, CDate(UCdatumido.Value))))
