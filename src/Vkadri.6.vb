@@ -253,11 +253,11 @@ Partial Public Class Vkadri
     End Sub
 
     Private Sub dm_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles dm.Validated
-        Dim ocnod As String = ""
+        Dim opis As String = ""
         If sender.text > " " Then
             ' Single quotes are doubled for the SQL literal. The description is filled only when
             ' the position code is found.
-            If WNDATA.Najdiv(ocnwis, "select dm,opis from prodm where dm='" & Replace(sender.text, "'", "''") & "' ", ocnod) Then WNDATA.SetText(del_mesto, ocnod)
+            If WNDATA.Najdiv(ocnwis, "select dm,opis from prodm where dm='" & Replace(sender.text, "'", "''") & "' ", opis) Then WNDATA.SetText(del_mesto, opis)
         End If
     End Sub
 

@@ -33,7 +33,7 @@ Public Class VprenosProure
         datumobr = Datum.Value
 
         Dim origen_data As DataTable
-        Dim stka As Integer, sql As String, cnod As Object, UPOSTEVILKA As Decimal, Odelavec As String, Ddelavec As String
+        Dim stka As Integer, sql As String, cnpro As Object, UPOSTEVILKA As Decimal, Odelavec As String, Ddelavec As String
         Dim rowd As DataRow, rowi As DataRow
         Dim tmi As DataTable
         Dim jeSQL As Boolean
@@ -61,11 +61,11 @@ Public Class VprenosProure
             ' any provider entry means OleDb.
             jeSQL = InStr(Potpro, "provider", CompareMethod.Text) = 0
             If deldir > " " Then Potpro = Replace(Potpro, "Data source=WPC.MDB", "Data source=" & deldir & "WPC.MDB", 1, -1, CompareMethod.Text)
-            cnod = Nothing
+            cnpro = Nothing
             If jeSQL Then
-                cnod = New SqlClient.SqlConnection(Potpro)
+                cnpro = New SqlClient.SqlConnection(Potpro)
             Else
-                cnod = New OleDb.OleDbConnection(Potpro)
+                cnpro = New OleDb.OleDbConnection(Potpro)
             End If
 
             For Each rowd In origen_data.Rows
@@ -74,7 +74,7 @@ Public Class VprenosProure
                 ' Grouping by operation, order and day gives one row per combination, so MAX only
                 ' returns the grouped value. Rows with no NORMAUR are left out.
                 sql &= " where NORMAUR IS NOT NULL AND  delavec='" & Replace(rowd("oznaka") & "", "'", "''") & "' and MONTH(datum)=" & datumobr.Month & " AND YEAR(DATUM)=" & datumobr.Year & " GROUP  BY OP,NALOG,DATUM "
-                tmi = getdt(cnod, sql)
+                tmi = getdt(cnpro, sql)
 
 
                 If Not IsNothing(tmi) Then
@@ -125,7 +125,7 @@ Public Class VprenosProure
                 End If
             Next
 
-            cnod.close()
+            cnpro.close()
 
         End If
 

@@ -37,12 +37,12 @@ Partial Public Class Vrek2
             ' A nonzero amount is kept. A zero amount takes the sum of the record's detail lines,
             ' and stays zero if the lookup fails.
             If znesek.Value = 0 Then
-                Dim ocnod As Decimal = 0
+                Dim vsota As Decimal = 0
 
-                If WNDATA.Najdiv(WNDATA.ocnod, "select sum(vrednost) from rekdetajli where  rek2id=" & TABELABindingSource.Current("id"), ocnod) Then
+                If WNDATA.Najdiv(WNDATA.ocnod, "select sum(vrednost) from rekdetajli where  rek2id=" & TABELABindingSource.Current("id"), vsota) Then
                     ' The saved row came back with Shrani off: the sum is a change to save.
                     setChangeEvents(True)
-                    znesek.SetValue = ocnod
+                    znesek.SetValue = vsota
                     znesek.Focus()
                 End If
             End If

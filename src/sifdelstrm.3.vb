@@ -93,22 +93,22 @@ Partial Public Class sifdelstrm
         Return MyBase.ProcessCmdKey(msg, keyData)
     End Function
     Private Sub DGTabelaKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
-        Dim y1 As Integer
-        Dim x1 As Integer
+        Dim xcol As Integer
+        Dim yrow As Integer
 
         ' Insert adds a row only in edit mode, when AddNewItem is enabled.
         If e.KeyCode = Keys.Insert And AddNewItem.Enabled Then
             novi()
         ElseIf Not IsNothing(TABELABindingSource.Current) And e.KeyData = Keys.Enter Then
-            y1 = DGtabela.CurrentCell.ColumnIndex
-            x1 = DGtabela.CurrentCell.RowIndex
-            If x1 <> DGtabela.NewRowIndex Then
-                If y1 = DGtabela.Columns.Count - 1 Then y1 = -1
-                Do While DGtabela(y1 + 1, x1).Visible = False And y1 < DGtabela.Columns.Count
-                    y1 += 1
-                    If y1 = DGtabela.Columns.Count - 1 Then y1 = -1
+            xcol = DGtabela.CurrentCell.ColumnIndex
+            yrow = DGtabela.CurrentCell.RowIndex
+            If yrow <> DGtabela.NewRowIndex Then
+                If xcol = DGtabela.Columns.Count - 1 Then xcol = -1
+                Do While DGtabela(xcol + 1, yrow).Visible = False And xcol < DGtabela.Columns.Count
+                    xcol += 1
+                    If xcol = DGtabela.Columns.Count - 1 Then xcol = -1
                 Loop
-                DGtabela.CurrentCell = DGtabela(y1 + 1, x1)
+                DGtabela.CurrentCell = DGtabela(xcol + 1, yrow)
             End If
             e.Handled = True
         End If

@@ -297,10 +297,10 @@ Public Class sifminulo
         Dim dgcel As DataGridViewCell = DGtabela(e.ColumnIndex, e.RowIndex)
         If dgcel.IsInEditMode() Then
             Dim txbox As Control = DGtabela.EditingControl
-            Dim FN As String
-            FN = DGtabela.Columns(e.ColumnIndex).Name.ToLower
+            Dim colname As String
+            colname = DGtabela.Columns(e.ColumnIndex).Name.ToLower
 
-            Select Case FN
+            Select Case colname
                 Case "dgcollet"
                     Dim poz As Integer
                     Dim rowindex As Integer = DGtabela.CurrentCellAddress.Y

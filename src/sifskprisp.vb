@@ -412,9 +412,9 @@ P1:                 If Not DGtabela.Item(c + 1, r).Visible And c < DGtabela.Colu
         ' This is a string comparison: "02" passes and "10" does not. The history also needs the
         ' log connection.
         If M_nivo <= "03" AndAlso Not IsNothing(ocnODlog) Then
-            Dim fnc As String = ""
-            If Not IsNothing(TABELABindingSource.Current) Then fnc = vbmir.Fnc(TABELABindingSource.Current("sifra_p"))
-            TAB = New sifzgodovinaTAB("OD", ocnODlog, "sk_prisp", "sifra_p", "", "Šifra", fnc, "") ' Ker je tu tudi avtonumerični ključ
+            Dim sifra As String = ""
+            If Not IsNothing(TABELABindingSource.Current) Then sifra = vbmir.Fnc(TABELABindingSource.Current("sifra_p"))
+            TAB = New sifzgodovinaTAB("OD", ocnODlog, "sk_prisp", "sifra_p", "", "Šifra", sifra, "") ' Ker je tu tudi avtonumerični ključ
             TAB.Show()
         End If
     End Sub
