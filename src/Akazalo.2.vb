@@ -26,7 +26,7 @@ Partial Public Class Akazalo
         Sifvp.Show()
 
     End Sub
-   Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GumbIzpisiGK.Click
+   Private Sub GumbIzpisiGK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GumbIzpisiGK.Click
         IzpisiOD.Show()
     End Sub
     Private Sub GUMBpartskup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -77,7 +77,7 @@ Partial Public Class Akazalo
         sifpartner.Pokazipart("")
     End Sub
 
-    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gumbskupine.Click
+    Private Sub Gumbskupine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gumbskupine.Click
         sifpartskup.Show()
     End Sub
 
@@ -90,7 +90,7 @@ Partial Public Class Akazalo
 
     End Sub
 
-    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gumbpartnerji.Click
+    Private Sub Gumbpartnerji_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Gumbpartnerji.Click
         sifpartner.Show()
     End Sub
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click

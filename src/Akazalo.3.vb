@@ -82,7 +82,7 @@ Partial Public Class Akazalo
         vw.Show()
     End Sub
 
-    Private Sub Button7_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GumbPogodbe.Click
+    Private Sub GumbPogodbe_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GumbPogodbe.Click
         Vrek2.Show()
     End Sub
 

@@ -83,7 +83,7 @@ Public Class Virman
         End Try
     End Sub
 
-    Private Sub Vkatalog_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub Virman_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' če je nov enrty dela novo da se razveljavi
         If GumbPosodobi.Enabled = True Then
             ' Closing is refused while there are unsaved edits; the user must save or cancel

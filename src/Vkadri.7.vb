@@ -15,7 +15,7 @@ Partial Class Vkadri
         End Try
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DMGumbShrani.Click
+    Private Sub DMGumbShrani_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DMGumbShrani.Click
         ' Empty text, a single space, or text that sorts below a space counts as no position
         ' entered.
         If DMdelmesto.Text <= " " Then
@@ -30,7 +30,7 @@ Partial Class Vkadri
         setDMChangeEvents(True)
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DMGumbPreklici.Click
+    Private Sub DMGumbPreklici_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DMGumbPreklici.Click
         PrekliciVrstico(DMBS)
         bindDM() ' bound again, the boxes show the restored values (as the card's Prekliči does)
         setDMChangeEvents(True)

@@ -20,7 +20,7 @@ Public Class VprenosProure
         MASVP.DGcolsizes = "40,fill"
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Dodaj.Click
+    Private Sub Dodaj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Dodaj.Click
         Dim mastep As String
         Dim datumobr As DateTime
         Dim izp As String

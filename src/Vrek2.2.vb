@@ -59,7 +59,7 @@ Partial Public Class Vrek2
             If DGisci(DGtabela, iscitext.Text, TABELABindingSource, sifkljuc, False, False) Then DGtabela.Focus()
         End If
     End Sub
-    Private Sub ToolStripButton24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonIsci.Click
+    Private Sub ToolStripButtonIsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonIsci.Click
         If DGisci(DGtabela, iscitext.Text, TABELABindingSource, sifkljuc, False, False) Then DGtabela.Focus()
     End Sub
     Private Sub ToolStripButtonTiskaj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonTiskaj.Click

@@ -166,7 +166,7 @@ Partial Public Class Vrek2
     End If
 
   End Sub
-  Private Sub frmprac_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
+  Private Sub DGtabela_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DGtabela.KeyDown
 
     ' Insert in the grid starts a new record, the same as entering a field on an empty grid.
     If e.KeyCode = Keys.Insert Then

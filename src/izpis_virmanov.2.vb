@@ -320,7 +320,7 @@ Partial Public Class izpis_virmanov
         End If
 
     End Sub
-    Private Sub ToolStripButton24_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonIsci.Click
+    Private Sub ToolStripButtonIsci_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonIsci.Click
 
         If DGisci(DGTabela, iscitext.Text, TABELABindingSource, "idepa", False, False) Then
 
@@ -328,14 +328,14 @@ Partial Public Class izpis_virmanov
         End If
 
     End Sub
-    Private Sub ToolStripButton12_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonTiskaj.Click
+    Private Sub ToolStripButtonTiskaj_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonTiskaj.Click
         Tiskaj_virman()
     End Sub
-    Private Sub ToolStripButton25_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonExcel.Click
+    Private Sub ToolStripButtonExcel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonExcel.Click
         TabelaVexcel(DGTabela)
     End Sub
 
-    Private Sub ToolStripButton26_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWord.Click
+    Private Sub ToolStripButtonWord_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripButtonWord.Click
         TabelaVword(DGTabela, Me.Text)
     End Sub
     ''' <summary>

@@ -56,7 +56,7 @@ Partial Public Class izpis_virmanov
     ''' One handler for all format options and the batch box. It keeps the folder part of Tkdis and
     ''' replaces only the file name.
     ''' </summary>
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBxml.CheckedChanged, RBISO.CheckedChanged, RBtkdis.CheckedChanged, chkmnozicno.CheckedChanged
+    Private Sub Oblika_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RBxml.CheckedChanged, RBISO.CheckedChanged, RBtkdis.CheckedChanged, chkmnozicno.CheckedChanged
         Dim fn As String
 
         fn = vbmir.StripFileName(Tkdis.Text)

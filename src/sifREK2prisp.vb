@@ -189,7 +189,7 @@ Public Class sifREK2prisp
         End Select
     End Sub
 
-    Private Sub DGOsnova_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGSkupina.Validated
+    Private Sub DGSkupina_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGSkupina.Validated
         odpriDS()
         If DGSkupina.Text > " " Then
             ' With a filter set, every row shares the same SD value, so the column is hidden and

@@ -410,7 +410,7 @@ Public Class siflestvica
     ''' This handler is wired to the Word button. That button therefore replaces the table with
     ''' three brackets instead of exporting.
     ''' </summary>
-    Private Sub ToolStripButtonPaste_Click12(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWord.Click
+    Private Sub ToolStripButtonWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWord.Click
         CNexecute(ocnod, "delete * from davek")
         '----------------------------
         INSERTDR(ocnod, "davek", New String() {"zg_meja", "procent"}, New Object() {7840.53, 16})

@@ -171,7 +171,7 @@ Public Class sifprijave
         End If
     End Sub
 
-    Private Sub DGOsnova_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGzap.Validated
+    Private Sub DGzap_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGzap.Validated
         odpriDS()
     End Sub
 

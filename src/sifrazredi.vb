@@ -518,7 +518,7 @@ Public Class sifrazredi
     ''' Public sector only. Copies each grade amount into the job-position rows that use that grade.
     ''' Only rows whose stored amount differs are written.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonVosnovneplace.Click
+    Private Sub ButtonVosnovneplace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonVosnovneplace.Click
 
         Dim prprec As DataTable
         Dim delvec As String = "SELECT * from deldelmesto where aktivno<>0 and razred=@razred "

@@ -402,7 +402,7 @@ P1:                 If Not DGtabela.Item(c + 1, r).Visible And c < DGtabela.Colu
         End If
     End Sub
 
-    Private Sub DGOsnova_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGSkupina.Validated
+    Private Sub DGSkupina_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles DGSkupina.Validated
         ' Choosing another group reloads the grid for it.
         odpriDS()
     End Sub

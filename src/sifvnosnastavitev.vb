@@ -1,5 +1,5 @@
 Public Class sifvnosnastavitev
-    Private Sub sifkontitec_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub sifvnosnastavitev_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim dr As DataRow = Nothing
 
         ' Only the plain text boxes get the shared Enter key handler. The DGcombobox code fields

@@ -166,11 +166,11 @@ Partial Public Class sifzaposleni
         End If
     End Sub
 
-    Private Sub ToolStripButton24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonIsci.Click
+    Private Sub ToolStripButtonIsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonIsci.Click
         If vbmir.DGisci(DGtabela, iscitext.Text, TABELABindingSource, sifkljuc, False, False) = True Then DGtabela.Focus()
     End Sub
 
-    Private Sub ToolStripButton12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonTiskaj.Click
+    Private Sub ToolStripButtonTiskaj_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonTiskaj.Click
         Frmtisk.PRINTGRID = DGtabela
         Frmtisk.Naslov.Text = Me.Text
         Frmtisk.Lezece.Checked = False
@@ -178,7 +178,7 @@ Partial Public Class sifzaposleni
 
     End Sub
 
-    Private Sub ToolStripButton25_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonExcel.Click
+    Private Sub ToolStripButtonExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonExcel.Click
         vbmir.TabelaVexcel(DGtabela)
     End Sub
 

@@ -222,7 +222,7 @@ Partial Public Class sifzaposleni
         End If
     End Sub
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chkpostavke.CheckedChanged
+    Private Sub Chkpostavke_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Chkpostavke.CheckedChanged
         If Chkpostavke.Checked And Not PanelPostavke.Visible Then
 
             If Me.WindowState = FormWindowState.Normal Then
@@ -418,7 +418,7 @@ Partial Public Class sifzaposleni
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrijave.Click
+    Private Sub ButtonPrijave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrijave.Click
         If Not IsNothing(TABELABindingSource.Current) AndAlso Fnc(TABELABindingSource.Current("oznaka")) > " " Then
 
             Dim frm As New sifprijave(Fnc(TABELABindingSource.Current("oznaka")))
