@@ -104,12 +104,12 @@ Partial Public Class Akazalo
         ocngklog = Nothing
         If jeCNgksql Then
             ocngk = New SqlClient.SqlConnection(cngk)
-            Dim teco As String = izloci_sqlime(cngk)
-            ocngklog = New SqlClient.SqlConnection(New SqlClient.SqlConnectionStringBuilder(cngk) With {.InitialCatalog = teco & "_log"}.ConnectionString)
+            Dim imebaze As String = izloci_sqlime(cngk)
+            ocngklog = New SqlClient.SqlConnection(New SqlClient.SqlConnectionStringBuilder(cngk) With {.InitialCatalog = imebaze & "_log"}.ConnectionString)
         Else
             ocngk = New OleDbConnection(cngk)
-            Dim teco As String = izloci_DB(cngk)
-            ocngklog = New OleDbConnection(Replace(cngk, teco & ".mdb", teco & "_log.mdb", , -1, vbTextCompare))
+            Dim imebaze As String = izloci_DB(cngk)
+            ocngklog = New OleDbConnection(Replace(cngk, imebaze & ".mdb", imebaze & "_log.mdb", , -1, vbTextCompare))
         End If
 
         If jeCNgkshapesql Then
@@ -122,19 +122,19 @@ Partial Public Class Akazalo
         ocnODlog = Nothing
         If jeCNodsql Then
             ocnod = New SqlClient.SqlConnection(cnod)
-            Dim teco As String
-            teco = izloci_sqlime(cnod)
+            Dim imebaze As String
+            imebaze = izloci_sqlime(cnod)
             ' The log database name is the database name plus "_log", e.g. PLACE becomes
             ' PLACE_log. Only the database name changes; server and login stay as they are.
-            cnODlog = New SqlClient.SqlConnectionStringBuilder(cnod) With {.InitialCatalog = teco & "_log"}.ConnectionString
+            cnODlog = New SqlClient.SqlConnectionStringBuilder(cnod) With {.InitialCatalog = imebaze & "_log"}.ConnectionString
             ocnODlog = New SqlClient.SqlConnection(cnODlog)
         Else
             ocnod = New OleDbConnection(cnod)
-            Dim teco As String
-            teco = izloci_DB(cnod)
+            Dim imebaze As String
+            imebaze = izloci_DB(cnod)
             ' For Access the name must be followed directly by ".mdb", e.g. OD.mdb becomes
             ' OD_log.mdb. Otherwise the log string stays the same as the main one.
-            cnODlog = Replace(cnod, teco & ".mdb", teco & "_log.mdb", , -1, vbTextCompare)
+            cnODlog = Replace(cnod, imebaze & ".mdb", imebaze & "_log.mdb", , -1, vbTextCompare)
             ocnODlog = New OleDbConnection(cnODlog)
         End If
         If jeCNodshapesql Then
@@ -146,15 +146,15 @@ Partial Public Class Akazalo
         ocnPARTlog = Nothing
         If JeCNpartSQL Then
             ocnPART = New SqlClient.SqlConnection(CNpart)
-            Dim teco As String
-            teco = izloci_sqlime(CNpart)
-            cnPARTlog = New SqlClient.SqlConnectionStringBuilder(CNpart) With {.InitialCatalog = teco & "_log"}.ConnectionString
+            Dim imebaze As String
+            imebaze = izloci_sqlime(CNpart)
+            cnPARTlog = New SqlClient.SqlConnectionStringBuilder(CNpart) With {.InitialCatalog = imebaze & "_log"}.ConnectionString
             ocnPARTlog = New SqlClient.SqlConnection(cnPARTlog)
         Else
             ocnPART = New OleDbConnection(CNpart)
-            Dim teco As String
-            teco = izloci_DB(CNpart)
-            cnPARTlog = Replace(CNpart, teco & ".mdb", teco & "_log.mdb", , -1, vbTextCompare)
+            Dim imebaze As String
+            imebaze = izloci_DB(CNpart)
+            cnPARTlog = Replace(CNpart, imebaze & ".mdb", imebaze & "_log.mdb", , -1, vbTextCompare)
 
             ocnPARTlog = New OleDbConnection(cnPARTlog)
         End If
@@ -162,16 +162,16 @@ Partial Public Class Akazalo
         ocnWISlog = Nothing
         If JeCNwisSQL Then
             ocnwis = New SqlClient.SqlConnection(CNwis)
-            Dim teco As String
-            teco = izloci_sqlime(CNwis)
-            cnWISlog = New SqlClient.SqlConnectionStringBuilder(CNwis) With {.InitialCatalog = teco & "_log"}.ConnectionString
+            Dim imebaze As String
+            imebaze = izloci_sqlime(CNwis)
+            cnWISlog = New SqlClient.SqlConnectionStringBuilder(CNwis) With {.InitialCatalog = imebaze & "_log"}.ConnectionString
 
             ocnWISlog = New SqlClient.SqlConnection(cnWISlog)
         Else
             ocnwis = New OleDbConnection(CNwis)
-            Dim teco As String
-            teco = izloci_DB(CNwis)
-            cnWISlog = Replace(CNwis, teco & ".mdb", teco & "_log.mdb", , -1, vbTextCompare)
+            Dim imebaze As String
+            imebaze = izloci_DB(CNwis)
+            cnWISlog = Replace(CNwis, imebaze & ".mdb", imebaze & "_log.mdb", , -1, vbTextCompare)
 
             ocnWISlog = New OleDbConnection(cnWISlog)
         End If

@@ -160,8 +160,8 @@ Partial Public Class IzpisiOD
             skupbreme = 0
             skupdobro = 0
             mdbknjDT = WNDATA.getdt(ocnod, bo)
-            For Each onskupls As DataRow In mdbknjDT.Rows
-                pisi_strm("70", onskupls)
+            For Each rsnalog As DataRow In mdbknjDT.Rows
+                pisi_strm("70", rsnalog)
             Next
             pisi_skupaj("70")
         End If
@@ -173,8 +173,8 @@ Partial Public Class IzpisiOD
             skupbreme = 0
             skupdobro = 0
             mdbknjDT = WNDATA.getdt(ocnod, bo)
-            For Each onskupls As DataRow In mdbknjDT.Rows
-                pisi_strm("71", onskupls)
+            For Each rsnalog As DataRow In mdbknjDT.Rows
+                pisi_strm("71", rsnalog)
             Next
             pisi_skupaj("71")
 

@@ -28,7 +28,7 @@ Partial Public Class IzpisiOD
         Dim rsPrisp As DataRow
 
         Dim dob1, dob2, dob3, s6, iban As String
-        Dim kik As Decimal
+        Dim vsotaprisp As Decimal
         Dim i As Integer
         dob1 = "" : dob2 = "" : dob3 = ""
         ' One payment order is built per reference (sklic), with amounts summed across rows. Rows
@@ -39,8 +39,8 @@ Partial Public Class IzpisiOD
         For Each rsPrisp In dt.Rows
             ' Amounts are rounded to cents. Only a positive total creates an order, so zero or
             ' negative groups are skipped.
-            kik = vbmir.Round(vbmir.Fn(rsPrisp("prispevki")), 2)
-            If kik > 0 Then
+            vsotaprisp = vbmir.Round(vbmir.Fn(rsPrisp("prispevki")), 2)
+            If vsotaprisp > 0 Then
                 RS = GetVirmanDR(par(3), "")
                 RS("nacin") = "PL"
                 Najdiv(ocnod, "select max(dob1durs) as dummy,max(dob1durs) as dob1durs,max(dob2durs) as dob2durs,max(dob3durs) as dob3durs from defvir", dob1, dob2, dob3)
@@ -111,7 +111,7 @@ Partial Public Class IzpisiOD
                 RS("SIF3") = vbmir.Fnc(Mid(vp5, 4, 2))
                 ' kodanamena is written only when the VIRMANI row actually has that column.
                 If Jefield(RS.Table, "kodanamena") Then RS("kodanamena") = koda5
-                RS("saldo") = vbmir.Fn(kik)
+                RS("saldo") = vbmir.Fn(vsotaprisp)
                 RS.EndEdit()
                 INSERTDR(ocngk, "VIRMANI", RS)
             End If

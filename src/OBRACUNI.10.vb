@@ -64,24 +64,24 @@ Partial Public Class OBRACUNI
                 WNDATA.Najdiv(ocnod, strsql, Sqlpar(strsql, rsdel("oznaka"), TABELABindingSource.Current("datumo")), sp)
                 strsql = "Select delproc.* from delproc left outer join vp on delproc.vp=vp.sifra where delavec=@delavec and vp.osnova=true"
                 rsdelproc = WNDATA.getdt(ocnod, strsql, Sqlpar(strsql, rsdel("oznaka")))
-                For Each divro As DataRow In rsdelproc.Rows
+                For Each rsproc As DataRow In rsdelproc.Rows
                     ' M uses koeftednov and F uses koeftednovfix. For other modes a fixed vrednost
                     ' wins, then tock points, then the base per weight osnovaj/utezi.
-                    If Fnc(divro("nacin")) = "M" Then
-                        pretmesPJ = Round(Fn(divro("ur")) * (Fn(divro("procent")) / 100) * TABELABindingSource.Current("koeftednov") * (osnovaj / utezi), 2)
+                    If Fnc(rsproc("nacin")) = "M" Then
+                        pretmesPJ = Round(Fn(rsproc("ur")) * (Fn(rsproc("procent")) / 100) * TABELABindingSource.Current("koeftednov") * (osnovaj / utezi), 2)
 
-                    ElseIf Fnc(divro("nacin")) = "F" Then
-                        pretmesPJ = Round(Fn(divro("ur")) * (Fn(divro("procent")) / 100) * TABELABindingSource.Current("koeftednovfix") * (osnovaj / utezi), 2)
+                    ElseIf Fnc(rsproc("nacin")) = "F" Then
+                        pretmesPJ = Round(Fn(rsproc("ur")) * (Fn(rsproc("procent")) / 100) * TABELABindingSource.Current("koeftednovfix") * (osnovaj / utezi), 2)
 
                     Else
-                        If Fn(divro("vrednost")) <> 0 Then
-                            pretmesPJ = Fn(divro("vrednost"))
+                        If Fn(rsproc("vrednost")) <> 0 Then
+                            pretmesPJ = Fn(rsproc("vrednost"))
 
-                        ElseIf Fn(divro("tock")) <> 0 Then
-                            pretmesPJ = Round(Fn(divro("ur")) * (Fn(divro("procent")) / 100) * Fn(divro("tock")), 2)
+                        ElseIf Fn(rsproc("tock")) <> 0 Then
+                            pretmesPJ = Round(Fn(rsproc("ur")) * (Fn(rsproc("procent")) / 100) * Fn(rsproc("tock")), 2)
 
                         Else
-                            pretmesPJ = Round(Fn(divro("ur")) * (Fn(divro("procent")) / 100) * (osnovaj / utezi), 2)
+                            pretmesPJ = Round(Fn(rsproc("ur")) * (Fn(rsproc("procent")) / 100) * (osnovaj / utezi), 2)
                         End If
                     End If
 
@@ -103,24 +103,24 @@ Partial Public Class OBRACUNI
             strsql = "Select * from prometvp where delavec=@delavec and datumo=" & WNDATA.sqlDatevalue(ocnod, zadnji) & " and status='O' and (vrednost<>0 or ur<>0) "
             rsprometvp = WNDATA.getdt(ocnod, strsql, Sqlpar(strsql, rsdel("OZNAKA")))
             If Not IsNothing(rsprometvp) Then
-                For Each divro As DataRow In rsprometvp.Rows
+                For Each rsproc As DataRow In rsprometvp.Rows
 
                     ' Entries whose pay type is missing from VP add nothing to any sum.
-                    If WNDATA.NajdivDR(ocnod, "select * from VP where sifra='" & divro("vp") & "'", rvp) Then
+                    If WNDATA.NajdivDR(ocnod, "select * from VP where sifra='" & rsproc("vp") & "'", rvp) Then
                         If Fnb(rvp("osnova")) Then
-                            osnovau = osnovau + divro("vrednost")
+                            osnovau = osnovau + rsproc("vrednost")
                             ' Type D values count toward the base but not toward its hours.
                             If Not Fnc(rvp("TIP")) = "D" Then
-                                utezikupaj = utezikupaj + Fn(divro("ur"))
-                                utezimbo = utezimbo + Fn(divro("normaur"))
+                                utezikupaj = utezikupaj + Fn(rsproc("ur"))
+                                utezimbo = utezimbo + Fn(rsproc("normaur"))
                             End If
                         End If
                         If Fnc(rvp("TIP")) = "R" And Not Fnc(rvp("ure_proc")) = "N" Then  'samo za splošne regrese koji se ne primerjaja v leta
-                            uteziS = uteziS + Fn(divro("ur"))
-                            vpvred = vpvred + Fn(divro("vrednost"))
+                            uteziS = uteziS + Fn(rsproc("ur"))
+                            vpvred = vpvred + Fn(rsproc("vrednost"))
                         ElseIf Fnc(rvp("TIP")) = "D" Then
                             ' Type D values only raise pretmesd.
-                            uteziF = uteziF + divro("vrednost")
+                            uteziF = uteziF + rsproc("vrednost")
                         End If
                     End If
                 Next

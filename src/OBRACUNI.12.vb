@@ -12,7 +12,7 @@ Partial Public Class OBRACUNI
     Dim vsoto As Decimal = 0    ' ta nima v rezultat obracunska davka
     Dim za_dohodnino As Decimal = 0      ' ta rsdel samo v dohodnino
     Dim VP_prometsql As String
-    Dim rsOOO As DataRow = Nothing
+    Dim rsvsota As DataRow = Nothing
     Dim VP_prometsql1 As String
     ' Quotes are doubled to keep the employee code inside the SQL literal.
     VP_prometsql1 = "Select sum(vrednost) as svrednost, sum(neizplacano) as sneizplacano from prometvp where delavec='" & Replace(rsdel.Item("oznaka") & "", "'", "''") & "' and datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, TABELABindingSource.Current("datumo"))
@@ -23,12 +23,12 @@ Partial Public Class OBRACUNI
     mbrutozadoh = 0
     '  ----- obrac davke glede na flag  v delavcih ------------------------------
     ' ... z procentrov. stopnjo..., ali drugi delodjalec, ali ..
-    If WNDATA.NajdivDR(WNDATA.ocnod, VP_prometsql, rsOOO) Then
-      If Not IsDBNull(rsOOO("svrednost")) Then
+    If WNDATA.NajdivDR(WNDATA.ocnod, VP_prometsql, rsvsota) Then
+      If Not IsDBNull(rsvsota("svrednost")) Then
         ' The base is posted plus unpaid value, less contributions. It stays 0 when no item
         ' matches.
-        vsoto = Fn(rsOOO("svrednost")) + Fn(rsOOO("sneizplacano")) - mprispevkov
-        mbrutozadoh = Fn(rsOOO("svrednost"))
+        vsoto = Fn(rsvsota("svrednost")) + Fn(rsvsota("sneizplacano")) - mprispevkov
+        mbrutozadoh = Fn(rsvsota("svrednost"))
       End If
     End If
 
@@ -48,9 +48,9 @@ Partial Public Class OBRACUNI
       VP_prometsql1 = "Select sum(vrednost) as svrednost, sum(neizplacano) as sneizplacano from prometvp left outer join vp on prometvp.vp=vp.sifra where vp.aoprek='P' and delavec='" & Replace(rsdel.Item("oznaka") & "", "'", "''") & "' and datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, TABELABindingSource.Current("datumo"))
       VP_prometsql = VP_prometsql1 & " and status='O' and prometvp.sk_za_doh > ' '"
 
-      If WNDATA.NajdivDR(WNDATA.ocnod, VP_prometsql, rsOOO) Then
-        If Not IsDBNull(rsOOO("svrednost")) Then
-          za_dohodnino = Fn(rsOOO("svrednost")) + Fn(rsOOO("sneizplacano"))
+      If WNDATA.NajdivDR(WNDATA.ocnod, VP_prometsql, rsvsota) Then
+        If Not IsDBNull(rsvsota("svrednost")) Then
+          za_dohodnino = Fn(rsvsota("svrednost")) + Fn(rsvsota("sneizplacano"))
           ' Contributions are split in proportion to this part of the base. With 600 here, vsoto
           ' 1000 and contributions 200, 120 is taken off, leaving 480.
           za_dohodninoV = Round(za_dohodnino / vsoto * mprispevkov, decmest)

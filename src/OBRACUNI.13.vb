@@ -2,8 +2,8 @@ Partial Public Class OBRACUNI
     Inherits System.Windows.Forms.Form
 
     Private Sub OLDobracunaj_davek_PRED2014(ByVal rsdel As DataRowView, ByVal mosnova As Decimal, ByVal mpovposnova As Decimal)
-        Dim polaw As Decimal
-        Dim polaw180 As Decimal
+        Dim olajsavasplosna As Decimal
+        Dim olajsavapovecana As Decimal
         Dim molajsava As Decimal
         Dim mkoeficient As Decimal
         Dim mdavek As Decimal
@@ -11,33 +11,33 @@ Partial Public Class OBRACUNI
         Dim vsotaolaj As Decimal
         Dim mprimananeto As Decimal
         Dim mprimanavsebruto As Decimal
-        Dim authol As Decimal
-        Dim authop As Decimal
+        Dim olznesek As Decimal
+        Dim olprocent As Decimal
         Dim mmejaspodnja As Decimal
         Dim mmejazgornja As Decimal
-        polaw = 0
-        polaw180 = 0
+        olajsavasplosna = 0
+        olajsavapovecana = 0
         molajsava = 0
         mkoeficient = 0
         mdavek = 0
         vsotaolaj = 0
         mprimananeto = 0
         mprimanavsebruto = 0
-        authol = 0
-        authop = 0
+        olznesek = 0
+        olprocent = 0
 
         ' Reliefs apply only with the L method; otherwise the full base is taxed.
         If TABELABindingSource.Current("nacindoh") = "L" Then
             If Fnc(rsdel("solajsava")) > " " Then
                 lprosto = rsdel("solajsava")
-                If WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sifra,znesek,procent from olajsave where sifra=@sifra", rsdel("solajsava")), authol, authop) Then
+                If WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sifra,znesek,procent from olajsave where sifra=@sifra", rsdel("solajsava")), olznesek, olprocent) Then
 
                     ' Code 09 is resolved by monthly gross: its znesek and procent, divided by 12,
                     ' are the lower and upper bounds. Up to the lower bound code 02 applies, up to
                     ' the upper bound 03, and above it 01.
                     If rsdel("solajsava") = "09" Then
-                        mmejaspodnja = Round(Fn(authol) / 12, decmest)
-                        mmejazgornja = Round(Fn(authop) / 12, decmest)
+                        mmejaspodnja = Round(Fn(olznesek) / 12, decmest)
+                        mmejazgornja = Round(Fn(olprocent) / 12, decmest)
 
                         If mbrutoosnova <= mmejaspodnja Then
                             lprosto = "02"
@@ -46,34 +46,34 @@ Partial Public Class OBRACUNI
                         Else
                             lprosto = "01"
                         End If
-                        If WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sifra,znesek,procent from olajsave where sifra=@sifra", lprosto), authol, authop) Then
-                            vsotaolaj = vsotaolaj + Round(authol / 12, decmest)
-                            polaw = Round(authol / 12, decmest)
+                        If WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sifra,znesek,procent from olajsave where sifra=@sifra", lprosto), olznesek, olprocent) Then
+                            vsotaolaj = vsotaolaj + Round(olznesek / 12, decmest)
+                            olajsavasplosna = Round(olznesek / 12, decmest)
                         End If
                     Else
-                        vsotaolaj = vsotaolaj + Round(authol / 12, decmest)
-                        polaw = Round(authol / 12, decmest)
+                        vsotaolaj = vsotaolaj + Round(olznesek / 12, decmest)
+                        olajsavasplosna = Round(olznesek / 12, decmest)
                     End If
                 End If
                 ' Codes 02 and 03 are recorded as the increased relief, not the general one.
                 If lprosto = "02" Or lprosto = "03" Then
-                    polaw180 = polaw
-                    polaw = 0
+                    olajsavapovecana = olajsavasplosna
+                    olajsavasplosna = 0
                 End If
             End If
             If Fnc(rsdel("polajsava")) > " " Then
                 ' Set even when the code lookup finds nothing.
                 soolajsave = True
-                If WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sifra,znesek,procent from olajsave where sifra=@sifra", rsdel("polajsava")), authol, authop) Then
-                    vsotaolaj = vsotaolaj + Round(authol / 12, decmest)
-                    sumposebnaolajsava = Round(authol / 12, decmest)
+                If WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sifra,znesek,procent from olajsave where sifra=@sifra", rsdel("polajsava")), olznesek, olprocent) Then
+                    vsotaolaj = vsotaolaj + Round(olznesek / 12, decmest)
+                    sumposebnaolajsava = Round(olznesek / 12, decmest)
                 End If
             End If
 
             If Fnc(rsdel("oolajsava")) > " " Then
-                If WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sifra,znesek,procent from olajsave where sifra=@sifra", rsdel("oolajsava")), authol, authop) AndAlso authol > 0 Then
-                    vsotaolaj = vsotaolaj + Round(authol / 12, decmest)
-                    molajsava = Round(authol / 12, decmest)
+                If WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sifra,znesek,procent from olajsave where sifra=@sifra", rsdel("oolajsava")), olznesek, olprocent) AndAlso olznesek > 0 Then
+                    vsotaolaj = vsotaolaj + Round(olznesek / 12, decmest)
+                    molajsava = Round(olznesek / 12, decmest)
                 End If
             End If
 
@@ -121,7 +121,7 @@ Partial Public Class OBRACUNI
             WNDATA.INSERTDR(WNDATA.ocnod, "prometp", _
             New String() {"delavec", "datumo", "nalog", "sifra", "procent", "vrednost", "neplacano", "status", "osnova", "sk_za_doh", "olajsava", "Tip", "Tipobracuna", "sk_prisp", "uporabnik", "datum_spremembe", "nacinizracuna", "olajsavasplosna", "olajsavapovecana", "olajsavainvalidnost", "odlocba"}, _
             New Object() {rsdel("oznaka"), TABELABindingSource.Current("datumo"), Fnc(rsdel("strm")), "99", mkoeficient, mdavek, 0, "O", mosnova, old_sk_zadoh, _
-            vsotaolaj, "5", TABELABindingSource.Current("tip"), "01", m_userlog, Now, "1", polaw, polaw180, molajsava, ""})
+            vsotaolaj, "5", TABELABindingSource.Current("tip"), "01", m_userlog, Now, "1", olajsavasplosna, olajsavapovecana, molajsava, ""})
 
         End If
 

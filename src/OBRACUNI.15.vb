@@ -7,7 +7,7 @@ Partial Public Class OBRACUNI
 
     Private Sub obrac_pop_davka(ByVal rsdel As DataRowView, ByVal mosnova As Decimal)
         Dim skupno_stev As Decimal
-        Dim MRDedNasp As Decimal
+        Dim mesecnaosnova As Decimal
         Dim b As Decimal, c As Decimal
         Dim conn As String, rdohodnina As DataRow = Nothing
         Dim rr As Boolean, med As Decimal
@@ -43,15 +43,15 @@ Partial Public Class OBRACUNI
 
             ' Monthly base is the average of earlier taxed bases plus a twelfth of this payment,
             ' e.g. 24000 over 2 entries plus 1200 gives 12000 + 100 = 12100.
-            MRDedNasp = Fn(rdohodnina.Item("osnova")) / skupno_stev + mosnova / 12
+            mesecnaosnova = Fn(rdohodnina.Item("osnova")) / skupno_stev + mosnova / 12
             'izracun davka po lestvici
-            b = po_lestvici(MRDedNasp)
+            b = po_lestvici(mesecnaosnova)
 
             If TABELABindingSource.Current("nacindoh") = "P" Then
                 'izracun povprecne stopnje
-                med = Round(b / MRDedNasp, 8)
+                med = Round(b / mesecnaosnova, 8)
             ElseIf TABELABindingSource.Current("nacindoh") = "S" Then
-                med = Round(b / MRDedNasp, 8)
+                med = Round(b / mesecnaosnova, 8)
                 'preveri najnizjo in najvisjo stopnjo obdavcitve
                 If CDbl(med) > 0.41 Then
                     med = 0.41D
@@ -61,10 +61,10 @@ Partial Public Class OBRACUNI
                 End If
             Else
                 'izracun splosne slabsalne stopnje
-                If MRDedNasp - Fn(rdohodnina.Item("osnova")) > 0 And b - Fn(rdohodnina.Item("vrednost")) > 0 Then
+                If mesecnaosnova - Fn(rdohodnina.Item("osnova")) > 0 And b - Fn(rdohodnina.Item("vrednost")) > 0 Then
                     ' The rate is the extra scale tax over the extra base beyond what was already
                     ' taxed, capped at 41%.
-                    med = Round((b - Fn(rdohodnina.Item("vrednost"))) / (MRDedNasp - Fn(rdohodnina.Item("osnova"))), 8)
+                    med = Round((b - Fn(rdohodnina.Item("vrednost"))) / (mesecnaosnova - Fn(rdohodnina.Item("osnova"))), 8)
                     If CDbl(med) > 0.41 Then
                         med = 0.41D
                     End If

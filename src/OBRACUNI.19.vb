@@ -17,7 +17,7 @@ Partial Public Class OBRACUNI
         Dim brutop As Decimal = 0
         Dim proc As Decimal = 0
 
-        Dim mzxx As Decimal = 0
+        Dim prispevekosnove As Decimal = 0
         'pokojninsko
         Dim izr As String = ""
         rspocv = Nothing
@@ -40,8 +40,8 @@ Partial Public Class OBRACUNI
         If sk_prisporn = 0 And procpodjetja > 0 Then
             sk_prisporn = brutoosnova * (procpodjetja / 100)
         End If
-        mzxx = vbmir.Round(brutoosnova * procprisp / 100, 2)
-        brutosteva = brutoosnova + mzxx
+        prispevekosnove = vbmir.Round(brutoosnova * procprisp / 100, 2)
+        brutosteva = brutoosnova + prispevekosnove
         brutoostanek = brutoosnova
 
         neto = 0
@@ -58,7 +58,7 @@ Partial Public Class OBRACUNI
             brutoostanek = brutoosnova - vbmir.Round(brutoosnova * (procj / 100), 2)
             neto = brutoosnova - brutoostanek
             If Not netojebruto Then
-                neto = neto + mzxx - vbmir.Round(brutoostanek * procprisp / 100, 2)
+                neto = neto + prispevekosnove - vbmir.Round(brutoostanek * procprisp / 100, 2)
             End If
         End If
         If mboniz = True Then neto = 0

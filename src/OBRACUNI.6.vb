@@ -255,12 +255,12 @@ Partial Public Class OBRACUNI
                             Call Testnoviholajsav()
                             Call obrac_VDC(rowdel, CDate(TABELABindingSource.Current("datumo")))
 
-                            Dim xx As Decimal = 0
-                            If WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sum(znesek) from prometvdc where delavec=@delavec and datumo=@datumo", New Object() {rowdel("oznaka"), TABELABindingSource.Current("datumo")}), xx) Then
+                            Dim vsotavdc As Decimal = 0
+                            If WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sum(znesek) from prometvdc where delavec=@delavec and datumo=@datumo", New Object() {rowdel("oznaka"), TABELABindingSource.Current("datumo")}), vsotavdc) Then
                                 ' A difference of up to 0.5 is tolerated for rounding, and a
                                 ' larger one only warns without stopping the run.
-                                If Math.Abs(sumposebnaolajsava - xx) > 0.5 Then
-                                    MsgBox("Seštevek olajšav po vzdrževanih družinskih članih: " & Str(xx) & " se razlikuje od zneska posebne olajšave delavca: " & Str(sumposebnaolajsava) & ". Preveri vzdrževane družinske člane!", MsgBoxStyle.Critical, "Napaka")
+                                If Math.Abs(sumposebnaolajsava - vsotavdc) > 0.5 Then
+                                    MsgBox("Seštevek olajšav po vzdrževanih družinskih članih: " & Str(vsotavdc) & " se razlikuje od zneska posebne olajšave delavca: " & Str(sumposebnaolajsava) & ". Preveri vzdrževane družinske člane!", MsgBoxStyle.Critical, "Napaka")
 
                                 End If
 

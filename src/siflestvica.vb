@@ -338,14 +338,14 @@ Public Class siflestvica
             Dim colname As String = DGtabela.Columns(e.ColumnIndex).Name.ToLower
             Select Case colname
                 Case "dgcolzg_meja"
-                    Dim zee_novc As Integer
+                    Dim najden As Integer
                     Dim staroc As Integer
 
                     staroc = DGtabela.CurrentCellAddress.Y
 
-                    zee_novc = TABELABindingSource.Find(sifkljuc, cb.Text)
+                    najden = TABELABindingSource.Find(sifkljuc, cb.Text)
 
-                    If zee_novc >= 0 AndAlso zee_novc <> staroc Then
+                    If najden >= 0 AndAlso najden <> staroc Then
                         MsgBox("Takšna zg_meja že obstaja!", MsgBoxStyle.Exclamation, "Opozorilo")
                         e.Cancel = True
                     End If

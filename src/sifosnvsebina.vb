@@ -46,16 +46,16 @@ Public Class sifosnvsebina
     End Sub
 
     Sub odpriDS()
-        Dim upon As String = "select sk_osnov.*,vp.naziv as nazivvp  from sk_osnov left outer join vp on sk_osnov.vp=vp.sifra "
-        Dim upon1 As String = "select *  from sk_osnov "
+        Dim selectsql As String = "select sk_osnov.*,vp.naziv as nazivvp  from sk_osnov left outer join vp on sk_osnov.vp=vp.sifra "
+        Dim updatesql As String = "select *  from sk_osnov "
         ' With an empty or single-space basis the query has no where clause, so rows for all bases
         ' load.
         If DGOsnova.Text > " " Then
             ' Apostrophes are doubled because the text is embedded in the SQL literal.
-            upon += " where sk_osnov.sifra='" + DGOsnova.Text.Replace("'", "''") + "' "
+            selectsql += " where sk_osnov.sifra='" + DGOsnova.Text.Replace("'", "''") + "' "
         End If
         Try
-            dsTABELA = getds(ocnod, upon, DAtabela, True, dsTABELA, upon1)
+            dsTABELA = getds(ocnod, selectsql, DAtabela, True, dsTABELA, updatesql)
 
             DGtabela.AutoGenerateColumns = False
             TABELABindingSource.DataSource = dsTABELA.Tables(0)

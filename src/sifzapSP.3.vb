@@ -27,13 +27,13 @@ Partial Public Class sifzapSP
                 dbfir = Getfromini("program", "firma", INIIME)
             End If
             If dbfir.Trim > " " Then
-                Dim xx = Getfromini("poti", "gk", INIIME)
+                Dim cngkfirme = Getfromini("poti", "gk", INIIME)
 
-                If InStr(xx, "Initial catalog", CompareMethod.Text) > 0 Then
-                    dpot = "Initial Catalog=" & izloci_sqlime(xx)
+                If InStr(cngkfirme, "Initial catalog", CompareMethod.Text) > 0 Then
+                    dpot = "Initial Catalog=" & izloci_sqlime(cngkfirme)
                 Else
                     ' Case-sensitive: only an upper-case "GK.MDB" is stripped to leave the folder.
-                    dpot = izloci_pot(xx).Replace("GK.MDB", "")
+                    dpot = izloci_pot(cngkfirme).Replace("GK.MDB", "")
                     If dpot <= " " Then
                         dpot = Getfromini("poti", "delovni imenik", INIIME)
                         If dpot <= " " Then
@@ -60,11 +60,11 @@ Partial Public Class sifzapSP
                     FR = "Firma" & j
                     dbfir = Getfromini(FR, "firma", INIIME)
                     If dbfir.Trim > " " Then
-                        xx = Getfromini(FR, "gk", INIIME)
-                        If InStr(xx, "Initial catalog", CompareMethod.Text) > 0 Then
-                            dpot = "Initial Catalog=" & izloci_sqlime(xx)
+                        cngkfirme = Getfromini(FR, "gk", INIIME)
+                        If InStr(cngkfirme, "Initial catalog", CompareMethod.Text) > 0 Then
+                            dpot = "Initial Catalog=" & izloci_sqlime(cngkfirme)
                         Else
-                            dpot = izloci_pot(xx).Replace("GK.MDB", "")
+                            dpot = izloci_pot(cngkfirme).Replace("GK.MDB", "")
                             If dpot <= " " Then
                                 dpot = Getfromini(FR, "delovni imenik", INIIME)
                             End If

@@ -49,15 +49,15 @@ Partial Public Class sifzaposleni
     End Sub
 
     Private Sub Sif_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Dim zeocnete As System.Windows.Forms.Form
+        Dim odprta As System.Windows.Forms.Form
         ' The grid layout is saved before the closing goes ahead.
         vbmir.Shrani_TABformo(Me, DGtabela)
         ' OpenForms is queried again after each Dispose, so every open Vkadri window is closed,
         ' not only the first.
-        zeocnete = Application.OpenForms("Vkadri")
-        Do While Not IsNothing(zeocnete)
-            zeocnete.Dispose()
-            zeocnete = Application.OpenForms("Vkadri")
+        odprta = Application.OpenForms("Vkadri")
+        Do While Not IsNothing(odprta)
+            odprta.Dispose()
+            odprta = Application.OpenForms("Vkadri")
         Loop
     End Sub
 
