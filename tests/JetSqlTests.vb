@@ -22,7 +22,7 @@ Public Class JetSqlTests
         Dim n As Integer
         Assert.True(WNDATA.Najdiv(WNDATA.ocnod, sql, WNDATA.Sqlpar(sql, datum), n))
         Assert.Equal(3, n)
-        ' As OBRACUNI.19 and OBRACUNI.15 send them.
+        ' As OBRACUNI.Pokojninsko and OBRACUNI.PovprecnaStopnja send them.
         Assert.Equal(3, Stevilo("select count(*) from prometvp where datumo=datevalue('" & New Date(2024, 10, 31, 13, 5, 0) & "')"))
         Assert.Equal(3, Stevilo("select count(*) from prometvp where year(datumo)=year(" & WNDATA.sqlDatevalue(WNDATA.ocnod, datum) & ") and month(datumo)=10"))
         Assert.Equal(datum, Vrednost(WNDATA.ocnod, "SELECT top 1 DATUMO FROM PROMETVP order by kljuc"))
@@ -30,7 +30,7 @@ Public Class JetSqlTests
 
     <Fact>
     Public Sub Jet_functions_sums_text_joins_and_deletes()
-        ' IzpisiOD.8: value plus unpaid, Null counted as 0; a group's sum keeps its cents.
+        ' IzpisiOD.Temeljnica: value plus unpaid, Null counted as 0; a group's sum keeps its cents.
         Assert.Equal(413.9D, CDec(Vrednost(WNDATA.ocnod, "select sum(vrednost+IIF(isnull(neizplacano),0,neizplacano)) as svrednost from prometvp")))
         Dim dt As DataTable = WNDATA.getdt(WNDATA.ocnod, "select delavec, sum(vrednost) as s from prometvp group by delavec order by delavec")
         Assert.Equal(212.4D, dt.Rows(1)("s"))

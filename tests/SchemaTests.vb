@@ -10,7 +10,7 @@ Public Class SchemaTests
     Public Sub OD_MDB_answers_the_calculation_and_posting_queries()
         Dim cn As Object = Povezava("OD.MDB")
         Try
-            ' Texts as OBRACUNI.11, OBRACUNI.8, IzpisiOD.8, sifprometn and Vrek2 send them.
+            ' Texts as OBRACUNI.PretmesNeto, OBRACUNI.Bruto, IzpisiOD.Temeljnica, sifprometn and Vrek2 send them.
             Dim sql As String = "Select delproc.* from delproc left outer join vp on delproc.vp=vp.sifra where delavec=@delavec and del_mesto=@del_mesto and vp.osnova=true"
             Assert.Contains("tock", WNDATA.getdt(cn, sql, WNDATA.Sqlpar(sql, "0001", "")).Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
             sql = "Select sum(vrednost) as mosnova from prometvp where delavec=@delavec and datumo =@datumo and nalog=@nalog and del_mesto=@del_mesto and vp in (select vp from sk_osnov where sifra =@sifra)"

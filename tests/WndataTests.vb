@@ -26,11 +26,11 @@ Public Class WndataTests
         Dim v1 As Object = Nothing, v2 As Object = Nothing
         Assert.True(WNDATA.Najdiv(WNDATA.ocnod, "select naziv from vp where sifra='R01'", v1))
         Assert.Equal("Redno delo", v1)
-        ' As OBRACUNI.13 reads olajsave: the first column is the key, the outputs get the others.
+        ' As OBRACUNI.StariDavek reads olajsave: the first column is the key, the outputs get the others.
         Assert.True(WNDATA.Najdiv(WNDATA.ocnod, WNDATA.Sqlpar("select sifra,naziv,procent from vp where sifra=@sifra", "R01"), v1, v2))
         Assert.Equal("Redno delo", v1)
         Assert.Equal(100D, CDec(v2))
-        ' As OBRACUNI.10: the parameters beside the text, the output after them.
+        ' As OBRACUNI.PretmesJU: the parameters beside the text, the output after them.
         Dim sql As String = "select procent from vp where sifra=@sifra"
         Dim procent As Decimal
         Assert.True(WNDATA.Najdiv(WNDATA.ocnod, sql, WNDATA.Sqlpar(sql, "R01"), procent))
