@@ -15,7 +15,6 @@ Partial Public Class IzpisiOD
 
         Dim rsParam() As Object
         Dim dat As Object
-        Dim ne As Integer
         Dim razmerje As String = ""
         If IsNothing(UCdateAjpesO.Value) Then
             MsgBox("Izberi datum obračuna!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Opozorilo!")
@@ -46,8 +45,7 @@ Partial Public Class IzpisiOD
         rsParam(8) = Month(dat)
         rsParam(9) = Year(dat)
         rsParam(6) = " "
-        ne = Month(dat)
-        Select Case ne
+        Select Case Month(dat)
             Case 1
                 rsParam(6) = "JANUAR"
             Case 2

@@ -102,8 +102,7 @@ Partial Public Class IzpisiOD
     ''' </summary>
     Public Function sestaviRS39() As DataTable
         sestaviRS39 = Nothing
-        Dim v, z As Integer
-        Dim bo, cistaidokc, poirst As String
+        Dim bo As String
         ' dt is a form field, so each call replaces the table built by the previous call.
         dt = New DataTable("TABELA0")
         vbmir.SetHourglass()

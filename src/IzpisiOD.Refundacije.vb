@@ -7,7 +7,6 @@ Partial Public Class IzpisiOD
     Public Function sestaviRSZZZS() As DataTable
         Dim sTK As String
         Dim rtr, tr, novaVrstica As DataRow, skp As Decimal
-        Dim ZZZsoseop As Boolean = Jesp
         Dim vred, fururemin, UURA, prisp, ppppm As Decimal
         Dim rsRtr As DataRow = Nothing
         Dim opozoriloPrikazano As Boolean = False

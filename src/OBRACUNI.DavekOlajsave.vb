@@ -92,7 +92,7 @@ Partial Public Class OBRACUNI
 
                 mdohodnina = po_lestvici(mosnova - mpovposnova)
 
-                mdelnajemnina = mosnova - mpovposnova + vbmir.Round(mpovposnova / 12, 2)
+                mdelnajemnina = mosnova - mpovposnova + vbmir.Round(mpovposnova / 12, decmest)
                 mostanek = po_lestvici(mdelnajemnina)
                 mstopnjadoh = mostanek / mdelnajemnina
                 If mstopnjadoh > 0.41 Then

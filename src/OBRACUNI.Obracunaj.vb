@@ -11,14 +11,12 @@ Partial Public Class OBRACUNI
         Dim resp As Boolean
 
         Dim strsql As String
-        Dim nap As String
         Dim ok As Boolean
         Dim cnt As Integer
         Dim rst As DataTable
 
 
         cnt = 0
-        nap = ""
         ok = True
         strsql = ""
 
@@ -28,41 +26,41 @@ Partial Public Class OBRACUNI
         rst1 = WNDATA.getdt(WNDATA.ocnod, "select * from sifzaposleni", True)
 
         If Fnc(TABELABindingSource.Current("status")) = "Z" Then
-            nap = MsgBox("Obračun je zaklenjen!", , "Napaka")
+            MsgBox("Obračun je zaklenjen!", , "Napaka")
             Exit Sub
         End If
 
         If IsnullE(TABELABindingSource.Current("datumo")) Then
-            nap = MsgBox("Za akcijo je potreben vnos datuma obračuna!", , "Napaka")
+            MsgBox("Za akcijo je potreben vnos datuma obračuna!", , "Napaka")
             Exit Sub
         End If
         If IsnullE(TABELABindingSource.Current("TIP")) Then
-            nap = MsgBox("Vnesi vrsto prejemka (P- Plača / R-Regres! )", , "Napaka")
+            MsgBox("Vnesi vrsto prejemka (P- Plača / R-Regres! )", , "Napaka")
             Exit Sub
         End If
         If JEjavnauprava Then
             If Fn(TABELABindingSource.Current("mbod")) <= 0 Then
-                nap = MsgBox("Vnesi poprečno število ur v mesecu!", , "Napaka")
+                MsgBox("Vnesi poprečno število ur v mesecu!", , "Napaka")
                 Exit Sub
             End If
         End If
         If JEjavnauprava Then
             If Fn(TABELABindingSource.Current("pppm")) <= 0 Then
-                nap = MsgBox("Vnesi število ur v mesecu!", , "Napaka")
+                MsgBox("Vnesi število ur v mesecu!", , "Napaka")
                 Exit Sub
             End If
         End If
 
         If JEjavnauprava Then
             If Fn(TABELABindingSource.Current("koeftednov")) <= 0 Then
-                nap = MsgBox("Vnesi koeficient tednov v mesecu!", , "Napaka")
+                MsgBox("Vnesi koeficient tednov v mesecu!", , "Napaka")
                 Exit Sub
             End If
         End If
 
         If JEjavnauprava Then
             If Fn(TABELABindingSource.Current("koeftednovfix")) <= 0 Then
-                nap = MsgBox("Vnesi fiksni koeficient tednov!", , "Napaka")
+                MsgBox("Vnesi fiksni koeficient tednov!", , "Napaka")
                 Exit Sub
             End If
         End If
@@ -70,12 +68,12 @@ Partial Public Class OBRACUNI
         ' Unless the tax method is "L", a linked earlier calculation must be set and must exist in
         ' datumobr, or nothing is calculated.
         If (Fnc(TABELABindingSource.Current("nacindoh")) <> "L") And (IsDBNull(TABELABindingSource.Current("predobracun")) OrElse Not WNDATA.Najdiv(WNDATA.ocnod, "select datumo from datumobr where datumo=" & WNDATA.sqlDatevalue(WNDATA.ocnod, TABELABindingSource.Current("predobracun")))) Then
-            nap = MsgBox("Za obračun dohodnine po povprečni stopnji mora predhodno obstajati povezani obračun! OBRAČUN SE NI IZVRŠIL! ", , "Napaka")
+            MsgBox("Za obračun dohodnine po povprečni stopnji mora predhodno obstajati povezani obračun! OBRAČUN SE NI IZVRŠIL! ", , "Napaka")
             Exit Sub
         End If
         If Not IsDBNull(TABELABindingSource.Current("predobracun")) Then
             If TABELABindingSource.Current("datumo") = TABELABindingSource.Current("predobracun") Then
-                nap = MsgBox("Datum povezanega obračuna ne sme biti enak obračunskemu datumu!", , "Napaka")
+                MsgBox("Datum povezanega obračuna ne sme biti enak obračunskemu datumu!", , "Napaka")
                 Exit Sub
             End If
         End If
@@ -285,7 +283,7 @@ Partial Public Class OBRACUNI
 
             TABELABindingSource.EndEdit()
 
-            nap = MsgBox("Število obračunanih:" & Str(cnt), , "Opravilo je končano")
+            MsgBox("Število obračunanih:" & Str(cnt), , "Opravilo je končano")
 
         End If
 

@@ -87,7 +87,7 @@ Partial Public Class OBRACUNI
             If mpovposnova > 0 And mosnova > mpovposnova Then
 
                 mdavek = po_lestvici(mosnova - mpovposnova)
-                mprimanavsebruto = (mosnova - mpovposnova) + Round(mpovposnova / 12, 2)
+                mprimanavsebruto = (mosnova - mpovposnova) + Round(mpovposnova / 12, decmest)
                 mprimananeto = po_lestvici(mprimanavsebruto)
                 ' Example: with base 1500 and back pay 1200, the scale taxes 300. The back pay is
                 ' then priced at the rate scale(300 + 100) / 400. The divisor is positive because

@@ -36,7 +36,6 @@ Public Class sifdopust
         ' Days are hours divided by the employee's daily presence, falling back to 8 when presence
         ' is null or not positive. For example, 160 h at 8 h/day gives 20 days.
         ss = cpriim & WNDATA.SQLIIF(WNDATA.IIFISNULL(WNDATA.ocnod, "prisotnost") & " >0", "dopust/prisotnost", "dopust/8") & " as dopustdni ,"
-        Dim zz As String = ss
         ' prisotnostur is always positive, so it can serve as the divisor in the computed columns
         ' below.
         ss = ss & WNDATA.SQLIIF(WNDATA.IIFISNULL(WNDATA.ocnod, "prisotnost") & " > 0 ", "prisotnost", "8") & " as prisotnostur, "
@@ -172,7 +171,6 @@ Public Class sifdopust
     Protected Overloads Overrides Function ProcessCmdKey(ByRef msg As System.Windows.Forms.Message, ByVal keyData As System.Windows.Forms.Keys) As Boolean
         Dim key As Keys
         key = CType((msg.WParam.ToInt32), System.Windows.Forms.Keys)
-        Dim bar As Boolean = False
         If (key = Keys.Enter Or key = Keys.Return) AndAlso Me.ActiveControl IsNot Nothing AndAlso _
             Me.ActiveControl.GetType.Name = "DataGridViewTextBoxEditingControl" Then
 

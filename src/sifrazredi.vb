@@ -144,7 +144,6 @@ Public Class sifrazredi
         ' the message has been handled. False tells the control to do normal processing of 
         ' the keystroke.
         Dim WPARAM As Keys
-        Dim NotUsed As Boolean = False
 
         ' Convert the Message integer to a Keys value for easier evaluation
         WPARAM = CType(msg.WParam.ToInt32, Keys)

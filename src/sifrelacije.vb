@@ -302,7 +302,6 @@ Public Class sifrelacije
     End Sub
     
     Private Sub ButtonIzracunajDnevno_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonIzracunajDnevno.Click
-        Dim obv As String
         If MessageBox.Show("Res želiš PRERAČUN DNEVNIH VREDNOSTI?", _
             "POZOR!", _
              MessageBoxButtons.YesNoCancel, _
@@ -324,9 +323,9 @@ Public Class sifrelacije
 
                 Next
                 DGtabela.Refresh()
-                obv = MsgBox("Preračun je končan!", MsgBoxStyle.OkOnly, "Opravljeno")
+                MsgBox("Preračun je končan!", MsgBoxStyle.OkOnly, "Opravljeno")
             Else
-                obv = MsgBox("Preračun ni možen - vnesi število dni!", MsgBoxStyle.OkOnly, "Opozorilo")
+                MsgBox("Preračun ni možen - vnesi število dni!", MsgBoxStyle.OkOnly, "Opozorilo")
             End If
         End If
     End Sub

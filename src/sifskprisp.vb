@@ -228,8 +228,6 @@ Public Class sifskprisp
     End Sub
     Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
         Dim kcode As Keys = msg.WParam.ToInt32()
-        Dim nextctrl As Control
-        Dim nxt As Boolean = False
 
         ' Enter in a text cell is turned into Tab, so editing moves to the next cell instead of
         ' the next row. Returning True stops the Enter from being processed further.

@@ -187,12 +187,11 @@ Partial Public Class sifzapSP
     End Sub
     Private Sub Datum_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Datum.Validated
         If IsDate(Me.Datum.Value) Then
-            Dim kviz = "select * from zasprometsp where zasebnik='" & oznaka.Text.Replace("'", "''") & "' and datumo=" & WNDATA.sqlDatevalue(ocnod, Me.Datum.Value)
+            Dim sql = "select * from zasprometsp where zasebnik='" & oznaka.Text.Replace("'", "''") & "' and datumo=" & WNDATA.sqlDatevalue(ocnod, Me.Datum.Value)
             Dim dpdatum As DataRow = Nothing
-            Dim csn As String = kviz & ""
             ' When no row exists for this proprietor and date, the hour fields keep their previous
             ' values. A null payment date also leaves Datumizpl unchanged.
-            If WNDATA.NajdivDR(ocnod, csn, dpdatum) Then
+            If WNDATA.NajdivDR(ocnod, sql, dpdatum) Then
                 If Not IsDBNull(dpdatum("datumizpl")) Then
                     Me.Datumizpl.SetValue = dpdatum("datumizpl")
                 End If
