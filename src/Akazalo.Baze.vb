@@ -104,8 +104,7 @@ Partial Public Class Akazalo
         ocngklog = Nothing
         If jeCNgksql Then
             ocngk = New SqlClient.SqlConnection(cngk)
-            Dim imebaze As String = izloci_sqlime(cngk)
-            ocngklog = New SqlClient.SqlConnection(New SqlClient.SqlConnectionStringBuilder(cngk) With {.InitialCatalog = imebaze & "_log"}.ConnectionString)
+            ocngklog = New SqlClient.SqlConnection(Sql_dnevnik(cngk))
         Else
             ocngk = New OleDbConnection(cngk)
             Dim imebaze As String = izloci_DB(cngk)
@@ -122,11 +121,9 @@ Partial Public Class Akazalo
         ocnODlog = Nothing
         If jeCNodsql Then
             ocnod = New SqlClient.SqlConnection(cnod)
-            Dim imebaze As String
-            imebaze = izloci_sqlime(cnod)
             ' The log database name is the database name plus "_log", e.g. PLACE becomes
             ' PLACE_log. Only the database name changes; server and login stay as they are.
-            cnODlog = New SqlClient.SqlConnectionStringBuilder(cnod) With {.InitialCatalog = imebaze & "_log"}.ConnectionString
+            cnODlog = Sql_dnevnik(cnod)
             ocnODlog = New SqlClient.SqlConnection(cnODlog)
         Else
             ocnod = New OleDbConnection(cnod)
@@ -146,9 +143,7 @@ Partial Public Class Akazalo
         ocnPARTlog = Nothing
         If JeCNpartSQL Then
             ocnPART = New SqlClient.SqlConnection(CNpart)
-            Dim imebaze As String
-            imebaze = izloci_sqlime(CNpart)
-            cnPARTlog = New SqlClient.SqlConnectionStringBuilder(CNpart) With {.InitialCatalog = imebaze & "_log"}.ConnectionString
+            cnPARTlog = Sql_dnevnik(CNpart)
             ocnPARTlog = New SqlClient.SqlConnection(cnPARTlog)
         Else
             ocnPART = New OleDbConnection(CNpart)
@@ -162,9 +157,7 @@ Partial Public Class Akazalo
         ocnWISlog = Nothing
         If JeCNwisSQL Then
             ocnwis = New SqlClient.SqlConnection(CNwis)
-            Dim imebaze As String
-            imebaze = izloci_sqlime(CNwis)
-            cnWISlog = New SqlClient.SqlConnectionStringBuilder(CNwis) With {.InitialCatalog = imebaze & "_log"}.ConnectionString
+            cnWISlog = Sql_dnevnik(CNwis)
 
             ocnWISlog = New SqlClient.SqlConnection(cnWISlog)
         Else

@@ -457,6 +457,11 @@ Public Module WNDATA
         Return Vrednost(connString, "Initial Catalog", "Database")
     End Function
 
+    ''' <summary>The SQL Server connection string of the change-log database: the same server and login, the database name plus "_log".</summary>
+    Public Function Sql_dnevnik(ByVal connString As String) As String
+        Return New SqlConnectionStringBuilder(connString) With {.InitialCatalog = izloci_sqlime(connString) & "_log"}.ConnectionString
+    End Function
+
     ''' <summary>File name without extension of the Access database in an OLE DB connection string ("OD").</summary>
     Public Function izloci_DB(ByVal connString As String) As String
         Dim pot As String = Vrednost(connString, "Data Source")
