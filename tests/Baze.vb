@@ -116,9 +116,9 @@ Public Module Pomoc
     End Function
 
     ''' <summary>Closes the report windows still open, then runs act while every message box it shows
-    ''' is answered with its first button;
+    ''' is answered with its first button, or with the button named odgovor where a box has one;
     ''' returns the report window it opened, taken before its message box is answered (rows in Rs0).</summary>
-    Public Function Potrdi(ByVal act As Action) As Frmotisk
+    Public Function Potrdi(ByVal act As Action, Optional ByVal odgovor As String = Nothing) As Frmotisk
         For Each r As Frmotisk In Application.OpenForms.OfType(Of Frmotisk).ToList
             r.Dispose()
         Next
@@ -128,7 +128,7 @@ Public Module Pomoc
         AddHandler t.Tick, Sub()
                                nov = If(Application.OpenForms.OfType(Of Frmotisk).Except(prej).LastOrDefault, nov)
                                For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
-                                   Dim b As Button = f.Controls.OfType(Of Button)().OrderBy(Function(g) g.Left).FirstOrDefault()
+                                   Dim b As Button = If(Gumb(f, odgovor), f.Controls.OfType(Of Button)().OrderBy(Function(g) g.Left).FirstOrDefault())
                                    If b IsNot Nothing Then b.PerformClick()
                                Next
                            End Sub

@@ -238,14 +238,7 @@ Public Class ObracuniTests
             Dim obracunano As String = Stanje()
             Assert.NotEqual(prej, obracunano)
             ' Cancel on the first question stops the storno; a Yes to the second would not start it again.
-            Using ura As New Timer With {.Interval = 50, .Enabled = True}
-                AddHandler ura.Tick, Sub()
-                                         For Each f As Form In Application.OpenForms.Cast(Of Form).Where(Function(o) o.GetType.Name = "MessageBoxForm").ToList
-                                             Call If(Gumb(f, "Cancel"), f.Controls.OfType(Of Button).OrderBy(Function(g) g.Left).First).PerformClick()
-                                         Next
-                                     End Sub
-                frm.DeleteItem.PerformClick()
-            End Using
+            Potrdi(Sub() frm.DeleteItem.PerformClick(), "Cancel")
             Assert.Equal(obracunano, Stanje())
             Potrdi(Sub() frm.DeleteItem.PerformClick())
         End Using
