@@ -21,21 +21,29 @@ Public Class FrmSpremembaOznake
     Public Sub zamenjaj_sifro(ByVal stara As String, ByVal nova As String)
         stara = Replace(stara, "'", "''")
         nova = Replace(nova, "'", "''")
-        WNDATA.CNexecute(WNDATA.ocnod, "update delproc set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update dohodnina set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update drugistroski set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update odpp set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update odtegdel set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update prisotnost set oznaka='" & nova & "' where oznaka='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update prometd set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update prometo set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update prometp set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update prometvp set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update rek2 set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update rek2promet set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update strmdel set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update vzdrzevani set delavec='" & nova & "' where delavec='" & stara & "'")
-        WNDATA.CNexecute(WNDATA.ocnod, "update sifzaposleni set oznaka='" & nova & "' where oznaka='" & stara & "'")
+        ' The fifteen updates share one transaction: the code changes in every table or in none.
+        Dim tr As Object = WNDATA.BeginTrans(WNDATA.ocnod)
+        Try
+            WNDATA.CNexecute(WNDATA.ocnod, "update delproc set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update dohodnina set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update drugistroski set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update odpp set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update odtegdel set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update prisotnost set oznaka='" & nova & "' where oznaka='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update prometd set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update prometo set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update prometp set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update prometvp set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update rek2 set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update rek2promet set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update strmdel set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update vzdrzevani set delavec='" & nova & "' where delavec='" & stara & "'")
+            WNDATA.CNexecute(WNDATA.ocnod, "update sifzaposleni set oznaka='" & nova & "' where oznaka='" & stara & "'")
+            WNDATA.CommitTrans(tr)
+        Catch
+            WNDATA.RollbackTrans(tr)
+            Throw
+        End Try
 
 
     End Sub

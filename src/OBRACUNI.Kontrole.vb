@@ -74,7 +74,7 @@ Partial Public Class OBRACUNI
 
                                             Call WNDATA.CommitTrans(drt)
                                         Catch
-                                            If drt IsNot Nothing Then drt.Rollback()
+                                            If drt IsNot Nothing Then WNDATA.RollbackTrans(drt)
                                             Throw
                                         Finally
                                             Call vbmir.Setnormal()

@@ -121,8 +121,18 @@ Public Module WNDATA
     End Function
 
     Public Sub CommitTrans(ByVal tr As Object)
+        KoncajTrans(tr, True)
+    End Sub
+
+    ''' <summary>Undoes the transaction from BeginTrans after a failed command.</summary>
+    Public Sub RollbackTrans(ByVal tr As Object)
+        KoncajTrans(tr, False)
+    End Sub
+
+    ''' <summary>Commits or rolls back tr; later commands on its connection run without it, and a connection that BeginTrans opened is closed.</summary>
+    Private Sub KoncajTrans(ByVal tr As Object, ByVal potrdi As Boolean)
         Dim cn As Object = tr.Connection
-        tr.Commit()
+        If potrdi Then tr.Commit() Else tr.Rollback()
         transakcije.Remove(cn)
         If odprteZaTransakcijo.Remove(cn) Then cn.Close()
     End Sub

@@ -823,7 +823,17 @@ Public Class CodeListsTests
         frm.OznakaNova.Text = "009"
         frm.Button1.PerformClick()
         Assert.Equal(1, Stevilo("select count(*) from sifzaposleni where oznaka='002'"))
+        ' An update that fails part-way changes the code in no table.
+        WNDATA.INSERTDR(WNDATA.ocnod, "prometvp", {"delavec", "vp", "ur"}, {"002", "R01", 8})
+        WNDATA.CNexecute(WNDATA.ocnod, "drop table vzdrzevani")
+        Using frm2 = Prikazi(New FrmSpremembaOznake("002"))
+            frm2.OznakaNova.Text = "003"
+            Assert.ThrowsAny(Of Exception)(Sub() frm2.Button1.PerformClick())
+        End Using
+        Assert.Equal(1, Stevilo("select count(*) from prometvp where delavec='002'"))
+        Assert.Equal(1, Stevilo("select count(*) from sifzaposleni where oznaka='002'"))
     End Sub
+
 
     <Fact>
     Public Sub Prispevki_zasebnikov_right_click_opens_the_filter_menu()
