@@ -95,6 +95,10 @@ Public Class siflestvica
     Private Sub ToolStripButtonExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonExcel.Click
         TabelaVexcel(DGtabela)
     End Sub
+
+    Private Sub ToolStripButtonWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWord.Click
+        TabelaVword(DGtabela, Text)
+    End Sub
 #End Region
 
 #Region "gumbafunkcije"
@@ -406,11 +410,7 @@ Public Class siflestvica
         odpriDS()
     End Sub
 
-    ''' <summary>
-    ''' This handler is wired to the Word button. That button therefore replaces the table with
-    ''' three brackets instead of exporting.
-    ''' </summary>
-    Private Sub ToolStripButtonWord_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonWord.Click
+    Private Sub ToolStripButtonPaste_Click12(ByVal sender As System.Object, ByVal e As System.EventArgs)
         CNexecute(ocnod, "delete * from davek")
         '----------------------------
         INSERTDR(ocnod, "davek", New String() {"zg_meja", "procent"}, New Object() {7840.53, 16})

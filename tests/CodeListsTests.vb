@@ -296,7 +296,6 @@ Public Class CodeListsTests
     <InlineData("sifprispevki", "ToolStripButtonPonastavi", "Yes|OK", "prisp", "sifra", "select procent from prisp where sifra='02'", "15.5", "prisp")>
     <InlineData("sifolajsave", "ToolStripButtonPaste", "OK", "olajsave", "sifra", "select znesek from olajsave where sifra='D6'", "1769.3", "olajsave")>
     <InlineData("siflestvica", "ToolStripButtonPaste", "", "davek", "zg_meja", "select zg_meja from davek where procent=50", "99999999", "davek")>
-    <InlineData("siflestvica", "ToolStripButtonWord", "", "davek", "zg_meja", "select zg_meja from davek where procent=27", "15681.03", "")>
     <InlineData("sifminulo", "ToolStripButtonPonastavi", "Yes", "lestvica", "let", "select min_delo from lestvica where let=30", "15", "lestvica")>
     Public Sub Resets_replace_the_list_and_log_the_old_rows(forma As String, gumb As String, odgovor As String, tabela As String, kljuc As String, sql As String, pricakovano As String, log As String)
         WNDATA.INSERTDR(WNDATA.ocnod, tabela, {kljuc}, {If(kljuc = "sifra", "ZZ", "999")})
@@ -834,6 +833,15 @@ Public Class CodeListsTests
         Assert.Equal(1, Stevilo("select count(*) from sifzaposleni where oznaka='002'"))
     End Sub
 
+    <Fact>
+    Public Sub The_tax_tables_Word_button_leaves_its_brackets()
+        WNDATA.INSERTDR(WNDATA.ocnod, "davek", {"zg_meja", "procent"}, {999, 10})
+        Using frm = Pokazi("siflestvica")
+            Odgovori("OK") ' no program here opens the exported file
+            CType(Clan(frm, "ToolStripButtonWord"), ToolStripButton).PerformClick()
+            Assert.Equal("999|10", Pari("select zg_meja, procent from davek"))
+        End Using
+    End Sub
 
     <Fact>
     Public Sub Prispevki_zasebnikov_right_click_opens_the_filter_menu()
