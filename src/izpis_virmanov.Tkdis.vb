@@ -239,9 +239,9 @@ Partial Public Class izpis_virmanov
             End If
 
             xsl = Trkfun(Trim(Fnc(rss("zrdob"))))
-            ' The loop stops at the first bad payee account. Rows handled before it have already
-            ' been stamped and saved.
-            If Len(xsl) <> 15 Then MsgBox("Napaka v TR računu! DATOTEKA NI USPEŠNO PRIPRAVLJENA! ", MsgBoxStyle.Critical, "NEPRAVILNI PODATEK V NALOGU") : EPpl.Close() : Exit For
+            ' The export stops at the first bad payee account, with no success message and the batch
+            ' number left as it is. Rows handled before it have already been stamped and saved.
+            If Len(xsl) <> 15 Then MsgBox("Napaka v TR računu! DATOTEKA NI USPEŠNO PRIPRAVLJENA! ", MsgBoxStyle.Critical, "NEPRAVILNI PODATEK V NALOGU") : EPpl.Close() : Exit Sub
             xsl = PADr(xsl, 18, " ")
 
             ' At most one of the two models is defaulted per order, because of the ElseIf.

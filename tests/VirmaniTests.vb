@@ -92,6 +92,22 @@ Public Class VirmaniTests
         ' Packed orders are hidden: the next file finds none and counts nothing.
         CType(Clan(frm, "EP"), Button).PerformClick()
         Assert.Equal(42, CInt(Vrednost(WNDATA.ocnwis, "select stmedija from maticni")))
+        ' An order with a bad payee account stops the file, and the medium number stays.
+        WNDATA.CNexecute(WNDATA.ocngk, "insert into virmani (datum, ime1, dob1, zrdob, saldo, namen1) values (#" & Today.ToString("MM\/dd\/yyyy") & "#, 'Podjetje d.o.o.', 'Dobavitelj C', '0510', 5, 'Plačilo')")
+        CType(Clan(frm, "EP"), Button).PerformClick()
+        Assert.Equal("42", Clan(frm, "medij").Text)
+        Assert.Equal(42, CInt(Vrednost(WNDATA.ocnwis, "select stmedija from maticni")))
+    End Sub
+
+    <Fact>
+    Sub Nalog_odprt_sam_zase_shrani_nov_nalog()
+        Using v As New Virman("")
+            v.Show()
+            Clan(v, "Dob1").Text = "Dobavitelj C"
+            Clan(v, "Dob1").DataBindings(0).WriteValue()
+            CType(Clan(v, "GumbPosodobi"), Button).PerformClick()
+        End Using
+        Assert.Equal(1, CInt(Vrednost(WNDATA.ocngk, "select count(*) from virmani where dob1='Dobavitelj C'")))
     End Sub
 
     <Fact>
