@@ -11,8 +11,9 @@ Public Class Virman
 
     Public Sub New(ByVal Pident As String)
         ' da se skopira struktura
+        RSDS = getdsSchema(ocngk, "select * from virmani", RSDA, True)
         RSBS.DataSource = RSDS.Tables(0)
-        rs = RSBS.Current
+        rs = RSBS.AddNew()
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
     End Sub
